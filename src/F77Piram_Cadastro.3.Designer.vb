@@ -1,0 +1,60 @@
+Partial Class F77Piram_Cadastro
+	Inherits VBLibrary.VB6Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents Frame4 As VBLibrary.VB6Frame
+    Public WithEvents grdPiramideSeq As VBLibrary.VB6MSFlexGrid
+    Public WithEvents SSTab2 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab2_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents cbClassificacao As VBLibrary.VB6ComboBox
+    Public WithEvents cbNatureza As VBLibrary.VB6ComboBox
+    Public WithEvents cbLocal As VBLibrary.VB6ComboBox
+    Public WithEvents cbPrioridade As VBLibrary.VB6ComboBox
+    Public WithEvents cbTurno As VBLibrary.VB6ComboBox
+    Public WithEvents Frame3 As VBLibrary.VB6Frame
+    Public WithEvents CRMATR2 As CRSelMat80.CRMATR
+    Public WithEvents Frame2 As VBLibrary.VB6Frame
+    Public WithEvents txTimeEmitente As VBLibrary.VB6TextBox
+    Public WithEvents CRMATR1 As CRSelMat80.CRMATR
+    Public WithEvents lblTimeEmitente As VBLibrary.VB6Label
+    Public WithEvents Label14 As VBLibrary.VB6Label
+    Public WithEvents txAcao As VBLibrary.VB6TextBox
+    Public WithEvents txRecomendacao As VBLibrary.VB6TextBox
+    Public WithEvents txDescricao As VBLibrary.VB6TextBox
+    Public WithEvents txNroControle As VBLibrary.VB6TextBox
+    Public WithEvents mskData As VBLibrary.VB6MaskEdBox
+    Public WithEvents mskHora As VBLibrary.VB6MaskEdBox
+    Public WithEvents Label19 As VBLibrary.VB6Label
+    Public WithEvents Label8 As VBLibrary.VB6Label
+    Public WithEvents Label4 As VBLibrary.VB6Label
+    Public WithEvents Label37 As VBLibrary.VB6Label
+    Public WithEvents Label36 As VBLibrary.VB6Label
+    Public WithEvents Label40 As VBLibrary.VB6Label
+    Public WithEvents Label35 As VBLibrary.VB6Label
+    Public WithEvents Label33 As VBLibrary.VB6Label
+    Public WithEvents Label12 As VBLibrary.VB6Label
+    Public WithEvents Label10 As VBLibrary.VB6Label
+    Public WithEvents Label1 As VBLibrary.VB6Label
+    Public WithEvents SSTab2_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents Label9 As VBLibrary.VB6Label
+    Public WithEvents Label11 As VBLibrary.VB6Label
+    Public WithEvents Label13 As VBLibrary.VB6Label
+    Public WithEvents Label15 As VBLibrary.VB6Label
+    Public WithEvents Label16 As VBLibrary.VB6Label
+    Public WithEvents Label17 As VBLibrary.VB6Label
+    Public WithEvents Label18 As VBLibrary.VB6Label
+    Public WithEvents mskExecucao As VBLibrary.VB6MaskEdBox
+    Public WithEvents mskPrazo As VBLibrary.VB6MaskEdBox
+    Public WithEvents txNroControle1 As VBLibrary.VB6TextBox
+    Public WithEvents txDescricao1 As VBLibrary.VB6TextBox
+    Public WithEvents cbNatureza1 As VBLibrary.VB6ComboBox
+    Public WithEvents Frame5 As VBLibrary.VB6Frame
+    Public WithEvents CRMATR3 As CRSelMat80.CRMATR
+    Public WithEvents cbStatus As VBLibrary.VB6ComboBox
+    Public WithEvents txObs As VBLibrary.VB6TextBox
+    Public WithEvents SSTab2_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents cmdAdicAnexoReu As VBLibrary.VB6CommandButton
+    Public WithEvents cmdRemovAnexoReu As VBLibrary.VB6CommandButton
+    Public WithEvents Command1 As VBLibrary.VB6CommandButton
+    Public WithEvents SSTab2_TabPage3 As System.Windows.Forms.TabPage
+#End Region
+End Class

@@ -1,0 +1,772 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class f76EstatisticaAcidDoencaNew
+#Region "Código gerado pelo Windows Form Designer"
+
+    <System.Diagnostics.DebuggerNonUserCode()> Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Exigido pelo Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Public WithEvents Frame9 As VBLibrary.VB6Frame
+    Public WithEvents opEstGrf_000 As VBLibrary.VB6OptionButton
+    Public WithEvents opEstGrf_001 As VBLibrary.VB6OptionButton
+    Public WithEvents Frame8 As VBLibrary.VB6Frame
+    Public WithEvents opRelat_002 As VBLibrary.VB6OptionButton
+    Public WithEvents opRelat_000 As VBLibrary.VB6OptionButton
+    Public WithEvents opRelat_001 As VBLibrary.VB6OptionButton
+    Public WithEvents Frame7 As VBLibrary.VB6Frame
+    Public WithEvents cmdPLst_000 As VBLibrary.VB6CommandButton
+    Public WithEvents txNomeArea As VBLibrary.VB6TextBox
+    Public WithEvents cmdPLst_001 As VBLibrary.VB6CommandButton
+    Public WithEvents txNomeLotacao As VBLibrary.VB6TextBox
+    Public WithEvents CRFILIAL1 As CRSelFilial80.CRFILIAL
+    Public WithEvents Label2 As VBLibrary.VB6Label
+    Public WithEvents Label1 As VBLibrary.VB6Label
+    Public WithEvents Label3 As VBLibrary.VB6Label
+    Public WithEvents Frame6 As VBLibrary.VB6Frame
+    Public WithEvents opAnSin_001 As VBLibrary.VB6OptionButton
+    Public WithEvents opAnSin_000 As VBLibrary.VB6OptionButton
+    Public WithEvents Frame5 As VBLibrary.VB6Frame
+    Public WithEvents txeDataInicial As VBLibrary.VB6MaskEdBox
+    Public WithEvents txeDataFinal As VBLibrary.VB6MaskEdBox
+    Public WithEvents Label7 As VBLibrary.VB6Label
+    Public WithEvents Label8 As VBLibrary.VB6Label
+    Public WithEvents Frame4 As VBLibrary.VB6Frame
+    Public WithEvents lstTpEst As VBLibrary.VB6ListBox
+    Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+    Public WithEvents lblTitulo As VBLibrary.VB6Label
+    Public WithEvents Label96 As VBLibrary.VB6Label
+    Public WithEvents Frame2 As VBLibrary.VB6Frame
+    Public WithEvents optOpcEmis_003 As VBLibrary.VB6OptionButton
+    Public WithEvents optOpcEmis_000 As VBLibrary.VB6OptionButton
+    Public WithEvents optOpcEmis_001 As VBLibrary.VB6OptionButton
+    Public WithEvents optOpcEmis_002 As VBLibrary.VB6OptionButton
+    Public WithEvents Frame3 As VBLibrary.VB6Frame
+    Public WithEvents lstTpPes As VBLibrary.VB6ListBox
+    Public WithEvents cmdSelTodos As VBLibrary.VB6CommandButton
+    Public WithEvents cmdDesmTodos As VBLibrary.VB6CommandButton
+    Public WithEvents PL1 As CRPLst80.PL
+    Public WithEvents Frame1 As VBLibrary.VB6Frame
+    Public WithEvents optOpc_003 As VBLibrary.VB6OptionButton
+    Public WithEvents optOpc_002 As VBLibrary.VB6OptionButton
+    Public WithEvents optOpc_001 As VBLibrary.VB6OptionButton
+    Public WithEvents optOpc_000 As VBLibrary.VB6OptionButton
+    Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+    'OBSERVAÇÃO: o procedimento a seguir é exigido pelo Windows Form Designer
+    'Ele pode ser modificado usando o Windows Form Designer.  
+    'Não o modifique usando o editor de códigos.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(f76EstatisticaAcidDoencaNew))
+        Me.Frame9 = New VBLibrary.VB6Frame
+        Me.opEstGrf_000 = New VBLibrary.VB6OptionButton
+        Me.opEstGrf_001 = New VBLibrary.VB6OptionButton
+        Me.Frame8 = New VBLibrary.VB6Frame
+        Me.opRelat_002 = New VBLibrary.VB6OptionButton
+        Me.opRelat_000 = New VBLibrary.VB6OptionButton
+        Me.opRelat_001 = New VBLibrary.VB6OptionButton
+        Me.Frame7 = New VBLibrary.VB6Frame
+        Me.cmdPLst_000 = New VBLibrary.VB6CommandButton
+        Me.txNomeArea = New VBLibrary.VB6TextBox
+        Me.cmdPLst_001 = New VBLibrary.VB6CommandButton
+        Me.txNomeLotacao = New VBLibrary.VB6TextBox
+        Me.CRFILIAL1 = New CRSelFilial80.CRFILIAL
+        Me.Label2 = New VBLibrary.VB6Label
+        Me.Label1 = New VBLibrary.VB6Label
+        Me.Label3 = New VBLibrary.VB6Label
+        Me.Frame6 = New VBLibrary.VB6Frame
+        Me.opAnSin_001 = New VBLibrary.VB6OptionButton
+        Me.opAnSin_000 = New VBLibrary.VB6OptionButton
+        Me.Frame5 = New VBLibrary.VB6Frame
+        Me.txeDataInicial = New VBLibrary.VB6MaskEdBox
+        Me.txeDataFinal = New VBLibrary.VB6MaskEdBox
+        Me.Label7 = New VBLibrary.VB6Label
+        Me.Label8 = New VBLibrary.VB6Label
+        Me.Frame4 = New VBLibrary.VB6Frame
+        Me.lstTpEst = New VBLibrary.VB6ListBox
+        Me.Picture1 = New VBLibrary.VB6PictureBox
+        Me.lblTitulo = New VBLibrary.VB6Label
+        Me.Label96 = New VBLibrary.VB6Label
+        Me.Frame2 = New VBLibrary.VB6Frame
+        Me.optOpcEmis_003 = New VBLibrary.VB6OptionButton
+        Me.optOpcEmis_000 = New VBLibrary.VB6OptionButton
+        Me.optOpcEmis_001 = New VBLibrary.VB6OptionButton
+        Me.optOpcEmis_002 = New VBLibrary.VB6OptionButton
+        Me.Frame3 = New VBLibrary.VB6Frame
+        Me.lstTpPes = New VBLibrary.VB6ListBox
+        Me.cmdSelTodos = New VBLibrary.VB6CommandButton
+        Me.cmdDesmTodos = New VBLibrary.VB6CommandButton
+        Me.PL1 = New CRPLst80.PL
+        Me.Frame1 = New VBLibrary.VB6Frame
+        Me.optOpc_003 = New VBLibrary.VB6OptionButton
+        Me.optOpc_002 = New VBLibrary.VB6OptionButton
+        Me.optOpc_001 = New VBLibrary.VB6OptionButton
+        Me.optOpc_000 = New VBLibrary.VB6OptionButton
+        Me.CRTBAR1 = New CRToolBar80.CRTBAR
+        Me.Frame9.SuspendLayout()
+        Me.Frame8.SuspendLayout()
+        Me.Frame7.SuspendLayout()
+        CType(Me.CRFILIAL1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Frame6.SuspendLayout()
+        Me.Frame5.SuspendLayout()
+        Me.Frame4.SuspendLayout()
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Picture1.SuspendLayout()
+        Me.Frame2.SuspendLayout()
+        Me.Frame3.SuspendLayout()
+        CType(Me.PL1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Frame1.SuspendLayout()
+        CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Frame9
+        '
+        Me.Frame9.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame9.Controls.Add(Me.opEstGrf_000)
+        Me.Frame9.Controls.Add(Me.opEstGrf_001)
+        Me.Frame9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame9.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame9.Location = New System.Drawing.Point(309, 295)
+        Me.Frame9.Name = "Frame9"
+        Me.Frame9.Size = New System.Drawing.Size(147, 56)
+        Me.Frame9.TabIndex = 41
+        Me.Frame9.TabStop = False
+        Me.Frame9.Text = "Tipo"
+        '
+        'opEstGrf_000
+        '
+        Me.opEstGrf_000.BackColor = System.Drawing.SystemColors.Control
+        Me.opEstGrf_000.Checked = True
+        Me.opEstGrf_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.opEstGrf_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.opEstGrf_000.Location = New System.Drawing.Point(22, 14)
+        Me.opEstGrf_000.Name = "opEstGrf_000"
+        Me.opEstGrf_000.Size = New System.Drawing.Size(87, 16)
+        Me.opEstGrf_000.TabIndex = 43
+        Me.opEstGrf_000.TabStop = True
+        Me.opEstGrf_000.Text = "Estatística"
+        Me.opEstGrf_000.UseVisualStyleBackColor = False
+        '
+        'opEstGrf_001
+        '
+        Me.opEstGrf_001.BackColor = System.Drawing.SystemColors.Control
+        Me.opEstGrf_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.opEstGrf_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.opEstGrf_001.Location = New System.Drawing.Point(22, 34)
+        Me.opEstGrf_001.Name = "opEstGrf_001"
+        Me.opEstGrf_001.Size = New System.Drawing.Size(67, 16)
+        Me.opEstGrf_001.TabIndex = 42
+        Me.opEstGrf_001.TabStop = True
+        Me.opEstGrf_001.Text = "Gráfico"
+        Me.opEstGrf_001.UseVisualStyleBackColor = False
+        '
+        'Frame8
+        '
+        Me.Frame8.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame8.Controls.Add(Me.opRelat_002)
+        Me.Frame8.Controls.Add(Me.opRelat_000)
+        Me.Frame8.Controls.Add(Me.opRelat_001)
+        Me.Frame8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame8.Location = New System.Drawing.Point(8, 356)
+        Me.Frame8.Name = "Frame8"
+        Me.Frame8.Size = New System.Drawing.Size(149, 97)
+        Me.Frame8.TabIndex = 37
+        Me.Frame8.TabStop = False
+        Me.Frame8.Text = "Relatório"
+        '
+        'opRelat_002
+        '
+        Me.opRelat_002.BackColor = System.Drawing.SystemColors.Control
+        Me.opRelat_002.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.opRelat_002.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.opRelat_002.Location = New System.Drawing.Point(12, 71)
+        Me.opRelat_002.Name = "opRelat_002"
+        Me.opRelat_002.Size = New System.Drawing.Size(133, 16)
+        Me.opRelat_002.TabIndex = 40
+        Me.opRelat_002.TabStop = True
+        Me.opRelat_002.Text = "Geral (Acid.+Doença)"
+        Me.opRelat_002.UseVisualStyleBackColor = False
+        '
+        'opRelat_000
+        '
+        Me.opRelat_000.BackColor = System.Drawing.SystemColors.Control
+        Me.opRelat_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.opRelat_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.opRelat_000.Location = New System.Drawing.Point(12, 23)
+        Me.opRelat_000.Name = "opRelat_000"
+        Me.opRelat_000.Size = New System.Drawing.Size(109, 16)
+        Me.opRelat_000.TabIndex = 39
+        Me.opRelat_000.TabStop = True
+        Me.opRelat_000.Text = "Acid. do Trabalho"
+        Me.opRelat_000.UseVisualStyleBackColor = False
+        '
+        'opRelat_001
+        '
+        Me.opRelat_001.BackColor = System.Drawing.SystemColors.Control
+        Me.opRelat_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.opRelat_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.opRelat_001.Location = New System.Drawing.Point(12, 47)
+        Me.opRelat_001.Name = "opRelat_001"
+        Me.opRelat_001.Size = New System.Drawing.Size(129, 16)
+        Me.opRelat_001.TabIndex = 38
+        Me.opRelat_001.TabStop = True
+        Me.opRelat_001.Text = "Doença Ocupacional"
+        Me.opRelat_001.UseVisualStyleBackColor = False
+        '
+        'Frame7
+        '
+        Me.Frame7.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame7.Controls.Add(Me.cmdPLst_000)
+        Me.Frame7.Controls.Add(Me.txNomeArea)
+        Me.Frame7.Controls.Add(Me.cmdPLst_001)
+        Me.Frame7.Controls.Add(Me.txNomeLotacao)
+        Me.Frame7.Controls.Add(Me.CRFILIAL1)
+        Me.Frame7.Controls.Add(Me.Label2)
+        Me.Frame7.Controls.Add(Me.Label1)
+        Me.Frame7.Controls.Add(Me.Label3)
+        Me.Frame7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame7.Location = New System.Drawing.Point(164, 356)
+        Me.Frame7.Name = "Frame7"
+        Me.Frame7.Size = New System.Drawing.Size(442, 97)
+        Me.Frame7.TabIndex = 28
+        Me.Frame7.TabStop = False
+        Me.Frame7.Text = "Opções Específicas"
+        '
+        'cmdPLst_000
+        '
+        Me.cmdPLst_000.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdPLst_000.DisabledPicture = CType(resources.GetObject("cmdPLst_000.DisabledPicture"), System.Drawing.Image)
+        Me.cmdPLst_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdPLst_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdPLst_000.Location = New System.Drawing.Point(410, 43)
+        Me.cmdPLst_000.Name = "cmdPLst_000"
+        Me.cmdPLst_000.Picture = CType(resources.GetObject("cmdPLst_000.Picture"), System.Drawing.Image)
+        Me.cmdPLst_000.Size = New System.Drawing.Size(24, 22)
+        Me.cmdPLst_000.TabIndex = 35
+        Me.cmdPLst_000.Text = "..."
+        Me.cmdPLst_000.UseVisualStyleBackColor = False
+        '
+        'txNomeArea
+        '
+        Me.txNomeArea.Enabled = False
+        Me.txNomeArea.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txNomeArea.Location = New System.Drawing.Point(71, 44)
+        Me.txNomeArea.Name = "txNomeArea"
+        Me.txNomeArea.Size = New System.Drawing.Size(334, 20)
+        Me.txNomeArea.TabIndex = 34
+        '
+        'cmdPLst_001
+        '
+        Me.cmdPLst_001.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdPLst_001.DisabledPicture = CType(resources.GetObject("cmdPLst_001.DisabledPicture"), System.Drawing.Image)
+        Me.cmdPLst_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdPLst_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdPLst_001.Location = New System.Drawing.Point(410, 67)
+        Me.cmdPLst_001.Name = "cmdPLst_001"
+        Me.cmdPLst_001.Picture = CType(resources.GetObject("cmdPLst_001.Picture"), System.Drawing.Image)
+        Me.cmdPLst_001.Size = New System.Drawing.Size(24, 22)
+        Me.cmdPLst_001.TabIndex = 31
+        Me.cmdPLst_001.Text = "..."
+        Me.cmdPLst_001.UseVisualStyleBackColor = False
+        '
+        'txNomeLotacao
+        '
+        Me.txNomeLotacao.Enabled = False
+        Me.txNomeLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txNomeLotacao.Location = New System.Drawing.Point(71, 68)
+        Me.txNomeLotacao.Name = "txNomeLotacao"
+        Me.txNomeLotacao.Size = New System.Drawing.Size(334, 20)
+        Me.txNomeLotacao.TabIndex = 30
+        '
+        'CRFILIAL1
+        '
+        Me.CRFILIAL1.BackColor = System.Drawing.SystemColors.Control
+        Me.CRFILIAL1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CRFILIAL1.Location = New System.Drawing.Point(71, 18)
+        Me.CRFILIAL1.MinimumSize = New System.Drawing.Size(150, 23)
+        Me.CRFILIAL1.Name = "CRFILIAL1"
+        Me.CRFILIAL1.Size = New System.Drawing.Size(365, 24)
+        Me.CRFILIAL1.TabIndex = 29
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.SystemColors.Control
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label2.Location = New System.Drawing.Point(7, 47)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(61, 13)
+        Me.Label2.TabIndex = 36
+        Me.Label2.Text = "Área Física"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.SystemColors.Control
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Location = New System.Drawing.Point(22, 71)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(46, 13)
+        Me.Label1.TabIndex = 33
+        Me.Label1.Text = "Lotação"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.SystemColors.Control
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label3.Location = New System.Drawing.Point(39, 21)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(27, 13)
+        Me.Label3.TabIndex = 32
+        Me.Label3.Text = "Filial"
+        '
+        'Frame6
+        '
+        Me.Frame6.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame6.Controls.Add(Me.opAnSin_001)
+        Me.Frame6.Controls.Add(Me.opAnSin_000)
+        Me.Frame6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame6.Location = New System.Drawing.Point(464, 295)
+        Me.Frame6.Name = "Frame6"
+        Me.Frame6.Size = New System.Drawing.Size(142, 55)
+        Me.Frame6.TabIndex = 25
+        Me.Frame6.TabStop = False
+        '
+        'opAnSin_001
+        '
+        Me.opAnSin_001.BackColor = System.Drawing.SystemColors.Control
+        Me.opAnSin_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.opAnSin_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.opAnSin_001.Location = New System.Drawing.Point(16, 32)
+        Me.opAnSin_001.Name = "opAnSin_001"
+        Me.opAnSin_001.Size = New System.Drawing.Size(83, 16)
+        Me.opAnSin_001.TabIndex = 27
+        Me.opAnSin_001.TabStop = True
+        Me.opAnSin_001.Text = "Analítico"
+        Me.opAnSin_001.UseVisualStyleBackColor = False
+        '
+        'opAnSin_000
+        '
+        Me.opAnSin_000.BackColor = System.Drawing.SystemColors.Control
+        Me.opAnSin_000.Checked = True
+        Me.opAnSin_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.opAnSin_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.opAnSin_000.Location = New System.Drawing.Point(16, 12)
+        Me.opAnSin_000.Name = "opAnSin_000"
+        Me.opAnSin_000.Size = New System.Drawing.Size(83, 16)
+        Me.opAnSin_000.TabIndex = 26
+        Me.opAnSin_000.TabStop = True
+        Me.opAnSin_000.Text = "Sintético"
+        Me.opAnSin_000.UseVisualStyleBackColor = False
+        '
+        'Frame5
+        '
+        Me.Frame5.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame5.Controls.Add(Me.txeDataInicial)
+        Me.Frame5.Controls.Add(Me.txeDataFinal)
+        Me.Frame5.Controls.Add(Me.Label7)
+        Me.Frame5.Controls.Add(Me.Label8)
+        Me.Frame5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame5.Location = New System.Drawing.Point(309, 248)
+        Me.Frame5.Name = "Frame5"
+        Me.Frame5.Size = New System.Drawing.Size(297, 45)
+        Me.Frame5.TabIndex = 20
+        Me.Frame5.TabStop = False
+        Me.Frame5.Text = "Período do Relatório"
+        '
+        'txeDataInicial
+        '
+        Me.txeDataInicial.AllowPromptAsInput = False
+        Me.txeDataInicial.ClipMode = VBLibrary.MSMask.ClipModeConstants.VB6_ClipLiterals
+        Me.txeDataInicial.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
+        Me.txeDataInicial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txeDataInicial.HidePromptOnLeave = True
+        Me.txeDataInicial.Location = New System.Drawing.Point(58, 20)
+        Me.txeDataInicial.Mask = "##/##/####"
+        Me.txeDataInicial.Name = "txeDataInicial"
+        Me.txeDataInicial.ResetOnPrompt = False
+        Me.txeDataInicial.ResetOnSpace = False
+        Me.txeDataInicial.Size = New System.Drawing.Size(77, 20)
+        Me.txeDataInicial.TabIndex = 21
+        Me.txeDataInicial.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
+        '
+        'txeDataFinal
+        '
+        Me.txeDataFinal.AllowPromptAsInput = False
+        Me.txeDataFinal.ClipMode = VBLibrary.MSMask.ClipModeConstants.VB6_ClipLiterals
+        Me.txeDataFinal.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
+        Me.txeDataFinal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txeDataFinal.HidePromptOnLeave = True
+        Me.txeDataFinal.Location = New System.Drawing.Point(188, 20)
+        Me.txeDataFinal.Mask = "##/##/####"
+        Me.txeDataFinal.Name = "txeDataFinal"
+        Me.txeDataFinal.ResetOnPrompt = False
+        Me.txeDataFinal.ResetOnSpace = False
+        Me.txeDataFinal.Size = New System.Drawing.Size(77, 20)
+        Me.txeDataFinal.TabIndex = 22
+        Me.txeDataFinal.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.BackColor = System.Drawing.SystemColors.Control
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label7.Location = New System.Drawing.Point(21, 23)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(34, 13)
+        Me.Label7.TabIndex = 24
+        Me.Label7.Text = "Inicial"
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.BackColor = System.Drawing.SystemColors.Control
+        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label8.Location = New System.Drawing.Point(156, 23)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(29, 13)
+        Me.Label8.TabIndex = 23
+        Me.Label8.Text = "Final"
+        '
+        'Frame4
+        '
+        Me.Frame4.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame4.Controls.Add(Me.lstTpEst)
+        Me.Frame4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame4.Location = New System.Drawing.Point(310, 92)
+        Me.Frame4.Name = "Frame4"
+        Me.Frame4.Size = New System.Drawing.Size(296, 151)
+        Me.Frame4.TabIndex = 18
+        Me.Frame4.TabStop = False
+        Me.Frame4.Text = "Tipos de Estatística/Gráfico"
+        '
+        'lstTpEst
+        '
+        Me.lstTpEst.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lstTpEst.Location = New System.Drawing.Point(12, 20)
+        Me.lstTpEst.Name = "lstTpEst"
+        Me.lstTpEst.Size = New System.Drawing.Size(275, 121)
+        Me.lstTpEst.TabIndex = 19
+        '
+        'Picture1
+        '
+        Me.Picture1.AutoSize = True
+        Me.Picture1.BackColor = System.Drawing.SystemColors.Window
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6_FixedSingle
+        Me.Picture1.Controls.Add(Me.lblTitulo)
+        Me.Picture1.Controls.Add(Me.Label96)
+        Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Picture1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Picture1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Picture1.Location = New System.Drawing.Point(0, 0)
+        Me.Picture1.Name = "Picture1"
+        Me.Picture1.Size = New System.Drawing.Size(615, 49)
+        Me.Picture1.TabIndex = 12
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.AutoSize = True
+        Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(64, 13)
+        Me.lblTitulo.TabIndex = 14
+        Me.lblTitulo.Text = "Impressão"
+        '
+        'Label96
+        '
+        Me.Label96.AutoSize = True
+        Me.Label96.BackColor = System.Drawing.SystemColors.Control
+        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.VB6_Transparent
+        Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label96.Location = New System.Drawing.Point(28, 24)
+        Me.Label96.Name = "Label96"
+        Me.Label96.Size = New System.Drawing.Size(366, 13)
+        Me.Label96.TabIndex = 13
+        Me.Label96.Text = "Emissão das Estatísticas e Gráficos de Acidentes e Doenças Ocupacionais."
+        '
+        'Frame2
+        '
+        Me.Frame2.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame2.Controls.Add(Me.optOpcEmis_003)
+        Me.Frame2.Controls.Add(Me.optOpcEmis_000)
+        Me.Frame2.Controls.Add(Me.optOpcEmis_001)
+        Me.Frame2.Controls.Add(Me.optOpcEmis_002)
+        Me.Frame2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame2.Location = New System.Drawing.Point(164, 248)
+        Me.Frame2.Name = "Frame2"
+        Me.Frame2.Size = New System.Drawing.Size(137, 103)
+        Me.Frame2.TabIndex = 11
+        Me.Frame2.TabStop = False
+        Me.Frame2.Text = "Opções de Quebra"
+        '
+        'optOpcEmis_003
+        '
+        Me.optOpcEmis_003.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpcEmis_003.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpcEmis_003.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpcEmis_003.Location = New System.Drawing.Point(16, 59)
+        Me.optOpcEmis_003.Name = "optOpcEmis_003"
+        Me.optOpcEmis_003.Size = New System.Drawing.Size(68, 16)
+        Me.optOpcEmis_003.TabIndex = 17
+        Me.optOpcEmis_003.TabStop = True
+        Me.optOpcEmis_003.Text = "Área"
+        Me.optOpcEmis_003.UseVisualStyleBackColor = False
+        '
+        'optOpcEmis_000
+        '
+        Me.optOpcEmis_000.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpcEmis_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpcEmis_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpcEmis_000.Location = New System.Drawing.Point(16, 19)
+        Me.optOpcEmis_000.Name = "optOpcEmis_000"
+        Me.optOpcEmis_000.Size = New System.Drawing.Size(80, 16)
+        Me.optOpcEmis_000.TabIndex = 6
+        Me.optOpcEmis_000.TabStop = True
+        Me.optOpcEmis_000.Text = "Empresa"
+        Me.optOpcEmis_000.UseVisualStyleBackColor = False
+        '
+        'optOpcEmis_001
+        '
+        Me.optOpcEmis_001.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpcEmis_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpcEmis_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpcEmis_001.Location = New System.Drawing.Point(16, 39)
+        Me.optOpcEmis_001.Name = "optOpcEmis_001"
+        Me.optOpcEmis_001.Size = New System.Drawing.Size(68, 16)
+        Me.optOpcEmis_001.TabIndex = 7
+        Me.optOpcEmis_001.TabStop = True
+        Me.optOpcEmis_001.Text = "Filial"
+        Me.optOpcEmis_001.UseVisualStyleBackColor = False
+        '
+        'optOpcEmis_002
+        '
+        Me.optOpcEmis_002.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpcEmis_002.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpcEmis_002.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpcEmis_002.Location = New System.Drawing.Point(16, 79)
+        Me.optOpcEmis_002.Name = "optOpcEmis_002"
+        Me.optOpcEmis_002.Size = New System.Drawing.Size(84, 16)
+        Me.optOpcEmis_002.TabIndex = 8
+        Me.optOpcEmis_002.TabStop = True
+        Me.optOpcEmis_002.Text = "Lotação"
+        Me.optOpcEmis_002.UseVisualStyleBackColor = False
+        '
+        'Frame3
+        '
+        Me.Frame3.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame3.Controls.Add(Me.lstTpPes)
+        Me.Frame3.Controls.Add(Me.cmdSelTodos)
+        Me.Frame3.Controls.Add(Me.cmdDesmTodos)
+        Me.Frame3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame3.Location = New System.Drawing.Point(8, 92)
+        Me.Frame3.Name = "Frame3"
+        Me.Frame3.Size = New System.Drawing.Size(293, 151)
+        Me.Frame3.TabIndex = 10
+        Me.Frame3.TabStop = False
+        Me.Frame3.Text = "Tipos de Pessoa"
+        '
+        'lstTpPes
+        '
+        Me.lstTpPes.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lstTpPes.Location = New System.Drawing.Point(12, 20)
+        Me.lstTpPes.Name = "lstTpPes"
+        Me.lstTpPes.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
+        Me.lstTpPes.Size = New System.Drawing.Size(270, 95)
+        Me.lstTpPes.Sorted = True
+        Me.lstTpPes.TabIndex = 3
+        '
+        'cmdSelTodos
+        '
+        Me.cmdSelTodos.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdSelTodos.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdSelTodos.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdSelTodos.Location = New System.Drawing.Point(37, 122)
+        Me.cmdSelTodos.Name = "cmdSelTodos"
+        Me.cmdSelTodos.Size = New System.Drawing.Size(101, 21)
+        Me.cmdSelTodos.TabIndex = 4
+        Me.cmdSelTodos.Text = "&Seleciona Todos"
+        Me.cmdSelTodos.UseVisualStyleBackColor = False
+        '
+        'cmdDesmTodos
+        '
+        Me.cmdDesmTodos.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdDesmTodos.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdDesmTodos.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdDesmTodos.Location = New System.Drawing.Point(151, 122)
+        Me.cmdDesmTodos.Name = "cmdDesmTodos"
+        Me.cmdDesmTodos.Size = New System.Drawing.Size(101, 21)
+        Me.cmdDesmTodos.TabIndex = 5
+        Me.cmdDesmTodos.Text = "&Desmarca Todos"
+        Me.cmdDesmTodos.UseVisualStyleBackColor = False
+        '
+        'PL1
+        '
+        Me.PL1.BackColor = System.Drawing.SystemColors.Control
+        Me.PL1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PL1.InvisibleAtRuntime = True
+        Me.PL1.KeyPreview = True
+        Me.PL1.Location = New System.Drawing.Point(152, 417)
+        Me.PL1.Name = "PL1"
+        Me.PL1.Size = New System.Drawing.Size(22, 22)
+        Me.PL1.TabIndex = 42
+        '
+        'Frame1
+        '
+        Me.Frame1.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame1.Controls.Add(Me.optOpc_003)
+        Me.Frame1.Controls.Add(Me.optOpc_002)
+        Me.Frame1.Controls.Add(Me.optOpc_001)
+        Me.Frame1.Controls.Add(Me.optOpc_000)
+        Me.Frame1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame1.Location = New System.Drawing.Point(8, 248)
+        Me.Frame1.Name = "Frame1"
+        Me.Frame1.Size = New System.Drawing.Size(149, 103)
+        Me.Frame1.TabIndex = 9
+        Me.Frame1.TabStop = False
+        Me.Frame1.Text = "Abrangência"
+        '
+        'optOpc_003
+        '
+        Me.optOpc_003.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_003.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpc_003.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_003.Location = New System.Drawing.Point(16, 59)
+        Me.optOpc_003.Name = "optOpc_003"
+        Me.optOpc_003.Size = New System.Drawing.Size(109, 16)
+        Me.optOpc_003.TabIndex = 16
+        Me.optOpc_003.TabStop = True
+        Me.optOpc_003.Text = "Área Específica"
+        Me.optOpc_003.UseVisualStyleBackColor = False
+        '
+        'optOpc_002
+        '
+        Me.optOpc_002.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_002.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpc_002.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_002.Location = New System.Drawing.Point(16, 79)
+        Me.optOpc_002.Name = "optOpc_002"
+        Me.optOpc_002.Size = New System.Drawing.Size(129, 16)
+        Me.optOpc_002.TabIndex = 2
+        Me.optOpc_002.TabStop = True
+        Me.optOpc_002.Text = "Lotação Específica"
+        Me.optOpc_002.UseVisualStyleBackColor = False
+        '
+        'optOpc_001
+        '
+        Me.optOpc_001.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpc_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_001.Location = New System.Drawing.Point(16, 39)
+        Me.optOpc_001.Name = "optOpc_001"
+        Me.optOpc_001.Size = New System.Drawing.Size(109, 16)
+        Me.optOpc_001.TabIndex = 1
+        Me.optOpc_001.TabStop = True
+        Me.optOpc_001.Text = "Filial Específica"
+        Me.optOpc_001.UseVisualStyleBackColor = False
+        '
+        'optOpc_000
+        '
+        Me.optOpc_000.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpc_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_000.Location = New System.Drawing.Point(16, 19)
+        Me.optOpc_000.Name = "optOpc_000"
+        Me.optOpc_000.Size = New System.Drawing.Size(117, 16)
+        Me.optOpc_000.TabIndex = 0
+        Me.optOpc_000.TabStop = True
+        Me.optOpc_000.Text = "Empresa Corrente"
+        Me.optOpc_000.UseVisualStyleBackColor = False
+        '
+        'CRTBAR1
+        '
+        Me.CRTBAR1.Align = VBLibrary.VBRUN.AlignConstants.vbAlignTop
+        Me.CRTBAR1.BackColor = System.Drawing.SystemColors.Control
+        Me.CRTBAR1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CRTBAR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CRTBAR1.Location = New System.Drawing.Point(0, 49)
+        Me.CRTBAR1.Name = "CRTBAR1"
+        Me.CRTBAR1.Size = New System.Drawing.Size(615, 39)
+        Me.CRTBAR1.TabIndex = 15
+        '
+        'f76EstatisticaAcidDoencaNew
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.AutoSize = True
+        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
+        Me.ClientSize = New System.Drawing.Size(615, 462)
+        Me.Controls.Add(Me.PL1)
+        Me.Controls.Add(Me.CRTBAR1)
+        Me.Controls.Add(Me.Picture1)
+        Me.Controls.Add(Me.Frame9)
+        Me.Controls.Add(Me.Frame8)
+        Me.Controls.Add(Me.Frame7)
+        Me.Controls.Add(Me.Frame6)
+        Me.Controls.Add(Me.Frame5)
+        Me.Controls.Add(Me.Frame4)
+        Me.Controls.Add(Me.Frame2)
+        Me.Controls.Add(Me.Frame3)
+        Me.Controls.Add(Me.Frame1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(113, 96)
+        Me.MaxButton = False
+        Me.MDIChild = True
+        Me.Name = "f76EstatisticaAcidDoencaNew"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Estatísticas"
+        Me.Frame9.ResumeLayout(False)
+        Me.Frame8.ResumeLayout(False)
+        Me.Frame7.ResumeLayout(False)
+        Me.Frame7.PerformLayout()
+        CType(Me.CRFILIAL1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Frame6.ResumeLayout(False)
+        Me.Frame5.ResumeLayout(False)
+        Me.Frame5.PerformLayout()
+        Me.Frame4.ResumeLayout(False)
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Picture1.ResumeLayout(False)
+        Me.Picture1.PerformLayout()
+        Me.Frame2.ResumeLayout(False)
+        Me.Frame3.ResumeLayout(False)
+        CType(Me.PL1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Frame1.ResumeLayout(False)
+        CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+#End Region
+
+End Class

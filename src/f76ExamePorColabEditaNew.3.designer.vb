@@ -1,0 +1,4 @@
+Partial Class f76ExamePorColabEditaNew
+    Inherits VBLibrary.VB6Form
+
+End Class

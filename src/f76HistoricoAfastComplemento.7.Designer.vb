@@ -1,0 +1,49 @@
+Partial Class f76HistoricoAfastComplemento
+    Inherits VBLibrary.VB6Form
+
+    Public WithEvents lblLocalAcidente As VBLibrary.VB6Label
+    Public WithEvents Label17 As VBLibrary.VB6Label
+    Public WithEvents SSTab1_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents txESObservacao As VBLibrary.VB6TextBox
+    Public WithEvents txESCodSitGeradora As VBLibrary.VB6TextBox
+    Public WithEvents txGravidade As VBLibrary.VB6TextBox
+    Public WithEvents txCodAcid As VBLibrary.VB6TextBox
+    Public WithEvents txCodDoencaOcup As VBLibrary.VB6TextBox
+    Public WithEvents Frame11 As VBLibrary.VB6Frame
+    Public WithEvents Frame9 As VBLibrary.VB6Frame
+    Public WithEvents txSitGeradora As VBLibrary.VB6TextBox
+    Public WithEvents Label39 As VBLibrary.VB6Label
+    Public WithEvents Label66 As VBLibrary.VB6Label
+    Public WithEvents lblESCodSitGeradora As VBLibrary.VB6Label
+    Public WithEvents lblGrav As VBLibrary.VB6Label
+    Public WithEvents Label16 As VBLibrary.VB6Label
+    Public WithEvents lblDoenca As VBLibrary.VB6Label
+    Public WithEvents lblAcid As VBLibrary.VB6Label
+    Public WithEvents Label10 As VBLibrary.VB6Label
+    Public WithEvents Label9 As VBLibrary.VB6Label
+    Public WithEvents Label40 As VBLibrary.VB6Label
+    Public WithEvents SSTab1_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents Frame22 As VBLibrary.VB6Frame
+    Public WithEvents cmdExclAgCDoe As VBLibrary.VB6CommandButton
+    Public WithEvents cmdIncAgCDoe As VBLibrary.VB6CommandButton
+    Public WithEvents lstAgCauDoe As VBLibrary.VB6ListBox
+    Public WithEvents txAgCauDoenca As VBLibrary.VB6TextBox
+    Public WithEvents Frame21 As VBLibrary.VB6Frame
+    Public WithEvents cmdExclAgCAcid As VBLibrary.VB6CommandButton
+    Public WithEvents cmdIncAgCAcid As VBLibrary.VB6CommandButton
+    Public WithEvents lstAgCauAcid As VBLibrary.VB6ListBox
+    Public WithEvents txAgCauAcid As VBLibrary.VB6TextBox
+    Public WithEvents Frame20 As VBLibrary.VB6Frame
+    Public WithEvents cmdIncPAtg As VBLibrary.VB6CommandButton
+    Public WithEvents cmdExclPAtg As VBLibrary.VB6CommandButton
+    Public WithEvents lstPartAtg As VBLibrary.VB6ListBox
+    Public WithEvents SSTab1_TabPage4 As System.Windows.Forms.TabPage
+    Public WithEvents Frame15 As VBLibrary.VB6Frame
+    Public WithEvents txESTestem1DenLogradouro As VBLibrary.VB6TextBox
+    Public WithEvents txESTestem1TpLogradouro As VBLibrary.VB6TextBox
+    Public WithEvents txTelTe1 As VBLibrary.VB6TextBox
+    Public WithEvents txUFTe1 As VBLibrary.VB6TextBox
+    Public WithEvents txMunicTe1 As VBLibrary.VB6TextBox
+    Public WithEvents txBairroTe1 As VBLibrary.VB6TextBox
+    Public WithEvents txCplTe1 As VBLibrary.VB6TextBox
+End Class

@@ -1,0 +1,179 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class f76InstrutorImprime
+    Inherits VBLibrary.VB6Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+    Public optOpc As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(f76InstrutorImprime))
+        Me.Picture1 = New VBLibrary.VB6PictureBox()
+        Me.lblTitulo = New VBLibrary.VB6Label()
+        Me.Label12 = New VBLibrary.VB6Label()
+        Me.Frame1 = New VBLibrary.VB6Frame()
+        Me.optOpc_000 = New VBLibrary.VB6OptionButton()
+        Me.optOpc_001 = New VBLibrary.VB6OptionButton()
+        Me.cmdImprime = New VBLibrary.VB6CommandButton()
+        Me.cmdTelaOK = New VBLibrary.VB6CommandButton()
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Picture1.SuspendLayout()
+        Me.Frame1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Picture1
+        '
+        Me.Picture1.BackColor = System.Drawing.Color.White
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+        Me.Picture1.Controls.Add(Me.lblTitulo)
+        Me.Picture1.Controls.Add(Me.Label12)
+        Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Picture1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Picture1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Picture1.Location = New System.Drawing.Point(0, 0)
+        Me.Picture1.Name = "Picture1"
+        Me.Picture1.Size = New System.Drawing.Size(247, 45)
+        Me.Picture1.TabIndex = 5
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.AutoSize = True
+        Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblTitulo.Location = New System.Drawing.Point(12, 4)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(64, 13)
+        Me.lblTitulo.TabIndex = 6
+        Me.lblTitulo.Text = "Impressão"
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.BackColor = System.Drawing.SystemColors.Control
+        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label12.Location = New System.Drawing.Point(16, 24)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(157, 13)
+        Me.Label12.TabIndex = 7
+        Me.Label12.Text = "Dispara relatórios de instrutores."
+        '
+        'Frame1
+        '
+        Me.Frame1.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame1.Controls.Add(Me.optOpc_000)
+        Me.Frame1.Controls.Add(Me.optOpc_001)
+        Me.Frame1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame1.Location = New System.Drawing.Point(13, 64)
+        Me.Frame1.Name = "Frame1"
+        Me.Frame1.Size = New System.Drawing.Size(222, 65)
+        Me.Frame1.TabIndex = 2
+        Me.Frame1.TabStop = False
+        Me.Frame1.Text = "Opções"
+        '
+        'optOpc_000
+        '
+        Me.optOpc_000.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_000.Checked = True
+        Me.optOpc_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpc_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_000.Location = New System.Drawing.Point(16, 19)
+        Me.optOpc_000.Name = "optOpc_000"
+        Me.optOpc_000.Size = New System.Drawing.Size(117, 16)
+        Me.optOpc_000.TabIndex = 4
+        Me.optOpc_000.TabStop = True
+        Me.optOpc_000.Text = "Todos"
+        Me.optOpc_000.UseVisualStyleBackColor = False
+        '
+        'optOpc_001
+        '
+        Me.optOpc_001.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOpc_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_001.Location = New System.Drawing.Point(16, 38)
+        Me.optOpc_001.Name = "optOpc_001"
+        Me.optOpc_001.Size = New System.Drawing.Size(144, 17)
+        Me.optOpc_001.TabIndex = 3
+        Me.optOpc_001.TabStop = True
+        Me.optOpc_001.Text = "Seleção Corrente"
+        Me.optOpc_001.UseVisualStyleBackColor = False
+        '
+        'cmdImprime
+        '
+        Me.cmdImprime.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdImprime.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdImprime.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdImprime.Location = New System.Drawing.Point(155, 141)
+        Me.cmdImprime.Name = "cmdImprime"
+        Me.cmdImprime.Size = New System.Drawing.Size(81, 23)
+        Me.cmdImprime.TabIndex = 0
+        Me.cmdImprime.Text = "&Imprime"
+        Me.cmdImprime.UseVisualStyleBackColor = False
+        '
+        'cmdTelaOK
+        '
+        Me.cmdTelaOK.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdTelaOK.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdTelaOK.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdTelaOK.Location = New System.Drawing.Point(75, 141)
+        Me.cmdTelaOK.Name = "cmdTelaOK"
+        Me.cmdTelaOK.Size = New System.Drawing.Size(77, 23)
+        Me.cmdTelaOK.TabIndex = 1
+        Me.cmdTelaOK.Text = "&Sai"
+        Me.cmdTelaOK.UseVisualStyleBackColor = False
+        '
+        'f76InstrutorImprime
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.AutoSize = True
+        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
+        Me.ClientSize = New System.Drawing.Size(247, 176)
+        Me.Controls.Add(Me.Picture1)
+        Me.Controls.Add(Me.Frame1)
+        Me.Controls.Add(Me.cmdImprime)
+        Me.Controls.Add(Me.cmdTelaOK)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(201, 136)
+        Me.MaxButton = False
+        Me.MDIChild = True
+        Me.MinButton = False
+        Me.MinimizeBox = False
+        Me.Name = "f76InstrutorImprime"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Instrutores"
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Picture1.ResumeLayout(False)
+        Me.Picture1.PerformLayout()
+        Me.Frame1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+    Public WithEvents Label12 As VBLibrary.VB6Label
+    Public WithEvents lblTitulo As VBLibrary.VB6Label
+    Public WithEvents Frame1 As VBLibrary.VB6Frame
+    Public WithEvents optOpc_000 As VBLibrary.VB6OptionButton
+    Public WithEvents optOpc_001 As VBLibrary.VB6OptionButton
+    Public WithEvents cmdImprime As VBLibrary.VB6CommandButton
+    Public WithEvents cmdTelaOK As VBLibrary.VB6CommandButton
+End Class

@@ -1,0 +1,52 @@
+Partial Class f76MapaRiscoEditaNew
+	Inherits VBLibrary.VB6Form
+
+    Public WithEvents Label13 As VBLibrary.VB6Label
+    Public WithEvents Label14 As VBLibrary.VB6Label
+    Public WithEvents Frame20 As VBLibrary.VB6Frame
+    Public WithEvents txFCNivMed As VBLibrary.VB6TextBox
+    Public WithEvents txFCNivToler As VBLibrary.VB6TextBox
+    Public WithEvents Label17 As VBLibrary.VB6Label
+    Public WithEvents Label18 As VBLibrary.VB6Label
+    Public WithEvents frFrio As VBLibrary.VB6Frame
+    Public WithEvents chkFrioTrabCamFria As VBLibrary.VB6CheckBox
+    Public WithEvents chkFrioMovMerc As VBLibrary.VB6CheckBox
+    Public WithEvents txFrioTempMaxExp As VBLibrary.VB6TextBox
+    Public WithEvents txFrioTempMinDesc As VBLibrary.VB6TextBox
+    Public WithEvents Label3 As VBLibrary.VB6Label
+    Public WithEvents Label47 As VBLibrary.VB6Label
+	Public WithEvents SSTab3_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents Frame19 As VBLibrary.VB6Frame
+    Public WithEvents Frame1 As VBLibrary.VB6Frame
+    Public WithEvents opRuidoImpacto_001 As VBLibrary.VB6OptionButton
+    Public WithEvents opRuidoImpacto_000 As VBLibrary.VB6OptionButton
+    Public WithEvents txFRNivMed As VBLibrary.VB6TextBox
+    Public WithEvents txFRNivToler As VBLibrary.VB6TextBox
+    Public WithEvents txFRNivMedMin As VBLibrary.VB6TextBox
+    Public WithEvents txFRNivMedMax As VBLibrary.VB6TextBox
+    Public WithEvents txeTempoExp As VBLibrary.VB6MaskEdBox
+    Public WithEvents Label11 As VBLibrary.VB6Label
+    Public WithEvents Label23 As VBLibrary.VB6Label
+    Public WithEvents Label24 As VBLibrary.VB6Label
+    Public WithEvents Label41 As VBLibrary.VB6Label
+    Public WithEvents Label42 As VBLibrary.VB6Label
+	Public WithEvents SSTab3_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents Frame23 As VBLibrary.VB6Frame
+    Public WithEvents Frame14 As VBLibrary.VB6Frame
+    Public WithEvents opRadTipo_000 As VBLibrary.VB6OptionButton
+    Public WithEvents opRadTipo_001 As VBLibrary.VB6OptionButton
+    Public WithEvents txFRadNivMed As VBLibrary.VB6TextBox
+    Public WithEvents txFRadNivToler As VBLibrary.VB6TextBox
+    Public WithEvents txFRadDenominacao As VBLibrary.VB6TextBox
+    Public WithEvents Label34 As VBLibrary.VB6Label
+    Public WithEvents Label35 As VBLibrary.VB6Label
+    Public WithEvents Label43 As VBLibrary.VB6Label
+	Public WithEvents SSTab3_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents Frame22 As VBLibrary.VB6Frame
+    Public WithEvents txFUmiNivMed As VBLibrary.VB6TextBox
+    Public WithEvents txFUmiNivToler As VBLibrary.VB6TextBox
+    Public WithEvents Label32 As VBLibrary.VB6Label
+    Public WithEvents Label33 As VBLibrary.VB6Label
+    Public WithEvents SSTab3_TabPage4 As System.Windows.Forms.TabPage
+    Public WithEvents Frame24 As VBLibrary.VB6Frame
+End Class

@@ -1,0 +1,199 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class f76MedicosCadastro
+    Inherits VBLibrary.VB6Form
+
+    'Descartar substituições de formulário para limpar a lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Exigido pelo Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Public optOrdem As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
+
+    'OBSERVAÇÃO: o procedimento a seguir é exigido pelo Windows Form Designer
+    'Pode ser modificado usando o Windows Form Designer.
+    'Não o modifique usando o editor de códigos.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(f76MedicosCadastro))
+        Me.Picture1 = New VBLibrary.VB6PictureBox()
+        Me.Label3 = New VBLibrary.VB6Label()
+        Me.Label4 = New VBLibrary.VB6Label()
+        Me.Frame1 = New VBLibrary.VB6Frame()
+        Me.optOrdem_000 = New VBLibrary.VB6OptionButton()
+        Me.optOrdem_001 = New VBLibrary.VB6OptionButton()
+        Me.TWInstr = New VBLibrary.VB6TreeView()
+        Me.CRTBAR1 = New CRToolBar80.CRTBAR()
+        Me.lblMed = New VBLibrary.VB6Label()
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Picture1.SuspendLayout()
+        Me.Frame1.SuspendLayout()
+        CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Picture1
+        '
+        Me.Picture1.AutoRedraw = True
+        Me.Picture1.AutoSize = True
+        Me.Picture1.BackColor = System.Drawing.SystemColors.Window
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.Controls.Add(Me.Label3)
+        Me.Picture1.Controls.Add(Me.Label4)
+        Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Picture1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Picture1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Picture1.Location = New System.Drawing.Point(0, 0)
+        Me.Picture1.Name = "Picture1"
+        Me.Picture1.Size = New System.Drawing.Size(434, 49)
+        Me.Picture1.TabIndex = 5
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.SystemColors.Control
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label3.Location = New System.Drawing.Point(8, 4)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(257, 13)
+        Me.Label3.TabIndex = 6
+        Me.Label3.Text = "Cadastro de Médicos/Dentistas/Enfermeiros"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.SystemColors.Control
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label4.Location = New System.Drawing.Point(24, 24)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(215, 13)
+        Me.Label4.TabIndex = 7
+        Me.Label4.Text = "Cadastro de médicos/dentistas/enfermeiros."
+        '
+        'Frame1
+        '
+        Me.Frame1.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame1.Controls.Add(Me.optOrdem_000)
+        Me.Frame1.Controls.Add(Me.optOrdem_001)
+        Me.Frame1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame1.Location = New System.Drawing.Point(336, 88)
+        Me.Frame1.Name = "Frame1"
+        Me.Frame1.Size = New System.Drawing.Size(89, 57)
+        Me.Frame1.TabIndex = 1
+        Me.Frame1.TabStop = False
+        Me.Frame1.Text = "Ordem"
+        '
+        'optOrdem_000
+        '
+        Me.optOrdem_000.BackColor = System.Drawing.SystemColors.Control
+        Me.optOrdem_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOrdem_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOrdem_000.Location = New System.Drawing.Point(8, 13)
+        Me.optOrdem_000.Name = "optOrdem_000"
+        Me.optOrdem_000.Size = New System.Drawing.Size(67, 17)
+        Me.optOrdem_000.TabIndex = 3
+        Me.optOrdem_000.TabStop = True
+        Me.optOrdem_000.Text = "Código"
+        Me.optOrdem_000.UseVisualStyleBackColor = False
+        '
+        'optOrdem_001
+        '
+        Me.optOrdem_001.BackColor = System.Drawing.SystemColors.Control
+        Me.optOrdem_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.optOrdem_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOrdem_001.Location = New System.Drawing.Point(8, 33)
+        Me.optOrdem_001.Name = "optOrdem_001"
+        Me.optOrdem_001.Size = New System.Drawing.Size(63, 17)
+        Me.optOrdem_001.TabIndex = 2
+        Me.optOrdem_001.TabStop = True
+        Me.optOrdem_001.Text = "Nome"
+        Me.optOrdem_001.UseVisualStyleBackColor = False
+        '
+        'TWInstr
+        '
+        Me.TWInstr.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TWInstr.Indent = 38
+        Me.TWInstr.LabelEdit = VBLibrary.MSComctlLib.LabelEditConstants.tvwAutomatic
+        Me.TWInstr.Location = New System.Drawing.Point(5, 92)
+        Me.TWInstr.Name = "TWInstr"
+        Me.TWInstr.ShowRootLines = False
+        Me.TWInstr.Size = New System.Drawing.Size(321, 293)
+        Me.TWInstr.TabIndex = 0
+        '
+        'CRTBAR1
+        '
+        Me.CRTBAR1.Align = VBLibrary.VBRUN.AlignConstants.vbAlignTop
+        Me.CRTBAR1.BackColor = System.Drawing.SystemColors.Control
+        Me.CRTBAR1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CRTBAR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CRTBAR1.Location = New System.Drawing.Point(0, 49)
+        Me.CRTBAR1.Name = "CRTBAR1"
+        Me.CRTBAR1.Size = New System.Drawing.Size(434, 39)
+        Me.CRTBAR1.TabIndex = 8
+        '
+        'lblMed
+        '
+        Me.lblMed.BackColor = System.Drawing.SystemColors.Control
+        Me.lblMed.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblMed.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMed.ForeColor = System.Drawing.Color.Blue
+        Me.lblMed.Location = New System.Drawing.Point(4, 392)
+        Me.lblMed.Name = "lblMed"
+        Me.lblMed.Size = New System.Drawing.Size(321, 19)
+        Me.lblMed.TabIndex = 4
+        '
+        'f76MedicosCadastro
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.AutoSize = True
+        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
+        Me.ClientSize = New System.Drawing.Size(434, 418)
+        Me.Controls.Add(Me.CRTBAR1)
+        Me.Controls.Add(Me.Picture1)
+        Me.Controls.Add(Me.Frame1)
+        Me.Controls.Add(Me.TWInstr)
+        Me.Controls.Add(Me.lblMed)
+        Me.HelpContextID = 70106000
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(0, -3)
+        Me.MaxButton = False
+        Me.MDIChild = True
+        Me.MinButton = False
+        Me.MinimizeBox = False
+        Me.Name = "f76MedicosCadastro"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Cadastros"
+        CType(Me.Picture1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Picture1.ResumeLayout(False)
+        Me.Picture1.PerformLayout()
+        Me.Frame1.ResumeLayout(False)
+        CType(Me.CRTBAR1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+    Public WithEvents Label4 As VBLibrary.VB6Label
+    Public WithEvents Label3 As VBLibrary.VB6Label
+    Public WithEvents Frame1 As VBLibrary.VB6Frame
+    Public WithEvents optOrdem_000 As VBLibrary.VB6OptionButton
+    Public WithEvents optOrdem_001 As VBLibrary.VB6OptionButton
+    Public WithEvents TWInstr As VBLibrary.VB6TreeView
+    Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+    Public WithEvents lblMed As VBLibrary.VB6Label
+End Class

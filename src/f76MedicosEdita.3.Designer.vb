@@ -1,0 +1,53 @@
+Partial Class f76MedicosEdita
+    Inherits VBLibrary.VB6Form
+
+    Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+    Public WithEvents Label30 As VBLibrary.VB6Label
+    Public WithEvents Label28 As VBLibrary.VB6Label
+    Public WithEvents PL1 As CRPLst80.PL
+    Public WithEvents txNome As VBLibrary.VB6TextBox
+    Public WithEvents txCodMedico As VBLibrary.VB6TextBox
+    Public WithEvents SSTab1 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents Label3 As VBLibrary.VB6Label
+    Public WithEvents Label4 As VBLibrary.VB6Label
+    Public WithEvents Label13 As VBLibrary.VB6Label
+    Public WithEvents Label14 As VBLibrary.VB6Label
+    Public WithEvents Label15 As VBLibrary.VB6Label
+    Public WithEvents Label16 As VBLibrary.VB6Label
+    Public WithEvents Label17 As VBLibrary.VB6Label
+    Public WithEvents Label18 As VBLibrary.VB6Label
+    Public WithEvents Label21 As VBLibrary.VB6Label
+    Public WithEvents Label10 As VBLibrary.VB6Label
+    Public WithEvents Label9 As VBLibrary.VB6Label
+    Public WithEvents txeCEP As VBLibrary.VB6MaskEdBox
+    Public WithEvents cmdPlist_003 As VBLibrary.VB6CommandButton
+    Public WithEvents txRua As VBLibrary.VB6TextBox
+    Public WithEvents txNro As VBLibrary.VB6TextBox
+    Public WithEvents txCompl As VBLibrary.VB6TextBox
+    Public WithEvents txBairro As VBLibrary.VB6TextBox
+    Public WithEvents txMunic As VBLibrary.VB6TextBox
+    Public WithEvents txUF As VBLibrary.VB6TextBox
+    Public WithEvents txTel As VBLibrary.VB6TextBox
+    Public WithEvents txFax As VBLibrary.VB6TextBox
+    Public WithEvents txInternet As VBLibrary.VB6TextBox
+    Public WithEvents txEMail As VBLibrary.VB6TextBox
+    Public WithEvents cmdInclAltSenha As VBLibrary.VB6CommandButton
+    Public WithEvents frSenha As VBLibrary.VB6Frame
+    Public WithEvents txSenha As VBLibrary.VB6TextBox
+    Public WithEvents Label27 As VBLibrary.VB6Label
+    Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+    Public WithEvents Label2 As VBLibrary.VB6Label
+    Public WithEvents Label1 As VBLibrary.VB6Label
+    Public WithEvents cmdPlist_005 As VBLibrary.VB6CommandButton
+    Public WithEvents txEspecMedica As VBLibrary.VB6TextBox
+    Public WithEvents Frame4 As VBLibrary.VB6Frame
+    Public WithEvents cmdPlist_004 As VBLibrary.VB6CommandButton
+    Public WithEvents txUFCRM As VBLibrary.VB6TextBox
+    Public WithEvents txObservacao As VBLibrary.VB6TextBox
+    Public WithEvents txNroCRM As VBLibrary.VB6TextBox
+    Public WithEvents txMatricMT As VBLibrary.VB6TextBox
+    Public WithEvents txDIEstado As VBLibrary.VB6TextBox
+    Public WithEvents txDIOrgaoEmissor As VBLibrary.VB6TextBox
+End Class

@@ -1,0 +1,187 @@
+Imports VBLibrary
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class f76MedicosImprime
+    Inherits VB6Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        MyBase.New()
+        InitializeComponents()
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub InitializeComponents()
+        MyBase.ObjectIsInitializing = True
+        InitializeComponent()
+        optOpc = New VB6ControlArray(Of VB6OptionButton)(New VB6OptionButton() {optOpc_001, optOpc_000})
+        MyBase.ObjectIsInitializing = False
+    End Sub
+
+    'Descartar substituições de formulário para limpar a lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Exigido pelo Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Public optOpc As VB6ControlArray(Of VB6OptionButton)
+    'OBSERVAÇÃO: o procedimento a seguir é exigido pelo Windows Form Designer
+    'Pode ser modificado usando o Windows Form Designer.  
+    'Não o modifique usando o editor de códigos.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(f76MedicosImprime))
+        Me.Picture1 = New VB6PictureBox()
+        Me.lblTitulo = New VB6Label()
+        Me.Label96 = New VB6Label()
+        Me.Frame1 = New VB6Frame()
+        Me.optOpc_001 = New VB6OptionButton()
+        Me.optOpc_000 = New VB6OptionButton()
+        Me.CRTBAR1 = New CRToolBar80.CRTBAR()
+        CType(Me.Picture1,System.ComponentModel.ISupportInitialize).BeginInit
+        Me.Picture1.SuspendLayout
+        Me.Frame1.SuspendLayout
+        CType(Me.CRTBAR1,System.ComponentModel.ISupportInitialize).BeginInit
+        Me.SuspendLayout
+        '
+        'Picture1
+        '
+        Me.Picture1.AutoSize = true
+        Me.Picture1.BackColor = System.Drawing.SystemColors.Window
+        Me.Picture1.BorderStyle = VB6BorderStyleConstants.vbFixedSingle
+        Me.Picture1.Controls.Add(Me.lblTitulo)
+        Me.Picture1.Controls.Add(Me.Label96)
+        Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Picture1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Picture1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Picture1.Location = New System.Drawing.Point(0, 0)
+        Me.Picture1.Name = "Picture1"
+        Me.Picture1.Size = New System.Drawing.Size(322, 49)
+        Me.Picture1.TabIndex = 3
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.AutoSize = true
+        Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
+        Me.lblTitulo.BackStyle = VB6BackStyleConstants.vbTransparent
+        Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(64, 13)
+        Me.lblTitulo.TabIndex = 4
+        Me.lblTitulo.Text = "Impressão"
+        '
+        'Label96
+        '
+        Me.Label96.AutoSize = true
+        Me.Label96.BackColor = System.Drawing.SystemColors.Control
+        Me.Label96.BackStyle = VB6BackStyleConstants.vbTransparent
+        Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label96.Location = New System.Drawing.Point(28, 24)
+        Me.Label96.Name = "Label96"
+        Me.Label96.Size = New System.Drawing.Size(271, 13)
+        Me.Label96.TabIndex = 5
+        Me.Label96.Text = "Emissão do cadastro de médicos/dentistas/enfermeiros."
+        '
+        'Frame1
+        '
+        Me.Frame1.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame1.Controls.Add(Me.optOpc_001)
+        Me.Frame1.Controls.Add(Me.optOpc_000)
+        Me.Frame1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Frame1.Location = New System.Drawing.Point(71, 96)
+        Me.Frame1.Margin = New System.Windows.Forms.Padding(20, 3, 20, 3)
+        Me.Frame1.Name = "Frame1"
+        Me.Frame1.Size = New System.Drawing.Size(173, 73)
+        Me.Frame1.TabIndex = 0
+        Me.Frame1.TabStop = false
+        Me.Frame1.Text = "Opções"
+        '
+        'optOpc_001
+        '
+        Me.optOpc_001.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_001.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.optOpc_001.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_001.Location = New System.Drawing.Point(16, 41)
+        Me.optOpc_001.Name = "optOpc_001"
+        Me.optOpc_001.Size = New System.Drawing.Size(151, 17)
+        Me.optOpc_001.TabIndex = 2
+        Me.optOpc_001.TabStop = true
+        Me.optOpc_001.Text = "Profissional Selecionado"
+        Me.optOpc_001.UseVisualStyleBackColor = false
+        '
+        'optOpc_000
+        '
+        Me.optOpc_000.BackColor = System.Drawing.SystemColors.Control
+        Me.optOpc_000.Checked = true
+        Me.optOpc_000.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.optOpc_000.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optOpc_000.Location = New System.Drawing.Point(16, 21)
+        Me.optOpc_000.Name = "optOpc_000"
+        Me.optOpc_000.Size = New System.Drawing.Size(151, 17)
+        Me.optOpc_000.TabIndex = 1
+        Me.optOpc_000.TabStop = true
+        Me.optOpc_000.Text = "Emissão Geral"
+        Me.optOpc_000.UseVisualStyleBackColor = false
+        '
+        'CRTBAR1
+        '
+        Me.CRTBAR1.Align = VBRUN.AlignConstants.vbAlignTop
+        Me.CRTBAR1.BackColor = System.Drawing.SystemColors.Control
+        Me.CRTBAR1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CRTBAR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.CRTBAR1.Location = New System.Drawing.Point(0, 49)
+        Me.CRTBAR1.Name = "CRTBAR1"
+        Me.CRTBAR1.Size = New System.Drawing.Size(322, 39)
+        Me.CRTBAR1.TabIndex = 6
+        '
+        'f76MedicosImprime
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.AutoSize = true
+        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.BorderStyle = VBRUN.FormBorderStyleConstants.vbFixedSingle
+        Me.ClientSize = New System.Drawing.Size(322, 185)
+        Me.Controls.Add(Me.CRTBAR1)
+        Me.Controls.Add(Me.Picture1)
+        Me.Controls.Add(Me.Frame1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"),System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(152, 142)
+        Me.MaxButton = false
+        Me.MDIChild = true
+        Me.MinButton = false
+        Me.MinimizeBox = false
+        Me.Name = "f76MedicosImprime"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Cadastro de Médicos/Dentistas/Enfermeiros"
+        CType(Me.Picture1,System.ComponentModel.ISupportInitialize).EndInit
+        Me.Picture1.ResumeLayout(false)
+        Me.Picture1.PerformLayout
+        Me.Frame1.ResumeLayout(false)
+        CType(Me.CRTBAR1,System.ComponentModel.ISupportInitialize).EndInit
+        Me.ResumeLayout(false)
+        Me.PerformLayout
+
+End Sub
+
+    Public WithEvents Picture1 As VB6PictureBox
+    Public WithEvents Label96 As VB6Label
+    Public WithEvents lblTitulo As VB6Label
+    Public WithEvents Frame1 As VB6Frame
+    Public WithEvents optOpc_001 As VB6OptionButton
+    Public WithEvents optOpc_000 As VB6OptionButton
+    Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+End Class

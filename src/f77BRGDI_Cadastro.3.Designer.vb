@@ -1,0 +1,61 @@
+Partial Class f77BRGDI_Cadastro
+	Inherits VBLibrary.VB6Form
+#Region "Código gerado pelo Windows Form Designer "
+	Public WithEvents CRMATR1 As CRSelMat80.CRMATR
+	Public WithEvents Label16 As VBLibrary.VB6Label
+	Public WithEvents Label15 As VBLibrary.VB6Label
+	Public WithEvents lblDescMotivo As VBLibrary.VB6Label
+	Public WithEvents Label13 As VBLibrary.VB6Label
+	Public WithEvents lblDescFuncao As VBLibrary.VB6Label
+	Public WithEvents SSTab2_TabPage1 As System.Windows.Forms.TabPage
+	Public WithEvents frmAtividades As VBLibrary.VB6Frame
+	Public WithEvents txtObsAtiv As VBLibrary.VB6TextBox
+	Public WithEvents frm_002 As VBLibrary.VB6Frame
+	Public WithEvents cmdPlst_004 As VBLibrary.VB6CommandButton
+	Public WithEvents txtAtividade As VBLibrary.VB6TextBox
+	Public WithEvents frm_003 As VBLibrary.VB6Frame
+	Public WithEvents txtCusto As VBLibrary.VB6TextBox
+	Public WithEvents cboRespAtividade As VBLibrary.VB6ComboBox
+	Public WithEvents txtLocAtividade As VBLibrary.VB6TextBox
+	Public WithEvents mskDtRegistroAtiv As VBLibrary.VB6MaskEdBox
+	Public WithEvents Label11 As VBLibrary.VB6Label
+	Public WithEvents Label23 As VBLibrary.VB6Label
+	Public WithEvents Label21 As VBLibrary.VB6Label
+	Public WithEvents Label20 As VBLibrary.VB6Label
+	Public WithEvents frm_005 As VBLibrary.VB6Frame
+	Public WithEvents optAtivconcluida_001 As VBLibrary.VB6OptionButton
+	Public WithEvents optAtivconcluida_000 As VBLibrary.VB6OptionButton
+	Public WithEvents frm_004 As VBLibrary.VB6Frame
+	Public WithEvents mskDtPrivFim As VBLibrary.VB6MaskEdBox
+	Public WithEvents mskDtPrivIni As VBLibrary.VB6MaskEdBox
+	Public WithEvents mskHrPrevIni As VBLibrary.VB6MaskEdBox
+	Public WithEvents mskHrPrevFim As VBLibrary.VB6MaskEdBox
+	Public WithEvents Label19 As VBLibrary.VB6Label
+	Public WithEvents Label18 As VBLibrary.VB6Label
+	Public WithEvents grdAtividades As VBLibrary.VB6MSFlexGrid
+	Public WithEvents Label22 As VBLibrary.VB6Label
+	Public WithEvents SSTab2_TabPage2 As System.Windows.Forms.TabPage
+	Public WithEvents frmCalendario As VBLibrary.VB6Frame
+	Public WithEvents frm_009 As VBLibrary.VB6Frame
+	Public WithEvents frm_010 As VBLibrary.VB6Frame
+	Public WithEvents optRealizadaNao As VBLibrary.VB6OptionButton
+	Public WithEvents optRealizadaSim As VBLibrary.VB6OptionButton
+	Public WithEvents frm_011 As VBLibrary.VB6Frame
+	Public WithEvents txtDtReuRealizada As VBLibrary.VB6MaskEdBox
+	Public WithEvents Label17 As VBLibrary.VB6Label
+	Public WithEvents frm_007 As VBLibrary.VB6Frame
+	Public WithEvents txtObserv As VBLibrary.VB6TextBox
+	Public WithEvents frm_008 As VBLibrary.VB6Frame
+	Public WithEvents txtHrPrevReu As VBLibrary.VB6MaskEdBox
+	Public WithEvents txtDtPrevReu As VBLibrary.VB6MaskEdBox
+	Public WithEvents lblDtR As VBLibrary.VB6Label
+	Public WithEvents lblHrR As VBLibrary.VB6Label
+	Public WithEvents frm_006 As VBLibrary.VB6Frame
+	Public WithEvents txtNro As VBLibrary.VB6TextBox
+	Public WithEvents txtLocal As VBLibrary.VB6TextBox
+	Public WithEvents txtDescricao As VBLibrary.VB6TextBox
+	Public WithEvents Label24 As VBLibrary.VB6Label
+	Public WithEvents Label25 As VBLibrary.VB6Label
+	Public WithEvents Label26 As VBLibrary.VB6Label
+#End Region 
+End Class

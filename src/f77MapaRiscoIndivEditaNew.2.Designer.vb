@@ -1,0 +1,66 @@
+Partial Friend Class f77MapaRiscoIndivEditaNew
+    Inherits VBLibrary.VB6Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents frDtRegistro As VBLibrary.VB6Frame
+    Public WithEvents txeData As VBLibrary.VB6MaskEdBox
+    Public WithEvents Label10 As VBLibrary.VB6Label
+    Public WithEvents Frame1 As VBLibrary.VB6Frame
+    Public WithEvents cbFilial As VBLibrary.VB6ComboBox
+    Public WithEvents Label13 As VBLibrary.VB6Label
+    Public WithEvents SSTab1 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab2 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab2_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents Frame6 As VBLibrary.VB6Frame
+    Public WithEvents chkRiscoElim As VBLibrary.VB6CheckBox
+    Public WithEvents txeDataEliminacao As VBLibrary.VB6MaskEdBox
+    Public WithEvents Label9 As VBLibrary.VB6Label
+    Public WithEvents Frame2 As VBLibrary.VB6Frame
+    Public WithEvents txIntensConcentracao As VBLibrary.VB6TextBox
+    Public WithEvents cmdPLst_002 As VBLibrary.VB6CommandButton
+    Public WithEvents txDenomTecnica As VBLibrary.VB6TextBox
+    Public WithEvents Label25 As VBLibrary.VB6Label
+    Public WithEvents Label26 As VBLibrary.VB6Label
+    Public WithEvents frGerExp As VBLibrary.VB6Frame
+    Public WithEvents opGerExp_000 As VBLibrary.VB6OptionButton
+    Public WithEvents opGerExp_001 As VBLibrary.VB6OptionButton
+    Public WithEvents SSTab2_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents frEpc As VBLibrary.VB6Frame
+    Public WithEvents chkEpcNaoUsado As VBLibrary.VB6CheckBox
+    Public WithEvents chkEPCNA As VBLibrary.VB6CheckBox
+    Public WithEvents chkProtEficaz As VBLibrary.VB6CheckBox
+    Public WithEvents Frame7 As VBLibrary.VB6Frame
+    Public WithEvents chkAposEsp As VBLibrary.VB6CheckBox
+    Public WithEvents chkPeric As VBLibrary.VB6CheckBox
+    Public WithEvents chkInsal As VBLibrary.VB6CheckBox
+    Public WithEvents Label3 As VBLibrary.VB6Label
+    Public WithEvents frEpi As VBLibrary.VB6Frame
+    Public WithEvents chkEpiNaoUsado As VBLibrary.VB6CheckBox
+    Public WithEvents chkEPINA As VBLibrary.VB6CheckBox
+    Public WithEvents chkEpiEficaz As VBLibrary.VB6CheckBox
+    Public WithEvents SSTab2_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents txDescrRisco As VBLibrary.VB6TextBox
+    Public WithEvents Label2 As VBLibrary.VB6Label
+    Public WithEvents Frame5 As VBLibrary.VB6Frame
+    Public WithEvents optCond_001 As VBLibrary.VB6OptionButton
+    Public WithEvents optCond_000 As VBLibrary.VB6OptionButton
+    Public WithEvents cmdPlist_000 As VBLibrary.VB6CommandButton
+    Public WithEvents txPRCodCurso As VBLibrary.VB6TextBox
+    Public WithEvents lblCursoR As VBLibrary.VB6Label
+    Public WithEvents Label5 As VBLibrary.VB6Label
+    Public WithEvents Label19 As VBLibrary.VB6Label
+    Public WithEvents Label20 As VBLibrary.VB6Label
+    Public WithEvents SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage4 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage5 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage6 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage7 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage8 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage9 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage10 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1_TabPage11 As System.Windows.Forms.TabPage
+    Public WithEvents Frame30 As VBLibrary.VB6Frame
+#End Region 
+End Class
