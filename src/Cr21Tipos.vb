@@ -66,3 +66,43 @@ Public Enum hTipoRotina
     h23DadosPessoaisEstCivil
     h24AltMarcacoesPontoEquipe
 End Enum
+
+''' <summary>
+''' Picklist indexes of the accident complement (f76HistoricoAfastComplemento): each is the Indice
+''' that its lookup button gives PL1, so PL1_Change knows which field to fill.
+''' </summary>
+Public Enum O_SAU_HST_ADO
+    tuAcidente = 1
+    tuDoenca = 2
+    tuCodSitGeradora = 3
+    tuGravidade = 4
+    tuLocalAcidente = 5
+    tuEspecificacaoLocal = 6
+    tuAgCauAcid = 7
+    tuAgCauDoenca = 8
+    tuUFLocal = 9
+    tuPartAtingida = 10
+    tuTipoLogradouro = 11
+    tuTestem1TpLogradouro = 12
+    tuTestem2TpLogradouro = 13
+    tuBuscaCID = 14
+    tuGARACIDlst = 15
+    tuUFTe1 = 16
+    tuUFTe2 = 17
+    tuInscricaoLocal = 21
+End Enum
+
+Public Enum O_CLAS_PS_LOT
+    tuLotac = 0
+End Enum
+
+Public Enum O_PAIS
+    tuCodPais = 19
+End Enum
+
+''' <summary>
+''' No lookup button gives this index yet.
+''' </summary>
+Public Enum TUCNAE
+    tuCodCNAE = 18
+End Enum

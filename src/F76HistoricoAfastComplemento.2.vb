@@ -710,4 +710,199 @@ ErrorHandler:
         PL1.Ativa()
 
     End Sub
+
+    ' Saves the screen into oHstADO (insert in mode 1, update in mode 2) and the post-accident
+    ' texts of tab 6, the inverse of sMostraTela. The toolbar SALVA and QueryUnload run it too.
+    Private Sub cmdSalva_Click() Handles cmdSalva.Click
+        Dim vMens As Short
+        Dim i As Short
+        Dim sLista As String
+
+        On Error GoTo ErrorHandler
+
+        If lfModoEdicao = 0 Then Exit Sub
+        If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, crEnumPrivilegios.crAltera, 0) Then Exit Sub
+
+        Me.MousePointer = MousePointerConstants.vbHourglass
+
+        With oHstADO
+            .CodPessoa = O_SAU.P_hafCodPessoa
+            .DataInicioAfast = CStr(O_SAU.P_hafData)
+            .TipoAfastamento = O_SAU.P_hafCodStr1
+
+            ' The combos' ItemData holds the stored code; no selection is 0.
+            .ESTpRegistrador = If(cbTpRegistrador.ListIndex < 0, 0, cbTpRegistrador.ItemData(cbTpRegistrador.ListIndex))
+            .ESIniciativaCAT = If(cbIniciativaCAT.ListIndex < 0, 0, cbIniciativaCAT.ItemData(cbIniciativaCAT.ListIndex))
+            ' Registrant: option 0 is a CNPJ (1), option 1 a CPF (2).
+            .ESTpInscricaoRgCat = fOpcao(opTpRegistrador, 2)
+            .ESNrInscricaoRgCat = If(.ESTpInscricaoRgCat = 2, txeNrRegistradorCPF.Text, txeNrRegistradorCNPJ.Text)
+
+            .HoraAcidente = txeHora.Text
+            ' Option groups are stored as the 1-based position of the chosen option.
+            .AcidDoenca = fOpcao(opAcidDoenca, 3)
+            .TipoCAT = fOpcao(opTpCAT, 3)
+            .ESNrCatOrigem = txESNrCatOrigem.Text
+            .ESDtCatOrigem = fDataMsk(txeESDtCatOrigem)
+            .DtObito = fDataMsk(txeDtObito)
+            Select Case fOpcao(opTpPrev, 4)
+                Case 1 : .FilPrevSocial = 1
+                Case 2 : .FilPrevSocial = 2
+                Case 3 : .FilPrevSocial = 7
+                Case 4 : .FilPrevSocial = 8
+                Case Else : .FilPrevSocial = 0
+            End Select
+            ' Yes/no pairs: option 0 is stored as 1, option 1 as 0.
+            .ESIndCatParcial = If(opESIndCatParcial(0).Value, 1, 0)
+            .Aposentado = If(opAposentado(0).Value, 1, 0)
+            .Area = If(opArea(0).Value, 1, 0)
+            .Afastamento = If(opAfast(0).Value, 1, 0)
+            .RegPolicial = If(opRegPol(0).Value, 1, 0)
+            .Morte = If(opMorte(0).Value, 1, 0)
+            .NroHorasTrab = If(IsNumeric(txHrTrab.Text), CSng(txHrTrab.Text), 0)
+            .DtUltDiaTrab = fDataMsk(txeUltDiaTrab)
+            .DataEmissaoCAT = fDataMsk(txeDataEmissaoCAT)
+            .NroCAT = txNroCAT.Text
+
+            ' Place of the accident.
+            .CodLocalAcid = txLocAcid.Text
+            .CGCAcid = txeCGCLocal.Text
+            .ESTpLogradouro = txESTpLogradouro.Text
+            .ESDescLogradouro = txESDescLogradouro.Text
+            .ESNrLogradouro = txESNrLogradouro.Text
+            .ESComplemento = txESComplemento.Text
+            .ESBairro = txESBairro.Text
+            .ESCEP = txeESCEP.Text
+            .CodMunicipio = txeCodMunicipio.Text
+            .MunicipioAcid = txMunicLocal.Text
+            .EstadoAcid = txUFLocal.Text
+            .CodEspLocAcid = txEspecifLocal.Text
+            .EspLocAcid = txDetalhamLocal.Text
+            .TpESInscLocal = Val(txtpESInscLocal.Text)
+            .NrESInscLocal = txnrESInscLocal.Text
+            .CodPaisAcidente = txCodPais.Text
+            .CodPostalAcidente = txCodPostal.Text
+
+            .ESCodSitGeradora = txESCodSitGeradora.Text
+            .DescrSitGeradora = txSitGeradora.Text
+            .Gravidade = txGravidade.Text
+            .CodAcidTrabalho = txCodAcid.Text
+            .CodDoencaOcupac = txCodDoencaOcup.Text
+            ' The agent boxes hold the last code picked; blank keeps the stored code.
+            If Trim(txAgCauAcid.Text) <> "" Then .CodAgCauAcid = txAgCauAcid.Text
+            If Trim(txAgCauDoenca.Text) <> "" Then .CodAgCauDoe = txAgCauDoenca.Text
+            .LotacaoAcidTrabalho = txCodLotac.Text
+
+            ' The three lists are stored as their items each followed by "&", in four parts of
+            ' 250 characters, as sMostraTela splits them.
+            sLista = fJuntaLista(lstPartAtg)
+            .LocalAtingido = Mid(sLista, 1, 250) : .LocalAtingido1 = Mid(sLista, 251, 250)
+            .LocalAtingido2 = Mid(sLista, 501, 250) : .LocalAtingido3 = Mid(sLista, 751, 250)
+            sLista = fJuntaLista(lstAgCauAcid)
+            .AgCauAcid = Mid(sLista, 1, 250) : .AgCauAcid1 = Mid(sLista, 251, 250)
+            .AgCauAcid2 = Mid(sLista, 501, 250) : .AgCauAcid3 = Mid(sLista, 751, 250)
+            sLista = fJuntaLista(lstAgCauDoe)
+            .AgCauDoe = Mid(sLista, 1, 250) : .AgCauDoe1 = Mid(sLista, 251, 250)
+            .AgCauDoe2 = Mid(sLista, 501, 250) : .AgCauDoe3 = Mid(sLista, 751, 250)
+
+            ' Witnesses.
+            .Testem1Nome = txNomeTe1.Text
+            .ESTestem1TpLogradouro = txESTestem1TpLogradouro.Text
+            .ESTestem1CodMunicipio = txeTestem1CodMunicipio.Text
+            .Testem1Rua = txRuaTe1.Text
+            .Testem1Nro = txNroTe1.Text
+            .Testem1Compl = txCplTe1.Text
+            .Testem1Bairro = txBairroTe1.Text
+            .Testem1Municipio = txMunicTe1.Text
+            .Testem1UF = txUFTe1.Text
+            .Testem1CEP = txeCepTe1.Text
+            .Testem1Telef = txTelTe1.Text
+            .Testem2Nome = txNomeTe2.Text
+            .ESTestem2TpLogradouro = txESTestem2TpLogradouro.Text
+            .ESTestem2CodMunicipio = txeTestem2CodMunicipio.Text
+            .Testem2Rua = txRuaTe2.Text
+            .Testem2Nro = txNroTe2.Text
+            .Testem2Compl = txCplTe2.Text
+            .Testem2Bairro = txBairroTe2.Text
+            .Testem2Municipio = txMunicTe2.Text
+            .Testem2UF = txUFTe2.Text
+            .Testem2CEP = txeCepTe2.Text
+            .Testem2Telef = txTelTe2.Text
+
+            ' Medical care.
+            .ESDtAtendimento = fDataMsk(txeESDtAtendimento)
+            .ESHrAtendimento = txeESHrAtendimento.Text
+            .ESIndInternacao = chkIndInternacao.Value
+            .ESDurTratamento = Val(txESDurTratamento.Text)
+            .ESIndAfastamento = chkIndAfastamento.Value
+            .ESCodCNES = txESCodCNES.Text
+            ' Long texts in four parts of 250 characters, joined by sMostraTela.
+            .ESDescLesao1 = Mid(txESDescLesao.Text, 1, 250) : .ESDescLesao2 = Mid(txESDescLesao.Text, 251, 250)
+            .ESDescLesao3 = Mid(txESDescLesao.Text, 501, 250) : .ESDescLesao4 = Mid(txESDescLesao.Text, 751, 250)
+            .ESDiagProvavel1 = Mid(txESDiagProvavel.Text, 1, 250) : .ESDiagProvavel2 = Mid(txESDiagProvavel.Text, 251, 250)
+            .ESDiagProvavel3 = Mid(txESDiagProvavel.Text, 501, 250) : .ESDiagProvavel4 = Mid(txESDiagProvavel.Text, 751, 250)
+            .ESObservacao1 = Mid(txESObservacao.Text, 1, 250) : .ESObservacao2 = Mid(txESObservacao.Text, 251, 250)
+            .ESObservacao3 = Mid(txESObservacao.Text, 501, 250) : .ESObservacao4 = Mid(txESObservacao.Text, 751, 250)
+
+            .BuscaChave()
+            ' Mode 1 (no stored complement yet) inserts, mode 2 updates.
+            .Salva(If(lfModoEdicao = 1, 1, 2))
+            If .Retorno <> 0 Then
+                If .Retorno > 2 Then oErr.CR_Msg(.Retorno, 16, "Salva")
+                GoTo Saida
+            End If
+        End With
+
+        ' The post-accident texts are kept per text type: the stored rows of each type are
+        ' replaced by the text on screen.
+        If SSTab1.TabVisible(6) Then
+            With o77SAU_POS_ACIDENTE_TRAB
+                .CodPessoa = O_SAU.P_hafCodPessoa
+                .DataInicioAfast = CStr(O_SAU.P_hafData)
+                .TipoAfastamento = O_SAU.P_hafCodStr1
+                For i = 1 To txtTipoTexto.Count()
+                    .TipoTexto = i
+                    .Exclui()
+                    .TextoSequencia = txtTipoTexto(i).Text
+                    .Inclui()
+                Next
+            End With
+        End If
+
+        oAudit.CR_Registra("Hist.Afast/Complemento/" & If(lfModoEdicao = 1, "Inclui", "Edita") & "/Matr:" & O_SAU.P_hafMatricula)
+        lfModoEdicao = 0
+        cmdSalva.Enabled = False
+        cmdCancel.Enabled = False
+        cmdCustos.Enabled = True
+        CRTBAR1.CR_SetBarra("0002200")
+
+Saida:
+        Me.MousePointer = MousePointerConstants.vbDefault
+        Exit Sub
+
+ErrorHandler:
+        vMens = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Salva", 0)
+        Resume Saida
+    End Sub
+
+    ' A list's items, each followed by "&".
+    Private Function fJuntaLista(ByVal pLista As VB6ListBox) As String
+        Dim s As String = ""
+        For i As Integer = 0 To pLista.ListCount - 1
+            s = s & pLista.List(i) & "&"
+        Next
+        Return s
+    End Function
+
+    ' The date in a masked box, or "" when it holds none.
+    Private Function fDataMsk(ByVal pCampo As VB6MaskEdBox) As String
+        Return If(VB6Methods.IsDate6(pCampo.FormattedText), pCampo.FormattedText, "")
+    End Function
+
+    ' The 1-based position of the chosen option of a group, or 0 when none is chosen.
+    Private Function fOpcao(ByVal pGrupo As VB6ControlArray(Of VB6OptionButton), ByVal pQtde As Short) As Short
+        For i As Short = 0 To pQtde - 1
+            If pGrupo(i).Value Then Return i + 1
+        Next
+        Return 0
+    End Function
 End Class

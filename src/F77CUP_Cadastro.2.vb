@@ -261,7 +261,7 @@ L1:
 
     Private Sub cmdRemovAnexoReu_Click() Handles cmdRemovAnexoReu.Click
 
-        Dim xSQL$, rs As ADODB.Recordset, cmd As ADODB.Command, vChave As Object
+        Dim xSQL$ : Dim rs As ADODB.Recordset, cmd As ADODB.Command, vChave As Object
 
         On Error GoTo L1
 
@@ -356,6 +356,61 @@ L1:
             sPreencheCombos()
             sListaAux()
         End If
+    End Sub
+
+    Private Sub cmdAdicionarAux_Click() Handles cmdAdicionarAux.Click
+        Dim iCodigo As Short, iHabilitado As Short, iRetorno As Short
+        Dim fExiste As Boolean
+
+        If Trim(txtDescAux.Text) = "" Then
+            MsgBox6("Informe a Descrição!", vbInformation, "Controle Único de Pendências")
+            txtDescAux.SetFocus()
+            Exit Sub
+        End If
+        iCodigo = Val(txtCodDescAux.Text)
+        If iCodigo = 0 Then Exit Sub
+        ' Checked means disabled (stored 1); the grid shows 0 as "Habilitado".
+        iHabilitado = If(chkHabilitado.Value = VBRUN.CheckBoxConstants.vbChecked, 1, 0)
+
+        ' The option buttons pick the table as in cmdRemoverAux: 0 plan type, 1 origin, else
+        ' responsible party. An existing code is updated, a new one inserted.
+        If opTipo(0).Value = True Then
+            With oCUPTipoPlano
+                .Codigo = iCodigo
+                fExiste = .BuscaChave
+                .Descricao = Trim(txtDescAux.Text)
+                .Habilitado = iHabilitado
+                .Salva(If(fExiste, 2, 1))
+                iRetorno = .Retorno
+            End With
+        ElseIf opTipo(1).Value = True Then
+            With oCUPOrigem
+                .Codigo = iCodigo
+                fExiste = .BuscaChave
+                If fExiste And iCodigo = 1 Then
+                    MsgBox6("Registro Bloqueado para edição!", vbInformation, "Controle Único de Pendências")
+                    Exit Sub
+                End If
+                .Descricao = Trim(txtDescAux.Text)
+                .Habilitado = iHabilitado
+                .Salva(If(fExiste, 2, 1))
+                iRetorno = .Retorno
+            End With
+        Else
+            With oCUPResp
+                .Codigo = iCodigo
+                fExiste = .BuscaChave
+                .Descricao = Trim(txtDescAux.Text)
+                .Habilitado = iHabilitado
+                .Salva(If(fExiste, 2, 1))
+                iRetorno = .Retorno
+            End With
+        End If
+        If iRetorno = 0 Then
+            oAudit.CR_Registra("Controle Único de Pendências CadAux/" & If(fExiste, "Edita", "Inclui") & "/Cód.: " & iCodigo & " - " & Trim(txtDescAux.Text))
+        End If
+        sPreencheCombos()
+        sListaAux()
     End Sub
 
 End Class

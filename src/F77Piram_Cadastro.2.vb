@@ -36,7 +36,7 @@ Partial Friend Class F77Piram_Cadastro
             ArquivoOrigem = LCase(.FileName)
             ' The name is the title up to its first dot and the type is what follows the last dot.
             ' For "c:\fotos\Obra.v2.JPG" that gives name "obra" and type "jpg".
-            NomeArquivo = LCase(Left(.FileTitle, InStr(.FileTitle, ".") - 1))
+            NomeArquivo = LCase(VB.Left(.FileTitle, InStr(.FileTitle, ".") - 1))
             TipoArquivo = LCase(Mid(ArquivoOrigem, InStrRev(ArquivoOrigem, ".") + 1))
 
         End With
@@ -115,7 +115,7 @@ Partial Friend Class F77Piram_Cadastro
             '6
             Par6 = .CreateParameter("vNomeArquivo", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 30)
             ' The name is cut to 30 characters to match the parameter size.
-            Par6.Value = Left(NomeArquivo, 30)
+            Par6.Value = VB.Left(NomeArquivo, 30)
             .Parameters.Append(Par6)
 
             '7
@@ -270,7 +270,7 @@ TrataErro:
 
             ' The sequence is read from the first two characters of the selected list entry, e.g.
             ' "03 foto" gives 3. The list entries must keep that layout.
-            rs = fExecutaSql(strsql, Val(Left(lstReuAnexos.Text, 2)), HSIS.CodEmpresa, txCodPiram.Text, Val(txNroControle.Text))
+            rs = fExecutaSql(strsql, Val(VB.Left(lstReuAnexos.Text, 2)), HSIS.CodEmpresa, txCodPiram.Text, Val(txNroControle.Text))
 
             If Not rs.EOF Then
 
@@ -353,6 +353,57 @@ TrataErro:
         End If
     End Sub
 
+    Private Sub cmdAdicionarAux_Click() Handles cmdAdicionarAux.Click
+        Dim iCodigo As Short, iHabilitado As Short, iRetorno As Short
+        Dim fExiste As Boolean
+
+        If Trim(txtDescAux.Text) = "" Then
+            MsgBox6("Informe a Descrição!", MsgBoxStyle.Information, "Pirâmide de Segurança")
+            txtDescAux.SetFocus()
+            Exit Sub
+        End If
+        iCodigo = Val(txtCodDescAux.Text)
+        If iCodigo = 0 Then Exit Sub
+        ' Checked means disabled (stored 1); the grid shows 0 as "Habilitado".
+        iHabilitado = If(chkHabilitado.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked, 1, 0)
+
+        ' The option buttons pick the table as in cmdRemoverAux: 0 location, 1 nature, else
+        ' class. An existing code is updated, a new one inserted.
+        If opTipo(0).Value Then
+            With oPiramLocal
+                .Codigo = iCodigo
+                fExiste = .BuscaChave()
+                .Descricao = Trim(txtDescAux.Text)
+                .Habilitado = iHabilitado
+                .Salva(If(fExiste, 2, 1))
+                iRetorno = .Retorno
+            End With
+        ElseIf opTipo(1).Value Then
+            With oPiramNatureza
+                .Codigo = iCodigo
+                fExiste = .BuscaChave()
+                .Descricao = Trim(txtDescAux.Text)
+                .Habilitado = iHabilitado
+                .Salva(If(fExiste, 2, 1))
+                iRetorno = .Retorno
+            End With
+        Else
+            With oPiramClas
+                .Codigo = iCodigo
+                fExiste = .BuscaChave()
+                .Descricao = Trim(txtDescAux.Text)
+                .Habilitado = iHabilitado
+                .Salva(If(fExiste, 2, 1))
+                iRetorno = .Retorno
+            End With
+        End If
+        If iRetorno = 0 Then
+            oAudit.CR_Registra("Pirâmide de Segurança CadAux/" & If(fExiste, "Edita", "Inclui") & "/Cód.: " & iCodigo & " - " & Trim(txtDescAux.Text))
+        End If
+        sPreencheCombos()
+        sListaAux()
+    End Sub
+
 
     Private Sub Command1_Click() Handles Command1.Click
 
@@ -381,7 +432,7 @@ TrataErro:
                 .Action = 1
 
                 ArquivoOrigem = LCase(.FileName)
-                Dim NomeArquivo As String = LCase(Left(.FileTitle, InStr(.FileTitle, ".") - 1))
+                Dim NomeArquivo As String = LCase(VB.Left(.FileTitle, InStr(.FileTitle, ".") - 1))
                 Dim TipoArquivo As String = LCase(Mid(ArquivoOrigem, InStr(ArquivoOrigem, ".") + 1))
             End With
         End If
@@ -400,7 +451,7 @@ TrataErro:
 
         ' The same two-digit sequence prefix used for removal identifies which attachment to
         ' export.
-        rs = fExecutaSql(strSQL, Val(Left(lstReuAnexos.Text, 2)), HSIS.CodEmpresa, txCodPiram.Text, Val(txNroControle.Text))
+        rs = fExecutaSql(strSQL, Val(VB.Left(lstReuAnexos.Text, 2)), HSIS.CodEmpresa, txCodPiram.Text, Val(txNroControle.Text))
         If Not rs.EOF Then
 
             ByteArray = VB6Support.CloneArray6(rs.Fields(0).Value)

@@ -49,17 +49,17 @@ Friend Class f76HistoricoAfastImpConsNv
             ' Quotes are doubled so the company code cannot end the formula string early.
             sSql = "{MATRICULA_EXTERNA.mteCodEmpresa} = '" & Replace(CR77LibLogin.HSIS.CodEmpresa, "'", "''") & "' " & _
                    "and {MATRICULA_EXTERNA.mteCandidato} = 0 " & _
-            "and {MATRICULA_EXTERNA.mteCodPessoa} = " & Me.O_SAU.P_hafCodPessoa
+            "and {MATRICULA_EXTERNA.mteCodPessoa} = " & O_SAU.P_hafCodPessoa
         Else
-            sSql = "{MATRICULA_EXTERNA.mteCodPessoa} = " & Me.O_SAU.P_hacCodPessoa
+            sSql = "{MATRICULA_EXTERNA.mteCodPessoa} = " & O_SAU.P_hafCodPessoa
         End If
 		If Me.txeDtDoc.Text <> "" Then
 			If Me.opAfast(0).Value Then
 				' Builds a Crystal Date(y,m,d) from the parsed value so the formula does not
 				' depend on date text. Under a day-first culture, 05/03/2024 gives Date(2024,3,5).
-				sSql = sSql & " AND {HIST_AFASTAMENTO.hafDataInicioAfast} >= Date(" & Year(CDate(Me.txeDtDoc.Text)) & "," & Month(CDate(Me.txeDtDoc.Text)) & "," & Day(CDate(Me.txeDtDoc.Text)) & ")"
+				sSql = sSql & " AND {HIST_AFASTAMENTO.hafDataInicioAfast} >= Date(" & Year(CDate(Me.txeDtDoc.Text)) & "," & Month(CDate(Me.txeDtDoc.Text)) & "," & VB.Day(CDate(Me.txeDtDoc.Text)) & ")"
 			Else
-				sSql = sSql & " AND {HIST_ACIDTRAB_DOENCA_OCUP.hacDataInicioAfast} >= Date(" & Year(CDate(Me.txeDtDoc.Text)) & "," & Month(CDate(Me.txeDtDoc.Text)) & "," & Day(CDate(Me.txeDtDoc.Text)) & ")"
+				sSql = sSql & " AND {HIST_ACIDTRAB_DOENCA_OCUP.hacDataInicioAfast} >= Date(" & Year(CDate(Me.txeDtDoc.Text)) & "," & Month(CDate(Me.txeDtDoc.Text)) & "," & VB.Day(CDate(Me.txeDtDoc.Text)) & ")"
 			End If
 		End If
         If Check2.Value = 1 Then

@@ -344,6 +344,16 @@ Erro_Inicia:
 
     End Sub
 
+    ''' <summary>
+    ''' The customer key of the installation, which the load's customer switches (and
+    ''' CR_f77CarregaCustomizacoes) go by. It is the CustomID of the settings file, already read
+    ''' into HSIS.CustomID by CR_f77BuscaConfiguracao, so there is nothing further to fetch; "0"
+    ''' means no customer-specific behaviour.
+    ''' </summary>
+    Private Function fBuscaChaveClienteNaMitadex() As String
+        fBuscaChaveClienteNaMitadex = Trim(HSIS.CustomID)
+    End Function
+
     Private Sub mnuAjuOpc_click(ByRef Index As Short)
 
         On Error Resume Next

@@ -570,4 +570,41 @@ PROC_ERR:
       End If
 
    End Sub
+   ''' <summary>
+   ''' Milliseconds since the system started, the clock of GetLastInputInfo.
+   ''' </summary>
+   Private Shared Function GetTickCount() As Integer
+      Return Environment.TickCount
+   End Function
+
+   ''' <summary>
+   ''' Gives in dwTime the GetTickCount of the program's last keyboard or mouse input.
+   ''' </summary>
+   Private Shared Sub GetLastInputInfo(ByRef plii As LASTINPUTINFO)
+      EntradaUsuario.Registra()
+      plii.dwTime = EntradaUsuario.UltimaEntrada
+   End Sub
+End Class
+
+''' <summary>
+''' Notes the time of each keyboard or mouse message of the program, for MDISaude's idle time.
+''' </summary>
+Friend Class EntradaUsuario
+   Implements IMessageFilter
+
+   Public Shared UltimaEntrada As Integer = Environment.TickCount
+   Private Shared mFiltro As EntradaUsuario
+
+   Public Shared Sub Registra()
+      If mFiltro Is Nothing Then
+         mFiltro = New EntradaUsuario
+         Application.AddMessageFilter(mFiltro)
+      End If
+   End Sub
+
+   Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+      ' WM_KEYFIRST to WM_KEYLAST and WM_MOUSEFIRST to WM_MOUSELAST.
+      If (m.Msg >= &H100 And m.Msg <= &H109) Or (m.Msg >= &H200 And m.Msg <= &H20E) Then UltimaEntrada = Environment.TickCount
+      Return False
+   End Function
 End Class

@@ -13,6 +13,10 @@ Imports CR77Email
 Partial Class MDISaude
     Inherits VBLibrary.VB6MdiForm
 
+    ' Names this screen uses unqualified: Retorno of a data object when a row was read; the e-mail check's privilege (edit).
+    Private Const ROTINA_SUCESSO As Integer = 0
+    Private Const crEditar As Integer = CRSegMgr80.crEnumPrivilegios.Alterar
+
     ''' <summary>
     ''' For each employee, checks individually assigned exams and then exams required by lotation
     ''' and cargo. Queues missing notices into vEmailExameAusente, due-soon notices (1 to 45 days

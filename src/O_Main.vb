@@ -1,5 +1,7 @@
 Module O_Main
 
+    Public gsCommand As String
+
     Public Declare Function ShellExecute _
            Lib "shell32.dll" Alias "ShellExecuteA" ( _
                 ByVal hWnd As Integer, _

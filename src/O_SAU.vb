@@ -2555,5 +2555,27 @@ FTrataErro:
     End Function
 #End Region
 
+    ''' <summary>
+    ''' Runs pSQL on pCnx with each ? taking the next of pValores as a command parameter; gives the
+    ''' rows of a SELECT.
+    ''' </summary>
+    Public Function O_fAbreConsulta(ByVal pCnx As ADODB.Connection, ByVal pSQL As String, ByVal ParamArray pValores() As Object) As ADODB.Recordset
+        Dim vCmd As New ADODB.Command
+        vCmd.ActiveConnection = pCnx
+        vCmd.CommandText = pSQL
+        For Each vValor As Object In pValores
+            vCmd.Parameters.Append(vCmd.CreateParameter("", ADODB.DataTypeEnum.adVariant, ADODB.ParameterDirectionEnum.adParamInput, 0, vValor))
+        Next
+        O_fAbreConsulta = vCmd.Execute()
+    End Function
+
+    ''' <summary>
+    ''' Copies each non-null column of the current row into the property of pObjeto that has its name.
+    ''' </summary>
+    Public Sub O_sCopiaCampos(ByVal pRds As ADODB.Recordset, ByVal pObjeto As Object)
+        For i As Integer = 0 To pRds.Fields.Count - 1
+            If Not IsDBNull(pRds.Fields(i).Value) Then CallByName(pObjeto, pRds.Fields(i).Name, CallType.Let, pRds.Fields(i).Value)
+        Next
+    End Sub
 
 End Module

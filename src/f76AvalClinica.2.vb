@@ -1,6 +1,13 @@
 Partial Class f76AvalClinica
     Inherits VBLibrary.VB6Form
 
+    ' Names this screen uses unqualified: toolbar buttons Salva/Cancela and their states, the edit privilege.
+    Private Const crTBSGrava As Short = CRToolBar80.crEnumTBBotoes.CR_TB_SALVA
+    Private Const crTBSCancela As Short = CRToolBar80.crEnumTBBotoes.CANCELA
+    Private Const crTBSEnabled As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const crTBSDisabled As Short = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
+    Private Const crPriv_Alterar As Integer = CRSegMgr80.crEnumPrivilegios.Alterar
+
     ''' <summary>
     ''' Fills the screen according to pOper. 1 starts a new evaluation from the person's current
     ''' data and exits. 2 clears every field and exits. 3 and 4 fall through to load the saved
@@ -167,7 +174,7 @@ Partial Class f76AvalClinica
                 CRTBAR1.CR_SetBotao(crTBSGrava, crTBSDisabled)
                 CRTBAR1.CR_SetBotao(crTBSCancela, crTBSDisabled)
 
-                cmdPlist(1).Visible = False
+                cmdPLst(1).Visible = False
                 lfModoEdicao = 0
             Case 3
                 lfTbVz = 0

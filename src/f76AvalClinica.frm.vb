@@ -5,6 +5,12 @@ Imports CR77Glob.CR77LibLoginPublic
 Partial Friend Class f76AvalClinica
     Inherits VBLibrary.VB6Form
 
+    ' Names this screen uses unqualified: toolbar buttons Salva/Cancela, the hidden state, the privilege to save a review (write).
+    Private Const crTBSalva As Short = CRToolBar80.crEnumTBBotoes.CR_TB_SALVA
+    Private Const crTBCancela As Short = CRToolBar80.crEnumTBBotoes.CANCELA
+    Private Const crTBInvisivel As Short = CRToolBar80.crEnumTBBotaoStatus.crTBInvisivel
+    Private Const CR_PRIV_REVISAR As Integer = CRSegMgr80.crEnumPrivilegios.Alterar
+
     Private Sub cmdSalvaAvl_Click() Handles cmdSalvaAvl.Click
         ' With On Error Resume Next, a failing lookup or save does not stop this routine.
         ' Execution continues to the audit, the button disabling and the optional reload.

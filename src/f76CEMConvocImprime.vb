@@ -117,8 +117,8 @@ Class f76CEMConvocImprime
         If CRLib80.CRBiblioteca.GetTextBoxValue(txeDataInicio) <> "" Then
             ' The range is written as Date(year, month, day) parts. Crystal's "In ... To" includes
             ' both end dates.
-            sFormula = sFormula & " AND {SAU_CONVOCACAO.scnDataExame} In Date(" & Year(CDate(sDataInicio)) & "," & Month(CDate(sDataInicio)) & "," & Day(CDate(sDataInicio)) & ")"
-            sFormula = sFormula & " To Date(" & Year(CDate(sDataFinal)) & "," & Month(CDate(sDataFinal)) & "," & Day(CDate(sDataFinal)) & ")"
+            sFormula = sFormula & " AND {SAU_CONVOCACAO.scnDataExame} In Date(" & Year(CDate(sDataInicio)) & "," & Month(CDate(sDataInicio)) & "," & VB.Day(CDate(sDataInicio)) & ")"
+            sFormula = sFormula & " To Date(" & Year(CDate(sDataFinal)) & "," & Month(CDate(sDataFinal)) & "," & VB.Day(CDate(sDataFinal)) & ")"
         End If
         Report1.SelectionFormula = sFormula
         Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)

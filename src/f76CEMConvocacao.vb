@@ -1,5 +1,14 @@
 Partial Friend Class f76CEMConvocacao
     Inherits VBLibrary.VB6Form
+
+    ' Names this screen uses unqualified: the largest matrícula (2^31 - 1), privileges, the employee selector's settings.
+    Private Const P_MATR_MAXIMA As Double = 2147483647
+    Private Const crGRAVAR As Integer = CRSegMgr80.crEnumPrivilegios.Alterar
+    Private Const crEXCLUIR As Integer = CRSegMgr80.crEnumPrivilegios.Excluir
+    Private Const crIMPRIMIR As Integer = CRSegMgr80.crEnumPrivilegios.Imprimir
+    Private Const crFuncionario As CRSelMat80.crEnumTipoCadastro = CRSelMat80.crEnumTipoCadastro.crCadFuncionario
+    Private Const crFisica As CRSelMat80.crEnumTipoPessoa = CRSelMat80.crEnumTipoPessoa.crFisica
+    Private Const crSemRestricao As CRSelMat80.crEnumUltimaSituacao = CRSelMat80.crEnumUltimaSituacao.crTodas
     Dim oSauConv As New oSauConvoc 'OBJETO DE CONTROLE DAS CONVOCACOES
     Dim oSauMpExInd As New oSauExmIndiv 'OBJETO P/ VERIFICACAO DA VIGENCIA DO EXAME REFERENTE AOS EXAMES INDIVIDUAIS
     Dim oSauMpExm As New o76SauLotCrgExm 'OBJETO P/ CONTROLE CARGA COMPLEMENTAR DE EXAMES MEDICOS

@@ -403,6 +403,9 @@ Err_cmdReceita_Click:
         DoEvents6()
         If Status Then
             lCodPessoa = CRMATR1.CR_oCodPessoa
+            ' With an employee chosen the toolbar's Incluir, Editar, Excluir, Imprimir and the
+            ' list button are offered; each one checks for a selected consultation itself.
+            sSetBotoesGeral(True)
             sSetBotoesEdit(False)
             sMostraGrid()
             Me.grConslt.Enabled = True
@@ -424,6 +427,196 @@ Err_cmdReceita_Click:
             SSTab1.Enabled = False
         End If
     End Sub
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado
+        Dim X As Short
+        Dim sData As String, sHora As String
+
+        On Error GoTo Err_CRTBAR1_Clicado
+
+        Select Case Button.Key
+            Case "SAI"
+                Unload6(Me)
+                Exit Sub
+
+            Case "SELECT"
+                ' Lists the employee's consultations again, with none selected.
+                If lCodPessoa <= 0 Then Exit Sub
+                sLimpaTela()
+                sSetBotoesEdit(False)
+                lfModoEdicao = 0
+                sMostraGrid()
+
+            Case "INCLUI"
+                If Not CR_f76ChecaUsrPriv(O_Priv.Consulta, CRSegMgr80.crEnumPrivilegios.crPrivInclusao, 0) Then Exit Sub
+                If lCodPessoa <= 0 Then
+                    oErr.CR_Msg(190, 16, "Crítica")
+                    Exit Sub
+                End If
+                ' A new consultation is keyed by the date and hour typed in; providences and
+                ' medicines are saved against that key, so their tabs wait for the first save.
+                sLimpaTela()
+                vDataConsulta = ""
+                sHoraConsulta = ""
+                lfModoEdicao = 1
+                SSTab1.Enabled = True
+                SSTab1.TabEnabled(2) = False
+                SSTab1.TabEnabled(3) = False
+                SSTab1.Tab = 0
+                txeDataConsulta.Enabled = True
+                txeHorario.Enabled = True
+                sSetBotoesEdit(True)
+                txeDataConsulta.SetFocus()
+
+            Case "EDITA"
+                If Not CR_f76ChecaUsrPriv(O_Priv.Consulta, CRSegMgr80.crEnumPrivilegios.crPrivAlteracao, 0) Then Exit Sub
+                If Trim(sHoraConsulta) = "" Then Exit Sub
+                lfModoEdicao = 2
+                sSetBotoesEdit(True)
+
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(O_Priv.Consulta, CRSegMgr80.crEnumPrivilegios.crPrivInclusao, 0) Then Exit Sub
+                If lfModoEdicao = 1 Then
+                    If Not IsDate6(txeDataConsulta.FormattedText) Then
+                        MsgBox6("Informe a data da consulta!", MsgBoxStyle.Critical, "Crítica")
+                        SSTab1.Tab = 0
+                        txeDataConsulta.SetFocus()
+                        Exit Sub
+                    End If
+                    If Len(txeHorario.ClipText) <> 4 Or Not IsDate6(txeHorario.FormattedText) Then
+                        MsgBox6("Informe a hora da consulta!", MsgBoxStyle.Critical, "Crítica")
+                        SSTab1.Tab = 0
+                        txeHorario.SetFocus()
+                        Exit Sub
+                    End If
+                    ' Same key form as a grid row: the date as shown, the hour without its colon.
+                    sData = txeDataConsulta.FormattedText
+                    sHora = txeHorario.ClipText
+                ElseIf Trim(sHoraConsulta) <> "" Then
+                    sData = vDataConsulta
+                    sHora = sHoraConsulta
+                Else
+                    Exit Sub
+                End If
+
+                Me.MousePointer = 11
+                With oSauCslt
+                    .CodPessoa = lCodPessoa
+                    .DataConsulta = sData
+                    .HoraConsulta = sHora
+                    If opTpAtend(0).Value Then
+                        .TipoAtendimento = 1
+                    ElseIf opTpAtend(1).Value Then
+                        .TipoAtendimento = 2
+                    Else
+                        .TipoAtendimento = 0
+                    End If
+                    ' The long texts are stored in parts of 250 characters, joined again by
+                    ' sMostraTela.
+                    .Motivo = Mid(txMotivo.Text, 1, 250)
+                    .Motivo1 = Mid(txMotivo.Text, 251, 250)
+                    .Motivo2 = Mid(txMotivo.Text, 501, 250)
+                    .Motivo3 = Mid(txMotivo.Text, 751, 250)
+                    .Diagnostico = Mid(txDiagnostico.Text, 1, 250)
+                    .Diagnostico1 = Mid(txDiagnostico.Text, 251, 250)
+                    .Diagnostico2 = Mid(txDiagnostico.Text, 501, 250)
+                    .Diagnostico3 = Mid(txDiagnostico.Text, 751, 250)
+                    .ProcClinicos = Mid(txProcClinicos.Text, 1, 250)
+                    .ProcClinicos1 = Mid(txProcClinicos.Text, 251, 250)
+                    .ProcClinicos2 = Mid(txProcClinicos.Text, 501, 250)
+                    .ProcClinicos3 = Mid(txProcClinicos.Text, 751, 250)
+                    .Observacao = Mid(txObservacao.Text, 1, 250)
+                    .Observacao1 = Mid(txObservacao.Text, 251, 250)
+                    .Observacao2 = Mid(txObservacao.Text, 501, 250)
+                    .Observacao3 = Mid(txObservacao.Text, 751, 250)
+                    .RestrRet1 = Mid(txRestrRet.Text, 1, 250)
+                    .RestrRet2 = Mid(txRestrRet.Text, 251, 250)
+                    .DescComplLesao = txDescComplLesao.Text
+                    .CodEncaminhamento = txCodEncam.Text
+                    .Afastamento = chkAfastamento.Value
+                    .Internação = chkInternacao.Value
+                    .EmissaoCAT = chkEmiteCAT.Value
+                    .EmissaoAtestado = chkEmiteAtestado.Value
+                    .NroDiasAfastamento = Val(txNroDiasAfast.Text)
+                    .DataAfastamento = If(IsDate6(txeDataAfast.FormattedText), txeDataAfast.FormattedText, "")
+                    .TipoAfastamento = txTipoAfastamento.Text
+                    .UnidAtendMedico = txUnidAtendMedico.Text
+                    .ESCodCNES = txESCodCNES.Text
+                    .CNESTelefone = txTel.Text
+                    .CNESEmail = txEMail.Text
+                    .CodMedico = Val(txCodMedico.Text)
+                    .BuscaChave()
+                    ' Mode 1 refuses an existing key (15) and mode 2 a missing one (45).
+                    .Salva(If(lfModoEdicao = 1, 1, 2))
+                    If .Retorno <> 0 Then
+                        If .Retorno > 2 Then oErr.CR_Msg(.Retorno, 16, "Salva")
+                        GoTo Fim_CRTBAR1_Clicado
+                    End If
+                End With
+
+                vDataConsulta = sData
+                sHoraConsulta = sHora
+                oAudit.CR_Registra("Consulta/" & If(lfModoEdicao = 1, "Inclui", "Edita") & _
+                                   "/Pessoa: " & lCodPessoa & " Data: " & vDataConsulta & " Hora: " & sHoraConsulta)
+                sSetBotoesEdit(False)
+                lfModoEdicao = 0
+                sMostraGrid()
+                SSTab1.Enabled = True
+                sMostraTela()
+
+            Case "EXCLUI"
+                If Not CR_f76ChecaUsrPriv(O_Priv.Consulta, CRSegMgr80.crEnumPrivilegios.crPrivExclusao, 0) Then Exit Sub
+                If Trim(sHoraConsulta) = "" Then Exit Sub
+                If oErr.CR_Msg(12, 292, "Exclusão") <> 6 Then Exit Sub
+
+                Me.MousePointer = 11
+                With oSauCslt
+                    .CodPessoa = lCodPessoa
+                    .DataConsulta = vDataConsulta
+                    .HoraConsulta = sHoraConsulta
+                    .Exclui()
+                    If .Retorno <> 0 Then GoTo Fim_CRTBAR1_Clicado
+                End With
+
+                oAudit.CR_Registra("Consulta/Exclui/Pessoa: " & lCodPessoa & " Data: " & vDataConsulta & " Hora: " & sHoraConsulta)
+                vDataConsulta = ""
+                sHoraConsulta = ""
+                sLimpaTela()
+                sSetBotoesEdit(False)
+                lfModoEdicao = 0
+                sMostraGrid()
+
+            Case "CANCELA"
+                ' Back to the selected consultation as stored, or to a clear screen.
+                If Trim(sHoraConsulta) <> "" Then
+                    SSTab1.Enabled = True
+                    sMostraTela()
+                Else
+                    sLimpaTela()
+                    txeDataConsulta.Enabled = False
+                    txeHorario.Enabled = False
+                End If
+                sSetBotoesEdit(False)
+                lfModoEdicao = 0
+
+            Case "IMPRIME"
+                If lCodPessoa <= 0 Then Exit Sub
+                If Not CR_f76ChecaUsrPriv(O_Priv.Consulta, CRSegMgr80.crEnumPrivilegios.crPrivImpressao, 0) Then Exit Sub
+                ' The print screen reads the employee and the selected consultation from these.
+                P_cslCodPessoa = lCodPessoa
+                P_cslDataConsulta = vDataConsulta
+                P_cslHoraConsulta = sHoraConsulta
+                f76ConsultaImprime.Show(0, Nothing)
+
+        End Select
+
+Fim_CRTBAR1_Clicado:
+        Me.MousePointer = 0
+        Exit Sub
+
+Err_CRTBAR1_Clicado:
+        X = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Fim_CRTBAR1_Clicado
+    End Sub
     Private Sub Form_Activate() Handles Me.Activate
         ' These settings run on every activation. They limit the picker to functional records of
         ' employees whose last situation is OK.
@@ -435,6 +628,58 @@ Err_cmdReceita_Click:
             .PermiteSelecao = True
         End With
         Call CRLibMatric.CR_fStartMATRIC(CRMATR1)
+    End Sub
+    Private Sub Form_Load() Handles Me.Load
+        Call setaHelpContextID(Me)
+
+        ' Setup errors are skipped and the following lines still run.
+        On Error Resume Next
+
+        Me.Left = 45
+        Me.Top = 45
+        CRTBAR1.CR_MostraTitulo(HSIS.MostraTituloTBar)
+        ' Only Sair starts enabled; the rest follow the employee chosen (CRMATR1_Resposta).
+        CRTBAR1.CR_SetBarra("2222222")
+
+        oSauCslt.BD = HSIS.BDConexao
+        oSauCslt.TipoBanco = HSIS.BDClasse
+        oSauCsltPr.BD = HSIS.BDConexao
+        oSauCsltPr.TipoBanco = HSIS.BDClasse
+        oSauCsltMd.BD = HSIS.BDConexao
+        oSauCsltMd.TipoBanco = HSIS.BDClasse
+        oSauMdMv.BD = HSIS.BDConexao
+        oSauMdMv.TipoBanco = HSIS.BDClasse
+        oSauMF.BD = HSIS.BDConexao
+        oSauMF.TipoBanco = HSIS.BDClasse
+        oCadCNES.BDConexao = HSIS.BDConexao
+        oCadCNES.BDClasse = HSIS.BDClasse
+
+        lblEncaminhamento.Caption = ""
+        lblNomeMedico.Caption = ""
+        lblTpAfast.Caption = ""
+        grConslt.Cols = 2
+        grConslt.Rows = grConslt.Height / 230
+        grConslt.FixedAlignment(0) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grConslt.FixedAlignment(1) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grConslt.ColWidth(0) = 1250
+        grConslt.ColWidth(1) = 850
+        sMontaCabec()
+        sMontaCabecFarm()
+
+        lCodPessoa = -1
+        lfLoading = -1
+        With CRLibMatric.MATRIC
+            .Cadastro = CRSelMat80.crEnumTipoCadastro.crMatCadFuncional
+            .Pessoa = CRSelMat80.crEnumTipoPessoa.crMatSoFuncionario
+            .Candidato = 0
+            .Situacao = CRSelMat80.crEnumUltimaSituacao.crMatUltimoOK
+            .PermiteSelecao = True
+        End With
+        If Not CRLibMatric.CR_fStartMATRIC(CRMATR1) Then
+            Unload6(Me)
+            Exit Sub
+        End If
+        lfLoading = 0
     End Sub
     Private Sub Form_Unload(ByRef Cancel As Short) Handles Me.Unload
 

@@ -37,7 +37,7 @@ Partial Friend Class f76ConsultaImprime
          ' format.
          sFormula = sFormula & " AND {SAU_CONSULTA.cslDataConsulta} = Date(" & _
                     Year(P_cslDataConsulta) & "," & Month(P_cslDataConsulta) & "," & _
-                    Day(P_cslDataConsulta) & ")"
+                    VB.Day(P_cslDataConsulta) & ")"
          sFormula = sFormula & " AND {SAU_CONSULTA.cslHoraConsulta} = '" & P_cslHoraConsulta & "'"
       End If
       ' iNrSP is read once at load; from value 24 on, consultations with a certificate are left

@@ -6,6 +6,16 @@ Imports VBLibrary
 Partial Friend Class f76DoencasCadastro
     Inherits VB6Form
 
+    ' Names this screen uses unqualified: toolbar buttons and states, privileges.
+    Private Const crTBBOTAOEXCLUI As Short = CRToolBar80.crEnumTBBotoes.EXCLUI
+    Private Const crTBBOTAOSALVA As Short = CRToolBar80.crEnumTBBotoes.CR_TB_SALVA
+    Private Const crTBBOTAOCANCELA As Short = CRToolBar80.crEnumTBBotoes.CANCELA
+    Private Const CRTBAR_STAT_INVISIVEL As Short = CRToolBar80.crEnumTBBotaoStatus.crTBInvisivel
+    Private Const CRTBAR_STAT_DISPONIVEL As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const priv_Insercao As Integer = CRSegMgr80.crEnumPrivilegios.Incluir
+    Private Const priv_Exclusao As Integer = CRSegMgr80.crEnumPrivilegios.Excluir
+    Private Const priv_Impressao As Integer = CRSegMgr80.crEnumPrivilegios.Imprimir
+
     Private oSauDoenca As New oSauDoenca
     '-- Bloco de declaração
     Dim lfModoEdicao As Short

@@ -119,9 +119,9 @@ Friend Class f76EntregaEpiImprime
             sFilial +=
                 " AND {EQUIPAMENTO_PESSOA.eqpDataEntrega} in Date(" & Year(CDate(txeDataInicio.FormattedText)) &
                 "," _
-                & Month(CDate(txeDataInicio.FormattedText)) & "," & Day(CDate(txeDataInicio.FormattedText)) & ")"
+                & Month(CDate(txeDataInicio.FormattedText)) & "," & VB.Day(CDate(txeDataInicio.FormattedText)) & ")"
             sFilial += " to  Date(" & Year(CDate(txeDataFinal.FormattedText)) & "," _
-                       & Month(CDate(txeDataFinal.FormattedText)) & "," & Day(CDate(txeDataFinal.FormattedText)) & ")"
+                       & Month(CDate(txeDataFinal.FormattedText)) & "," & VB.Day(CDate(txeDataFinal.FormattedText)) & ")"
         End If
 
 

@@ -13,6 +13,14 @@ Imports VBLibrary.MSFlexGridLib
 ''' </summary>
 Friend Class f76EquipSegPessoaCadastro
 
+    ' Names this screen uses unqualified: the print button and its states, the person selector's settings.
+    Private Const BTN_CLI As Short = CRToolBar80.crEnumTBBotoes.crTBImprime
+    Private Const BTN_ENABLED As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const BTN_DISABLED As Short = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
+    Private Const CADASTRO_MAT_UNICA As CRSelMat80.crEnumTipoCadastro = CRSelMat80.crEnumTipoCadastro.crMatricNormal
+    Private Const NORMAL As CRSelMat80.crEnumTipoPessoa = CRSelMat80.crEnumTipoPessoa.crPessoaGeral
+    Private Const TODOS As CRSelMat80.crEnumUltimaSituacao = CRSelMat80.crEnumUltimaSituacao.crTodas
+
 #Region "DEFINIÇÕES DE VARIÁVEIS"
 
     Dim lfLoading As Short
@@ -1110,7 +1118,7 @@ Errorhandler:
         ' Date(y,m,d) is built from the parts so the filter does not depend on the date's text
         ' format.
         If VB6Methods.IsDate6(O_SAU.P_eqpData) Then
-            w_ls_selecao = w_ls_selecao & " And {EQUIPAMENTO_PESSOA.eqpDataEntrega} = Date(" & Year(O_SAU.P_eqpData) & "," & Month(O_SAU.P_eqpData) & "," & Day(O_SAU.P_eqpData) & ")"
+            w_ls_selecao = w_ls_selecao & " And {EQUIPAMENTO_PESSOA.eqpDataEntrega} = Date(" & Year(O_SAU.P_eqpData) & "," & Month(O_SAU.P_eqpData) & "," & VB.Day(O_SAU.P_eqpData) & ")"
         End If
 
 

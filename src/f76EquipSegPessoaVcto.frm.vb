@@ -209,7 +209,7 @@ Partial Friend Class f76EquipSegPessoaVcto
 					
 					'Laco para todas as Quebras
 					For iv = 1 To iNroQbrLot
-						.CodLotacao = Left(oSauEqVc.CodLotacao, iTabQbrLot(iv))
+						.CodLotacao = VB.Left(oSauEqVc.CodLotacao, iTabQbrLot(iv))
 						For i = 1 To 2
 							.CodCargo = If(i = 1, sCodCargo, "0")
 							.CodEquipamento = If(opVerif(1).Value, P_eqvCodEquip, "")
@@ -381,7 +381,7 @@ Proximo:
 				iv = InStr(sTipo, "-")
 				' List entries read as code-description. Only the text before the first "-" goes
 				' into the filter.
-				sTipo = Left(sTipo, iv - 1)
+				sTipo = VB.Left(sTipo, iv - 1)
 				
 				sFornEntr = sFornEntr & sTipo & "', '"
 				
@@ -389,7 +389,7 @@ Proximo:
 		Next i
 		' Drops the trailing "', '" (4 characters). Example: types A and B build A', 'B', ' and
 		' end as A', 'B, which the surrounding quotes turn into ['A', 'B'].
-		sFornEntr = Left(sFornEntr, Len6(sFornEntr) - 4)
+		sFornEntr = VB.Left(sFornEntr, Len6(sFornEntr) - 4)
 		
 		sRelFilter = "{MATRICULA_EXTERNA.mteCodEmpresa} = '" & HSIS.CodEmpresa & "'"
 		
@@ -557,7 +557,7 @@ Err_Impr:
 					
 					'Laco para todas as Quebras
 					For iv = 1 To iNroQbrLot
-						.CodLotacao = Left(oSauEqVc.CodLotacao, iTabQbrLot(iv))
+						.CodLotacao = VB.Left(oSauEqVc.CodLotacao, iTabQbrLot(iv))
 						For i = 1 To 2
 							.CodCargo = If(i = 1, sCodCargo, "0")
 							.codEquipamento = If(opVerif(1).Value, P_eqvCodEquip, "")
@@ -708,13 +708,13 @@ Proximo:
 			If lstTpPes.Selected(i) Or lstTpPes.SelCount = 0 Then
 				sTipo = lstTpPes.List(i)
 				iv = InStr(sTipo, "-")
-				sTipo = Left(sTipo, iv - 1)
+				sTipo = VB.Left(sTipo, iv - 1)
 				
 				sFornEntr = sFornEntr & sTipo & "', '"
 				
 			End If
 		Next i
-		sFornEntr = Left(sFornEntr, Len6(sFornEntr) - 4)
+		sFornEntr = VB.Left(sFornEntr, Len6(sFornEntr) - 4)
 		
 		sRelFilter = "{MATRICULA_EXTERNA.mteCodEmpresa} = '" & HSIS.CodEmpresa & "'"
 		sRelFilter = sRelFilter & " And {MATRICULA_EXTERNA.mteCandidato} = " & O_SAU.P_eqpCandidato

@@ -53,6 +53,163 @@ Partial Friend Class f76EquipSegurancaEdita
 
         PL1.Ativa()
     End Sub
+
+    Private Sub CRTBAR1_Clicado(ByVal Button As VB6Button) Handles CRTBAR1.Clicado
+        Dim lsTpEquip As String
+        Dim lbAud As Boolean
+
+        On Error GoTo Trata_Erro
+
+        Select Case Button.Key
+            Case "SAI"
+                VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SALVA"
+                ' Only a new (1) or changed (2) record is saved.
+                If lfModoEdicao = 0 Then Exit Sub
+                If Not CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadEquip, CRSegMgr80.crEnumPrivilegios.crPrivAltera, 0) Then
+                    CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.crTBCancel)
+                    Exit Sub
+                End If
+
+                If Trim(txCodEquip.Text) = "" Then
+                    oErr.CR_Msg(13, 16, "Crítica")
+                    SSTab1.Tab = 0
+                    txCodEquip.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenominacao.Text) = "" Then
+                    oErr.CR_Msg(14, 16, "Crítica")
+                    SSTab1.Tab = 0
+                    txDenominacao.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txTipEquip.Text) = "" Then
+                    oErr.CR_Msg(24, 16, "Crítica")
+                    SSTab1.Tab = 0
+                    cmdPlst(0).SetFocus()
+                    Exit Sub
+                End If
+                If Not fDataValida(txeValidadeCA) Or Not fDataValida(txeValidadeCRF) Or Not fDataValida(txeValidadeCRI) _
+                   Or Not fDataValida(txeFabricacao) Or Not fDataValida(txeUltAfericao) Then
+                    oErr.CR_Msg(22, 16, "Crítica")
+                    SSTab1.Tab = 0
+                    Exit Sub
+                End If
+
+                Me.MousePointer = MousePointerConstants.vbHourglass
+                lsTpEquip = UCase(Trim(txTipEquip.Text))
+
+                With oEquip
+                    .CodEmpresa = P_EmpEquip
+                    .CodEquipamento = txCodEquip.Text
+                    .Denominacao = txDenominacao.Text
+                    .EquipDescartavel = chkDesabilitada.Value
+                    .TipoEquipamento = txTipEquip.Text
+                    .ValidadeEquipamento = Val(txValidade.Text)
+                    ' Option 0 is stored as 1 and option 1 as 2, as sMostraTela reads them back;
+                    ' the same holds for the extinguisher and hose options below.
+                    .TpValidade = If(opTpValidade(0).Value, 1, 2)
+                    .NroCA = txNroCA.Text
+                    .ValidadeCA = fData(txeValidadeCA)
+                    .NroCRF = txNroCRF.Text
+                    .ValidadeCRF = fData(txeValidadeCRF)
+                    .NroCRI = txNroCRI.Text
+                    .ValidadeCRI = fData(txeValidadeCRI)
+                    ' The description and the notes are stored in four parts of 250 characters.
+                    .DescrEquipamento1 = Mid(txDescrEquip.Text, 1, 250)
+                    .DescrEquipamento2 = Mid(txDescrEquip.Text, 251, 250)
+                    .DescrEquipamento3 = Mid(txDescrEquip.Text, 501, 250)
+                    .DescrEquipamento4 = Mid(txDescrEquip.Text, 751, 250)
+                    .Obs1 = Mid(txObservacao.Text, 1, 250)
+                    .Obs2 = Mid(txObservacao.Text, 251, 250)
+                    .Obs3 = Mid(txObservacao.Text, 501, 250)
+                    .Obs4 = Mid(txObservacao.Text, 751, 250)
+                    .ExtNroCilindro = txNroCilindro.Text
+                    .ExtCapacidade = If(IsNumeric(txCapacidade.Text), CDbl(txCapacidade.Text), 0)
+                    .ExtTipoCapacidade = If(cbTpCapacidade.ListIndex = 1, "2", "1")
+                    ' One column holds the manufacture date of an extinguisher and the last
+                    ' calibration date of any other type.
+                    .ExtDataFabricacao = If(lsTpEquip = "EXT", fData(txeFabricacao), fData(txeUltAfericao))
+                    .ExtTipoAgente = txTipoAgente.Text
+                    .ExtClasseUso = txClasseUso.Text
+                    .ExtValidadeCil = Val(txExtValidadeCil.Text)
+                    .ExtTpValidadeCil = If(opExtTpValidadeCil(0).Value, 1, 2)
+                    .ExtValidadeTH = Val(txExtValidadeTH.Text)
+                    .ExtTpValidadeTH = If(opExtTpValidadeTH(0).Value, 1, 2)
+                    .ExtValidadeInspecao = Val(txExtValidadeInspecao.Text)
+                    .ExtTpValidadeInspecao = If(opExtTpValidadeInspecao(0).Value, 1, 2)
+                    .MangDiametro = txMangueira.Text
+                    .MangValidadeTH = Val(txMangValidadeTH.Text)
+                    .MangTpValidadeTH = If(opMangTpValidadeTH(0).Value, 1, 2)
+                    .MangValidadeInspecao = Val(txMangValidadeInspecao.Text)
+                    .MangTpValidadeInspecao = If(opMangTpValidadeInspecao(0).Value, 1, 2)
+                    .CodFabricante = txCodFabricante.Text
+                    ' The quantity type is kept in Reserva.
+                    .Reserva = txTipoQuantidade.Text
+                    ' Audiometer thresholds, boxes in the order sMostraTela fills them; a blank box
+                    ' (and any threshold of another type) is stored as NULL through 9999.
+                    lbAud = (lsTpEquip = "AUDIOM")
+                    .LimAereo025 = fLimite(lbAud, txLA(0).Text) : .LimAereo05 = fLimite(lbAud, txLA(1).Text)
+                    .LimAereo10 = fLimite(lbAud, txLA(2).Text) : .LimAereo20 = fLimite(lbAud, txLA(3).Text)
+                    .LimAereo30 = fLimite(lbAud, txLA(4).Text) : .LimAereo40 = fLimite(lbAud, txLA(5).Text)
+                    .LimAereo60 = fLimite(lbAud, txLA(6).Text) : .LimAereo80 = fLimite(lbAud, txLA(7).Text)
+                    .LimAereo120 = fLimite(lbAud, txLA(8).Text) : .LimAereo160 = fLimite(lbAud, txLA(9).Text)
+                    .LimOsseo025 = 9999
+                    .LimOsseo05 = fLimite(lbAud, txLO(1).Text) : .LimOsseo10 = fLimite(lbAud, txLO(2).Text)
+                    .LimOsseo20 = fLimite(lbAud, txLO(3).Text) : .LimOsseo30 = fLimite(lbAud, txLO(4).Text)
+                    .LimOsseo40 = fLimite(lbAud, txLO(5).Text) : .LimOsseo60 = fLimite(lbAud, txLO(6).Text)
+                    .LimOsseo80 = 9999 : .LimOsseo120 = 9999 : .LimOsseo160 = 9999
+
+                    .BuscaChave()
+                    ' Mode 1 refuses an existing code (15) and mode 2 a missing one (45).
+                    .Salva(lfModoEdicao)
+                    If .Retorno > 2 Then
+                        oErr.CR_Msg(.Retorno, 16, "Salva")
+                    ElseIf .Retorno = 0 Then
+                        oAudit.CR_Registra("Equipamentos de Segurança/" & If(lfModoEdicao = 1, "Inclui", "Edita") & "/: " & txCodEquip.Text)
+                        sMostraTela(3)
+                    Else
+                        CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.crTBCancel)
+                    End If
+                End With
+
+            Case "CANCELA"
+                ' A new record being cancelled closes the form; a stored one is read again.
+                If lfModoEdicao = 1 Then
+                    lfModoEdicao = 0
+                    VB6Methods.Unload6(Me)
+                    Exit Sub
+                End If
+                sMostraTela(3)
+
+        End Select
+
+Sai:
+        Me.MousePointer = MousePointerConstants.vbDefault
+        Exit Sub
+
+Trata_Erro:
+        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Sai
+    End Sub
+
+    ' A masked date box left blank counts as valid; a filled one must hold a date.
+    Private Function fDataValida(ByVal pCampo As VB6MaskEdBox) As Boolean
+        Return Trim(pCampo.ClipText) = "" OrElse oLib.CR_fIsDate(pCampo.FormattedText)
+    End Function
+
+    ' The date typed in a masked box, or "" (stored as NULL) when it is blank.
+    Private Function fData(ByVal pCampo As VB6MaskEdBox) As String
+        Return If(Trim(pCampo.ClipText) = "", "", pCampo.FormattedText)
+    End Function
+
+    ' An audiometer threshold: 9999 (NULL) for a blank box or when the equipment is no audiometer.
+    Private Function fLimite(ByVal pAudiometro As Boolean, ByVal pTexto As String) As Short
+        Return If(pAudiometro AndAlso Trim(pTexto) <> "", CShort(Val(pTexto)), CShort(9999))
+    End Function
+
     Private Sub Form_Load() Handles MyBase.Load
         setaHelpContextID(Me)
 

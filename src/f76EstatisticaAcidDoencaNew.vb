@@ -224,8 +224,8 @@ Partial Friend Class f76EstatisticaAcidDoencaNew
                 sSelFormula = sSelFormula & "]"
 
                 'restante selection
-                sSelFormula = sSelFormula & " AND {HIST_AFASTAMENTO.hafDataInicioAfast} <= " & "Date(" & Year(txeDataFinal.FormattedText) & "," & Month(txeDataFinal.FormattedText) & "," & Day(txeDataFinal.FormattedText) & ")"
-                sSelFormula = sSelFormula & " AND (" & "IsNull({HIST_AFASTAMENTO.hafDataRetorno}) OR {HIST_AFASTAMENTO.hafDataRetorno} >= " & "Date(" & Year(txeDataInicial.FormattedText) & "," & Month(txeDataInicial.FormattedText) & "," & Day(txeDataInicial.FormattedText) & "))"
+                sSelFormula = sSelFormula & " AND {HIST_AFASTAMENTO.hafDataInicioAfast} <= " & "Date(" & Year(txeDataFinal.FormattedText) & "," & Month(txeDataFinal.FormattedText) & "," & VB.Day(txeDataFinal.FormattedText) & ")"
+                sSelFormula = sSelFormula & " AND (" & "IsNull({HIST_AFASTAMENTO.hafDataRetorno}) OR {HIST_AFASTAMENTO.hafDataRetorno} >= " & "Date(" & Year(txeDataInicial.FormattedText) & "," & Month(txeDataInicial.FormattedText) & "," & VB.Day(txeDataInicial.FormattedText) & "))"
 
                 ' opRelat(0) keeps only accidents (hacAcidDoenca 1) and opRelat(1) keeps only
                 ' diseases (2). opRelat(2) adds no filter, so both kinds are included.
@@ -283,8 +283,8 @@ Partial Friend Class f76EstatisticaAcidDoencaNew
                 End If
 
                 Report1.SetFormula("TpEst= " & iTpRelEst, 3)
-                Report1.SetFormula("DataInicio= " & "Date(" & Year(txeDataInicial.FormattedText) & "," & Month(txeDataInicial.FormattedText) & "," & Day(txeDataInicial.FormattedText) & ")", 4)
-                Report1.SetFormula("DataRefer= " & "Date(" & Year(txeDataFinal.FormattedText) & "," & Month(txeDataFinal.FormattedText) & "," & Day(txeDataFinal.FormattedText) & ")", 5)
+                Report1.SetFormula("DataInicio= " & "Date(" & Year(txeDataInicial.FormattedText) & "," & Month(txeDataInicial.FormattedText) & "," & VB.Day(txeDataInicial.FormattedText) & ")", 4)
+                Report1.SetFormula("DataRefer= " & "Date(" & Year(txeDataFinal.FormattedText) & "," & Month(txeDataFinal.FormattedText) & "," & VB.Day(txeDataFinal.FormattedText) & ")", 5)
 
                 'seleciona dentro do gráfico/estatistica
                 If opEstGrf(0).Value = True Then

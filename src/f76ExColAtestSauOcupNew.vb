@@ -175,7 +175,7 @@ Friend Class f76ExColAtestSauOcupNew
                         With oSauLtCrg
                             ' Each level's position count is a prefix length of the lotação code,
                             ' so entries defined at every level of the hierarchy are collected.
-                            .CodLotacao = Left(Me.oSauASO.CodLotacao, iPosicoes(iconta))
+                            .CodLotacao = VB.Left(Me.oSauASO.CodLotacao, iPosicoes(iconta))
                             .CodCargo = lCodCargoPessoa
                             .TotalSet = False
                             .MontaSet(P_EmpLotac, P_EmpCargo)
@@ -195,7 +195,7 @@ Friend Class f76ExColAtestSauOcupNew
                 For iContRsc = 1 To 2
                     .NroFilial = If(iContRsc = 1, Me.oSauASO.NroFilial, 0)
                     For iconta = 1 To iNroQuebras
-                        oSauMpRsc.CodLotacao = Left(Me.oSauASO.CodLotacao, iPosicoes(iconta))
+                        oSauMpRsc.CodLotacao = VB.Left(Me.oSauASO.CodLotacao, iPosicoes(iconta))
                         ' The first pass matches the person's cargo and the second matches cargo
                         ' "0".
                         For iTotGrp = 1 To 2
@@ -340,7 +340,7 @@ proximo_ExmSq:
         ' Monta fórmula de seleção do relatório.
         sFormulaSub = "{SAU_ASO.asoCodEmpresa}='" & Replace(HSIS.CodEmpresa, "'", "''") & "' AND {SAU_ASO.asoCodPessoa} = " & O_SAU.P_expCodPessoa
         sFormulaSub = sFormulaSub & " AND {SAU_ASO.asoCodExameMedico}='" & Replace(txCodExameMedico.Text, "'", "''") & "'"
-        sFormulaSub = sFormulaSub & " AND {SAU_ASO.asoDataExame} = Date(" & Year(txeData.FormattedText) & "," & Month(txeData.FormattedText) & "," & Day(txeData.FormattedText) & ")"
+        sFormulaSub = sFormulaSub & " AND {SAU_ASO.asoDataExame} = Date(" & Year(txeData.FormattedText) & "," & Month(txeData.FormattedText) & "," & VB.Day(txeData.FormattedText) & ")"
         Report1.SelectionFormula = sFormulaSub
         Report1.SetFormula("DtAtual= '" & txeDataEmissao.FormattedText & "'", 0)
         Report1.SetFormula("MaskImpIdentidade= '" & sMasc & "'", 1)
@@ -411,7 +411,7 @@ Erro_Impressao:
             If iTpReg = 1 Then
                 .Tipo1 = 1
                 .CodFuncao = oSauLtCrg.CodFuncao
-                .DenomFuncao = Left(oSauLtCrg.DenominacaoFuncao, 40)
+                .DenomFuncao = VB.Left(oSauLtCrg.DenominacaoFuncao, 40)
             ElseIf iTpReg = 2 Then
                 .Tipo2 = 1
                 .CodGrupoRisco = oSauMpRsc.CodGrupoRisco
@@ -419,7 +419,7 @@ Erro_Impressao:
                 If (.CodGrupoRisco = 0) And (.CodRisco = 0) Then
                     .DenomRisco = ""
                 Else
-                    .DenomRisco = Left(oSauMpRsc.DenomRisco, 50)
+                    .DenomRisco = VB.Left(oSauMpRsc.DenomRisco, 50)
                 End If
             ElseIf iTpReg = 3 Then
                 .Tipo3 = 1
@@ -429,7 +429,7 @@ Erro_Impressao:
                     .DataExameCompl = ""
                 Else
                     .CodExameMedicoCompl = oExMdPes.CodExameMedico
-                    .DenomExame = Left(oExMdPes.Denominacao, 40)
+                    .DenomExame = VB.Left(oExMdPes.Denominacao, 40)
                     .DataExameCompl = oExMdPes.DataExame
                     .ESprocRealizado = oExMdPes.ESProcRealizado
                 End If

@@ -121,7 +121,7 @@ Friend Class f76ExameAudiometricoGrafico
 				SubRep = SubRep & " AND {EXAME_MEDICO_PESSOA.expCodExameMedico} = '" & O_SAU.P_expCodExame & "'"
 				' The date is rebuilt from its year, month and day so the report compares a Date
 				' value. CDate must be able to parse P_expData, or the print goes to Trata_Erro.
-				SubRep = SubRep & " AND {EXAME_MEDICO_PESSOA.expDataExame} = Date(" & Year(CDate(O_SAU.P_expData)) & "," & Month(CDate(O_SAU.P_expData)) & "," & Day(CDate(O_SAU.P_expData)) & ")"
+				SubRep = SubRep & " AND {EXAME_MEDICO_PESSOA.expDataExame} = Date(" & Year(CDate(O_SAU.P_expData)) & "," & Month(CDate(O_SAU.P_expData)) & "," & VB.Day(CDate(O_SAU.P_expData)) & ")"
 				Report1.SelectionFormula = SubRep
 				Report1.SetFormula("MaskImpIdentidade= '" & sMascImpSem & "'", 1)
 				

@@ -256,6 +256,130 @@ Partial Friend Class f76ExameAudiometricoIndividual
 
     End Sub
 
+    Private Sub CRTBAR1_Clicado(ByVal Button As VB6Button) Handles CRTBAR1.Clicado
+        Dim i As Short
+
+        On Error GoTo vbErro
+
+        Select Case Button.Key
+            Case "SAI"
+                VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SALVA"
+                If Trim(txeHoraExame.ClipText) <> "" And Not VB6Methods.IsDate6(txeHoraExame.FormattedText) Then
+                    oErr.CR_Msg(24, 16, "Crítica")
+                    txeHoraExame.SetFocus()
+                    Exit Sub
+                End If
+
+                Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+                With oExAudio
+                    ' The same key sBuscaExame read: person, exam and exam date.
+                    .CodEmpresa = HSIS.CodEmpresa
+                    .CodPessoa = O_SAU.P_expCodPessoa
+                    .CodExameMedico = O_SAU.P_expCodExame
+                    .DataExame = O_SAU.P_expData
+                    ' The hour is kept without its colon, as the chart shows it back.
+                    .HoraExame = txeHoraExame.ClipText
+                    .CodAudiometro = txCodAudiometro.Text
+                    .Meatoscopia = txMeatoscopia.Text
+                    .Meatoscopia1 = txMeatoscopia1.Text
+                    .CabineAcustica = chkCabineAcustica.Value
+                    .TempoRepouso = If(IsNumeric(txTempoRepouso.Text), CDbl(txTempoRepouso.Text), 0)
+                    ' Thresholds in the box order sBuscaExame fills; a blank box is stored as NULL (9999).
+                    .ODLimAereo025 = fLimiar(txLAOD(0).Text) : .ODLimAereo05 = fLimiar(txLAOD(1).Text) : .ODLimAereo10 = fLimiar(txLAOD(2).Text) : .ODLimAereo20 = fLimiar(txLAOD(3).Text) : .ODLimAereo30 = fLimiar(txLAOD(4).Text)
+                    .ODLimAereo40 = fLimiar(txLAOD(5).Text) : .ODLimAereo60 = fLimiar(txLAOD(6).Text) : .ODLimAereo80 = fLimiar(txLAOD(7).Text) : .ODLimAereo120 = fLimiar(txLAOD(8).Text) : .ODLimAereo160 = fLimiar(txLAOD(9).Text)
+                    .OELimAereo025 = fLimiar(txLAOE(0).Text) : .OELimAereo05 = fLimiar(txLAOE(1).Text) : .OELimAereo10 = fLimiar(txLAOE(2).Text) : .OELimAereo20 = fLimiar(txLAOE(3).Text) : .OELimAereo30 = fLimiar(txLAOE(4).Text)
+                    .OELimAereo40 = fLimiar(txLAOE(5).Text) : .OELimAereo60 = fLimiar(txLAOE(6).Text) : .OELimAereo80 = fLimiar(txLAOE(7).Text) : .OELimAereo120 = fLimiar(txLAOE(8).Text) : .OELimAereo160 = fLimiar(txLAOE(9).Text)
+                    .ODLimOsseo025 = fLimiar(txLOOD(0).Text) : .ODLimOsseo05 = fLimiar(txLOOD(1).Text) : .ODLimOsseo10 = fLimiar(txLOOD(2).Text) : .ODLimOsseo20 = fLimiar(txLOOD(3).Text) : .ODLimOsseo30 = fLimiar(txLOOD(4).Text)
+                    .ODLimOsseo40 = fLimiar(txLOOD(5).Text) : .ODLimOsseo60 = fLimiar(txLOOD(6).Text) : .ODLimOsseo80 = fLimiar(txLOOD(7).Text) : .ODLimOsseo120 = fLimiar(txLOOD(8).Text) : .ODLimOsseo160 = fLimiar(txLOOD(9).Text)
+                    .OELimOsseo025 = fLimiar(txLOOE(0).Text) : .OELimOsseo05 = fLimiar(txLOOE(1).Text) : .OELimOsseo10 = fLimiar(txLOOE(2).Text) : .OELimOsseo20 = fLimiar(txLOOE(3).Text) : .OELimOsseo30 = fLimiar(txLOOE(4).Text)
+                    .OELimOsseo40 = fLimiar(txLOOE(5).Text) : .OELimOsseo60 = fLimiar(txLOOE(6).Text) : .OELimOsseo80 = fLimiar(txLOOE(7).Text) : .OELimOsseo120 = fLimiar(txLOOE(8).Text) : .OELimOsseo160 = fLimiar(txLOOE(9).Text)
+                    ' Masking marks (M) and answers (A) per frequency.
+                    .ODLimAereoM025 = chkLAODM(0).Value : .ODLimAereoM05 = chkLAODM(1).Value : .ODLimAereoM10 = chkLAODM(2).Value : .ODLimAereoM20 = chkLAODM(3).Value : .ODLimAereoM30 = chkLAODM(4).Value
+                    .ODLimAereoM40 = chkLAODM(5).Value : .ODLimAereoM60 = chkLAODM(6).Value : .ODLimAereoM80 = chkLAODM(7).Value : .ODLimAereoM120 = chkLAODM(8).Value : .ODLimAereoM160 = chkLAODM(9).Value
+                    .ODLimAereoA025 = ChkLAODA(0).Value : .ODLimAereoA05 = ChkLAODA(1).Value : .ODLimAereoA10 = ChkLAODA(2).Value : .ODLimAereoA20 = ChkLAODA(3).Value : .ODLimAereoA30 = ChkLAODA(4).Value
+                    .ODLimAereoA40 = ChkLAODA(5).Value : .ODLimAereoA60 = ChkLAODA(6).Value : .ODLimAereoA80 = ChkLAODA(7).Value : .ODLimAereoA120 = ChkLAODA(8).Value : .ODLimAereoA160 = ChkLAODA(9).Value
+                    .OELimAereoM025 = ChkLAOEM(0).Value : .OELimAereoM05 = ChkLAOEM(1).Value : .OELimAereoM10 = ChkLAOEM(2).Value : .OELimAereoM20 = ChkLAOEM(3).Value : .OELimAereoM30 = ChkLAOEM(4).Value
+                    .OELimAereoM40 = ChkLAOEM(5).Value : .OELimAereoM60 = ChkLAOEM(6).Value : .OELimAereoM80 = ChkLAOEM(7).Value : .OELimAereoM120 = ChkLAOEM(8).Value : .OELimAereoM160 = ChkLAOEM(9).Value
+                    .OELimAereoA025 = ChkLAOEA(0).Value : .OELimAereoA05 = ChkLAOEA(1).Value : .OELimAereoA10 = ChkLAOEA(2).Value : .OELimAereoA20 = ChkLAOEA(3).Value : .OELimAereoA30 = ChkLAOEA(4).Value
+                    .OELimAereoA40 = ChkLAOEA(5).Value : .OELimAereoA60 = ChkLAOEA(6).Value : .OELimAereoA80 = ChkLAOEA(7).Value : .OELimAereoA120 = ChkLAOEA(8).Value : .OELimAereoA160 = ChkLAOEA(9).Value
+                    .ODLimOsseoM025 = ChkLOODM(0).Value : .ODLimOsseoM05 = ChkLOODM(1).Value : .ODLimOsseoM10 = ChkLOODM(2).Value : .ODLimOsseoM20 = ChkLOODM(3).Value : .ODLimOsseoM30 = ChkLOODM(4).Value
+                    .ODLimOsseoM40 = ChkLOODM(5).Value : .ODLimOsseoM60 = ChkLOODM(6).Value : .ODLimOsseoM80 = ChkLOODM(7).Value : .ODLimOsseoM120 = ChkLOODM(8).Value : .ODLimOsseoM160 = ChkLOODM(9).Value
+                    .ODLimOsseoA025 = ChkLOODA(0).Value : .ODLimOsseoA05 = ChkLOODA(1).Value : .ODLimOsseoA10 = ChkLOODA(2).Value : .ODLimOsseoA20 = ChkLOODA(3).Value : .ODLimOsseoA30 = ChkLOODA(4).Value
+                    .ODLimOsseoA40 = ChkLOODA(5).Value : .ODLimOsseoA60 = ChkLOODA(6).Value : .ODLimOsseoA80 = ChkLOODA(7).Value : .ODLimOsseoA120 = ChkLOODA(8).Value : .ODLimOsseoA160 = ChkLOODA(9).Value
+                    .OELimOsseoM025 = ChkLOOEM(0).Value : .OELimOsseoM05 = ChkLOOEM(1).Value : .OELimOsseoM10 = ChkLOOEM(2).Value : .OELimOsseoM20 = ChkLOOEM(3).Value : .OELimOsseoM30 = ChkLOOEM(4).Value
+                    .OELimOsseoM40 = ChkLOOEM(5).Value : .OELimOsseoM60 = ChkLOOEM(6).Value : .OELimOsseoM80 = ChkLOOEM(7).Value : .OELimOsseoM120 = ChkLOOEM(8).Value : .OELimOsseoM160 = ChkLOOEM(9).Value
+                    .OELimOsseoA025 = ChkLOOEA(0).Value : .OELimOsseoA05 = ChkLOOEA(1).Value : .OELimOsseoA10 = ChkLOOEA(2).Value : .OELimOsseoA20 = ChkLOOEA(3).Value : .OELimOsseoA30 = ChkLOOEA(4).Value
+                    .OELimOsseoA40 = ChkLOOEA(5).Value : .OELimOsseoA60 = ChkLOOEA(6).Value : .OELimOsseoA80 = ChkLOOEA(7).Value : .OELimOsseoA120 = ChkLOOEA(8).Value : .OELimOsseoA160 = ChkLOOEA(9).Value
+                    .ODIntExameAtual = txIntODAtual.Text
+                    .OEIntExameAtual = txIntOEAtual.Text
+                    .ODIntExameSequencial = txIntODSeq.Text
+                    .OEIntExameSequencial = txIntOESeq.Text
+                    .ODExameOcupacional = chkODOcup.Value
+                    .OEExameOcupacional = chkOEOcup.Value
+                    ' The notes are stored in four parts of 250 characters.
+                    .DadosAdicionais = Mid(txOutrasInfom.Text, 1, 250)
+                    .DadosAdicionais1 = Mid(txOutrasInfom.Text, 251, 250)
+                    .DadosAdicionais2 = Mid(txOutrasInfom.Text, 501, 250)
+                    .DadosAdicionais3 = Mid(txOutrasInfom.Text, 751, 250)
+                    .CodMedico = Val(txCodMedico.Text)
+                    ' Reference exam: option 0 is code 1 and option 1 code 2, none selected is 0.
+                    .ExmAudRefODNA = If(opRefODNA(0).Value, 1, If(opRefODNA(1).Value, 2, 0))
+                    .ExmAudRefOENA = If(opRefOENA(0).Value, 1, If(opRefOENA(1).Value, 2, 0))
+                    .ExmAudRefODOcup = If(chkPPPOcupRefOD.Value = VBRUN.CheckBoxConstants.vbChecked, 1, 0)
+                    .ExmAudRefOEOcup = If(chkPPPOcupRefOE.Value = VBRUN.CheckBoxConstants.vbChecked, 1, 0)
+                    ' Sequential exam: option i is code i + 1; the PPP marks are 1 (checked) or 2.
+                    .ExmAudSeqODNAEA = 0
+                    .ExmAudSeqOENAEA = 0
+                    For i = 0 To 3
+                        If opSeqODNAEA(i).Value Then .ExmAudSeqODNAEA = i + 1
+                        If opSeqOENAEA(i).Value Then .ExmAudSeqOENAEA = i + 1
+                    Next i
+                    .ExmAudSeqODOcup = If(chkPPPOcupSeqOD.Value = VBRUN.CheckBoxConstants.vbChecked, 1, 2)
+                    .ExmAudSeqOEOcup = If(chkPPPOcupSeqOE.Value = VBRUN.CheckBoxConstants.vbChecked, 1, 2)
+
+                    .BuscaChave()
+                    ' liModoEdicao is 1 when sBuscaExame found no record: insert; otherwise update.
+                    .Salva(If(liModoEdicao = 1, 1, 2))
+                    If .Retorno <> 0 Then GoTo vbSai
+                End With
+
+                oAudit.CR_Registra("Exame Audiométrico/" & If(liModoEdicao = 1, "Inclui", "Edita") & _
+                                   "/Pessoa: " & O_SAU.P_expCodPessoa & " Exame: " & O_SAU.P_expCodExame & " Data: " & O_SAU.P_expData)
+                CRTBAR1.CR_SetBarra("0002201")
+                sBuscaExame()
+
+            Case "CANCELA"
+                ' Back to the stored exam.
+                CRTBAR1.CR_SetBarra("0002201")
+                sBuscaExame()
+
+            Case "IMPRIME"
+                ' The audiogram is printed from the chart screen, which reads the saved exam.
+                If liModoEdicao = 1 Then
+                    oErr.CR_Msg(45, 16, "Impressão")
+                    Exit Sub
+                End If
+                f76ExameAudiometricoGrafico.Show(0, Nothing)
+
+        End Select
+
+vbSai:
+        Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+vbErro:
+        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume vbSai
+    End Sub
+
+    ' A threshold box: blank is stored as NULL through 9999.
+    Private Function fLimiar(ByVal pTexto As String) As Short
+        Return If(Trim(pTexto) = "", CShort(9999), CShort(Val(pTexto)))
+    End Function
+
     Private Sub Form_Load() Handles MyBase.Load
         Call CR77Lib.setaHelpContextID(Me)
         Top = 200.0#

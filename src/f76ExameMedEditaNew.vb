@@ -342,6 +342,39 @@ L4:     '***** Erro
         End If
 
     End Sub
+    ' Joined to MyBase.Unload by the constructor. The opener (f76ExameMedCadastroNew) saves the
+    ' P_exm values when P_CodRetorno is set, that is when the form closed through Salvar
+    ' (lfCancela still 0). The cost is handed back either way: the opener shows it in its grid
+    ' also after a cancel, since the detailed cost screen may have changed it.
+    Private Sub Form_Unload(ByRef Cancel As Short)
+        P_CodRetorno = If(lfCancela = 0, -1, 0)
+        P_exmCustoExame = If(VBLibrary.VB6Methods.IsNumeric6(txCustoExame.Text), CDbl(txCustoExame.Text), 0)
+        If lfCancela <> 0 Then Exit Sub
+
+        P_exmCodExMed = txCodExMed.Text
+        P_exmDenominacao = txDenominacao.Text
+        ' The lists are 0-based and the stored codes 1-based, as Form_Load reads them.
+        P_exmTipoExame = cbTpExame.ListIndex + 1
+        P_exmPeriodicidade = cbPeriodicidade.ListIndex + 1
+        P_exmComplPartExAdm = chkComplPartExAdm.Value
+        P_exmComplPartExPosAdm = chkComplPartExPosAdm.Value
+        P_exmComplPartExDem = chkComplPartExDem.Value
+        P_exmComplPartExPer = chkComplPartExPer.Value
+        P_exmComplPartExRet = chkComplPartExRet.Value
+        P_exmComplPartExTrc = chkComplPartExTrc.Value
+        ' Sex: 1 male only, 2 female only, 3 both, 0 neither.
+        P_exmSexo = If(chkSexoMasc.Value = 1, 1, 0) + If(chkSexoFem.Value = 1, 2, 0)
+        P_exmIdRelAnual = chkIdRelAnual.Value
+        P_exmObservacao = txObservacao.Text
+        P_exmExmAsoVincGHECargos = chkExmAsoVincGHECargos.Value
+        P_exmExameNaoIntASO = chkExameNaoIntASO.Value
+        P_exmExameNaoIntPPP = chkExameNaoIntPPP.Value
+        P_ExmMedCplMenor18 = Val(txMenor18.Text)
+        P_ExmMedCpl18a45 = Val(tx18a45.Text)
+        P_ExmMedCplMaior45 = Val(txMaior45.Text)
+        P_ExmHabilitado = chkHabilitado.Value
+        p_ESprocRealizado = txProcRealizado.Text
+    End Sub
     Private Sub PL1_Change(ByVal Indice As Short, ByVal Status As Boolean) Handles PL1.Change
 
         ' Status False means nothing was picked, so the code and its description are both cleared.

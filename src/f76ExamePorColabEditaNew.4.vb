@@ -114,6 +114,136 @@ Partial Friend Class f76ExamePorColabEditaNew
         PL1.Ativa()
 
     End Sub
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado
+        Dim her As Short
+
+        On Error GoTo Trata_Erro
+
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "SALVA"
+                ' Only a new (1) or changed (2) record is saved.
+                If lfModoEdicao = 0 Then Exit Sub
+                If CR_f76ChecaUsrPriv(O_SAU.O_Priv.ExMedIndiv, CRSegMgr80.crEnumPrivilegios.crAcesIncluir, 0) = False Then Exit Sub
+
+                If Trim(Me.txCodExameMedico.Text) = "" Then
+                    oErr.CR_Msg(13, 16, "Crítica")
+                    Exit Sub
+                End If
+                If Not VBLibrary.VB6Methods.IsDate6(Trim(Me.txeData.FormattedText)) Then
+                    oErr.CR_Msg(22, 16, "Crítica")
+                    Me.txeData.SetFocus()
+                    Exit Sub
+                End If
+                ' Only CST0080 shows the due date, which must not pass the exam maps.
+                If HSIS.CustomID = "CST0080" AndAlso VBLibrary.VB6Methods.IsDate6(Me.txeDataVecto.FormattedText) Then
+                    If Not fControleVencimento() Then Exit Sub
+                End If
+
+                MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                With oExMdPes
+                    .CodPessoa = O_SAU.P_expCodPessoa
+                    .CodExameMedico = Me.txCodExameMedico.Text
+                    .DataExame = Me.txeData.FormattedText
+                    .DataVecto = If(VBLibrary.VB6Methods.IsDate6(Me.txeDataVecto.FormattedText), Me.txeDataVecto.FormattedText, "")
+                    ' The combo is 0-based and the stored type 1-based, as sMostraTela reads it.
+                    .TipoExameOcup = Me.cbTpExmOcup.ListIndex + 1
+                    ' Each option group is stored as the 1-based position of its chosen option,
+                    ' 0 when none is chosen.
+                    .InterCpl = fOpcao(opInterpr, 3)
+                    .ExameRefSeq = fOpcao(opRef, 3)
+                    .ResNorAlt = fOpcao(opNor, 2)
+                    .ResEstAgr = fOpcao(opEst, 2)
+                    .ResOcupNaoOcup = fOpcao(opOcup, 2)
+                    .ReTesteCompl = fOpcao(opReTesteCompl, 2)
+                    .Parecer = Me.txParecer.Text
+                    .MatBiologico = Me.txMaterialBiologico.Text
+                    .Analise = Me.txAnalise.Text
+                    .CustoExame = If(VBLibrary.VB6Methods.IsNumeric6(Me.txCustoExame.Text), CDbl(Me.txCustoExame.Text), 0)
+                    .CodEmpresa = Me.txCodEmpresa.Text
+                    .NroFilial = Val(Me.txNroFilial.Text)
+                    .CodLotacao = Me.txCodLotacao.Text
+                    .NroMatrExterno = Val(Me.txNroMatric.Text)
+                    .NroRegistro = Val(Me.txNroRegistro.Text)
+                    ' The note is stored in six parts of 250 characters, joined by sMostraTela.
+                    .Observacao = Mid(Me.txObservacao.Text, 1, 250)
+                    .Observacao1 = Mid(Me.txObservacao.Text, 251, 250)
+                    .Observacao2 = Mid(Me.txObservacao.Text, 501, 250)
+                    .Observacao3 = Mid(Me.txObservacao.Text, 751, 250)
+                    .Observacao4 = Mid(Me.txObservacao.Text, 1001, 250)
+                    .Observacao5 = Mid(Me.txObservacao.Text, 1251, 250)
+                    .IdRelRisco = Me.chkIdRelRisco.Value
+                    .DtIniMonitoracao = If(VBLibrary.VB6Methods.IsDate6(Me.txedtIniMonitoracao.FormattedText), Me.txedtIniMonitoracao.FormattedText, "")
+                    .DtFimMonitoracao = If(VBLibrary.VB6Methods.IsDate6(Me.txedtFimMonitoracao.FormattedText), Me.txedtFimMonitoracao.FormattedText, "")
+                    .ESProcRealizado = Me.txProcRealizado.Text
+                    .ESCodCNES = Me.txUnidade.Text
+                    .ObsProcMedTerap = Me.txObsProcMedTerap.Text
+                    If HSIS.CustomID = "CST0080" Then
+                        .RetornoExm = Me.cbTpRetorno.ListIndex + 1
+                        .ProcMedicos1 = Mid(Me.txProcMedicos.Text, 1, 250)
+                        .ProcMedicos2 = Mid(Me.txProcMedicos.Text, 251, 250)
+                        .ProcMedicos3 = Mid(Me.txProcMedicos.Text, 501, 250)
+                        .ProcMedicos4 = Mid(Me.txProcMedicos.Text, 751, 250)
+                        .ProcMedicos5 = Mid(Me.txProcMedicos.Text, 1001, 250)
+                        .ProcMedicos6 = Mid(Me.txProcMedicos.Text, 1251, 250)
+                        .ObservacaoASO1 = Mid(Me.txObservacaoASO.Text, 1, 250)
+                        .ObservacaoASO2 = Mid(Me.txObservacaoASO.Text, 251, 250)
+                        .ObservacaoASO3 = Mid(Me.txObservacaoASO.Text, 501, 250)
+                        .ObservacaoASO4 = Mid(Me.txObservacaoASO.Text, 751, 250)
+                        .ObservacaoASO5 = Mid(Me.txObservacaoASO.Text, 1001, 250)
+                        .ObservacaoASO6 = Mid(Me.txObservacaoASO.Text, 1251, 250)
+                        .Orientacao = Me.chkOrientacao.Value
+                        .AberturaCAT = Me.chkAberturaCAT.Value
+                        .EncamTratamento = Me.chkEncamTratamento.Value
+                        .EncamPrevSocial = Me.chkEncamPrevSocial.Value
+                    End If
+
+                    .BuscaChave()
+                    ' Mode 1 refuses an existing exam on that date (15), mode 2 a missing one (45).
+                    .Salva(lfModoEdicao)
+                    If .Retorno > 2 Then
+                        oErr.CR_Msg(.Retorno, 16, "Salva")
+                    ElseIf .Retorno = 0 Then
+                        oAudit.CR_Registra("Exame Médicos por Colab./Candidato/" & If(lfModoEdicao = 1, "Inclui", "Edita") & _
+                                           "/Matr./Data/Exame: " & O_SAU.P_expMatricula & "/" & Me.txeData.FormattedText & "/" & Me.txCodExameMedico.Text)
+                        ' The saved record becomes the one shown, read back by its key.
+                        O_SAU.P_expCodStr1 = Me.txCodExameMedico.Text
+                        O_SAU.P_expData = Me.txeData.FormattedText
+                        Call sMostraTela(3)
+                    End If
+                End With
+
+            Case "CANCELA"
+                ' A new record being cancelled closes the form; a stored one is read again.
+                If lfModoEdicao = 1 Then
+                    lfModoEdicao = 0
+                    VBLibrary.VB6Methods.Unload6(Me)
+                    Exit Sub
+                End If
+                Call sMostraTela(3)
+
+        End Select
+
+Saida:
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+Trata_Erro:
+        her = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Saida
+    End Sub
+
+    ' The 1-based position of the chosen option of a group, or 0 when none is chosen.
+    Private Function fOpcao(ByVal pGrupo As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton), ByVal pQtde As Short) As Short
+        For i As Short = 0 To pQtde - 1
+            If pGrupo(i).Value Then Return i + 1
+        Next
+        Return 0
+    End Function
+
     Private Sub Form_Load() Handles MyBase.Load
 
         Call setaHelpContextID(Me)

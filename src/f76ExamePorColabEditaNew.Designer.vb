@@ -13,7 +13,7 @@ Partial Class f76ExamePorColabEditaNew
     Public WithEvents Frame3 As VBLibrary.VB6Frame
     Public WithEvents cmdCustoExame As VBLibrary.VB6CommandButton
     Public WithEvents chkIdRelRisco As VBLibrary.VB6CheckBox
-    Private WithEvents txCustoExame As VBLibrary.VB6TextBox
+    Public WithEvents txCustoExame As VBLibrary.VB6TextBox
     Public WithEvents cmdPLst_006 As VBLibrary.VB6CommandButton
     Public WithEvents cmdPLst_005 As VBLibrary.VB6CommandButton
     Private WithEvents txCodEmpresa As VBLibrary.VB6TextBox

@@ -103,7 +103,7 @@ trata_erro:
 			Sql = Sql & " AND {EXAME_MEDICO_PESSOA.expCodExameMedico} = '" & Replace(P_expCodStr1, "'", "''") & "'"
             ' The Date(y, m, d) call is built from the date's parts, so the formula does not
             ' depend on how dates are shown.
-            Sql = Sql & " AND {EXAME_MEDICO_PESSOA.expDataExame} = " & "Date" & "(" & CStr(Year(P_expData)) & "," & CStr(Month(P_expData)) & "," & CStr(Day(P_expData)) & ")"
+            Sql = Sql & " AND {EXAME_MEDICO_PESSOA.expDataExame} = " & "Date" & "(" & CStr(Year(P_expData)) & "," & CStr(Month(P_expData)) & "," & CStr(VB.Day(P_expData)) & ")"
 			TemExame = True
 		End If
 		
@@ -131,8 +131,8 @@ trata_erro:
                 GoTo saida
             End If
 
-            Sql = Sql & " AND {EXAME_MEDICO_PESSOA.expDataExame} >= " & "Date" & "(" & CStr(Year(mskDataInicio.FormattedText)) & "," & CStr(Month(mskDataInicio.FormattedText)) & "," & CStr(Day(mskDataInicio.FormattedText)) & ")"
-            Sql = Sql & " AND {EXAME_MEDICO_PESSOA.expDataExame} <= " & "Date" & "(" & CStr(Year(mskDataFinal.FormattedText)) & "," & CStr(Month(mskDataFinal.FormattedText)) & "," & CStr(Day(mskDataFinal.FormattedText)) & ")"
+            Sql = Sql & " AND {EXAME_MEDICO_PESSOA.expDataExame} >= " & "Date" & "(" & CStr(Year(mskDataInicio.FormattedText)) & "," & CStr(Month(mskDataInicio.FormattedText)) & "," & CStr(VB.Day(mskDataInicio.FormattedText)) & ")"
+            Sql = Sql & " AND {EXAME_MEDICO_PESSOA.expDataExame} <= " & "Date" & "(" & CStr(Year(mskDataFinal.FormattedText)) & "," & CStr(Month(mskDataFinal.FormattedText)) & "," & CStr(VB.Day(mskDataFinal.FormattedText)) & ")"
         End If 
 		
 		Report1.SelectionFormula = Sql

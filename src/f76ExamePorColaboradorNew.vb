@@ -501,6 +501,40 @@ CRTBAR1_ClicadoErr:
         Call CRLibMatric.CR_fStartMATRIC(CRMATR1)
     End Sub
 
+    ' Joined to MyBase.Load by the constructor.
+    Private Sub Form_Load()
+        Call setaHelpContextID(Me)
+        ' Setup errors are skipped and the following lines still run.
+        On Error Resume Next
+
+        Me.Icon = FMDI.Icon
+        Call CR_s76CenterForm(Me)
+
+        CRTBAR1.CR_MostraTitulo(HSIS.MostraTituloTBar)
+        ' Incluir appears when a person is picked, Editar/Excluir/Cancelar when an exam row is;
+        ' printing is for doctors, as the other buttons of this screen set it.
+        CRTBAR1.CR_SetBarra("0000001")
+        If O_UsuarioMedico = False Then
+            Me.CRTBAR1.CR_SetBotao(crEnumTBBotoes.CR_TBImprime, crEnumTBBotaoStatus.CR_TBBotaoOculto)
+        End If
+
+        With oExMdPes
+            .BD = HSIS.BDConexao
+            .TipoBanco = HSIS.BDClasse
+            .CodCustom = HSIS.CustomID
+        End With
+
+        ' The map of exams due is checked against this reference date.
+        Me.txeDtVerif.Text = VB6Methods.Format6(Today, "dd/mm/yyyy", 0, 0)
+
+        ' sMontaCabec names 22 columns (0 to 21).
+        Me.grExmPess.Cols = 22
+        Call sMontaCabec()
+        Call sMontaCabecExmMap()
+        Me.grExmPess.Enabled = False
+        Me.txObserv.Text = ""
+    End Sub
+
     Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
         On Error Resume Next
         Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass

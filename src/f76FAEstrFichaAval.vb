@@ -307,6 +307,150 @@ Trata_Erro:
         PL1.Ativa()
     End Sub
 
+    ''' <summary>
+    ''' Toolbar of the screen, joined in New. INCLUI opens an empty question row, SALVA writes it
+    ''' (mode 1 inserts, 2 updates), EXCLUI deletes the question shown, CANCELA drops the edits and
+    ''' IMPRIME opens the print screen, which reads txCodFicha.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+
+        On Error GoTo Trata_Erro
+
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadFchAvl, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) Then Exit Sub
+                Call sLimpaTela()
+                lfLoading = True
+                sCodFicha = ""
+                sCodAvaliacao = ""
+                sCodQuesito = ""
+                chkSexoMasc.Value = VBRUN.CheckBoxConstants.vbChecked
+                chkSexoFem.Value = VBRUN.CheckBoxConstants.vbChecked
+                frEstrFicha.Enabled = True
+                txCodFicha.Enabled = True
+                cmdPLst(1).Enabled = True
+                cmdPLst(2).Enabled = True
+                lfLoading = False
+                lfModoEdicao = 1
+                Call sSetBotoesEdit(True)
+                txCodFicha.SetFocus()
+
+            Case "SALVA"
+                ' Saving an edit is also checked against the insert privilege.
+                If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadFchAvl, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) Then Exit Sub
+                If lfModoEdicao = 0 Then Exit Sub
+                If Trim(txCodFicha.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+                    txCodFicha.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenomFicha.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+                    txDenomFicha.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txCodAvaliacao.Text) = "" Or lblCodAvaliacao.Caption = "" Then
+                    CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+                    cmdPLst(1).SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txCodQuesito.Text) = "" Or lblCodQuesito.Caption = "" Or Val(txTipoQuestao.Text) = 0 Then
+                    CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+                    cmdPLst(2).SetFocus()
+                    Exit Sub
+                End If
+
+                MousePointer = VBRUN.MousePointerConstants.vbHourglass
+                With oSauEFA
+                    .CodEmpresa = CR77Lib.P_EmpExMed
+                    .CodFicha = Trim(txCodFicha.Text)
+                    .DenomFicha = txDenomFicha.Text
+                    .CodAvaliacao = Trim(txCodAvaliacao.Text)
+                    .CodQuesito = Trim(txCodQuesito.Text)
+                    .TipoQuestao = CShort(Val(txTipoQuestao.Text))
+                    ' The codes sMostraTela reads back: admission 1, post-admission 2, both 3; sex 1
+                    ' male only, 2 female only, 0 both.
+                    .PartExmAdm = chkPartExmAdm.Value + 2 * chkPartExmPosAdm.Value
+                    .PartExmDem = chkPartExmDem.Value
+                    .PartExmPer = chkPartExmPer.Value
+                    .PartExmRet = chkPartExmRet.Value
+                    .PartExmTrc = chkPartExmTrc.Value
+                    .PartExmEve = chkPartExmEve.Value
+                    If chkSexoMasc.Value = VBRUN.CheckBoxConstants.vbChecked And chkSexoFem.Value = VBRUN.CheckBoxConstants.vbUnchecked Then
+                        .Sexo = 1
+                    ElseIf chkSexoFem.Value = VBRUN.CheckBoxConstants.vbChecked And chkSexoMasc.Value = VBRUN.CheckBoxConstants.vbUnchecked Then
+                        .Sexo = 2
+                    Else
+                        .Sexo = 0
+                    End If
+                    .BuscaChave()
+                    .Salva(lfModoEdicao)
+                    If .Retorno > 2 Then
+                        CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+                    ElseIf .Retorno = 0 Then
+                        CR77Lib.oAudit.CR_Registra("Estrutura Ficha de Avaliação/" & If(lfModoEdicao = 1, "Inclui", "Edita") & "/Ficha/Grupo/Quesito: " & .CodFicha & "/" & .CodAvaliacao & "/" & .CodQuesito)
+                        sCodFicha = .CodFicha
+                        sCodAvaliacao = .CodAvaliacao
+                        sCodQuesito = .CodQuesito
+                        lfModoEdicao = 0
+                        Call sSetBotoesEdit(False)
+                        Call sCarregaEstrFicha()
+                        Call sMostraTela()
+                    End If
+                End With
+
+            Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadFchAvl, CRSegMgr80.crEnumPrivilegios.crPrvExcluir, 0) Then Exit Sub
+                If CR77Lib.oErr.CR_Msg(12, 292, "Confirmação") <> MsgBoxResult.Yes Then Exit Sub
+
+                MousePointer = VBRUN.MousePointerConstants.vbHourglass
+                With oSauEFA
+                    .CodEmpresa = CR77Lib.P_EmpExMed
+                    .CodFicha = sCodFicha
+                    .CodAvaliacao = sCodAvaliacao
+                    .CodQuesito = sCodQuesito
+                    .TipoQuestao = CShort(Val(txTipoQuestao.Text))
+                    .Exclui()
+                    If .Retorno = 0 Then
+                        CR77Lib.oAudit.CR_Registra("Estrutura Ficha de Avaliação/Exclui/Ficha/Grupo/Quesito: " & sCodFicha & "/" & sCodAvaliacao & "/" & sCodQuesito)
+                        lfModoEdicao = 0
+                        Call sCarregaEstrFicha()
+                        Call sLimpaTela()
+                        Call sSetBotoesEdit(False)
+                    End If
+                End With
+
+            Case "CANCELA"
+                ' An edited question is read again; a new one is cleared.
+                If lfModoEdicao <> 1 Then
+                    Call sMostraTela()
+                Else
+                    Call sLimpaTela()
+                End If
+                Call sSetBotoesEdit(False)
+                lfModoEdicao = 0
+
+            Case "IMPRIME"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadFchAvl, CRSegMgr80.crEnumPrivilegios.crPrvExecutar, 0) Then Exit Sub
+                MousePointer = VBRUN.MousePointerConstants.vbHourglass
+                f76FAEstrFichaAvalImprime.Show(0, Nothing)
+                VBLibrary.VB6Methods.DoEvents6()
+                Me.Refresh()
+
+        End Select
+
+Sai:
+        MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+Trata_Erro:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Sai
+    End Sub
+
     Private Sub Form_Load() Handles MyBase.Load
 
         Call CR77Lib.setaHelpContextID(Me)

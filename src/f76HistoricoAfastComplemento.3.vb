@@ -357,7 +357,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 
         ' Prefixes a zero and keeps the rightmost two characters: "5" becomes "05", "12" stays
         ' "12", and "123" is cut to "23". The padded text replaces what was typed.
-        txESTestem1TpLogradouro.Text = Right("0" & txESTestem1TpLogradouro.Text, 2)
+        txESTestem1TpLogradouro.Text = VB.Right("0" & txESTestem1TpLogradouro.Text, 2)
         ' An empty result means the code was not found in the TPLOGRAD table.
         lsDescricao = oModObj.CR_fGetDescrCarac("TPLOGRAD", txESTestem1TpLogradouro.Text)
 
@@ -394,7 +394,7 @@ Partial Friend Class f76HistoricoAfastComplemento
         If KeyCode <> 13 Then Exit Sub
         If Trim(txESTestem2TpLogradouro.Text) = "" Then Exit Sub
 
-        txESTestem2TpLogradouro.Text = Right("0" & txESTestem2TpLogradouro.Text, 2)
+        txESTestem2TpLogradouro.Text = VB.Right("0" & txESTestem2TpLogradouro.Text, 2)
         lsDescricao = oModObj.CR_fGetDescrCarac("TPLOGRAD", txESTestem2TpLogradouro.Text)
 
         If lsDescricao = "" Then
@@ -427,7 +427,7 @@ Partial Friend Class f76HistoricoAfastComplemento
         If KeyCode <> 13 Then Exit Sub
         If Trim(txESTpLogradouro.Text) = "" Then Exit Sub
 
-        txESTpLogradouro.Text = Right("0" & txESTpLogradouro.Text, 2)
+        txESTpLogradouro.Text = VB.Right("0" & txESTpLogradouro.Text, 2)
         lsDescricao = oModObj.CR_fGetDescrCarac("TPLOGRAD", txESTpLogradouro.Text)
 
         If lsDescricao = "" Then

@@ -549,6 +549,83 @@ Partial Class f76HistoricoAfastEditaNv
 
     End Sub
 
+    ' Hands the edited absence back to the opener through the P_haf values, which its SALVA
+    ' writes when P_CodRetorno is set. Only a close through Salvar (lfCancela still 0) does so;
+    ' Sair, Cancelar and the window's close box leave the P_haf values as they were.
+    Private Sub Form_Unload(ByRef Cancel As Short) Handles Me.Unload
+
+        P_CodRetorno = If(lfCancela = 0, -1, 0)
+        If lfCancela <> 0 Then Exit Sub
+
+        P_hafCodStr1 = txTipoAfastamento.Text
+        P_hafDenominacao = lblTpAfast.Caption
+        P_hafData = txeData.FormattedText
+        P_hafData1 = fDataMsk(txeDataRetorno)
+        P_hafDataFimEstabil = fDataMsk(txeDataFimEstabil)
+        P_hafDataParto = fDataMsk(txeDataParto)
+        P_hafDataEntregaAtestado = fDataMsk(txeDataEntregaAtestado)
+        P_hafHorasAfastamento = Val(txHorasAfastamento.Text)
+        P_hafMinutosAfastamento = Val(txMinutosAfastamento.Text)
+        P_hafCodEncam = txCodEncam.Text
+        P_hafDenomEncam = lblEncaminhamento.Caption
+        P_hafMotivoAfast = txMotivo.Text
+        P_hafDenomMotAfast = lblMotivo.Caption
+        P_hafREMAG = txREMAG.Text
+        P_hafRAIS = txRais.Text
+        P_hafRetREMAG = txRetREMAG.Text
+        P_hafCmpStr1 = txObservacao.Text
+        P_hafCmpStr2 = txCodEmpresa.Text
+        P_hafCmpInt1 = Val(txNroFilial.Text)
+        P_hafCmpLng1 = Val(txNroMatric.Text)
+        P_hafCmpLng2 = Val(txNroRegistro.Text)
+        P_hafCodCID = txCodCID.Text
+        P_hafNroProtocolo = txtNroProtocolo.Text
+        P_hafNroCRM = txtNroCRM.Text
+        P_hafNomeMedico = txtNomeMedico.Text
+        P_hafNomeClinica = txtNomeClinica.Text
+
+        ' eSocial fields: each option group is stored as the 1-based position of its chosen
+        ' option, 0 when none is chosen, as Form_Load reads them back.
+        P_hafESTpAcidenteTransito = fOpcao(opESTpAcidenteTransito, 3)
+        P_hafESCessaoCNPJCessionario = txeESCessaoCNPJCessionario.ClipText
+        P_hafESCessaoRespRemun = fOpcao(opESCessaoRespRemun, 2)
+        P_hafESMSindCNPJSindicato = txeESMSindCNPJSindicato.ClipText
+        P_hafESMSindInfoOnus = fOpcao(opESMSindInfoOnus, 3)
+        P_hafESMECnpjMandElet = txeESMECnpjMandElet.ClipText
+        P_hafESMEIndRemunCargo = fOpcao(opESMEIndRemunCargo, 2)
+        P_hafESCodMotivoAnterior = txESCodMotivoAnterior.Text
+        P_hafESDtAltMotivo = fDataMsk(txeESDtAltMotivo)
+        P_hafOrigemAlt = fOpcao(opAltMotivo, 3)
+        P_hafNroProcesso = txProcesso.Text
+        P_hafESIntegraESocial = chkIntegraESocial.Value
+        P_hafESIndAfastMesmoMtv = chkESIndAfastMesmoMtv.Value
+        P_hafIndAlteracao = chkAtestSCtrPatr.Value
+
+        If HSIS.CustomID = "CST0139" Then
+            P_hafCidPendInd = fOpcao(opCidPendInd, 2)
+            P_hafCidPendData = If(P_hafCidPendInd = 1, fDataMsk(txeCidPendData), "")
+            P_hafNroDocumento = txNumeroDocumento.Text
+            P_hafTipoMovimento = txTipoMovimento.Text
+            P_hafDataDocumento = fDataMsk(txeDataDocumento)
+            P_hafDataRetroativaDocumento = fDataMsk(txeDataRetroativa)
+            P_hafObservacaoDocumento = txtObservacaoDoc.Text
+        End If
+
+    End Sub
+
+    ' The date in a masked box, or "" when it holds none.
+    Private Function fDataMsk(ByVal pCampo As VB6MaskEdBox) As String
+        Return If(VB6Methods.IsDate6(pCampo.FormattedText), pCampo.FormattedText, "")
+    End Function
+
+    ' The 1-based position of the chosen option of a group, or 0 when none is chosen.
+    Private Function fOpcao(ByVal pGrupo As VB6ControlArray(Of VB6OptionButton), ByVal pQtde As Short) As Short
+        For i As Short = 0 To pQtde - 1
+            If pGrupo(i).Value Then Return i + 1
+        Next
+        Return 0
+    End Function
+
     ''' <summary>
     ''' A double-click clears the option. This is the only way to get back to no answer once an
     ''' option is chosen.

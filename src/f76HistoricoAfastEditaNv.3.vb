@@ -255,6 +255,18 @@ Partial Friend Class f76HistoricoAfastEditaNv
 
     End Sub
 
+    ''' <summary>
+    ''' Runs when the process pick list (index 11) is closed without a choice while a process
+    ''' number is shown. txProcesso cannot be typed in, so this is where the number is taken
+    ''' away: the user is asked, and Yes clears it. Returns the answer.
+    ''' </summary>
+    Private Function Comum() As Integer
+        Comum = VBLibrary.VB6Methods.MsgBox6("Deseja retirar o nro. do processo " & txProcesso.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Processo")
+        If Comum = MsgBoxResult.Yes Then
+            txProcesso.Text = ""
+        End If
+    End Function
+
     Private Sub PL1_TrapError(ByVal Tipo As Short, ByVal CodErro As Integer, ByVal Descricao As String, ByVal OndeOcorreu As String) Handles PL1.TrapError
         ' Tipo and OndeOcorreu are not passed on; every picklist error is reported under
         ' "Picklist".

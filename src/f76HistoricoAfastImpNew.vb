@@ -212,11 +212,11 @@ L1:
 			If opAfast(0).Value = True Then
 				' The range uses the report formula's inclusive "In Date(y,m,d) To Date(y,m,d)"
 				' form, so both end days are included.
-				sFmla = sFmla & " AND {HIST_AFASTAMENTO.hafDataInicioAfast} In " & "Date(" & Year(dtDataInicio) & "," & Month(dtDataInicio) & "," & Day(dtDataInicio) & ")"
-				sFmla = sFmla & " To " & "Date(" & Year(dtDataFinal) & "," & Month(dtDataFinal) & "," & Day(dtDataFinal) & ")"
+				sFmla = sFmla & " AND {HIST_AFASTAMENTO.hafDataInicioAfast} In " & "Date(" & Year(dtDataInicio) & "," & Month(dtDataInicio) & "," & VB.Day(dtDataInicio) & ")"
+				sFmla = sFmla & " To " & "Date(" & Year(dtDataFinal) & "," & Month(dtDataFinal) & "," & VB.Day(dtDataFinal) & ")"
 			Else
-				sFmla = sFmla & " AND {HIST_ACIDTRAB_DOENCA_OCUP.hacDataInicioAfast} In " & "Date(" & Year(dtDataInicio) & "," & Month(dtDataInicio) & "," & Day(dtDataInicio) & ")"
-				sFmla = sFmla & " To " & "Date(" & Year(dtDataFinal) & "," & Month(dtDataFinal) & "," & Day(dtDataFinal) & ")"
+				sFmla = sFmla & " AND {HIST_ACIDTRAB_DOENCA_OCUP.hacDataInicioAfast} In " & "Date(" & Year(dtDataInicio) & "," & Month(dtDataInicio) & "," & VB.Day(dtDataInicio) & ")"
+				sFmla = sFmla & " To " & "Date(" & Year(dtDataFinal) & "," & Month(dtDataFinal) & "," & VB.Day(dtDataFinal) & ")"
 			End If
 		End If
 		

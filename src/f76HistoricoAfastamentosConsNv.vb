@@ -2,6 +2,14 @@ Imports VBLibrary
 
 Friend Class f76HistoricoAfastamentosConsNv
 	Inherits VBLibrary.VB6Form
+
+    ' Names this screen uses unqualified: toolbar buttons (Sai, as f76HistoricoAfastamentosNv does there; Edita; Cancela re-lists), privileges.
+    Private Const enTBFiltra As Short = CRToolBar80.crEnumTBBotoes.SAI
+    Private Const enTBAltera As Short = CRToolBar80.crEnumTBBotoes.EDITA
+    Private Const enTBAtualiza As Short = CRToolBar80.crEnumTBBotoes.CANCELA
+    Private Const enPrivInclusao As Integer = CRSegMgr80.crEnumPrivilegios.Incluir
+    Private Const enPrivExclusao As Integer = CRSegMgr80.crEnumPrivilegios.Excluir
+    Private Const enPrivImpressao As Integer = CRSegMgr80.crEnumPrivilegios.Imprimir
 	
 	Dim oSitPes As New oSitPessoa
 	Dim oHstAfa As New o76HistoricoAfastamento

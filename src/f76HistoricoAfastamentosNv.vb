@@ -7,6 +7,17 @@ Imports CRSegMgr80
 Imports CRLibMatric
 Friend Class f76HistoricoAfastamentosNv
     Inherits VBLibrary.VB6Form
+
+    ' Names this screen uses unqualified: toolbar buttons (INCLUI is the Cancela that re-lists), privileges W/A/P, the person selector's settings.
+    Private Const SAI As Short = CRToolBar80.crEnumTBBotoes.SAI
+    Private Const CONSULTA As Short = CRToolBar80.crEnumTBBotoes.EDITA
+    Private Const INCLUI As Short = CRToolBar80.crEnumTBBotoes.CANCELA
+    Private Const W As Integer = CRSegMgr80.crEnumPrivilegios.Incluir
+    Private Const A As Integer = CRSegMgr80.crEnumPrivilegios.Excluir
+    Private Const P As Integer = CRSegMgr80.crEnumPrivilegios.Imprimir
+    Private Const HstAfastamento As CRSelMat80.crEnumTipoCadastro = CRSelMat80.crEnumTipoCadastro.crCadFuncionario
+    Private Const PessoaF As CRSelMat80.crEnumTipoPessoa = CRSelMat80.crEnumTipoPessoa.crFisica
+    Private Const Todas_ATIVOSeINATIVOS As CRSelMat80.crEnumUltimaSituacao = CRSelMat80.crEnumUltimaSituacao.crTodas
     Dim oSitPes As New oSitPessoa
     Dim oHstAfa As New o76HistoricoAfastamento
     Dim oHstADO As New oHistAcDoeOc
@@ -68,7 +79,7 @@ Friend Class f76HistoricoAfastamentosNv
         sSqlWhere = sSqlWhere & " {MATRICULA_EXTERNA.mtecodPessoa}=" & P_hafCodPessoa
         ' The report date is built from the year, month and day of CDate(P_hafData), so the filter
         ' does not rely on a date text format. Example: 5 March 2021 gives Date(2021,3,5).
-        sSqlWhere = sSqlWhere & " AND {HIST_AFASTAMENTO.HAFDATAINICIOAFAST}=Date(" & Year(CDate(P_hafData)) & "," & Month(CDate(P_hafData)) & "," & Day(CDate(P_hafData)) & ")"
+        sSqlWhere = sSqlWhere & " AND {HIST_AFASTAMENTO.HAFDATAINICIOAFAST}=Date(" & Year(CDate(P_hafData)) & "," & Month(CDate(P_hafData)) & "," & VB.Day(CDate(P_hafData)) & ")"
         ' Single quotes in the type are doubled so the value stays inside the formula's string
         ' literal.
         sSqlWhere = sSqlWhere & " AND {HIST_AFASTAMENTO.HAFTIPOAFASTAMENTO}='" & Replace(P_hafCodStr1, "'", "''") & "'"
@@ -609,7 +620,7 @@ Err_BarraCRTBAR1_Click:
     Private Sub grCot_Click() Handles grCot.Click
         With grCot
             .Col = 0
-            ' A blank column 0 marks a row with no absence, and clicking it starts an insert.
+            ' A blank column 0 marks a row with no absence; clicking it cancels and re-lists the grid.
             If (Trim(.Text) = "") Then
                 cmdNroProtocolo.Enabled = False
                 CRTBAR1.CR_ClicaBotao(INCLUI)

@@ -397,6 +397,226 @@ L2:
 		
 	End Sub
 	
+	''' <summary>
+	''' Saves the mapping on screen: mode 1 inserts it, mode 2 updates it. An occupational exam (tab
+	''' 1) also saves its periodic intervals. When an edited record belongs to a GHE, the user may
+	''' spread the save to the other departments/positions of the group, as the map's delete does.
+	''' </summary>
+	Private Sub sSalva()
+		Dim sCodCargo As String
+		Dim i, J, n, iIni As Short
+		Dim bTrans As Boolean
+		
+		If lfModoEdicao = 0 Then Exit Sub
+		If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.MapExame, CRSegMgr80.crEnumPrivilegios.CRSEG_PRIV_INCLUSAO, 0) Then Exit Sub
+		
+		On Error GoTo L2
+		
+		If Trim(txCodLotacao.Text) = "" Or lblNomeLotacao.Caption = "" Then
+			Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+			cmdPLst(0).SetFocus()
+			Exit Sub
+		End If
+		If opAbrangCargo(1).Value Then
+			sCodCargo = "0"
+		Else
+			sCodCargo = Trim(txCodCargo.Text)
+			If sCodCargo = "" Or lblNomeCargo.Caption = "" Then
+				Call CR77Lib.oErr.CR_Msg(45, 16, "Crítica")
+				cmdPLst(3).SetFocus()
+				Exit Sub
+			End If
+		End If
+		If Trim(txCodExame.Text) = "" Or lblNomeExame.Caption = "" Then
+			Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+			cmdPLst(1).SetFocus()
+			Exit Sub
+		End If
+		
+		O_SAU.S_sleCodLotacao = Trim(txCodLotacao.Text)
+		O_SAU.S_sleCodCargo = sCodCargo
+		O_SAU.S_sleCodExame = Trim(txCodExame.Text)
+		
+		' vtGHE(0) is the pair on screen; pairs of the group, when the user spreads the save, go
+		' from index 1 on.
+		ReDim vtGHE(0)
+		vtGHE(0).CodLot = O_SAU.S_sleCodLotacao
+		vtGHE(0).CodCrg = O_SAU.S_sleCodCargo
+		ReDim vtCodLotacao(0)
+		vtCodLotacao(0) = O_SAU.S_sleCodLotacao
+		ReDim vtCodCargo(0)
+		vtCodCargo(0) = O_SAU.S_sleCodCargo
+		If lfModoEdicao <> 1 And sGSELotacao <> "" Then
+			If O_SAU.O_Opcoes.TipoGHE = 1 Then
+				If VBLibrary.VB6Methods.MsgBox6("Propaga o registro para as outras lotações do GHE?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Aviso") = MsgBoxResult.Yes Then
+					n = 0
+					With oGSELotVinc
+						.CodEmpresa = CR77Lib.P_EmpLotac
+						.TotalSet = True
+						.MontaSet()
+						Do While .Retorno = 0
+							If .CodGSE = sGSELotacao AndAlso CR77Lib.oModObj.CR_f77LotacaoUnidade(CR77LibLogin.HSIS.CodEmpresa, O_SAU.S_sleNroFilial, CR77Lib.P_EmpLotac, .CodLotacao) Then
+								n = n + 1
+								ReDim Preserve vtCodLotacao(n)
+								vtCodLotacao(n) = .CodLotacao
+							End If
+							.LeProximo()
+						Loop
+					End With
+					If n = 0 Then
+						VBLibrary.VB6Methods.MsgBox6("O Grupo Homogêneo de Exposição (GHE) - Lotação não possui lotações vinculadas ou as lotações não estão vinculadas à unidades!", MsgBoxStyle.Critical, "Crítica")
+						Exit Sub
+					End If
+					iInclGSELotacao = True
+				End If
+			Else
+				If VBLibrary.VB6Methods.MsgBox6("Propaga o registro para as outras lotações/cargos do GHE?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Aviso") = MsgBoxResult.Yes Then
+					n = 0
+					With oGHELotacaoCargo
+						.CodEmpLotacao = CR77Lib.P_EmpLotac
+						.CodEmpCargo = CR77Lib.P_EmpCargo
+						.CodLotacao = ""
+						.CodCargo = ""
+						.CodGHE = sGSELotacao
+						.MontaSet(3)
+						Do While .Retorno = 0
+							If CR77Lib.oModObj.CR_f77LotacaoUnidade(CR77LibLogin.HSIS.CodEmpresa, O_SAU.S_sleNroFilial, CR77Lib.P_EmpLotac, .CodLotacao) Then
+								n = n + 1
+								ReDim Preserve vtGHE(n)
+								vtGHE(n).CodLot = .CodLotacao
+								vtGHE(n).CodCrg = .CodCargo
+							End If
+							.LeProximo(3)
+						Loop
+					End With
+					If n = 0 Then
+						VBLibrary.VB6Methods.MsgBox6("O Grupo Homogêneo de Exposição (GHE) - não possui lotações e cargos vinculados!", MsgBoxStyle.Critical, "Crítica")
+						Exit Sub
+					End If
+					iInclGSELotacao = True
+				End If
+			End If
+		End If
+		If lfModoEdicao <> 1 And sGSECargo <> "" And O_SAU.O_Opcoes.TipoGHE = 1 Then
+			If VBLibrary.VB6Methods.MsgBox6("Propaga o registro para os outros cargos do GHE?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Aviso") = MsgBoxResult.Yes Then
+				n = 0
+				With oGSECrgVinc
+					.CodEmpresa = CR77Lib.P_EmpCargo
+					.TotalSet = True
+					.MontaSet()
+					Do While .Retorno = 0
+						If .CodGSE = sGSECargo AndAlso CR77Lib.oModObj.CR_f77CargoHabilitado(CR77Lib.P_EmpCargo, .CodCargo) Then
+							n = n + 1
+							ReDim Preserve vtCodCargo(n)
+							vtCodCargo(n) = .CodCargo
+						End If
+						.LeProximo()
+					Loop
+				End With
+				If n = 0 Then
+					VBLibrary.VB6Methods.MsgBox6("O Grupo Homogêneo de Exposição (GHE) - Cargo não possui cargos vinculados!", MsgBoxStyle.Critical, "Crítica")
+					Exit Sub
+				End If
+				iInclGSECargo = True
+			End If
+		End If
+		' With TipoGHE 1 every department of the list is paired with every position of the list.
+		If UBound(vtCodLotacao) > 0 Or UBound(vtCodCargo) > 0 Then
+			n = 0
+			For i = If(UBound(vtCodLotacao) > 0, 1, 0) To UBound(vtCodLotacao)
+				For J = If(UBound(vtCodCargo) > 0, 1, 0) To UBound(vtCodCargo)
+					n = n + 1
+					ReDim Preserve vtGHE(n)
+					vtGHE(n).CodLot = vtCodLotacao(i)
+					vtGHE(n).CodCrg = vtCodCargo(J)
+				Next J
+			Next i
+		End If
+		
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+		If CR77LibLogin.HSIS.BDClasse <> 2 Then CR77LibLogin.HSIS.BDConexao.BeginTrans()
+		bTrans = True
+		
+		iIni = If(UBound(vtGHE) > 0, 1, 0)
+		For i = iIni To UBound(vtGHE)
+			With oSauMpExm
+				.CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+				.NroFilial = O_SAU.S_sleNroFilial
+				.CodLotacao = vtGHE(i).CodLot
+				.CodCargo = vtGHE(i).CodCrg
+				.CodExameMedico = O_SAU.S_sleCodExame
+				.PeriodExCompl = cbPeriodicidade.ListIndex + 1
+				.ComplPartExAdm = chkComplPartExAdm.Value + 2 * chkComplPartExPosAdm.Value
+				.ComplPartExDem = chkComplPartExDem.Value
+				.ComplPartExPer = chkComplPartExPer.Value
+				.ComplPartExRet = chkComplPartExRet.Value
+				.ComplPartExTrc = chkComplPartExTrc.Value
+				.ExmMedCplMenor18 = CShort(Val(txCplMenor18.Text))
+				.ExmMedCpl18a45 = CShort(Val(txCpl18a45.Text))
+				.ExmMedCplMaior45 = CShort(Val(txCplMaior45.Text))
+				' The record on screen is inserted in mode 1 (an existing key gives message 15);
+				' in mode 2 a group pair without the record gets it inserted.
+				If .BuscaChave() And lfModoEdicao <> 1 Then
+					.Salva(2)
+				Else
+					.Salva(1)
+				End If
+				If .Retorno <> 0 Then
+					If .Retorno > 2 Then Call CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva-Exame Médico: " & .CodExameMedico)
+					GoTo L1
+				End If
+				Call CR77Lib.oAudit.CR_Registra("Mapa de Exames/" & If(lfModoEdicao = 1, "Inclui", "Altera") & "/Empresa/Filial/Lotação/Cargo/Exame: " & CR77LibLogin.HSIS.CodEmpresa & "/" & O_SAU.S_sleNroFilial & "/" & .CodLotacao & "/" & .CodCargo & "/" & .CodExameMedico)
+			End With
+			If SSTab1.TabEnabled(1) Then
+				With oSauMpExP
+					.CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+					.NroFilial = O_SAU.S_sleNroFilial
+					.CodLotacao = vtGHE(i).CodLot
+					.CodCargo = vtGHE(i).CodCrg
+					.CodExameMedico = O_SAU.S_sleCodExame
+					.ExmMedPerMenor18 = CShort(Val(txMenor18.Text))
+					.ExmMedPer18a45 = CShort(Val(tx18a45.Text))
+					.ExmMedPerMaior45 = CShort(Val(txMaior45.Text))
+					.ExmMedRetorno = CShort(Val(txRetorno.Text))
+					.ExmMedDemRsc1e2 = CShort(Val(txRsc1e2.Text))
+					.ExmMedDemRsc3e4 = CShort(Val(txRsc3e4.Text))
+					If .BuscaChave() Then
+						.Salva(2)
+					Else
+						.Salva(1)
+					End If
+					If .Retorno <> 0 Then
+						If .Retorno > 2 Then Call CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva-Exame Ocupacional: " & .CodExameMedico)
+						GoTo L1
+					End If
+				End With
+			End If
+		Next i
+		
+		If CR77LibLogin.HSIS.BDClasse <> 2 Then CR77LibLogin.HSIS.BDConexao.CommitTrans()
+		bTrans = False
+		
+		' The screen shows the saved record again, in view mode.
+		O_SAU.S_sleCodLotacao = vtGHE(0).CodLot
+		O_SAU.S_sleCodCargo = vtGHE(0).CodCrg
+		lfModoEdicao = 0
+		Call sMostraTela(3)
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+		
+L2: 
+		Call CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Salva")
+L1: 
+		If bTrans Then
+			bTrans = False
+			If CR77LibLogin.HSIS.BDClasse <> 2 Then CR77LibLogin.HSIS.BDConexao.RollbackTrans()
+		End If
+		O_SAU.S_sleCodLotacao = vtGHE(0).CodLot
+		O_SAU.S_sleCodCargo = vtGHE(0).CodCrg
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		
+	End Sub
+	
 	Private Sub cbFilial_Click() Handles cbFilial.Click
 		If Not bProcEnc Then
 			' Val keeps the leading number of the entry text. Changing the branch clears the
@@ -449,6 +669,78 @@ L2:
 	
 	Private Sub chkComplPartExTrc_Click() Handles chkComplPartExTrc.Click
 		sSetEdicao()
+	End Sub
+	
+	''' <summary>
+	''' Copies the exam shown, with its periodic intervals, to the position typed in txCodCargoNovo.
+	''' </summary>
+	Private Sub cmdConfirma_Click() Handles cmdConfirma.Click
+		
+		On Error GoTo L2
+		
+		If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.MapExame, CRSegMgr80.crEnumPrivilegios.CRSEG_PRIV_INCLUSAO, 0) Then
+			Exit Sub
+		End If
+		
+		If Trim(txCodCargoNovo.Text) = "" Then
+			Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+			cmdPLst(2).SetFocus()
+			Exit Sub
+		End If
+		
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+		With oSauMpExm
+			.CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+			.NroFilial = O_SAU.S_sleNroFilial
+			.CodLotacao = O_SAU.S_sleCodLotacao
+			.CodCargo = O_SAU.S_sleCodCargo
+			.CodExameMedico = O_SAU.S_sleCodExame
+			.TotalSet = False
+			.ExclExMed = 0
+			.MontaSet(CR77Lib.P_EmpLotac, CR77Lib.P_EmpExMed)
+			If .Retorno <> 0 Then
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+				Exit Sub
+			End If
+			.CodCargo = txCodCargoNovo.Text
+			.BuscaChave()
+			.Salva(1)
+			If .Retorno > 2 Then
+				Call CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva-Exame Médico: " & .CodExameMedico)
+			Else
+				Call CR77Lib.oAudit.CR_Registra("Mapa de Exames/Inclui/Empresa/Filial/Lotação/Cargo/Exame: " & CR77LibLogin.HSIS.CodEmpresa & "/" & O_SAU.S_sleNroFilial & "/" & O_SAU.S_sleCodLotacao & "/" & txCodCargoNovo.Text & "/" & .CodExameMedico)
+			End If
+		End With
+		If oSauMpExm.TipoExame = 1 Then
+			With oSauMpExP
+				.CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+				.NroFilial = O_SAU.S_sleNroFilial
+				.CodLotacao = O_SAU.S_sleCodLotacao
+				.CodCargo = O_SAU.S_sleCodCargo
+				.CodExameMedico = O_SAU.S_sleCodExame
+				.TotalSet = False
+				.MontaSet()
+				If .Retorno = 0 Then
+					.CodCargo = txCodCargoNovo.Text
+					If .BuscaChave() Then
+						.Salva(2)
+					Else
+						.Salva(1)
+					End If
+					If .Retorno > 2 Then
+						Call CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva-Exame Ocupacional: " & .CodExameMedico)
+					End If
+				End If
+			End With
+		End If
+		
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+		
+L2: 
+		CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Transporte Cargo Novo")
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		
 	End Sub
 	
 	''' <summary>

@@ -254,6 +254,101 @@ ErrorHandler:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Saves the person's exam (S_seiModoAbre 1 inserts it, 0 updates it) and, for an
+    ''' occupational exam (tab 1), its periodic intervals, both in one transaction.
+    ''' </summary>
+    Private Sub sSalva()
+        Dim bTrans As Boolean
+
+        If Not CRTBAR1.CR_BotaoAtivo(crEnumTBBotoes.crTBGravar) Then Exit Sub
+        If Not CR77Lib.CR_f76ChecaUsrPriv(O_Priv.MapIndEx, CRSegMgr80.crEnumPrivilegios.Inclusao, 0) Then Exit Sub
+
+        On Error GoTo ErrorHandler
+
+        If S_seiCodPessoa = 0 Then
+            Call oErr.CR_Msg(24, 16, "Crítica")
+            Exit Sub
+        End If
+        If Trim(txCodExame.Text) = "" Or lblNomeExame.Caption = "" Then
+            Call oErr.CR_Msg(24, 16, "Crítica")
+            If cmdPLst.Enabled Then cmdPLst.SetFocus()
+            Exit Sub
+        End If
+        S_seiCodExame = Trim(txCodExame.Text)
+
+        Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+        If HSIS.BDClasse <> 2 Then HSIS.BDConexao.BeginTrans()
+        bTrans = True
+
+        With oSauMpExInd
+            .CodPessoa = S_seiCodPessoa
+            .CodExameMedico = S_seiCodExame
+            .PeriodExCompl = cbPeriodicidade.ListIndex + 1
+            .ComplPartExAdm = chkComplPartExAdm.Value + 2 * chkComplPartExPosAdm.Value
+            .ComplPartExDem = chkComplPartExDem.Value
+            .ComplPartExPer = chkComplPartExPer.Value
+            .ComplPartExRet = chkComplPartExRet.Value
+            .ComplPartExTrc = chkComplPartExTrc.Value
+            .ExmMedCplMenor18 = CShort(Val(txCplMenor18.Text))
+            .ExmMedCpl18a45 = CShort(Val(txCpl18a45.Text))
+            .ExmMedCplMaior45 = CShort(Val(txCplMaior45.Text))
+            .BuscaChave()
+            .Salva(If(S_seiModoAbre = 1, 1, 2))
+            If .Retorno <> 0 Then
+                If .Retorno > 2 Then Call oErr.CR_Msg(.Retorno, 16, "Salva")
+                GoTo SaidaSub
+            End If
+        End With
+
+        If SSTab1.TabEnabled(1) Then
+            With oSauMpExPInd
+                .CodPessoa = S_seiCodPessoa
+                .CodExameMedico = S_seiCodExame
+                .ExmMedPerMenor18 = CShort(Val(txMenor18.Text))
+                .ExmMedPer18a45 = CShort(Val(tx18a45.Text))
+                .ExmMedPerMaior45 = CShort(Val(txMaior45.Text))
+                .ExmMedRetorno = CShort(Val(txRetorno.Text))
+                .ExmMedDemRsc1e2 = CShort(Val(txRsc1e2.Text))
+                .ExmMedDemRsc3e4 = CShort(Val(txRsc3e4.Text))
+                If .BuscaChave() Then
+                    .Salva(2)
+                Else
+                    .Salva(1)
+                End If
+                If .Retorno <> 0 Then
+                    If .Retorno > 2 Then Call oErr.CR_Msg(.Retorno, 16, "Salva")
+                    GoTo SaidaSub
+                End If
+            End With
+        End If
+
+        If HSIS.BDClasse <> 2 Then HSIS.BDConexao.CommitTrans()
+        bTrans = False
+
+        Call CR77Lib.oAudit.CR_Registra("Mapeamento Individual de Exames/" & If(S_seiModoAbre = 1, "Inclui", "Altera") & "/Matr./Exame: " & CR77Lib.oModObj.CR_fGetMatrExterna(S_seiCodPessoa) & "/" & S_seiCodExame)
+
+        CRTBAR1.CR_SetBotao(crEnumTBBotoes.crTBGravar, crEnumTBBotaoStatus.crTBDesab)
+        CRTBAR1.CR_SetBotao(crEnumTBBotoes.crTBCancela, crEnumTBBotaoStatus.crTBDesab)
+        ' As after Cancel: an inclusion frees the selector for the next person, an edit shows the
+        ' saved record again.
+        If S_seiModoAbre = 1 Then
+            CRMATR1.CR_iBloqueado = False
+        Else
+            Call sMostraTela(0)
+        End If
+        GoTo SaidaSub
+
+ErrorHandler:
+        Call oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Salva")
+SaidaSub:
+        If bTrans Then
+            bTrans = False
+            If HSIS.BDClasse <> 2 Then HSIS.BDConexao.RollbackTrans()
+        End If
+        Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+    End Sub
+
     Private Sub cbPeriodicidade_Click() Handles cbPeriodicidade.Click
         ' Index 9 is the only choice that opens the age-band frame. Every other choice blanks
         ' its three boxes, so stale values are not kept.

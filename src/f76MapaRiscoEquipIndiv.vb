@@ -7,6 +7,9 @@ Partial Friend Class f76MapaRiscoEquipIndiv
     ''' </summary>
     Dim lfCancela As Short
 
+    ' Prefix of the routine names (cStrModulo) of this form.
+    Private Const C_Modulo As String = "f76MapaRiscoEquipIndiv."
+
     Public opESEficacia As VB6ControlArray(Of VB6OptionButton)
     Public opESReqEPIMedProtecao As VB6ControlArray(Of VB6OptionButton)
     Public opESReqEPICodFuncionamento As VB6ControlArray(Of VB6OptionButton)

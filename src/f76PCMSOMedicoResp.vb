@@ -397,12 +397,12 @@ TrataErro:
 
 
         With oSauMdRsp
-            .BD = Saude.HSIS.BDConexao
+            .BD = HSIS.BDConexao
             .TipoBanco = HSIS.BDClasse
         End With
 
         With oSauMdExm
-            .BD = Saude.HSIS.BDConexao
+            .BD = HSIS.BDConexao
             .TipoBanco = HSIS.BDClasse
         End With
 
@@ -428,7 +428,7 @@ TrataErro:
 
 
         With oSauMdRsp
-            .CodEmpresa = Saude.HSIS.CodEmpresa
+            .CodEmpresa = HSIS.CodEmpresa
             .NroFilial = iNroFilial
             ' Only the first match is read; Retorno 0 means the branch has a responsible
             ' physician.

@@ -140,8 +140,8 @@ Friend Class f76PCMSORelatorioAnual
         ' Year, Month and Day come from the masked text converted to a date, so day and month
         ' order follows the current culture. For example, a start of 01/02/2023 read as 1 February
         ' gives "Date(2023,2,1)". The In…To range includes both ends.
-        lsSelFml = lsSelFml & " AND " & "{EXAME_MEDICO_PESSOA.expDataExame} In Date(" & Year(lCH1) & "," & Month(lCH1) & "," & Day(lCH1) & ")"
-        lsSelFml = lsSelFml & " To Date(" & Year(lCH2) & "," & Month(lCH2) & "," & Day(lCH2) & ")"
+        lsSelFml = lsSelFml & " AND " & "{EXAME_MEDICO_PESSOA.expDataExame} In Date(" & Year(lCH1) & "," & Month(lCH1) & "," & VB.Day(lCH1) & ")"
+        lsSelFml = lsSelFml & " To Date(" & Year(lCH2) & "," & Month(lCH2) & "," & VB.Day(lCH2) & ")"
 
         Report1.SelectionFormula = lsSelFml
 

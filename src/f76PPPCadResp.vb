@@ -1,6 +1,20 @@
 Imports VBLibrary
 
 Partial Class f76PPPCadResp
+
+    ' Names this screen uses unqualified: edit modes, toolbar buttons (crTBImprimir is Inclui: print is hidden here) and states, pick list and person selector settings.
+    Private Const NO_EDIT As Short = 0
+    Private Const NEW_EDIT As Short = 1
+    Private Const EDIT As Short = 2
+    Private Const crTBImprimir As Short = CRToolBar80.crEnumTBBotoes.INCLUI
+    Private Const crTBExcluir As Short = CRToolBar80.crEnumTBBotoes.EXCLUI
+    Private Const crTBSalvar As Short = CRToolBar80.crEnumTBBotoes.CR_TB_SALVA
+    Private Const crTBHabilitado As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const crTBDesabilitado As Short = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
+    Private Const crPLTabela As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPLTabela
+    Private Const crPessoa As CRSelMat80.crEnumTipoCadastro = CRSelMat80.crEnumTipoCadastro.crCadPessoa
+    Private Const crTipoPessoaFisica As CRSelMat80.crEnumTipoPessoa = CRSelMat80.crEnumTipoPessoa.crFisica
+    Private Const crUltATIVO As CRSelMat80.crEnumUltimaSituacao = CRSelMat80.crEnumUltimaSituacao.crAtivo
     Dim oSauCadResp     As New oSauPPPCadResp
     Dim lfLoading As Boolean
     ''' <summary>
@@ -293,6 +307,150 @@ L0:
         End If
 
     End Sub
+#End Region
+#Region "CRTBAR1_Clicado"
+    ''' <summary>
+    ''' Toolbar of the screen, joined in New. INCLUI opens an empty responsible, SALVA writes it
+    ''' (NEW_EDIT inserts, EDIT updates), EXCLUI deletes the one shown, CANCELA drops the edits. With
+    ''' chkProcFiliais checked, saving and deleting also reach the other branches of the company.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+
+        Dim i As Short
+        Dim vtFiliais() As Short
+
+        On Error GoTo TrataErro
+
+        Select Case Button.Key
+            Case "SAI"
+                Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+                If CR_f76ChecaUsrPriv(O_SAU.O_Priv.PPPResp, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) = False Then Exit Sub
+                Call sLimpaTela()
+                frResponsaveis.Enabled = True
+                cbFilial.Enabled = True
+                txeDataInicio.Enabled = True
+                CRMATR1.CR_iBloqueado = False
+                lfModoEdicao = NEW_EDIT
+                Call sSetBotoesEdit(True)
+                cbFilial.SetFocus()
+
+            Case "SALVA"
+                ' Saving an edit is also checked against the insert privilege.
+                If CR_f76ChecaUsrPriv(O_SAU.O_Priv.PPPResp, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) = False Then Exit Sub
+                If lfModoEdicao = NO_EDIT Then Exit Sub
+                If Not IsDate6(txeDataInicio.FormattedText) Then
+                    Call oErr.CR_Msg(22, 16, "Crítica")
+                    txeDataInicio.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txNomeResp.Text) = "" Then
+                    Call oErr.CR_Msg(24, 16, "Crítica")
+                    txNomeResp.SetFocus()
+                    Exit Sub
+                End If
+
+                Me.MousePointer = vbHourglass
+                vDataResp = txeDataInicio.FormattedText
+                vtFiliais = fFiliaisOperacao()
+                For i = 0 To UBound(vtFiliais)
+                    With oSauCadResp
+                        .CodEmpresa = HSIS.CodEmpresa
+                        .NroFilial = vtFiliais(i)
+                        .TipoResponsavel = iTipoResp
+                        .DataInicio = vDataResp
+                        .NomeResponsavel = txNomeResp.Text
+                        .CRMCREA = txCRMCREA.Text
+                        .DenomCargo = txCargoResp.Text
+                        .NIT = GetTextBoxValue(txeCampo)
+                        .CPF = GetTextBoxValue(txeCPFNumeroDigito)
+                        .CodEmpMedico = P_EmpExMed
+                        .CodMedico = CInt(Val(txCodMedico.Text))
+                        .TpProfis = If(opTpProfis(0).Value, 1, If(opTpProfis(1).Value, 2, If(opTpProfis(2).Value, 3, 0)))
+                        .dscOC = txdscOC.Text
+                        .UfOC = txUFCRM.Text
+                        .Habilitado = chkHabilitado.Value
+                        ' The branch on screen follows the mode; the other branches get the
+                        ' responsible inserted or updated.
+                        If .BuscaChave() And (lfModoEdicao <> NEW_EDIT Or i > 0) Then
+                            .Salva(EDIT)
+                        Else
+                            .Salva(NEW_EDIT)
+                        End If
+                        If .Retorno <> 0 Then
+                            If .Retorno > 2 Then Call oErr.CR_Msg(.Retorno, 16, "Salva")
+                            GoTo Fim
+                        End If
+                        Call oAudit.CR_Registra("PPP Responsáveis/" & If(lfModoEdicao = NEW_EDIT, "Inclui", "Edita") & "/Filial/Tipo/Data: " & .NroFilial & "/" & iTipoResp & "/" & vDataResp)
+                    End With
+                Next i
+                iNroFilial = vtFiliais(0)
+                lfModoEdicao = NO_EDIT
+                Call sCarregaResp()
+                Call sMostraTela()
+                Call sSetBotoesEdit(False)
+
+            Case "EXCLUI"
+                If CR_f76ChecaUsrPriv(O_SAU.O_Priv.PPPResp, CRSegMgr80.crEnumPrivilegios.crPrvExcluir, 0) = False Then Exit Sub
+                If oErr.CR_Msg(12, 292, "Confirmação") <> MsgBoxResult.Yes Then Exit Sub
+
+                Me.MousePointer = vbHourglass
+                vtFiliais = fFiliaisOperacao()
+                For i = 0 To UBound(vtFiliais)
+                    With oSauCadResp
+                        .CodEmpresa = HSIS.CodEmpresa
+                        .NroFilial = vtFiliais(i)
+                        .TipoResponsavel = iTipoResp
+                        .DataInicio = vDataResp
+                        .Exclui()
+                        If .Retorno <> 0 Then GoTo Fim
+                        Call oAudit.CR_Registra("PPP Responsáveis/Exclui/Filial/Tipo/Data: " & .NroFilial & "/" & iTipoResp & "/" & vDataResp)
+                    End With
+                Next i
+                lfModoEdicao = NO_EDIT
+                Call sCarregaResp()
+                Call sSetBotoesEdit(False)
+
+            Case "CANCELA"
+                ' A stored responsible is read again; a new one is cleared.
+                If lfModoEdicao = NEW_EDIT Then
+                    Call sLimpaTela()
+                Else
+                    Call sMostraTela()
+                End If
+                Call sSetBotoesEdit(False)
+                lfModoEdicao = NO_EDIT
+
+        End Select
+
+Fim:
+        Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+TrataErro:
+        Call oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Fim
+    End Sub
+
+    ''' <summary>
+    ''' The branches an operation reaches: the one on screen first and, with chkProcFiliais checked,
+    ''' every other branch listed in cbFilial ("TODAS", the company-wide entry, only when on screen).
+    ''' </summary>
+    Private Function fFiliaisOperacao() As Short()
+        Dim vtFiliais() As Short = {iNroFilial}
+        Dim i, n As Short
+        If chkProcFiliais.Value = VBRUN.CheckBoxConstants.vbChecked Then
+            For i = 0 To CShort(cbFilial.ListCount - 1)
+                n = CShort(Val(cbFilial.List(i)))
+                If n <> 0 And n <> iNroFilial Then
+                    ReDim Preserve vtFiliais(UBound(vtFiliais) + 1)
+                    vtFiliais(UBound(vtFiliais)) = n
+                End If
+            Next i
+        End If
+        Return vtFiliais
+    End Function
 #End Region
 #Region "Form_Load"
     Private Sub Form_Load() Handles MyBase.Load

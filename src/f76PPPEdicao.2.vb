@@ -629,5 +629,119 @@ Trata_Erro:
         End If
     End Sub
 
+    ' "Geração PPP": writes a profile header (SAU_PERFIL_PROF) for each person that oSauPPP.MontaSet
+    ' selects with the frame's options: option 0 a branch, 1 a lotação, 2 and 3 the person typed
+    ' in txMatr; with "PPP para rescisões" only people dismissed in the date interval (and
+    ' selection process). The parts of each profile are then edited with the buttons beside.
+    Private Sub cmdSalva_Click() Handles cmdSalva.Click
+        Dim iRetorno As Short
+        Dim iOpcao As Short
+        Dim iGerados As Short
+        Dim bGrava As Boolean
+
+        On Error GoTo Trata_Erro
+
+        If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.PPPEdicao, CRSegMgr80.crEnumPrivilegios.CR_PODE_INCLUIR, 0) Then Exit Sub
+
+        If Not IsDate6(txeData.FormattedText) Then
+            iRetorno = CR77Lib.oErr.CR_Msg(22, 64, "Crítica")
+            txeData.SetFocus()
+            Exit Sub
+        End If
+
+        ' The generation option is oSauPPP's filter: 1 branch, 2 lotação, 3 and 4 one person.
+        iOpcao = 0
+        For i As Short = 0 To 3
+            If optOpc(i).Value Then iOpcao = i + 1
+        Next
+        If iOpcao = 0 Then
+            iRetorno = CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
+            Exit Sub
+        End If
+        If iOpcao = 2 Then
+            ' A lotação needs a specific branch, as in the search.
+            If Trim(txCodLotacaoE.Text) = "" Or iNroFilial = 0 Then
+                iRetorno = CR77Lib.oErr.CR_Msg(134, 64, "Crítica")
+                Exit Sub
+            End If
+        ElseIf iOpcao >= 3 Then
+            If lCodPessoaE <= 0 Then
+                iRetorno = CR77Lib.oErr.CR_Msg(190, 64, "Crítica")
+                txMatr.SetFocus()
+                Exit Sub
+            End If
+        End If
+        If chkPPPResc.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+            If Not IsDate6(txeDataInicioE.FormattedText) Then
+                iRetorno = CR77Lib.oErr.CR_Msg(22, 64, "Crítica")
+                txeDataInicioE.SetFocus()
+                Exit Sub
+            End If
+            If Not IsDate6(txeDataFinalE.FormattedText) Then
+                iRetorno = CR77Lib.oErr.CR_Msg(22, 64, "Crítica")
+                txeDataFinalE.SetFocus()
+                Exit Sub
+            End If
+            If DateDiff6("d", txeDataInicioE.FormattedText, txeDataFinalE.FormattedText) < 0 Then
+                iRetorno = CR77Lib.oErr.CR_Msg(238, 16, "Crítica")
+                txeDataInicioE.SetFocus()
+                Exit Sub
+            End If
+        End If
+
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+        iGerados = 0
+        With oSauPPP
+            .CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+            .OpcFiltro = iOpcao
+            .NroFilial = iNroFilial
+            .CodLotacao = Trim(txCodLotacaoE.Text)
+            .CodPessoa = lCodPessoaE
+            .PppResc = If(chkPPPResc.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked, 1, 0)
+            .DataIBusca = txeDataInicioE.FormattedText
+            .DataFBusca = txeDataFinalE.FormattedText
+            .IdProc = Trim(txIdProc.Text)
+            .MontaSet()
+            If .Retorno <> 0 Then
+                iRetorno = CR77Lib.oErr.CR_Msg(16, 64, "Geração PPP")
+                GoTo Fim
+            End If
+
+            Do While .Retorno = 0
+                .DataEmissao = txeData.FormattedText
+                .Ano = Year(CDate(txeData.FormattedText))
+                ' A profile already kept for the person is left alone when "Preserva perfis
+                ' pré-existentes" is checked, and updated otherwise.
+                bGrava = True
+                If .BuscaChave(0) Then
+                    If chkPerfilPre.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+                        bGrava = False
+                    Else
+                        .Salva(2)
+                    End If
+                Else
+                    .Salva(1)
+                End If
+                If bGrava AndAlso .Retorno = 0 Then
+                    iGerados = iGerados + 1
+                    oAudit.CR_Registra("PPP/Gera/Matr.: " & .NroMatrExterno)
+                End If
+                .LeProximoIncl()
+            Loop
+        End With
+
+        MsgBox6(iGerados & " PPP gerado(s).", MsgBoxStyle.Information, "Geração PPP")
+        Call sSetBotoesEdit(False)
+        Call o_CarregaMatriculas()
+
+Fim:
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+Trata_Erro:
+        iRetorno = CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Geração PPP")
+        Resume Fim
+    End Sub
+
 
 End Class

@@ -3,6 +3,17 @@ Imports VBLibrary
 Partial Friend Class f76PPPEdicao
     Inherits VBLibrary.VB6Form
 
+    ' Names this screen uses unqualified: pick list kinds (both read Sql), privileges, the print button and its states, the Enter key.
+    Private Const PLST_TABELA As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPLTabela
+    Private Const PLST_MATRICULA As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPLListaMatricula
+    Private Const SEG_INCLUSAO As Integer = CRSegMgr80.crEnumPrivilegios.Incluir
+    Private Const SEG_EXCLUSAO As Integer = CRSegMgr80.crEnumPrivilegios.Excluir
+    Private Const SEG_IMPRESSAO As Integer = CRSegMgr80.crEnumPrivilegios.Imprimir
+    Private Const TBB_IMPRIME As Short = CRToolBar80.crEnumTBBotoes.crTBImprime
+    Private Const TBB_BOT_HABILITADO As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const TBB_BOT_DESABILITADO As Short = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
+    Private Const KEY_RETURN As Short = VBLibrary.VBRUN.KeyCodeConstants.vbKeyReturn
+
     Private oSauPPP As New oSauPPP
     Private sTipoPessoa As String = ""
     Private sCodAgrupMatr As String = ""

@@ -1,6 +1,13 @@
 Partial Class f76PPPExamesEdita
 
     Inherits VBLibrary.VB6Form
+
+    ' Names this screen uses unqualified: the Salva button and its states, pick list kinds.
+    Private Const crCONFIRMA As Short = CRToolBar80.crEnumTBBotoes.CR_TB_SALVA
+    Private Const crHABILITADO As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const crDESABILITADO As Short = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
+    Private Const crPLNENHUM As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crNone
+    Private Const crPLSQL As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPListSQL
     ''' <summary>
     ''' 0 means editing an existing record and 1 means adding one. Save deletes the stored record
     ''' first only when this is 0.

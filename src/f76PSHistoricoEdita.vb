@@ -1,5 +1,11 @@
 Friend Class f76PSHistoricoEdita
 	Inherits VBLibrary.VB6Form
+
+    ' Names this screen uses unqualified: toolbar buttons Salva/Cancela and their states.
+    Private Const crSALVA As Short = CRToolBar80.crEnumTBBotoes.CR_TB_SALVA
+    Private Const crCANCELA As Short = CRToolBar80.crEnumTBBotoes.CANCELA
+    Private Const crHABILITADA As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const crDESABILITADA As Short = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
 	Private oSauMdMv As New oSauMedMovim
 	
 	Private oSauMF As New oSauMedFarm

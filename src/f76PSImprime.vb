@@ -102,9 +102,9 @@ Partial Class f76PSImprime
             If CRLib80.CRBiblioteca.GetTextBoxValue(Me.txeDataInicio) <> "" Then
                 ' The Crystal In ... To range includes both end dates.
                 sSelect = sSelect & " AND {SAU_MEDICAMENTO_MOVIM.mmvDataRegistro} In Date(" _
-                    & Year(lDataInicio) & "," & Month(lDataInicio) & "," & Day(lDataInicio) & ")"
+                    & Year(lDataInicio) & "," & Month(lDataInicio) & "," & VB.Day(lDataInicio) & ")"
                 sSelect = sSelect & " To Date(" _
-                    & Year(lDataFinal) & "," & Month(lDataFinal) & "," & Day(lDataFinal) & ")"
+                    & Year(lDataFinal) & "," & Month(lDataFinal) & "," & VB.Day(lDataFinal) & ")"
             End If
         End If
 

@@ -7,6 +7,11 @@ Imports VB = Microsoft.VisualBasic
 Friend Class f76PSMateriais
     Inherits VB6Form
 
+    ' Names this screen uses unqualified: privileges (the toolbar buttons are qualified with crEnumTBBotoes).
+    Private Const crAltera As Integer = CRSegMgr80.crEnumPrivilegios.Alterar
+    Private Const crExclui As Integer = CRSegMgr80.crEnumPrivilegios.Excluir
+    Private Const crImprime As Integer = CRSegMgr80.crEnumPrivilegios.Imprimir
+
     Private lfLoading As Short
     Private oSauMdcm As New oSauMedicam
     Private Report1 As New CRRelMgr80.CRGerenciadorRelatorios
@@ -137,7 +142,7 @@ Friend Class f76PSMateriais
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("romtfa", False, 0)
                 ' A False result means the print failed, and the report's own code and message are
                 ' shown.
-                If Report1.Action(RptDestinoTipo.rptImpressora) = False Then
+                If Report1.Action(CRRelMgr80.RptDestinoTipo.rptImpressora) = False Then
                     CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, _
                                    Report1.MsgErro, _
                                    CR_ERRO_CODIGO.crErr_DEBUG, _

@@ -696,9 +696,9 @@ L_sBuscaCID_1:
 
 		' Dates are passed as Date(year, month, day) built from parts, so the formula does not
 		' depend on how the date text is written.
-		sRsmSql = sRsmSql & " AND {HIST_AFASTAMENTO.hafDataInicioAfast} <= Date(" & Year(txeDataFinal.FormattedText) & "," & Month(txeDataFinal.FormattedText) & "," & Day(txeDataFinal.FormattedText) & ")"
+		sRsmSql = sRsmSql & " AND {HIST_AFASTAMENTO.hafDataInicioAfast} <= Date(" & Year(txeDataFinal.FormattedText) & "," & Month(txeDataFinal.FormattedText) & "," & VB.Day(txeDataFinal.FormattedText) & ")"
 
-		sRsmSql = sRsmSql & " AND (IsNull({HIST_AFASTAMENTO.hafDataRetorno}) OR {HIST_AFASTAMENTO.hafDataRetorno} >= Date(" & Year(txeDataInicial.FormattedText) & "," & Month(txeDataInicial.FormattedText) & "," & Day(txeDataInicial.FormattedText) & "))"
+		sRsmSql = sRsmSql & " AND (IsNull({HIST_AFASTAMENTO.hafDataRetorno}) OR {HIST_AFASTAMENTO.hafDataRetorno} >= Date(" & Year(txeDataInicial.FormattedText) & "," & Month(txeDataInicial.FormattedText) & "," & VB.Day(txeDataInicial.FormattedText) & "))"
 
 		' intTpRes is the optOpcEmis index plus one, limited to the combinations optOpc_Click
 		' enables. When no combination matches, it keeps its value from the previous print, which
@@ -736,8 +736,8 @@ L_sBuscaCID_1:
 		Report1.SelectionFormula = sRsmSql
 		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'")
 		Report1.SetFormula("TpRes= " & CStr(intTpRes), 1)
-		Report1.SetFormula("DataInicio= Date(" & Year(txeDataInicial.FormattedText) & "," & Month(txeDataInicial.FormattedText) & "," & Day(txeDataInicial.FormattedText) & ")", 2)
-		Report1.SetFormula("DataRefer= Date(" & Year(txeDataFinal.FormattedText) & "," & Month(txeDataFinal.FormattedText) & "," & Day(txeDataFinal.FormattedText) & ")", 3)
+		Report1.SetFormula("DataInicio= Date(" & Year(txeDataInicial.FormattedText) & "," & Month(txeDataInicial.FormattedText) & "," & VB.Day(txeDataInicial.FormattedText) & ")", 2)
+		Report1.SetFormula("DataRefer= Date(" & Year(txeDataFinal.FormattedText) & "," & Month(txeDataFinal.FormattedText) & "," & VB.Day(txeDataFinal.FormattedText) & ")", 3)
 
 		' OrdemImp 2 matches the export's ordering by absence date under opOrdem(0); 1 is by name.
 		If opOrdem(0).Value Then

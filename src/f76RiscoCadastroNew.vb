@@ -444,6 +444,162 @@ TrataErro:
 		Call PL1.Ativa()
 	End Sub
 	
+	''' <summary>
+	''' Toolbar of the screen, joined in New. INCLUI opens an empty risk (in the group picked in the
+	''' tree), SALVA writes it (mode 1 inserts, 2 updates), EXCLUI deletes the risk shown, CANCELA
+	''' drops the edits and IMPRIME prints the catalogue through Report1.
+	''' </summary>
+	Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+		
+		Dim iGrp As Short
+		' Chemical agent type code at each position of cbTipoAgente, as sMostraTela reads it back.
+		Dim vtTipoQuimico() As Short = {1, 2, 7, 3, 4, 5, 6, 8}
+		
+		On Error GoTo TrataErro
+		
+		Select Case Button.Key
+			Case "SAI"
+				VBLibrary.VB6Methods.Unload6(Me)
+				Exit Sub
+				
+			Case "INCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadRisco, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) Then Exit Sub
+				Call sLimpaTela()
+				Me.frRisco.Enabled = True
+				Me.cbGrupoRisco.Enabled = True
+				Me.txCodRisco.Enabled = True
+				If Me.iCodGrpRisco > 0 Then Me.cbGrupoRisco.ListIndex = Me.iCodGrpRisco - 1
+				Me.lfModoEdicao = 1
+				Call sSetBotoesEdit(True)
+				Me.cbGrupoRisco.SetFocus()
+				
+			Case "SALVA"
+				' Saving an edit is also checked against the insert privilege.
+				If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadRisco, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) Then Exit Sub
+				If Me.lfModoEdicao = 0 Then Exit Sub
+				If Me.cbGrupoRisco.ListIndex < 0 Then
+					Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+					Me.cbGrupoRisco.SetFocus()
+					Exit Sub
+				End If
+				If Val(Me.txCodRisco.Text) <= 0 Then
+					Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+					Me.txCodRisco.SetFocus()
+					Exit Sub
+				End If
+				If Trim(Me.txDenominacao.Text) = "" Then
+					Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+					Me.txDenominacao.SetFocus()
+					Exit Sub
+				End If
+				
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				iGrp = Me.cbGrupoRisco.ListIndex + 1
+				With Me.oSauRsc
+					.CodEmpresa = CR77Lib.P_EmpExMed
+					.CodGrupoRisco = iGrp
+					.CodRisco = CShort(Val(Me.txCodRisco.Text))
+					.Denominacao = Me.txDenominacao.Text
+					.CodAgenteInsPerPen = Me.txGrandeza.Text
+					.Descricao = Me.txObserv.Text
+					.codAgente = Me.txCodAgente.Text
+					If Me.lfModoEdicao = 1 Then .CodAgenteAposEsp = ""
+					' Biological positions are code - 1.
+					If iGrp = 2 And Me.cbTipoAgente.ListIndex >= 0 Then
+						.TipoAgente = vtTipoQuimico(Me.cbTipoAgente.ListIndex)
+					ElseIf iGrp = 3 And Me.cbTipoAgente.ListIndex >= 0 Then
+						.TipoAgente = Me.cbTipoAgente.ListIndex + 1
+					Else
+						.TipoAgente = 0
+					End If
+					.IdRuido = Me.chkIdRuido.Value
+					.IdCalor = Me.chkIdCalor.Value
+					.IdRadiacao = Me.chkIdRadiacao.Value
+					.IdUmidade = Me.chkIdUmidade.Value
+					.IdVibracao = Me.chkIdVibracao.Value
+					.IdPressao = Me.chkIdPressao.Value
+					If Me.chkCalor.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+						.IdCalorFrio = 1
+					ElseIf Me.chkFrio.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked Then
+						.IdCalorFrio = 2
+					Else
+						.IdCalorFrio = 0
+					End If
+					.Habilitado = Me.chkHabilitado.Value
+					.TpAval = If(Me.opCritAval(0).Value, 1, If(Me.opCritAval(1).Value, 2, 0))
+					' A unit goes only with the quantitative criterion; unit code n is list index n - 1.
+					.UnMed = If(.TpAval = 1 And Me.cbUnidadeMedida.ListIndex >= 0, Me.cbUnidadeMedida.ListIndex + 1, 0)
+					.BuscaChave()
+					.Salva(Me.lfModoEdicao)
+					If .Retorno > 2 Then
+						Call CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+					ElseIf .Retorno = 0 Then
+						Call CR77Lib.oAudit.CR_Registra("Cadastro de Riscos/" & If(Me.lfModoEdicao = 1, "Inclui", "Edita") & "/Grupo/Risco: " & .CodGrupoRisco & "/" & .CodRisco)
+						Me.iCodGrpRisco = .CodGrupoRisco
+						Me.iCodRisco = .CodRisco
+						Me.lfModoEdicao = 0
+						Call sSetBotoesEdit(False)
+						Call sCarregaRiscos()
+						Call sMostraTela()
+					End If
+				End With
+				
+			Case "EXCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadRisco, CRSegMgr80.crEnumPrivilegios.crPrvExcluir, 0) Then Exit Sub
+				If CR77Lib.oErr.CR_Msg(12, 292, "Confirmação") <> MsgBoxResult.Yes Then Exit Sub
+				
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				With Me.oSauRsc
+					.CodEmpresa = CR77Lib.P_EmpExMed
+					.CodGrupoRisco = Me.iCodGrpRisco
+					.CodRisco = Me.iCodRisco
+					.Exclui()
+					If .Retorno = 0 Then
+						Call CR77Lib.oAudit.CR_Registra("Cadastro de Riscos/Exclui/Grupo/Risco: " & Me.iCodGrpRisco & "/" & Me.iCodRisco)
+						Me.iCodRisco = 0
+						Me.lfModoEdicao = 0
+						Call sCarregaRiscos()
+						Call sLimpaTela()
+						Call sSetBotoesEdit(False)
+					End If
+				End With
+				
+			Case "CANCELA"
+				' An edited risk is read again; a new one is cleared.
+				If Me.lfModoEdicao <> 1 Then
+					Call sMostraTela()
+				Else
+					Call sLimpaTela()
+				End If
+				Call sSetBotoesEdit(False)
+				Me.lfModoEdicao = 0
+				
+			Case "IMPRIME"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadRisco, CRSegMgr80.crEnumPrivilegios.crPrvExecutar, 0) Then Exit Sub
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				Call Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
+				Report1.SelectionFormula = "{SAU_CAD_RISCO.srsCodEmpresa} = '" & CR77Lib.P_EmpExMed & "'"
+				' From pack 24 on the catalogue keeps disabled risks, which are left out here as in
+				' the pick lists.
+				If Me.iNrSP >= 24 Then
+					Report1.SelectionFormula = Report1.SelectionFormula & " AND (IsNull({SAU_CAD_RISCO.srsHabilitado}) or {SAU_CAD_RISCO.srsHabilitado}=0)"
+				End If
+				Call Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rocdri", False, 0)
+				If Not Report1.Action(1) Then
+					Call CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
+				End If
+				
+		End Select
+		
+Sai:
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+TrataErro:
+		Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+		Resume Sai
+	End Sub
+	
 	Private Sub Form_Load() Handles MyBase.Load
 		Call CR77Lib.setaHelpContextID(Me)
 		

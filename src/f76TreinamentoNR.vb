@@ -4,6 +4,26 @@ Imports CRLib80.CRBiblioteca
 
 Friend Class f76TreinamentoNR
     Inherits VBLibrary.VB6Form
+
+    ' Names this screen uses unqualified: booleans, edit modes (0 idle, 1 include, 2 edit), toolbar buttons and states, pick list and person selector settings.
+    Private Const crFALSO As Boolean = False
+    Private Const crVERDADEIRO As Boolean = True
+    Private Const VERDADEIRO As Boolean = True
+    Private Const INATIVO As Short = 0
+    Private Const crtInsere As Short = 1
+    Private Const crtEditavel As Short = 2
+    Private Const crCODigo As Short = CRToolBar80.crEnumTBBotoes.INCLUI
+    Private Const crINSIRE As Short = CRToolBar80.crEnumTBBotoes.INCLUI
+    Private Const crEXCLUI As Short = CRToolBar80.crEnumTBBotoes.EXCLUI
+    Private Const crGRAVA As Short = CRToolBar80.crEnumTBBotoes.CR_TB_SALVA
+    Private Const crCANCELA As Short = CRToolBar80.crEnumTBBotoes.CANCELA
+    Private Const crENABLED As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const crDISABLED As Short = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
+    Private Const crPLTPTabela As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPListabela
+    Private Const crPLTPMatriz As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPListSQL
+    Private Const crCadastro_Normal As CRSelMat80.crEnumTipoCadastro = CRSelMat80.crEnumTipoCadastro.crMatricNormal
+    Private Const crzTrabalhador As CRSelMat80.crEnumTipoPessoa = CRSelMat80.crEnumTipoPessoa.crFuncionario
+    Private Const crTodasSit As CRSelMat80.crEnumUltimaSituacao = CRSelMat80.crEnumUltimaSituacao.crTodas
     '--------------------------------------------------------------------------------------
     Private lfModoEdicao As Short
     Private lfTbVz As Short

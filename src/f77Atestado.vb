@@ -8,6 +8,12 @@ Imports VBLibrary.VB6Functions
 
 Friend Class f77Atestado
 	Inherits VBLibrary.VB6Form
+
+    ' Names this screen uses unqualified: booleans, toolbar button states.
+    Private Const BOfalso As Boolean = False
+    Private Const BOverdadeiro As Boolean = True
+    Private Const crBotaoHabilitado As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const crBotaoDesabilitado As Short = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
     Dim lfLoading As Short
     Dim lCodPessoa As Integer
     Dim oSauCslt As oSauConsulta

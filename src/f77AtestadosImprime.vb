@@ -42,7 +42,7 @@ Partial Friend Class f77AtestadosImprime
         ' optOpc(1) is optOpc_000 because the array lists optOpc_001 first, so reordering that
         ' array changes which option adds the date and time conditions.
         If optOpc(1).Value = True Then
-            sFilter = sFilter & " AND {SAU_CONSULTA.cslDataConsulta} = Date(" & Year(O_SAU.P_cslDataConsulta) & "," & Month(O_SAU.P_cslDataConsulta) & "," & Day(O_SAU.P_cslDataConsulta) & ")"
+            sFilter = sFilter & " AND {SAU_CONSULTA.cslDataConsulta} = Date(" & Year(O_SAU.P_cslDataConsulta) & "," & Month(O_SAU.P_cslDataConsulta) & "," & VB.Day(O_SAU.P_cslDataConsulta) & ")"
             sFilter = sFilter & " AND {SAU_CONSULTA.cslHoraConsulta} = '" & O_SAU.P_cslHoraConsulta & "'"
         End If
 

@@ -13,6 +13,10 @@ Imports CR77LibView
 ''' </summary>
 Friend Class f77AtvIndivImprime
 	Inherits VB6Form
+
+    ' Names this screen uses unqualified: pick list kinds (both list the rows of Sql).
+    Private Const crLongPickList As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPListSQL
+    Private Const crShortPickList As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPListSQL
     Private lsUsrPrivInd As String = ""
 	Private iNroPrm As Short
     Private sCodAgrupMatr As String = ""

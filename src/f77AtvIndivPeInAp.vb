@@ -210,6 +210,47 @@ Erro:
     End Sub
 
     ''' <summary>
+    ''' Saves the link on screen: after INCLUI (activity box enabled) a new one for the person picked
+    ''' in CRMATR1; otherwise the grid row opened by double-click, whose date and "Desabilitado" box
+    ''' may have changed. The toolbar has already checked the fields.
+    ''' </summary>
+    Private Sub sSalva()
+        On Error GoTo Erro
+        Dim bInclui As Boolean = txCodAtv.Enabled
+
+        With oRglPeinap
+            If bInclui Then
+                .CodPessoa = CRMATR1.CR_oCodPessoa
+                .CodCargo = Trim(txCodCargo.Text)
+                .CodAtvPeInAp = Trim(txCodAtv.Text)
+            Else
+                .CodPessoa = RglCodPessoa
+                grAtv.Col = 0
+                .CodCargo = grAtv.Text
+                grAtv.Col = 2
+                .CodAtvPeInAp = grAtv.Text
+            End If
+            If .CodPessoa = 0 Or .CodAtvPeInAp = "" Then
+                Call oErr.CR_Msg(24, vbCritical, "Crítica")
+                Exit Sub
+            End If
+            .DtVinculacao = Trim(mskDtVinculacao.Text)
+            .Habilitado = ChkDesabilitado.Value
+            .BuscaChave()
+            .Salva(If(bInclui, 1, 2))
+            If .Retorno <> 0 Then Exit Sub
+            RglCodPessoa = .CodPessoa
+        End With
+
+        CRTBAR1.CR_SetBotao(crTBGravar, crTBDesativado)
+        sCarregaGrid()
+        Exit Sub
+Erro:
+        oErr.CR_TrataErros(Err.Number, ErrorToString(), vbOKOnly, "Salva")
+        MousePointer = vbDefault
+    End Sub
+
+    ''' <summary>
     ''' Indice is the index set in cmdPLst_Click: 0 is activity and 1 is cargo. A Status of False
     ''' means nothing was picked, so only the hourglass is cleared.
     ''' </summary>

@@ -97,7 +97,7 @@ Partial Friend Class f77BRGDI_Ata
         Select Case Button.Key
             Case "INCLUI" 'INCLUSÃO
                 With CRTBAR1
-                    If Not CR_f76ChecaUsrPriv(Brigada, CRSegMgr80.crEnumPrivilegios.crINC, 0) Then Exit Sub
+                    If Not CR_f76ChecaUsrPriv(O_Priv.Brigada, CRSegMgr80.crEnumPrivilegios.crINC, 0) Then Exit Sub
 
                     ' The toolbar's cancel action runs before entering inclusion mode, and then
                     ' deletion is disabled.
@@ -108,7 +108,7 @@ Partial Friend Class f77BRGDI_Ata
             Case "SALVA" 'SALVAR
                 With CRTBAR1
                     ' Saving needs the same inclusion privilege as INCLUI.
-                    If Not CR_f76ChecaUsrPriv(Brigada, CRSegMgr80.crEnumPrivilegios.crINC, 0) Then Exit Sub
+                    If Not CR_f76ChecaUsrPriv(O_Priv.Brigada, CRSegMgr80.crEnumPrivilegios.crINC, 0) Then Exit Sub
 
                     ' Empty or blank-only text is rejected before anything else, even when nothing
                     ' changed since the last save.

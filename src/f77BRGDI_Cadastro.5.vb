@@ -7,6 +7,12 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class f77BRGDI_Cadastro
 	Inherits VBLibrary.VB6Form
 
+    ' Names this screen uses unqualified: privileges, the Cancela button (clears and re-lists after a delete).
+    Private Const crIncluir As Integer = CRSegMgr80.crEnumPrivilegios.Incluir
+    Private Const crExcluir As Integer = CRSegMgr80.crEnumPrivilegios.Excluir
+    Private Const crImprimir As Integer = CRSegMgr80.crEnumPrivilegios.Imprimir
+    Private Const crToolBarSalva As Short = CRToolBar80.crEnumTBBotoes.CANCELA
+
     Private Sub CRTBAR1_Clicado(Button) Handles CRTBAR1.Clicado
 
         ' Any runtime error in any branch jumps to L1, is shown through oErr, and then resumes at
@@ -122,8 +128,8 @@ Partial Friend Class f77BRGDI_Cadastro
 
                     End If
 
-                    ' This runs whether or not the deletion was confirmed, so the save button is
-                    ' triggered even when the user answers No.
+                    ' This runs whether or not the deletion was confirmed: Cancela clears the tab and
+                    ' re-lists it even when the user answers No.
                     CRTBAR1.CR_ClicaBotao(crToolBarSalva)
 
                 End If

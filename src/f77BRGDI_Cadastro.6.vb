@@ -51,7 +51,7 @@ Partial Class f77BRGDI_Cadastro
         ' year".
         Report1.SetFormula("Vigencia= '" & Year(CDate(txeDataInicio.FormattedText)) & "/" & Year(CDate(txeDataFim.FormattedText)) & "'", 0)
         Report1.SetFormula("Reuniao= '" & txtDescRel.Text & "'", 1)
-        Report1.SetFormula("Dia= '" & Day(CDate(mskDataRel.FormattedText)) & "'", 2)
+        Report1.SetFormula("Dia= '" & VB.Day(CDate(mskDataRel.FormattedText)) & "'", 2)
         Report1.SetFormula("Mes= '" & Month(CDate(mskDataRel.FormattedText)) & "'", 3)
         Report1.SetFormula("Ano= '" & Year(CDate(mskDataRel.FormattedText)) & "'", 4)
 

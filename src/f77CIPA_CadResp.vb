@@ -1,6 +1,17 @@
 Partial Friend Class f77CIPA_CadResp
     Inherits VBLibrary.VB6Form
 
+    ' Names this screen uses unqualified: toolbar button states, privileges, pick list kind, person selector settings.
+    Private Const CRTBAR_BOTAO_HABILITADO As Short = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
+    Private Const CRTBAR_BOTAO_DESABILITADO As Short = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
+    Private Const P_BOTAO_NOVO As Integer = CRSegMgr80.crEnumPrivilegios.Incluir
+    Private Const P_BOTAO_CONFIRMA As Integer = CRSegMgr80.crEnumPrivilegios.Incluir
+    Private Const P_BOTAO_EXCLUI As Integer = CRSegMgr80.crEnumPrivilegios.Excluir
+    Private Const PL_MENU_FIXO As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPListSQL
+    Private Const CRCAD_PESSOAL As CRSelMat80.crEnumTipoCadastro = CRSelMat80.crEnumTipoCadastro.crTpCadMOdPessoal
+    Private Const CRPES_TPFISICA As CRSelMat80.crEnumTipoPessoa = CRSelMat80.crEnumTipoPessoa.crFisica
+    Private Const CRATUAL_TODAS As CRSelMat80.crEnumUltimaSituacao = CRSelMat80.crEnumUltimaSituacao.crTodas
+
 Dim oSauCipaResp As New o77SauCipaEmpregResp
 Dim lfLoading As Boolean
 ''' <summary>

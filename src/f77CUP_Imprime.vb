@@ -440,8 +440,8 @@ L1:
         End If
         ' The dates are rebuilt from year, month and day so the report formula does not depend on
         ' the text format of the masked fields. The In ... To range includes both end dates.
-        sFormula = "{SAU_CUP_DET.DATACAD} In Date(" & Year(CDate(mskDataIni.FormattedText)) & "," & Month(CDate(mskDataIni.FormattedText)) & "," & Day(CDate(mskDataIni.FormattedText)) & ")"
-        sFormula = sFormula & " To Date(" & Year(CDate(mskDataFim.FormattedText)) & "," & Month(CDate(mskDataFim.FormattedText)) & "," & Day(CDate(mskDataFim.FormattedText)) & ") "
+        sFormula = "{SAU_CUP_DET.DATACAD} In Date(" & Year(CDate(mskDataIni.FormattedText)) & "," & Month(CDate(mskDataIni.FormattedText)) & "," & VB.Day(CDate(mskDataIni.FormattedText)) & ")"
+        sFormula = sFormula & " To Date(" & Year(CDate(mskDataFim.FormattedText)) & "," & Month(CDate(mskDataFim.FormattedText)) & "," & VB.Day(CDate(mskDataFim.FormattedText)) & ") "
         sFormula = sFormula & " AND {SAU_CUP_CADASTRO.CODEMPRESA} = '" & HSIS.CodEmpresa & "'"
 
         sWhere = ""

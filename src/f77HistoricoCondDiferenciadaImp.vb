@@ -109,8 +109,8 @@ Partial Friend Class f77HistoricoCondDiferenciadaImp
 
         If GetTextBoxValue(txeDataInicio) <> "" Then
             ' Builds an inclusive Crystal range; year 2023, month 3, day 5 becomes Date(2023,3,5).
-            sFORMULA += " AND {HIST_COND_DIFER.hcdDataInicio} In Date(" & Year(dDataInicio) & "," & Month(dDataInicio) & "," & Day(dDataInicio) & ")"
-            sFORMULA += " To Date(" & Year(dDataFinal) & "," & Month(dDataFinal) & "," & Day(dDataFinal) & ")"
+            sFORMULA += " AND {HIST_COND_DIFER.hcdDataInicio} In Date(" & Year(dDataInicio) & "," & Month(dDataInicio) & "," & VB.Day(dDataInicio) & ")"
+            sFORMULA += " To Date(" & Year(dDataFinal) & "," & Month(dDataFinal) & "," & VB.Day(dDataFinal) & ")"
         End If
 
         'Restrição de Acesso Geral

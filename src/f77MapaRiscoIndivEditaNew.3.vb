@@ -193,6 +193,91 @@ TrataErro:
         Resume Sai_CRTBAR1_Clicado
     End Sub
 	
+    ''' <summary>
+    ''' Saves the person's risk record: after INCLUI (mode 1) a new one for the person picked in
+    ''' CRMATR1, after EDITA (mode 2) the record shown. The tree is then reloaded, as after a delete.
+    ''' </summary>
+    Private Sub sSalva()
+        Dim iEpc, iEpi As Short
+        ' GerProtecaoEpiEpc by EPC (0 none, 1 effective, 2 not due) * 3 + EPI (same), the codes
+        ' sMostraTela reads back.
+        Dim vtEpiEpc() As Short = {0, 3, 6, 2, 1, 8, 4, 7, 5}
+
+        If lfModoEdicao = 0 Then Exit Sub
+        If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.MapRisco, crEnumPrivilegios.ePrivInclusao, 0) Then Exit Sub
+
+        On Error GoTo TrataErro
+
+        If mAmbCodPessoa = 0 Then
+            Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+            Exit Sub
+        End If
+
+        MousePointer = MousePointerConstants.vbHourglass
+        With oSauMpRsc
+            .CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+            .NroFilial = mAmbNroFilial
+            .CodLotacao = mAmbCodLotacao
+            .CodCargo = mAmbCodCargo
+            .CodGrupoRisco = mAmbCodGrupoRisco
+            .CodRisco = mAmbCodRisco
+            .DataRegistro = mAmbDataRegistro
+            .CodPessoa = mAmbCodPessoa
+
+            .GerTipoExposicao = If(opGerExp(0).Value, 0, If(opGerExp(1).Value, 1, 2))
+            .GerRiscoEliminado = chkRiscoElim.Value
+            .GerDataEliminacaoRisco = If(VB6Methods.IsDate6(txeDataEliminacao.FormattedText), txeDataEliminacao.FormattedText, "")
+            iEpc = If(chkProtEficaz.Value = CheckBoxConstants.vbChecked, 1, If(chkEPCNA.Value = CheckBoxConstants.vbChecked, 2, 0))
+            iEpi = If(chkEpiEficaz.Value = CheckBoxConstants.vbChecked, 1, If(chkEPINA.Value = CheckBoxConstants.vbChecked, 2, 0))
+            .GerProtecaoEpiEpc = vtEpiEpc(iEpc * 3 + iEpi)
+            .GerEpiNaoUsado = chkEpiNaoUsado.Value + 2 * chkEpcNaoUsado.Value
+            .Insalubridade = chkInsal.Value
+            .Periculosidade = chkPeric.Value
+            .AposEspecial = chkAposEsp.Value
+            .GerIntensConcentracao = txIntensConcentracao.Text
+            .GerTecnicaUtilizada = txDenomTecnica.Text
+            ' The long texts are kept in 250-character columns.
+            .GerDescricaoRisco = Mid(txDescrRisco.Text, 1, 250)
+            .GerDescricaoRisco1 = Mid(txDescrRisco.Text, 251, 250)
+            .GerDescricaoRisco2 = Mid(txDescrRisco.Text, 501, 250)
+            .GerDescricaoRisco3 = Mid(txDescrRisco.Text, 751, 250)
+            .GerDescricaoRisco4 = Mid(txDescrRisco.Text, 1001, 250)
+            .GerDescricaoRisco5 = Mid(txDescrRisco.Text, 1251)
+            .GerCausa = Mid(txCausaRisco.Text, 1, 250)
+            .GerCausa1 = Mid(txCausaRisco.Text, 251, 250)
+            .GerCausa2 = Mid(txCausaRisco.Text, 501, 250)
+            .GerCausa3 = Mid(txCausaRisco.Text, 751, 250)
+            .GerCausa4 = Mid(txCausaRisco.Text, 1001, 250)
+            .GerCausa5 = Mid(txCausaRisco.Text, 1251)
+            .GerObservacao = Mid(txObserv.Text, 1, 250)
+            .GerObservacao1 = Mid(txObserv.Text, 251, 250)
+            .GerObservacao2 = Mid(txObserv.Text, 501, 250)
+            .GerObservacao3 = Mid(txObserv.Text, 751, 250)
+            .GerObservacao4 = Mid(txObserv.Text, 1001, 250)
+            .GerObservacao5 = Mid(txObserv.Text, 1251)
+
+            ' Salva reports a key that already exists (inclusion) or is missing (edit) itself.
+            .BuscaChave()
+            .Salva(If(lfModoEdicao = 1, 1, 2))
+            If .Retorno <> 0 Then GoTo Sai_sSalva
+        End With
+
+        CR77Lib.oAudit.CR_Registra("Mapa de Riscos/" & If(lfModoEdicao = 1, "Inclui", "Altera") & "/Empresa/Filial/Lotação/Cargo/GrupoRisco/CodRisco/DataRegistro: " & CR77LibLogin.HSIS.CodEmpresa & "/" & CStr(O_SAU.S_mapNroFilial) & "/" & O_SAU.S_mapCodLotacao & "/" & O_SAU.S_mapCodCargo & "/" & CStr(O_SAU.S_mapCodGrupoRisco) & "/" & CStr(O_SAU.S_mapCodRisco) & "/" & O_SAU.S_mapDtRegistro & " Colab.: " & mambNmPessoa)
+        ' As the delete does, the eSocial events of the risk map are marked as changed.
+        Call CR77Lib.oModObj.CR_f77CtrGerEventoAlt("S-1060")
+        Call CR77Lib.oModObj.CR_f77CtrGerEventoAlt("S-2240")
+        Call CR77Lib.oModObj.CR_f77CtrGerEventoAlt("S-2241")
+
+        lfModoEdicao = 0
+        sCarregaRiscosPes()
+        GoTo Sai_sSalva
+
+TrataErro:
+        Call CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Salva")
+Sai_sSalva:
+        MousePointer = MousePointerConstants.vbDefault
+    End Sub
+
     Private Sub Form_Load() Handles MyBase.Load
         Dim laCod As Short
 

@@ -443,8 +443,8 @@ Trata_Erro:
 
         ' The range uses Crystal Date(y,m,d) values built from the masked text. Both fields were
         ' checked with IsDate6 above, so CDate does not fail here.
-        sSelFor = "{SAU_PIRAM_DET.DATACAD} In Date(" & Year(CDate(Me.mskDataIni.FormattedText)) & "," & Month(CDate(Me.mskDataIni.FormattedText)) & "," & Day(CDate(Me.mskDataIni.FormattedText)) & ")"
-        sSelFor &= " To Date(" & Year(CDate(Me.mskDataFim.FormattedText)) & "," & Month(CDate(Me.mskDataFim.FormattedText)) & "," & Day(CDate(Me.mskDataFim.FormattedText)) & ") "
+        sSelFor = "{SAU_PIRAM_DET.DATACAD} In Date(" & Year(CDate(Me.mskDataIni.FormattedText)) & "," & Month(CDate(Me.mskDataIni.FormattedText)) & "," & VB.Day(CDate(Me.mskDataIni.FormattedText)) & ")"
+        sSelFor &= " To Date(" & Year(CDate(Me.mskDataFim.FormattedText)) & "," & Month(CDate(Me.mskDataFim.FormattedText)) & "," & VB.Day(CDate(Me.mskDataFim.FormattedText)) & ") "
 
         sSelFor &= " AND {SAU_PIRAM_CADASTRO.CODEMPRESA} = '" & HSIS.CodEmpresa & "'"
 

@@ -10,6 +10,10 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class f77RelRequisaoExame
 	Inherits VB6Form
 
+    ' Names this screen uses unqualified: pick list kinds (the company's lotações; the rows of Sql).
+    Private Const crPickTabela As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crLotacao
+    Private Const crPickEstrut As CRPLst80.crEnumTipoPickList = CRPLst80.crEnumTipoPickList.crPListSQL
+
 #Region " Declarações " 
 	Private Report1 As New CRRelMgr80.CRGerenciadorRelatorios
     Private lCodPessoa As Integer
@@ -298,7 +302,7 @@ Partial Friend Class f77RelRequisaoExame
                     ' Dates are passed as Date(year, month, day) rather than as text, so the
                     ' filter does not depend on the dd/mm/yyyy layout. The check at the top of
                     ' this case means both boxes are valid or both are empty by here.
-                    sSql = sSql & " AND {SAU_CONVOCACAO.scnDataExame} In Date(" & Year(CDate(sData1)) & "," & Month(CDate(sData1)) & "," & Day(CDate(sData1)) & ")" & " To Date(" & Year(CDate(sData2)) & "," & Month(CDate(sData2)) & "," & Day(CDate(sData2)) & ")"
+                    sSql = sSql & " AND {SAU_CONVOCACAO.scnDataExame} In Date(" & Year(CDate(sData1)) & "," & Month(CDate(sData1)) & "," & VB.Day(CDate(sData1)) & ")" & " To Date(" & Year(CDate(sData2)) & "," & Month(CDate(sData2)) & "," & VB.Day(CDate(sData2)) & ")"
 				End If
 				
                 Report1.SelectionFormula = sSql

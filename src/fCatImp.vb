@@ -141,7 +141,7 @@ Friend Class fCatImp
 		XSQL = "{HIST_ACIDTRAB_DOENCA_OCUP.hacCodPessoa} = " & O_SAU.P_hafCodPessoa
 		' The date is passed as Date(year, month, day), so the report filter does not depend on
 		' the locale date format.
-		XSQL = XSQL & " AND {HIST_ACIDTRAB_DOENCA_OCUP.hacDataInicioAfast} = Date(" & Year(CDate(O_SAU.P_hafData)) & "," & Month(CDate(O_SAU.P_hafData)) & "," & Day(CDate(O_SAU.P_hafData)) & ")"
+		XSQL = XSQL & " AND {HIST_ACIDTRAB_DOENCA_OCUP.hacDataInicioAfast} = Date(" & Year(CDate(O_SAU.P_hafData)) & "," & Month(CDate(O_SAU.P_hafData)) & "," & VB.Day(CDate(O_SAU.P_hafData)) & ")"
 		XSQL = XSQL & " AND {HIST_ACIDTRAB_DOENCA_OCUP.hacTipoAfastamento} = '" & O_SAU.P_hafCodStr1 & "'"
 		Report1.SelectionFormula = XSQL
 		

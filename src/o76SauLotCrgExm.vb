@@ -1358,3 +1358,10 @@ ErrorHandler:
         Class_Terminate_VB6()
     End Sub
 End Class
+
+''' <summary>
+''' Values of ExclExMed: eBasTodos lists every exam of the lotação and cargo, not only CodExameMedico.
+''' </summary>
+Public Enum oSauLotExaCarg
+    eBasTodos = 1
+End Enum

@@ -606,4 +606,12 @@ Trata_Erro:
 	Protected Overridable Sub Dispose(ByVal disposing As Boolean)
 		Class_Terminate_VB6()
 	End Sub
+	''' <summary>
+	''' Modes of Salva: SQL_INSERT adds a row, SQL_UPDATE rewrites it.
+	''' </summary>
+	Private Enum eSQL
+		SQL_INSERT = 1
+		SQL_UPDATE = 2
+	End Enum
+
 End Class

@@ -525,4 +525,11 @@ trata_erro:
 
     End Sub
 
+    ''' <summary>
+    ''' Mode of Salva that adds a row; any other mode rewrites it.
+    ''' </summary>
+    Private Enum eModoPersistencia
+        Inclui = 1
+    End Enum
+
 End Class

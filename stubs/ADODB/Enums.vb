@@ -1,0 +1,81 @@
+' Stand-in for the ADODB enumerations (ADO 2.x type library) that the program names, with ADO's values.
+Namespace ADODB
+
+    Public Enum ObjectStateEnum
+        adStateClosed = 0
+        adStateOpen = 1
+    End Enum
+
+    Public Enum CursorTypeEnum
+        adOpenUnspecified = -1
+        adOpenForwardOnly = 0
+        adOpenKeyset = 1
+        adOpenDynamic = 2
+        adOpenStatic = 3
+    End Enum
+
+    Public Enum LockTypeEnum
+        adLockUnspecified = -1
+        adLockReadOnly = 1
+        adLockPessimistic = 2
+        adLockOptimistic = 3
+        adLockBatchOptimistic = 4
+    End Enum
+
+    Public Enum CommandTypeEnum
+        adCmdUnspecified = -1
+        adCmdText = 1
+        adCmdTable = 2
+        adCmdStoredProc = 4
+        adCmdUnknown = 8
+        adExecuteNoRecords = 128
+    End Enum
+
+    Public Enum ExecuteOptionEnum
+        adOptionUnspecified = -1
+        adExecuteNoRecords = 128
+    End Enum
+
+    Public Enum ParameterDirectionEnum
+        adParamUnknown = 0
+        adParamInput = 1
+        adParamOutput = 2
+        adParamInputOutput = 3
+        adParamReturnValue = 4
+    End Enum
+
+    Public Enum DataTypeEnum
+        adEmpty = 0
+        adSmallInt = 2
+        adInteger = 3
+        adSingle = 4
+        adDouble = 5
+        adCurrency = 6
+        adDate = 7
+        adBSTR = 8
+        adBoolean = 11
+        adVariant = 12
+        adDecimal = 14
+        adTinyInt = 16
+        adUnsignedTinyInt = 17
+        adUnsignedSmallInt = 18
+        adUnsignedInt = 19
+        adBigInt = 20
+        adUnsignedBigInt = 21
+        adGUID = 72
+        adBinary = 128
+        adChar = 129
+        adWChar = 130
+        adNumeric = 131
+        adDBDate = 133
+        adDBTime = 134
+        adDBTimeStamp = 135
+        adVarChar = 200
+        adLongVarChar = 201
+        adVarWChar = 202
+        adLongVarWChar = 203
+        adVarBinary = 204
+        adLongVarBinary = 205
+    End Enum
+
+End Namespace

@@ -1,0 +1,35 @@
+Imports CR77LibLogin
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Does O_Main.Main's steps before the licence check, once for all tests, with the seeded user
+''' (settings, connection, login from the command line), then CR_f77BootUp. Dialogs are answered
+''' with their default button and report requests are written without a window.
+''' </summary>
+Public Module Sessao
+    Private mAberta As Boolean
+
+    Public Sub Abre()
+        If mAberta Then Return
+        CRStubs.DialogAnswers.AutoAnswer = 0
+        CRStubs.ReportViewer.Exibir = False
+        Saude.VisualBasic6_Support.EnsureVB6LibraryInitialization()
+        HConexLoginAtivo.UserID = "SAUDE"
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.True(CR_f77AbreConexao(0, False, 0, False, "", ""))
+        Assert.True(CR_f77Login(False, False, ""))
+        Assert.True(CR_f77BootUp())
+        mAberta = True
+    End Sub
+
+    ''' <summary>
+    ''' The first column of the first row of pSQL, or Nothing when there is no row.
+    ''' </summary>
+    Public Function Valor(ByVal pSQL As String) As Object
+        Dim vRds As ADODB.Recordset = HSIS.BDConexao.Execute(pSQL)
+        If vRds.EOF Then Return Nothing
+        Return vRds.Fields(0).Value
+    End Function
+End Module
