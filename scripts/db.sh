@@ -1,10 +1,11 @@
 #!/usr/bin/env bash
-# Private MariaDB for the program and its tests: 127.0.0.1:3317, data in .db/ of the checkout.
+# Private MariaDB for the program and its tests: 127.0.0.1:3317 (or $SAUDE_DB_PORT), data in .db/
+# of the checkout.
 # db.sh start | stop | reset   (start loads db/schema.sql and db/seed.sql into a new database)
 set -e
 cd "$(dirname "$0")/.."
 root=$(pwd)
-data="$root/.db/data"; sock="$root/.db/mysqld.sock"; port=3317
+data="$root/.db/data"; sock="$root/.db/mysqld.sock"; port=${SAUDE_DB_PORT:-3317}
 client() { mariadb --protocol=socket -S "$sock" -uroot "$@"; }
 load() {
   client -e "DROP DATABASE IF EXISTS saude; CREATE DATABASE saude CHARACTER SET utf8mb4;

@@ -400,6 +400,21 @@ registro:
     Private Sub lstEmpresa_Click() Handles lstEmpresa.Click
         iSelEmpresa = 1
     End Sub
+
+    ''' <summary>
+    ''' Joined in New. Leaving the company tab after a company was clicked reloads the branch,
+    ''' lotação and cargo lists for the companies now selected; the lotação and cargo lists follow
+    ''' their "Visualiza ... Desabilitad..." boxes.
+    ''' </summary>
+    Private Sub SSTab1_Click(ByRef PreviousTab As Short)
+        If PreviousTab = 0 And iSelEmpresa = 1 Then
+            ' Cleared first: a list that finds no company selected sends the tab back to 0.
+            iSelEmpresa = 0
+            Call sListaFilial()
+            Call sListaLotacao(ChkHabilitado(0).Value)
+            Call sListaCargo(ChkHabilitado(1).Value)
+        End If
+    End Sub
     Private Function fSelTpEquip()
 
         Dim vcont, ncont As Short

@@ -417,6 +417,115 @@ LbErro:
 
     End Sub
 
+    ''' <summary>
+    ''' Toolbar of the screen, joined in New. EDITA opens the certificate shown for editing, SALVA
+    ''' writes its fields back to the consultation, CANCELA reloads it and IMPRIME opens the print
+    ''' screen, which reads the person and consultation from O_SAU.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+
+        Dim lRet As Short
+
+        On Error GoTo LbErro
+
+        Select Case Button.Key
+            Case "SAI"
+                Call VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "EDITA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.Atestado, CRSegMgr80.crEnumPrivilegios.crPrivAlteracao, 0) Then Exit Sub
+                If Trim(sHoraConsulta) = "" Then Exit Sub
+                lfModoEdicao = 2
+                Call sSetBotoesEdit(BOverdadeiro)
+
+            Case "SALVA"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.Atestado, CRSegMgr80.crEnumPrivilegios.crPrivInclusao, 0) Then Exit Sub
+                If lfModoEdicao = 0 Or Trim(sHoraConsulta) = "" Then Exit Sub
+
+                Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+                With oSauCslt
+                    ' The consultation is read again, so its fields this screen does not show keep
+                    ' their stored values.
+                    .CodPessoa = lCodPessoa
+                    .DataConsulta = CStr(vDataConsulta)
+                    .HoraConsulta = sHoraConsulta
+                    .TotalSet = False
+                    .MontaSet()
+                    If .Retorno <> 0 Then GoTo LbFim
+                    If Me.opTpAtend(0).Value Then
+                        .TipoAtendimento = 1
+                    ElseIf Me.opTpAtend(1).Value Then
+                        .TipoAtendimento = 2
+                    Else
+                        .TipoAtendimento = 0
+                    End If
+                    ' The note is stored in four parts of 250 characters, joined again by
+                    ' sMostraTela.
+                    .Observacao = Mid(Me.txObservacao.Text, 1, 250)
+                    .Observacao1 = Mid(Me.txObservacao.Text, 251, 250)
+                    .Observacao2 = Mid(Me.txObservacao.Text, 501, 250)
+                    .Observacao3 = Mid(Me.txObservacao.Text, 751, 250)
+                    .CodEncaminhamento = Me.txCodEncam.Text
+                    .Afastamento = Me.chkAfastamento.Value
+                    .Internação = Me.chkInternacao.Value
+                    .EmissaoCAT = Me.chkEmiteCAT.Value
+                    .EmissaoAtestado = Me.chkEmiteAtestado.Value
+                    .NroDiasAfastamento = Val(Me.txNroDiasAfast.Text)
+                    .DataAfastamento = If(IsDate6(Me.txeDataAfast.FormattedText), Me.txeDataAfast.FormattedText, "")
+                    .TipoAfastamento = Me.txTipoAfastamento.Text
+                    .UnidAtendMedico = Me.txUnidAtendMedico.Text
+                    .ESCodCNES = Me.txESCodCNES.Text
+                    .CNESTelefone = Me.txTel.Text
+                    .CNESEmail = Me.txEMail.Text
+                    .CodMedico = Val(Me.txCodMedico.Text)
+                    ' From pack 24 on the consultation carries the certificate mark that lists
+                    ' it here and in the print.
+                    If iNrSP >= 24 Then .Atestado = 1
+                    .BuscaChave()
+                    .Salva(2)
+                    If .Retorno <> 0 Then
+                        If .Retorno > 2 Then CR77Lib.oErr.CR_Msg(.Retorno, CRErro80.crEnumTipoErro.crCRITICA, "Salva")
+                        GoTo LbFim
+                    End If
+                End With
+
+                CR77Lib.oAudit.CR_Registra("Atestado/Edita/Pessoa: " & lCodPessoa & " Data: " & vDataConsulta & " Hora: " & sHoraConsulta)
+                Call sSetBotoesEdit(False)
+                lfModoEdicao = 0
+                Call sMostraTela()
+
+            Case "CANCELA"
+                ' Back to the consultation as stored, or to a clear screen.
+                If Trim(sHoraConsulta) <> "" Then
+                    Call sMostraTela()
+                Else
+                    Call sLimpaTela()
+                End If
+                Call sSetBotoesEdit(False)
+                lfModoEdicao = 0
+
+            Case "IMPRIME"
+                If lCodPessoa <= 0 Then Exit Sub
+                If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.Atestado, CRSegMgr80.crEnumPrivilegios.crPrivImpressao, 0) Then Exit Sub
+                ' The print screen reads the person and the selected consultation from these.
+                O_SAU.P_cslCodPessoa = lCodPessoa
+                O_SAU.P_cslDataConsulta = vDataConsulta
+                O_SAU.P_cslHoraConsulta = sHoraConsulta
+                My.Forms.f77AtestadosImprime.Show(0, Nothing)
+
+        End Select
+
+LbFim:
+        Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+LbErro:
+        lRet = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, CRErro80.crEnumTipoErro.crCRITICA, "Operação", 0)
+        Resume LbFim
+
+    End Sub
+
     Private Sub CRMATR1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short) Handles CRMATR1.Erro
 
         Dim lRet As Short

@@ -216,6 +216,148 @@ TrataErro:
 
     End Sub
 
+    ''' <summary>
+    ''' Toolbar of the screen, joined in New, as on the individual screen f77AtvIndivPeInAp:
+    ''' INCLUI opens an empty link, SALVA writes the new link or the grid row opened by double-click,
+    ''' EXCLUI deletes the grid row, CANCELA drops the edits and IMPRIME opens the print screen,
+    ''' which reads the filial, lotação and cargo shown here.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+
+        Dim bInclui As Boolean
+
+        On Error GoTo TrataErro
+
+        Select Case Button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+
+            Case "INCLUI"
+                If Not CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadAtPeInAp, CRSegMgr80.crEnumPrivilegios.crPrivInclusao, 0) Then Exit Sub
+                Call sInclui()
+                lfModoEdicao = 1
+                ' Clearing the fields has switched Save on through their Change handlers; it waits
+                ' until the user fills something in.
+                CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBAceita, CRToolBar80.crEnumTBBotaoStatus.crTBDesLigado)
+                CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBCancela, CRToolBar80.crEnumTBBotaoStatus.crTBLigado)
+
+            Case "EDITA"
+                If Not CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadAtPeInAp, CRSegMgr80.crEnumPrivilegios.crPrivInclusao, 0) Then Exit Sub
+                Call sCarregaGrid()
+                mskDtVinculacao.Enabled = True
+                ChkDesabilitado.Enabled = True
+                lfModoEdicao = 2
+                Call sSetBotoesEdit(True)
+
+            Case "EXCLUI"
+                If Not CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadAtPeInAp, CRSegMgr80.crEnumPrivilegios.crPrivExclusao, 0) Then Exit Sub
+                If oErr.CR_Msg(12, 292, "Confirmação") <> MsgBoxResult.Yes Then Exit Sub
+                ' The key is the cargo shown plus the activity in column 0 of the current grid row.
+                grAtv.Col = 0
+                If grAtv.Row < 1 Or Trim(grAtv.Text) = "" Then Exit Select
+                With oCrgPeinap
+                    .CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+                    .NroFilial = iNroFilial
+                    .CodLotacao = sCodLotacao
+                    .CodCargo = sCodCargo
+                    .CodAtvPeInAp = grAtv.Text
+                    If .BuscaChave() Then .Exclui()
+                End With
+                lfModoEdicao = 0
+                mskDtVinculacao.Enabled = False
+                ChkDesabilitado.Enabled = False
+                Call sCarregaAtvCarg()
+                Call sMostraTela()
+                Call sSetBotoesEdit(False)
+
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadAtPeInAp, CRSegMgr80.crEnumPrivilegios.crPrivInclusao, 0) Then Exit Sub
+                bInclui = (lfModoEdicao = 1)
+                If bInclui Then
+                    If Trim(txCodLotacao.Text) = "" Then
+                        Call oErr.CR_Msg(24, vbCritical, "Crítica")
+                        txCodLotacao.SetFocus()
+                        Exit Sub
+                    End If
+                    If Trim(txCodCargo.Text) = "" Then
+                        Call oErr.CR_Msg(24, vbCritical, "Crítica")
+                        txCodCargo.SetFocus()
+                        Exit Sub
+                    End If
+                    If Trim(txCodAtv.Text) = "" Then
+                        Call oErr.CR_Msg(24, vbCritical, "Crítica")
+                        txCodAtv.SetFocus()
+                        Exit Sub
+                    End If
+                End If
+                If Not VBLibrary.VB6Methods.IsDate6(Trim(mskDtVinculacao.Text)) Then
+                    Call oErr.CR_Msg(24, vbCritical, "Crítica")
+                    mskDtVinculacao.SetFocus()
+                    Exit Sub
+                End If
+
+                With oCrgPeinap
+                    .CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+                    .NroFilial = iNroFilial
+                    If bInclui Then
+                        .CodLotacao = Trim(txCodLotacao.Text)
+                        .CodCargo = Trim(txCodCargo.Text)
+                        .CodAtvPeInAp = Trim(txCodAtv.Text)
+                    Else
+                        ' The grid row opened by double-click; row 0 is the header.
+                        If grAtv.Row < 1 Then Exit Select
+                        .CodLotacao = sCodLotacao
+                        .CodCargo = sCodCargo
+                        grAtv.Col = 0
+                        .CodAtvPeInAp = grAtv.Text
+                        If .CodAtvPeInAp = "" Then Exit Select
+                    End If
+                    .DtVinculacao = Trim(mskDtVinculacao.Text)
+                    .Habilitado = ChkDesabilitado.Value
+                    .BuscaChave()
+                    .Salva(If(bInclui, 1, 2))
+                    If .Retorno <> 0 Then Exit Select
+                    sCodLotacao = .CodLotacao
+                    sCodCargo = .CodCargo
+                End With
+                lfModoEdicao = 0
+                mskDtVinculacao.Enabled = False
+                ChkDesabilitado.Enabled = False
+                Call sCarregaAtvCarg()
+                Call sMostraTela()
+                Call sSetBotoesEdit(False)
+
+            Case "CANCELA"
+                ' The cargo shown is read again; a new link is cleared.
+                If lfModoEdicao <> 1 And sCodCargo <> "" Then
+                    Call sMostraTela()
+                Else
+                    Call sLimpaTela()
+                    grAtv.Clear()
+                End If
+                mskDtVinculacao.Enabled = False
+                ChkDesabilitado.Enabled = False
+                Call sSetBotoesEdit(False)
+                lfModoEdicao = 0
+
+            Case "IMPRIME"
+                If Not CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadAtPeInAp, CRSegMgr80.crEnumPrivilegios.crPrivImpressao, 0) Then Exit Sub
+                Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+                f77AtvCargosImprime.Show()
+                VBLibrary.VB6Methods.DoEvents6()
+                Me.Refresh()
+
+        End Select
+
+Fim:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+TrataErro:
+        oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical + vbOKOnly, "Operação", 0)
+        Resume Fim
+    End Sub
+
     Private Sub cmdPLst_Click(ByRef Index As Short)
         Dim sSql As String = ""
 

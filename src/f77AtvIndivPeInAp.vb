@@ -210,13 +210,13 @@ Erro:
     End Sub
 
     ''' <summary>
-    ''' Saves the link on screen: after INCLUI (activity box enabled) a new one for the person picked
-    ''' in CRMATR1; otherwise the grid row opened by double-click, whose date and "Desabilitado" box
-    ''' may have changed. The toolbar has already checked the fields.
+    ''' Saves the link on screen: after INCLUI (activity frame enabled) a new one for the person
+    ''' picked in CRMATR1; otherwise the grid row opened by double-click, whose date and
+    ''' "Desabilitado" box may have changed. The toolbar has already checked the fields.
     ''' </summary>
     Private Sub sSalva()
         On Error GoTo Erro
-        Dim bInclui As Boolean = txCodAtv.Enabled
+        Dim bInclui As Boolean = frAtv.Enabled
 
         With oRglPeinap
             If bInclui Then
@@ -224,6 +224,8 @@ Erro:
                 .CodCargo = Trim(txCodCargo.Text)
                 .CodAtvPeInAp = Trim(txCodAtv.Text)
             Else
+                ' Row 0 is the header, so no row has been opened.
+                If grAtv.Row < 1 Then Exit Sub
                 .CodPessoa = RglCodPessoa
                 grAtv.Col = 0
                 .CodCargo = grAtv.Text

@@ -38,6 +38,146 @@ Partial Friend Class f77CIPA_CadastroDetalhe
 		CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CRTBDesfazDados, CRToolBar80.crEnumTBBotaoStatus.CRTBBotaoAlerta)
 	End Sub
 	
+	''' <summary>
+	''' Toolbar of the screen, joined in New. INCLUI opens an empty activity, EDITA (also reached by
+	''' double-clicking a row) loads the row picked in the grid, SALVA writes it (mode 1 inserts, 2
+	''' updates), EXCLUI deletes the picked row and CANCELA drops the edits, all on the table chosen
+	''' in the header screen.
+	''' </summary>
+	Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+		
+		Dim oTab As Object = fTabela()
+		Dim liRet As Short
+		
+		On Error GoTo L4
+		
+		Select Case Button.Key
+			Case "SAI"
+				VBLibrary.VB6Methods.Unload6(Me)
+				Exit Sub
+				
+			Case "INCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) Then Exit Sub
+				lfLoading = True
+				sCodigo = ""
+				txCodigo.Text = ""
+				txDenom.Text = ""
+				chkDesabilitada.Value = 0
+				lfLoading = False
+				frEdicao.Enabled = True
+				txCodigo.Enabled = True
+				lfModoEdicao = 1
+				CRTBAR1.CR_SetBarra("2222100")
+				txCodigo.SetFocus()
+				
+			Case "EDITA"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.CRAltera, 0) Then Exit Sub
+				If Trim(sCodigo) = "" Or oTab Is Nothing Then Exit Sub
+				oTab.CodEmpresa = CR77Lib.P_EmpExMed
+				oTab.CodAtividade = CShort(Val(sCodigo))
+				oTab.TotalSet = False
+				oTab.MontaSet()
+				If oTab.Retorno <> 0 Then Exit Select
+				lfLoading = True
+				txCodigo.Text = CStr(oTab.CodAtividade)
+				txDenom.Text = oTab.NomeAtividade
+				' Habilitado 0 is an enabled activity, so the "Desabilitada" box shows the stored flag.
+				chkDesabilitada.Value = If(oTab.Habilitado = 0, 0, 1)
+				lfLoading = False
+				frEdicao.Enabled = True
+				txCodigo.Enabled = False
+				lfModoEdicao = 2
+				CRTBAR1.CR_SetBarra("2222100")
+				txDenom.SetFocus()
+				
+			Case "SALVA"
+				' Saving an edit is also checked against the insert privilege.
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) Then Exit Sub
+				If lfModoEdicao = 0 Or oTab Is Nothing Then Exit Sub
+				If Val(txCodigo.Text) <= 0 Then
+					Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+					txCodigo.SetFocus()
+					Exit Sub
+				End If
+				If Trim(txDenom.Text) = "" Then
+					Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
+					txDenom.SetFocus()
+					Exit Sub
+				End If
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				oTab.CodEmpresa = CR77Lib.P_EmpExMed
+				oTab.CodAtividade = CShort(Val(txCodigo.Text))
+				oTab.NomeAtividade = Trim(txDenom.Text)
+				oTab.Habilitado = chkDesabilitada.Value
+				oTab.BuscaChave()
+				oTab.Salva(lfModoEdicao)
+				If oTab.Retorno > 2 Then
+					Call CR77Lib.oErr.CR_Msg(oTab.Retorno, 16, "Salva")
+				ElseIf oTab.Retorno = 0 Then
+					Call CR77Lib.oAudit.CR_Registra(O_SAU.CT_DenTabela & "/" & If(lfModoEdicao = 1, "Inclui", "Edita") & "/Código: " & txCodigo.Text)
+					Call sLimpaEdicao()
+					Call sMostraGrid()
+				End If
+				
+			Case "EXCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrvExcluir, 0) Then Exit Sub
+				If Trim(sCodigo) = "" Or oTab Is Nothing Then Exit Sub
+				If CR77Lib.oErr.CR_Msg(12, 292, "Confirmação") <> vbYes Then Exit Sub
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				oTab.CodEmpresa = CR77Lib.P_EmpExMed
+				oTab.CodAtividade = CShort(Val(sCodigo))
+				oTab.Exclui()
+				If oTab.Retorno = 0 Then
+					Call CR77Lib.oAudit.CR_Registra(O_SAU.CT_DenTabela & "/Exclui/Código: " & sCodigo)
+					Call sLimpaEdicao()
+					Call sMostraGrid()
+				End If
+				
+			Case "CANCELA"
+				Call sLimpaEdicao()
+				
+		End Select
+		
+L3: 
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+		
+L4: 
+		liRet = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+		Resume L3
+	End Sub
+	
+	''' <summary>
+	''' The record object of the table chosen in the header screen (O_SAU.CT_CodTabela); the three
+	''' classes have the same members.
+	''' </summary>
+	Private Function fTabela() As Object
+		Select Case O_SAU.CT_CodTabela
+			Case "SAU_CAD_ATIV_ELEIT"
+				Return oAtvDetEleit
+			Case "SAU_CAD_ATIV_CIPA"
+				Return oAtvDetCipa
+			Case "SAU_CAD_ATIV_SIPAT"
+				Return oAtvDetSIPAT
+		End Select
+		Return Nothing
+	End Function
+	
+	''' <summary>
+	''' Clears and locks the edit frame and puts the toolbar back to its no-selection state.
+	''' </summary>
+	Private Sub sLimpaEdicao()
+		lfLoading = True
+		sCodigo = ""
+		txCodigo.Text = ""
+		txDenom.Text = ""
+		chkDesabilitada.Value = 0
+		lfLoading = False
+		frEdicao.Enabled = False
+		lfModoEdicao = 0
+		CRTBAR1.CR_SetBarra("1222200")
+	End Sub
+	
 	Private Sub Form_Load() Handles MyBase.Load
 		CR77Lib.setaHelpContextID(Me)
 		CR77LibView.CR_s76CenterForm(Me)

@@ -106,6 +106,126 @@ Trata_Erro:
 		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 	End Sub
 	
+	''' <summary>
+	''' Toolbar of the screen, joined in New. INCLUI opens an empty unit, EDITA (also reached by
+	''' double-clicking a row) opens the unit picked in the grid for editing, SALVA writes it (mode 1
+	''' inserts, 2 updates), EXCLUI deletes the picked unit and CANCELA drops the edits.
+	''' </summary>
+	Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button)
+		
+		Dim iRet As Short
+		
+		On Error GoTo Trata_Erro
+		
+		Select Case Button.Key
+			Case "SAI"
+				VBLibrary.VB6Methods.Unload6(Me)
+				Exit Sub
+				
+			Case "INCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) Then Exit Sub
+				Call sLimpaTela()
+				txCodCNES.Text = ""
+				txCodCNES.Enabled = True
+				frEdicao.Enabled = True
+				lfModoEdicao = 1
+				Call CRTBAR1.CR_SetBarra("2222100")
+				txCodCNES.SetFocus()
+				
+			Case "EDITA"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crAltera, 0) Then Exit Sub
+				If Trim(txCodCNES.Text) = "" Then Exit Sub
+				Call sMostraCNES()
+				frEdicao.Enabled = True
+				txCodCNES.Enabled = False
+				lfModoEdicao = 2
+				Call CRTBAR1.CR_SetBarra("2222100")
+				txNomeCNES.SetFocus()
+				
+			Case "SALVA"
+				' Saving an edit is also checked against the insert privilege.
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrvIncluir, 0) Then Exit Sub
+				If lfModoEdicao = 0 Then Exit Sub
+				If Trim(txCodCNES.Text) = "" Then
+					Call oErr.CR_Msg(24, 16, "Crítica")
+					txCodCNES.SetFocus()
+					Exit Sub
+				End If
+				If Trim(txNomeCNES.Text) = "" Then
+					Call oErr.CR_Msg(24, 16, "Crítica")
+					txNomeCNES.SetFocus()
+					Exit Sub
+				End If
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				With oCadCNES
+					.codCNES = Trim(txCodCNES.Text)
+					.NomeUnidade = txNomeCNES.Text
+					.CodTipoLogradouro = txESCodTpLograd.Text
+					.TipoLogradouro = txESDenTpLograd.Text
+					.EndRua = txEndRua.Text
+					.EndNumero = txEndNumero.Text
+					.EndComplem = txEndComplem.Text
+					.EndBairro = txEndBairro.Text
+					.EndCidade = txEndCidade.Text
+					.EndEstado = txEndEstado.Text
+					.EndCEP = txeEndCep.Text
+					.Telefone = txTelefone.Text
+					.Ramal = txRamal.Text
+					.CodMunIBGE = txeCodMunIBGE.Text
+					.Email = txEMail.Text
+					.Habilitado = chkHabilitado.Value
+					.BuscaChave()
+					.Salva(lfModoEdicao)
+					If .Retorno > 2 Then
+						Call oErr.CR_Msg(.Retorno, 16, "Salva")
+					ElseIf .Retorno = 0 Then
+						Call CR77Lib.oAudit.CR_Registra("Cadastro CNES/" & If(lfModoEdicao = 1, "Inclui", "Edita") & "/Código: " & .codCNES)
+						' The saved unit stays on screen, read-only, as after a click on its row.
+						lfModoEdicao = 0
+						txCodCNES.Text = .codCNES
+						Call sBuscaCNES()
+						Call sMostraCNES()
+						frEdicao.Enabled = False
+						Call CRTBAR1.CR_SetBarra("2112100")
+					End If
+				End With
+				
+			Case "EXCLUI"
+				If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrvExcluir, 0) Then Exit Sub
+				If Trim(txCodCNES.Text) = "" Then Exit Sub
+				If oErr.CR_Msg(12, 292, "Confirmação") <> vbYes Then Exit Sub
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+				With oCadCNES
+					.codCNES = Trim(txCodCNES.Text)
+					.Exclui()
+					If .Retorno = 0 Then
+						Call CR77Lib.oAudit.CR_Registra("Cadastro CNES/Exclui/Código: " & .codCNES)
+						Call sLimpaTela()
+						txCodCNES.Text = ""
+						frEdicao.Enabled = False
+						Call sBuscaCNES()
+						Call CRTBAR1.CR_SetBarra("1222200")
+					End If
+				End With
+				
+			Case "CANCELA"
+				Call sLimpaTela()
+				txCodCNES.Text = ""
+				frEdicao.Enabled = False
+				lfModoEdicao = 0
+				Call CRTBAR1.CR_SetBarra("1222200")
+				
+		End Select
+		
+Sai:
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
+		
+Trata_Erro: 
+		iRet = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+		Resume Sai
+	End Sub
+	
 	Private Sub Form_Load() Handles MyBase.Load
 		
 		Call setaHelpContextID(Me)
