@@ -8,7 +8,7 @@ Imports Xunit
 ''' (settings, connection, login from the command line), then CR_f77BootUp. Dialogs are answered
 ''' with their default button and report requests are written without a window.
 ''' </summary>
-Public Module Sessao
+Friend Module Sessao
     Private mAberta As Boolean
 
     Public Sub Abre()
@@ -16,6 +16,9 @@ Public Module Sessao
         CRStubs.DialogAnswers.AutoAnswer = 0
         CRStubs.ReportViewer.Exibir = False
         Saude.VisualBasic6_Support.EnsureVB6LibraryInitialization()
+        HSIS.NroModulo = 7
+        HSIS.NroChaveModKey = 120100007
+        HSIS.VERSAO = Saude.VisualBasic6_Support.App6.Major & "." & Saude.VisualBasic6_Support.App6.Minor
         HConexLoginAtivo.UserID = "SAUDE"
         Assert.True(CR_f77BuscaConfiguracao())
         Assert.True(CR_f77AbreConexao(0, False, 0, False, "", ""))
@@ -23,6 +26,17 @@ Public Module Sessao
         Assert.True(CR_f77BootUp())
         mAberta = True
     End Sub
+
+    ''' <summary>
+    ''' The main window, loaded as Main loads it after the licence (once).
+    ''' </summary>
+    Public Function MDI() As Saude.MDISaude
+        Abre()
+        Dim f As Saude.MDISaude = Saude.My.MyProject.Forms.MDISaude
+        If Not f.Visible Then VBLibrary.VB6Methods.Load6(f)
+        Application.DoEvents()
+        Return f
+    End Function
 
     ''' <summary>
     ''' The first column of the first row of pSQL, or Nothing when there is no row.
