@@ -13,4 +13,14 @@ if [ -z "${DISPLAY:-}" ]; then
   sleep 1
 fi
 export MONO_IOMAP=all
-dotnet test tests/Saude.Tests.vbproj --logger "console;verbosity=normal" "$@"
+set +e
+dotnet test tests/Saude.Tests.vbproj --logger "console;verbosity=normal" "$@" 2>&1 | tee .db/test.log
+rc=${PIPESTATUS[0]}
+set -e
+# A crash of the test host under Mono can still end in "Test Run Successful".
+if grep -q "Unhandled Exception\|Test host process crashed\|Test Run Aborted" .db/test.log; then
+  echo "The test host crashed."
+  rc=1
+fi
+echo "$(grep -c '^  Passed ' .db/test.log) passed, $(grep -c '^  Failed ' .db/test.log) failed"
+exit $rc

@@ -68,7 +68,8 @@ Namespace VBLibrary
             End Set
         End Property
 
-        ' VB6 raises Click on every assignment of ListIndex to an entry, even the current one.
+        ' Setting ListIndex to another entry raises Click; setting the current one raises nothing
+        ' (MDISaude's cbEmpresa_Click sets it to the current entry from inside Click).
         Public Property ListIndex As Integer
             Get
                 Return SelectedIndex
@@ -76,11 +77,7 @@ Namespace VBLibrary
             Set(value As Integer)
                 mByCode = True
                 Try
-                    If value = SelectedIndex Then
-                        If value >= 0 AndAlso VB6Control.EventsOn(Me) Then RaiseEvent Click()
-                    Else
-                        SelectedIndex = value
-                    End If
+                    If value <> SelectedIndex Then SelectedIndex = value
                 Finally
                     mByCode = False
                 End Try
