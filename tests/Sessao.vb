@@ -39,6 +39,25 @@ Friend Module Sessao
     End Function
 
     ''' <summary>
+    ''' Runs pAcao on the first visible form of type T once it shows, then unloads the form if
+    ''' pAcao left it open. Call it before the step that opens a modal form, which blocks the caller
+    ''' until it closes (the timer ticks in the modal form's message loop).
+    ''' </summary>
+    Public Sub AoAbrir(Of T As Form)(ByVal pAcao As Action(Of T))
+        Dim vTimer As New Timer With {.Interval = 50}
+        AddHandler vTimer.Tick,
+            Sub()
+                Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                If f Is Nothing Then Return
+                vTimer.Stop()
+                vTimer.Dispose()
+                pAcao(f)
+                If f.Visible Then VBLibrary.VB6Methods.Unload6(f)
+            End Sub
+        vTimer.Start()
+    End Sub
+
+    ''' <summary>
     ''' The first column of the first row of pSQL, or Nothing when there is no row.
     ''' </summary>
     Public Function Valor(ByVal pSQL As String) As Object
