@@ -10,7 +10,7 @@ fi
 if [ -z "${DISPLAY:-}" ]; then
   Xvfb :77 -screen 0 1280x1024x24 >/dev/null 2>&1 &
   export DISPLAY=:77
-  sleep 1
+  for i in $(seq 1 50); do [ -e /tmp/.X11-unix/X77 ] && break; sleep 0.2; done
 fi
 export MONO_IOMAP=all
 set +e
