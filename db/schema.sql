@@ -2744,11 +2744,11 @@ CREATE TABLE SAU_MEDICO_RESP (
 CREATE TABLE SAU_OBJETIVO (
   sbjCodEmpresa VARCHAR(60) NOT NULL,
   sbjNroFilial INT NOT NULL,
-  sbjObjetivo1 VARCHAR(255),
-  sbjObjetivo2 VARCHAR(255),
-  sbjObjetivo3 VARCHAR(255),
-  sbjObjetivo4 VARCHAR(255),
-  sbjObjetivo5 VARCHAR(255),
+  sbjObjetivo1 TEXT,
+  sbjObjetivo2 TEXT,
+  sbjObjetivo3 TEXT,
+  sbjObjetivo4 TEXT,
+  sbjObjetivo5 TEXT,
   PRIMARY KEY (sbjCodEmpresa, sbjNroFilial)
 );
 
