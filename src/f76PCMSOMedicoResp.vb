@@ -443,10 +443,10 @@ TrataErro:
                 frMedicos.Enabled = True
 
                 If iNroFilial <> 0 Then
-                    For iItem = 0 To cbFilial.ListCount - 1
+                    For iItem = 1 To cbFilial.ListCount - 1
 
-                        ' Entries are compared as numbers, so each combo item must start with the
-                        ' branch number.
+                        ' Entry 0 is "TODAS", kept for branch 0 below; the others are compared as
+                        ' numbers.
                         If CShort(cbFilial.List(iItem)) = iNroFilial Then
                             cbFilial.ListIndex = iItem
                             Exit For

@@ -1,3 +1,4 @@
+Imports CR77LibLogin
 Imports Xunit
 
 Public Class PcmsoPpraPppTests
@@ -47,6 +48,46 @@ Public Class PcmsoPpraPppTests
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Null(Sessao.Valor("SELECT splAnoCompet FROM SAU_PLANO_ANUAL WHERE splCodEmpresa = '001' AND splNroFilial = 1 AND splAnoCompet = 2020"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub MedicoRespNamesTheFilialDoctorAndExaminersAndPrints()
+        Dim m = Sessao.MDI()
+        HSIS.BDConexao.Execute("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 2001, 'Dra. Responsável'), ('001', 2002, 'Dr. Examinador')")
+        m.mnuPCMOpc(2).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76PCMSOMedicoResp
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.cbFilial.ListIndex = 1
+        CRPLst80.PL.AutoEscolha = Function(t) Enumerable.Range(0, t.Rows.Count).First(Function(i) CStr(t.Rows(i)(0)) = "2001")
+        Try
+            f.cmdPLst(0).PerformClick()
+            Assert.Equal("Dra. Responsável", f.lblNomeMedico.Caption)
+            f.CRTBAR1.CR_ClicaBotao(6)
+            Assert.Equal(2001, CInt(Sessao.Valor("SELECT smrCodMedico FROM SAU_MEDICO_RESP WHERE smrCodEmpresa = '001' AND smrNroFilial = 1")))
+            f.TWMedicos.ClickNode(f.TWMedicos.Nodes("F1"))
+            Assert.Equal("2001", f.txCodMedico.Text)
+            CRPLst80.PL.AutoEscolha = Function(t) Enumerable.Range(0, t.Rows.Count).First(Function(i) CStr(t.Rows(i)(0)) = "2002")
+            f.cmdIncMed.PerformClick()
+        Finally
+            CRPLst80.PL.AutoEscolha = Nothing
+        End Try
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_MEDICO_EXAM WHERE smeCodEmpresa = '001' AND smeNroFilial = 1 AND smeCodMedico = 2002")))
+        Assert.Equal("2002 - Dr. Examinador", f.lstMed.List(0))
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim d = Saude.My.MyProject.Forms.f76PCMSOMedicoRespImp
+        d.optOpc(1).Value = True
+        d.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(d)
+        Assert.Contains("romdrp", Relatorio())
+        Assert.Contains("{SAU_MEDICO_RESP.smrNroFilial} = 1", Relatorio())
+        f.lstMed.ListIndex = 0
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.cmdExcMed.PerformClick()
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_MEDICO_EXAM WHERE smeCodEmpresa = '001' AND smeNroFilial = 1")))
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        Assert.Null(Sessao.Valor("SELECT smrCodMedico FROM SAU_MEDICO_RESP WHERE smrCodEmpresa = '001' AND smrNroFilial = 1"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 End Class
