@@ -90,4 +90,55 @@ Public Class PcmsoPpraPppTests
         Assert.Null(Sessao.Valor("SELECT smrCodMedico FROM SAU_MEDICO_RESP WHERE smrCodEmpresa = '001' AND smrNroFilial = 1"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
+
+    <Fact>
+    Public Sub ProgramaAddsAProgramItsFollowUpAndPrints()
+        Dim m = Sessao.MDI()
+        m.mnuPCMOpc(3).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76PCMSOPrograma
+        f.cbFilial.ListIndex = 1
+        Sessao.AoAbrir(Of Saude.f76PCMSOProgramaEdita)(Sub(e)
+                                                         e.txDenomPrograma.Text = "Audiometria anual"
+                                                         e.txeDataRegistro.Text = "10022020"
+                                                         e.txeDtPrevInicio.Text = "01032020"
+                                                         e.txCustoEstimado.Text = "1500"
+                                                         e.txObservacao.Text = "Todos os setores"
+                                                         e.CRTBAR1.CR_ClicaBotao(6)
+                                                     End Sub)
+        f.CRTBAR1.CR_ClicaBotao(3)
+        Dim sCod As String = CStr(Sessao.Valor("SELECT scaCodPrograma FROM SAU_CRONOGR_ATIVID WHERE scaCodEmpresa = '001' AND scaNroFilial = 1 AND scaDenomPrograma = 'Audiometria anual'"))
+        Assert.Equal("2020-02-10 2020-03-01 1500", CStr(Sessao.Valor("SELECT CONCAT(DATE(scaDataRegistro), ' ', DATE(scaDtPrevInicio), ' ', scaCustoEstimado) FROM SAU_CRONOGR_ATIVID WHERE scaCodEmpresa = '001' AND scaNroFilial = 1 AND scaCodPrograma = " & sCod)))
+        Assert.Equal(sCod, f.grProgPC.TextMatrix(1, 0))
+        f.grProgPC.ClickCell(1, 1)
+        Assert.Equal("Todos os setores", f.txObserv.Text)
+        Dim sLinha As String = ""
+        Sessao.AoAbrir(Of Saude.f76PCMSOProgAcomp)(Sub(a)
+                                                     Sessao.AoAbrir(Of Saude.f76PCMSOProgAcompEdita)(Sub(e)
+                                                                                                        e.txeDataRegistro.Text = "15052020"
+                                                                                                        e.txValorGasto.Text = "300"
+                                                                                                        e.txPercRealizado.Text = "40"
+                                                                                                        e.cbSituacao.ListIndex = 0
+                                                                                                        e.txObservacao.Text = "Primeira etapa"
+                                                                                                        e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                    End Sub)
+                                                     a.CRTBAR1.CR_ClicaBotao(3)
+                                                     sLinha = a.grProgPC.TextMatrix(1, 0) & " " & a.grProgPC.TextMatrix(1, 2)
+                                                 End Sub)
+        f.cmdHistorico.PerformClick()
+        Assert.Equal("15/05/2020 40%", sLinha)
+        Assert.Equal("2020-05-15 300 40 1 Primeira etapa", CStr(Sessao.Valor("SELECT CONCAT(DATE(saaDataRegistro), ' ', saaValorGasto, ' ', saaPercRealizado, ' ', saaSituacao, ' ', saaObservacao1) FROM SAU_CRONOGR_ATIVID_ACOMP WHERE saaCodEmpresa = '001' AND saaNroFilial = 1 AND saaCodPrograma = " & sCod)))
+        f.grProgPC.ClickCell(1, 1)
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim d = Saude.My.MyProject.Forms.f76PCMSOProgramaImprime
+        d.optOpc(2).Value = True
+        d.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(d)
+        Assert.Contains("roprpc", Relatorio())
+        Assert.Contains("{SAU_CRONOGR_ATIVID.scaNroFilial} = 1 AND {SAU_CRONOGR_ATIVID.scaCodPrograma} = " & sCod, Relatorio())
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CRONOGR_ATIVID_ACOMP WHERE saaCodEmpresa = '001' AND saaCodPrograma = " & sCod)))
+        Assert.Null(Sessao.Valor("SELECT scaCodPrograma FROM SAU_CRONOGR_ATIVID WHERE scaCodEmpresa = '001' AND scaCodPrograma = " & sCod))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
 End Class
