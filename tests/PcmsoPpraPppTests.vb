@@ -141,4 +141,35 @@ Public Class PcmsoPpraPppTests
         Assert.Null(Sessao.Valor("SELECT scaCodPrograma FROM SAU_CRONOGR_ATIVID WHERE scaCodEmpresa = '001' AND scaCodPrograma = " & sCod))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
+
+    <Fact>
+    Public Sub RelatorioAnualPrintsThePeriodAndRefusesAnEndBeforeTheStart()
+        Dim m = Sessao.MDI()
+        m.mnuPCMOpc(4).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76PCMSORelatorioAnual
+        CRPLst80.PL.AutoEscolha = Function(t) 0
+        Try
+            f.cmdPLst(2).PerformClick()
+        Finally
+            CRPLst80.PL.AutoEscolha = Nothing
+        End Try
+        Assert.Equal("Departamento", f.txSubDvLot.Text)
+        f.cbFilial.ListIndex = 1
+        f.txeDataInicio.Text = "01012020"
+        f.txeDataFinal.Text = "31122019"
+        f.txPerc.Text = "10"
+        f.txeData.Text = "15012021"
+        CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo = ""
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Equal("", CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        Assert.Contains(CRStubs.DialogAnswers.Shown, Function(x) x.Contains("data inicial é maior"))
+        f.txeDataFinal.Text = "31122020"
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Contains("rorlan", Relatorio())
+        Assert.Contains("{EXAME_MEDICO_PESSOA.expNroFilial}=1 AND {EXAME_MEDICO_PESSOA.expDataExame} In Date(2020,1,1) To Date(2020,12,31)", Relatorio())
+        Assert.Contains("Perc= 10", Relatorio())
+        Assert.Contains("EstrLot= 1", Relatorio())
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
 End Class
