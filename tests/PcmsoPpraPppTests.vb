@@ -172,4 +172,41 @@ Public Class PcmsoPpraPppTests
         Assert.Contains("EstrLot= 1", Relatorio())
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
+
+    <Fact>
+    Public Sub PpraCreatesTheTenSectionsEditsOneAndPrintsTheYear()
+        Dim m = Sessao.MDI()
+        m.mnuPPROpc(0).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f77CadPPRA
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.cmbFilial.ListIndex = 1
+        f.txtAnoCompetencia.Text = "2021"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal(10L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PPRA WHERE CodEmpresa = '001' AND NroFilial = 1 AND AnoCompetencia = 2021")))
+        f.TWPPRA.ClickNode(f.TWPPRA.Nodes("F0001A2021T4"))
+        Assert.Equal("04 - Objetivo Geral", f.fraTipoDescricao.Caption)
+        Dim sTexto As String = New String("x"c, 300) & " fim"
+        f.txtDescricao.Text = sTexto
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal(sTexto, CStr(Sessao.Valor("SELECT GROUP_CONCAT(TextoSegmento ORDER BY NroSegmento SEPARATOR '') FROM SAU_PPRA WHERE CodEmpresa = '001' AND NroFilial = 1 AND AnoCompetencia = 2021 AND TipoDescricao = 4")))
+        f.TWPPRA.ClickNode(f.TWPPRA.Nodes("F0001A2021T4"))
+        Assert.Equal(sTexto, f.txtDescricao.Text)
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.cmbFilial.ListIndex = 1
+        f.txtAnoCompetencia.Text = "2021"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("Crítica: Registro já existente", CRStubs.DialogAnswers.Shown)
+        f.TWPPRA.ClickNode(f.TWPPRA.Nodes("F0001A2021"))
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim d = Saude.My.MyProject.Forms.f77RelPPRA
+        d.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(d)
+        Assert.Contains("roppra", Relatorio())
+        Assert.Contains("{SAU_PPRA.CodEmpresa} = '001' AND {SAU_PPRA.NroFilial} = 1 AND {SAU_PPRA.AnoCompetencia} = 2021", Relatorio())
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PPRA WHERE CodEmpresa = '001' AND AnoCompetencia = 2021")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
 End Class
