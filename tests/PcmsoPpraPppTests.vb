@@ -209,4 +209,37 @@ Public Class PcmsoPpraPppTests
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PPRA WHERE CodEmpresa = '001' AND AnoCompetencia = 2021")))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
+
+    <Fact>
+    Public Sub PppResponsavelIsSavedShownWithItsNotesAndDeleted()
+        Dim m = Sessao.MDI()
+        m.mnuPPPOpc(0).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76PPPCadResp
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.cbFilial.ListIndex = 1
+        f.txeDataInicio.Text = "01022020"
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("Crítica: Campo obrigatório não informado ou com valor inválido!", CRStubs.DialogAnswers.Shown)
+        f.txNomeResp.Text = "Eng. Paulo Reis"
+        f.txCRMCREA.Text = "CREA 2020"
+        f.txUFCRM.Text = "SP"
+        f.opTpProfis(1).Value = True
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Eng. Paulo Reis CREA 2020 2 SP", CStr(Sessao.Valor("SELECT CONCAT(scrNomeResponsavel, ' ', scrCRMCREA, ' ', scrTpProfis, ' ', scrUfOC) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 1 AND scrTipoResponsavel = 1 AND scrDataInicio = '2020-02-01'")))
+        Dim n = f.TWResp.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(x) (CStr(x.Tag) & "").StartsWith("%"))
+        f.TWResp.ClickNode(n)
+        Assert.Equal("Eng. Paulo Reis", f.txNomeResp.Text)
+        Assert.True(f.opTpProfis(1).Value)
+        Sessao.AoAbrir(Of Saude.f77ObsRegAmb)(Sub(o)
+                                                 o.txObs.Text = "Medições de ruído trimestrais"
+                                                 o.CRTBAR1.CR_ClicaBotao(6)
+                                             End Sub)
+        f.cmdObsRegAmb.PerformClick()
+        Assert.Equal("Medições de ruído trimestrais", CStr(Sessao.Valor("SELECT sraObs1 FROM SAU_REG_AMB_OBS WHERE sraCodEmpresa = '001' AND sraNroFilial = 1 AND sraNroSeql = 0")))
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 1")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
 End Class
