@@ -79,8 +79,8 @@ Partial Friend Class f76PPPEdicao
                            "and mteCandidato =0"
                     ' "TODAS" means no branch filter. Otherwise Val takes the leading number of
                     ' the branch text.
-                    If cbFilial.Text <> "TODAS" Then
-                        sSql = sSql & " and mteNroFilial = " & CInt(Val(cbFilial.Text))
+                    If cbFilialE.Text <> "TODAS" Then
+                        sSql = sSql & " and mteNroFilial = " & CInt(Val(cbFilialE.Text))
                     End If
                     .Sql = sSql
                     .SqlOrdCod = "ORDER BY mteNroMatrExterno ASC"
@@ -162,7 +162,7 @@ Partial Friend Class f76PPPEdicao
                 ' The lookup must come after txMatr.Text is set, because txMatr_Change resets
                 ' lCodPessoaE to 0. When P_InsNumMatr is 1, branch 0 is passed instead of the
                 ' selected branch.
-                lCodPessoaE = oModObj.CR_fGetMatrOuPessoa(HSIS.CodEmpresa, If(P_InsNumMatr = 1, 0, Val(cbFilial.Text)), sCodAgrupMatrE, 0, txMatr.Text, 1, 2)
+                lCodPessoaE = oModObj.CR_fGetMatrOuPessoa(HSIS.CodEmpresa, If(P_InsNumMatr = 1, 0, Val(cbFilialE.Text)), sCodAgrupMatrE, 0, txMatr.Text, 1, 2)
                 optOpc(2).Value = True
             Case 3
                 'Identificação de Seleções de Rescisão
@@ -296,8 +296,10 @@ Partial Friend Class f76PPPEdicao
 
         sCodAgrupMatr = oModObj.CR_fUnicoAgrupMatr()
         ' A non-empty result from CR_fUnicoAgrupMatr leaves the person-type combos disabled with
-        ' no selection; otherwise both are loaded.
+        ' no selection and serves both groupings; otherwise both combos are loaded.
         If sCodAgrupMatr <> "" Then
+            ' The generation's person picker and matrícula lookup read sCodAgrupMatrE.
+            sCodAgrupMatrE = sCodAgrupMatr
             cbTpPess.ListIndex = -1
             cbTpPess.Enabled = False
             cbTpPessE.ListIndex = -1

@@ -242,4 +242,33 @@ Public Class PcmsoPpraPppTests
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 1")))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
+
+    <Fact>
+    Public Sub PppIsGeneratedForTheEmployeeFoundListedAndDeleted()
+        Dim m = Sessao.MDI()
+        m.mnuPPPOpc(1).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76PPPEdicao
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.cbFilialE.ListIndex = 1
+        CRPLst80.PL.AutoEscolha = Function(t) Enumerable.Range(0, t.Rows.Count).First(Function(i) CStr(t.Rows(i)(0)) = "103")
+        Try
+            f.cmdPLst(2).PerformClick()
+        Finally
+            CRPLst80.PL.AutoEscolha = Nothing
+        End Try
+        Assert.Equal("Carla Mendes", f.lblNomeCol.Caption)
+        Assert.True(f.optOpc(2).Value)
+        f.txeData.Text = Today.ToString("ddMMyyyy")
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.cmdSalva.PerformClick()
+        Assert.Contains("Geração PPP: 1 PPP gerado(s).", CRStubs.DialogAnswers.Shown)
+        Assert.Equal("1 2010-09-13", CStr(Sessao.Valor("SELECT CONCAT(sppNroFilial, ' ', DATE(sppDataInicial)) FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 3")))
+        f.LWMatr.ClickNode(f.LWMatr.Nodes("P3"))
+        Assert.True(f.cmdCargosOcup.Enabled)
+        Assert.Equal("103", CStr(Saude.O_SAU.O_sppMatricula))
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 3")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
 End Class
