@@ -271,4 +271,78 @@ Public Class PcmsoPpraPppTests
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 3")))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
+
+    ' The PPP of Bruno Lima (person 2, matrícula 102) issued today, found and opened on the PPP screen
+    ' as a user does, for the screens of its parts.
+    Private Shared Function AbrePPP() As Saude.f76PPPEdicao
+        Dim m = Sessao.MDI()
+        If Sessao.Valor("SELECT sppCodPessoa FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 2") Is Nothing Then
+            HSIS.BDConexao.Execute("INSERT INTO SAU_PERFIL_PROF (sppCodEmpresa, sppCodPessoa, sppNroFilial, sppDataInicial, sppAno, sppDataEmissao) VALUES ('001', 2, 1, '2018-06-04', 2020, CURDATE())")
+        End If
+        m.mnuPPPOpc(1).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76PPPEdicao
+        f.LWMatr.ClickNode(f.LWMatr.Nodes("P2"))
+        Return f
+    End Function
+
+    Private Shared Function Escolhe(sCodigo As String) As Func(Of DataTable, Integer)
+        Return Function(t) Enumerable.Range(0, t.Rows.Count).First(Function(i) CStr(t.Rows(i)(0)) = sCodigo)
+    End Function
+
+    <Fact>
+    Public Sub PppCargosAddsAJobWithItsDescriptionAndDeletesIt()
+        Dim f = AbrePPP()
+        Dim sDescr As String = ""
+        Sessao.AoAbrir(Of Saude.f76PPPCargos)(Sub(c)
+                                                 Sessao.AoAbrir(Of Saude.f76PPPCargosEdita)(Sub(e)
+                                                                                               e.txeData.Text = "04062018"
+                                                                                               CRPLst80.PL.AutoEscolha = Escolhe("002")
+                                                                                               e.cmdPLst(0).PerformClick()
+                                                                                               CRPLst80.PL.AutoEscolha = Nothing
+                                                                                               e.txDescr.Text = "Opera a prensa"
+                                                                                               e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                           End Sub)
+                                                 c.CRTBAR1.CR_ClicaBotao(3)
+                                                 c.grCot.ClickCell(1, 1)
+                                                 sDescr = c.grCot.TextMatrix(1, 0) & " " & c.grCot.TextMatrix(1, 2) & " " & c.txDescr.Text
+                                             End Sub)
+        f.cmdCargosOcup.PerformClick()
+        Assert.Equal("04/06/2018 Operador de Máquinas Opera a prensa", sDescr)
+        Assert.Equal("002 Opera a prensa", CStr(Sessao.Valor("SELECT CONCAT(sfpCodCargo, ' ', spdDescrAtividade1) FROM SAU_PERFIL_PROF_CARGOS, SAU_PERFIL_PROF_DESCR WHERE spfCodEmpresa = '001' AND spfCodPessoa = 2 AND spdCodEmpresa = spfCodEmpresa AND spdCodPessoa = spfCodPessoa AND spdCodCargo = sfpCodCargo")))
+        Sessao.AoAbrir(Of Saude.f76PPPCargos)(Sub(c)
+                                                 c.grCot.ClickCell(1, 1)
+                                                 CRStubs.DialogAnswers.Queue.Enqueue(6)
+                                                 c.CRTBAR1.CR_ClicaBotao(5)
+                                             End Sub)
+        f.cmdCargosOcup.PerformClick()
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_CARGOS WHERE spfCodEmpresa = '001' AND spfCodPessoa = 2")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub PppHistoricoProfissionalRecordsALotacaoPeriod()
+        Dim f = AbrePPP()
+        Dim sLinha As String = ""
+        Sessao.AoAbrir(Of Saude.f76PPPHistProfissional)(Sub(h)
+                                                           Sessao.AoAbrir(Of Saude.f76PPPHistProfissionalEdita)(Sub(e)
+                                                                                                                   e.txeDataInicialCargo.Text = "04062018"
+                                                                                                                   e.txeDataFinalCargo.Text = "31122019"
+                                                                                                                   CRPLst80.PL.AutoEscolha = Escolhe("1")
+                                                                                                                   e.cmdPLst(2).PerformClick()
+                                                                                                                   CRPLst80.PL.AutoEscolha = Escolhe("02")
+                                                                                                                   e.cmdPLst(1).PerformClick()
+                                                                                                                   CRPLst80.PL.AutoEscolha = Escolhe("002")
+                                                                                                                   e.cmdPLst(0).PerformClick()
+                                                                                                                   CRPLst80.PL.AutoEscolha = Nothing
+                                                                                                                   e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                               End Sub)
+                                                           h.CRTBAR1.CR_ClicaBotao(3)
+                                                           sLinha = String.Join(" ", Enumerable.Range(0, 12).Select(Function(i) h.grCot.TextMatrix(1, i)))
+                                                       End Sub)
+        f.cmdHistFunc.PerformClick()
+        Assert.Equal("04/06/2018 31/12/2019", sLinha.Substring(0, 21))
+        Assert.Contains("02 Produção 1 002 Operador de Máquinas", sLinha)
+        Assert.Equal("784205", CStr(Sessao.Valor("SELECT spgCBO FROM SAU_PERFIL_PROF_LOTAC WHERE spgCodEmpresa = '001' AND spgCodPessoa = 2 AND spgDataInicialCargo = '2018-06-04'")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
 End Class
