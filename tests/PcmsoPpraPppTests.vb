@@ -345,4 +345,61 @@ Public Class PcmsoPpraPppTests
         Assert.Equal("784205", CStr(Sessao.Valor("SELECT spgCBO FROM SAU_PERFIL_PROF_LOTAC WHERE spgCodEmpresa = '001' AND spgCodPessoa = 2 AND spgDataInicialCargo = '2018-06-04'")))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
+
+    <Fact>
+    Public Sub PppExposicaoRecordsARiskWithItsProtection()
+        Dim f = AbrePPP()
+        HSIS.BDConexao.Execute("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 2001, 'Ruído contínuo', 0)")
+        Dim sLinha As String = ""
+        Sessao.AoAbrir(Of Saude.f76PPPExposicao)(Sub(x)
+                                                    Sessao.AoAbrir(Of Saude.f76PPPExposicaoEdita)(Sub(e)
+                                                                                                     e.txeDataInicialExpos.Text = "04062018"
+                                                                                                     CRPLst80.PL.AutoEscolha = Escolhe("1")
+                                                                                                     e.cmdPlst(0).PerformClick()
+                                                                                                     CRPLst80.PL.AutoEscolha = Escolhe("01")
+                                                                                                     e.cmdPlst(1).PerformClick()
+                                                                                                     CRPLst80.PL.AutoEscolha = Nothing
+                                                                                                     e.txIntensConcentracao.Text = "85 dB"
+                                                                                                     e.chkProtEficazEPI.Value = 1
+                                                                                                     e.txNroCA.Text = "12345"
+                                                                                                     e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                 End Sub)
+                                                    x.CRTBAR1.CR_ClicaBotao(3)
+                                                    sLinha = String.Join("|", Enumerable.Range(0, 12).Select(Function(i) x.grCot.TextMatrix(1, i)))
+                                                End Sub)
+        f.cmdExpAgNoc.PerformClick()
+        Assert.Equal("04/06/2018||1|2001|1|Ruído contínuo||85 dB|Dosimetria|Não|Sim|12345", sLinha)
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_EXPOS WHERE speCodEmpresa = '001' AND speCodPessoa = 2 AND speCodRisco = 2001")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub PppExamesRecordsAnExamAndRefusesOneWithoutResult()
+        Dim f = AbrePPP()
+        HSIS.BDConexao.Execute("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmHabilitado) VALUES ('001', '2001', 'Audiometria tonal', 0)")
+        Dim sLinha As String = ""
+        Dim sMsgs As String = ""
+        Sessao.AoAbrir(Of Saude.f76PPPExames)(Sub(x)
+                                                 Sessao.AoAbrir(Of Saude.f76PPPExamesEdita)(Sub(e)
+                                                                                               e.txeDataExame.Text = "10062018"
+                                                                                               CRPLst80.PL.AutoEscolha = Escolhe("2001")
+                                                                                               e.cmdPlst(1).PerformClick()
+                                                                                               CRPLst80.PL.AutoEscolha = Nothing
+                                                                                               e.cbTpExmOcup.ListIndex = 0
+                                                                                               e.opRef(0).Value = True
+                                                                                               CRStubs.DialogAnswers.Shown.Clear()
+                                                                                               e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                               sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
+                                                                                               e.opNor(0).Value = True
+                                                                                               e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                           End Sub)
+                                                 x.CRTBAR1.CR_ClicaBotao(3)
+                                                 sLinha = String.Join("|", Enumerable.Range(0, 5).Select(Function(i) x.grCot.TextMatrix(1, i)))
+                                             End Sub)
+        f.cmdExmMed.PerformClick()
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", sMsgs)
+        Assert.Equal("10/06/2018|Admissional|Audiometria tonal|Ref|Nor", sLinha)
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_EXAMES WHERE spxCodEmpresa = '001' AND spxCodPessoa = 2")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
 End Class
