@@ -402,4 +402,44 @@ Public Class PcmsoPpraPppTests
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_EXAMES WHERE spxCodEmpresa = '001' AND spxCodPessoa = 2")))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
+
+    <Fact>
+    Public Sub PppCatListsTheCatAndMarksTheProfileOnLeaving()
+        Dim f = AbrePPP()
+        Dim sLinha As String = ""
+        Sessao.AoAbrir(Of Saude.f76PPPCat)(Sub(c)
+                                              c.CRTBAR1.CR_ClicaBotao(3)
+                                              c.txeData.Text = "20062019"
+                                              c.txNroCAT.Text = "2020-001"
+                                              c.CRTBAR1.CR_ClicaBotao(6)
+                                              sLinha = c.grPppCat.TextMatrix(1, 0) & " " & c.grPppCat.TextMatrix(1, 1)
+                                              c.CRTBAR1.CR_ClicaBotao(1)
+                                          End Sub)
+        f.cmdCAT.PerformClick()
+        Assert.Equal("20/06/2019 2020-001", sLinha)
+        Assert.Equal("2020-001", CStr(Sessao.Valor("SELECT spcNroCAT FROM SAU_PERFIL_PROF_CAT WHERE spcCodEmpresa = '001' AND spcCodPessoa = 2 AND spcEmissaoCAT = '2019-06-20'")))
+        Assert.Equal(1, CInt(Sessao.Valor("SELECT sppEmissaoCAT FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 2")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub PppElaboracaoSavesTheYearTheNotesAndTheNrAnswers()
+        Dim f = AbrePPP()
+        Dim sMsgs As String = ""
+        Sessao.AoAbrir(Of Saude.f76PPPElaboracao)(Sub(e)
+                                                     e.txAnoElab.Text = "2021"
+                                                     e.txeData.Text = "99999999"
+                                                     CRStubs.DialogAnswers.Shown.Clear()
+                                                     e.CRTBAR1.CR_ClicaBotao(6)
+                                                     sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
+                                                     e.txeData.Text = "15032021"
+                                                     e.txObservacao.Text = "Elaborado pela engenharia"
+                                                     e.opAtenNR1(1).Value = True
+                                                     e.CRTBAR1.CR_ClicaBotao(6)
+                                                 End Sub)
+        f.cmdResp.PerformClick()
+        Assert.Equal("Crítica: Data inválida!", sMsgs)
+        Assert.Equal("2021 2021-03-15 Elaborado pela engenharia 2", CStr(Sessao.Valor("SELECT CONCAT(sppAno, ' ', DATE(sppDataEmissao), ' ', sppObservacao1, ' ', sppExmAudRefODNA) FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 2")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
 End Class
