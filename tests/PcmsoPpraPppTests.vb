@@ -442,4 +442,32 @@ Public Class PcmsoPpraPppTests
         Assert.Equal("2021 2021-03-15 Elaborado pela engenharia 2", CStr(Sessao.Valor("SELECT CONCAT(sppAno, ' ', DATE(sppDataEmissao), ' ', sppObservacao1, ' ', sppExmAudRefODNA) FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 2")))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
+
+    <Fact>
+    Public Sub PppPrintsTheEmployeesProfileAndAsksForTheLotacao()
+        Dim f = AbrePPP()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim d = Saude.My.MyProject.Forms.f76PPPImprime
+        d.optOpc(1).Value = True
+        CRStubs.DialogAnswers.Shown.Clear()
+        CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo = ""
+        d.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Equal("Crítica: Lotação não informada!", String.Join("|", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("", CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        d.cbFilial.ListIndex = 1
+        d.cbTpPess.ListIndex = 1
+        CRPLst80.PL.AutoEscolha = Escolhe("102")
+        Try
+            d.cmdPLst(1).PerformClick()
+        Finally
+            CRPLst80.PL.AutoEscolha = Nothing
+        End Try
+        Assert.True(d.optOpc(2).Value)
+        d.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(d)
+        Assert.Contains("roprpp.rpt", Relatorio())
+        Assert.Contains("{SAU_PERFIL_PROF.sppCodEmpresa} = '001' AND {SAU_PERFIL_PROF.sppCodPessoa} =2 AND {SAU_PERFIL_PROF.sppDataEmissao} in Date(", Relatorio())
+        Assert.Contains("Subrelatório: HistProf", Relatorio())
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
 End Class
