@@ -29,8 +29,11 @@ Public Class PcmsoPpraPppTests
         Dim f = Saude.My.MyProject.Forms.f76PCMSOPlanoAnual
         f.CRTBAR1.CR_ClicaBotao(3)
         f.cbFilial.ListIndex = 1
-        f.txAnoCompet.Text = "2020"
         f.txObserv.Text = "Plano de 2020"
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", String.Join("|", CRStubs.DialogAnswers.Shown))
+        f.txAnoCompet.Text = "2020"
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("Plano de 2020", CStr(Sessao.Valor("SELECT splDescrPlano1 FROM SAU_PLANO_ANUAL WHERE splCodEmpresa = '001' AND splNroFilial = 1 AND splAnoCompet = 2020")))
         f.TWPlAnual.ClickNode(f.TWPlAnual.Nodes("F12020"))
@@ -112,19 +115,25 @@ Public Class PcmsoPpraPppTests
         f.grProgPC.ClickCell(1, 1)
         Assert.Equal("Todos os setores", f.txObserv.Text)
         Dim sLinha As String = ""
+        Dim sMsgs As String = ""
         Sessao.AoAbrir(Of Saude.f76PCMSOProgAcomp)(Sub(a)
                                                      Sessao.AoAbrir(Of Saude.f76PCMSOProgAcompEdita)(Sub(e)
                                                                                                         e.txeDataRegistro.Text = "15052020"
                                                                                                         e.txValorGasto.Text = "300"
-                                                                                                        e.txPercRealizado.Text = "40"
+                                                                                                        e.txPercRealizado.Text = "140"
                                                                                                         e.cbSituacao.ListIndex = 0
                                                                                                         e.txObservacao.Text = "Primeira etapa"
+                                                                                                        CRStubs.DialogAnswers.Shown.Clear()
+                                                                                                        e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                        sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
+                                                                                                        e.txPercRealizado.Text = "40"
                                                                                                         e.CRTBAR1.CR_ClicaBotao(6)
                                                                                                     End Sub)
                                                      a.CRTBAR1.CR_ClicaBotao(3)
                                                      sLinha = a.grProgPC.TextMatrix(1, 0) & " " & a.grProgPC.TextMatrix(1, 2)
                                                  End Sub)
         f.cmdHistorico.PerformClick()
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", sMsgs)
         Assert.Equal("15/05/2020 40%", sLinha)
         Assert.Equal("2020-05-15 300 40 1 Primeira etapa", CStr(Sessao.Valor("SELECT CONCAT(DATE(saaDataRegistro), ' ', saaValorGasto, ' ', saaPercRealizado, ' ', saaSituacao, ' ', saaObservacao1) FROM SAU_CRONOGR_ATIVID_ACOMP WHERE saaCodEmpresa = '001' AND saaNroFilial = 1 AND saaCodPrograma = " & sCod)))
         f.grProgPC.ClickCell(1, 1)
@@ -432,14 +441,14 @@ Public Class PcmsoPpraPppTests
                                                      CRStubs.DialogAnswers.Shown.Clear()
                                                      e.CRTBAR1.CR_ClicaBotao(6)
                                                      sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
-                                                     e.txeData.Text = "15032021"
+                                                     e.txeData.Text = Today.ToString("ddMMyyyy")
                                                      e.txObservacao.Text = "Elaborado pela engenharia"
                                                      e.opAtenNR1(1).Value = True
                                                      e.CRTBAR1.CR_ClicaBotao(6)
                                                  End Sub)
         f.cmdResp.PerformClick()
         Assert.Equal("Crítica: Data inválida!", sMsgs)
-        Assert.Equal("2021 2021-03-15 Elaborado pela engenharia 2", CStr(Sessao.Valor("SELECT CONCAT(sppAno, ' ', DATE(sppDataEmissao), ' ', sppObservacao1, ' ', sppExmAudRefODNA) FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 2")))
+        Assert.Equal("2021 1 Elaborado pela engenharia 2", CStr(Sessao.Valor("SELECT CONCAT(sppAno, ' ', DATE(sppDataEmissao) = CURDATE(), ' ', sppObservacao1, ' ', sppExmAudRefODNA) FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 2")))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
