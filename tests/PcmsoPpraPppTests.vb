@@ -272,6 +272,11 @@ Public Class PcmsoPpraPppTests
         f.cmdSalva.PerformClick()
         Assert.Contains("Geração PPP: 1 PPP gerado(s).", CRStubs.DialogAnswers.Shown)
         Assert.Equal("1 2010-09-13", CStr(Sessao.Valor("SELECT CONCAT(sppNroFilial, ' ', DATE(sppDataInicial)) FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 3")))
+        f.SSTab1.Tab = 2
+        f.txArgumento.Text = "carla"
+        f.cmdBuscaNome.PerformClick()
+        Assert.Equal("103 - Carla Mendes", f.LWMatr.Nodes("P3").Text)
+        Assert.Equal(2, f.LWMatr.Nodes.Count)
         f.LWMatr.ClickNode(f.LWMatr.Nodes("P3"))
         Assert.True(f.cmdCargosOcup.Enabled)
         Assert.Equal("103", CStr(Saude.O_SAU.O_sppMatricula))
