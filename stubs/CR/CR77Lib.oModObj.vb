@@ -381,8 +381,8 @@ Namespace CR77Lib
             Return iRet
         End Function
 
-        ' The situation of the person on a date (SITUACAO_PESSOA, described by the SITUACAO code
-        ' table); "" when none is recorded.
+        ' The situation code of the person on a date (SITUACAO_PESSOA; callers describe it with the
+        ' SITUACAO code table); "" when none is recorded.
         Public Function CR_f77GetSitPessoa(CodPessoa As Long, DataIni As Object, DataFim As Object, ByRef Matricula As Object,
                                            ByRef Aux As Object, ByRef SitAfast As Object) As String
             Dim dIni As Date? = oLib.LeData(DataIni)
@@ -393,8 +393,7 @@ Namespace CR77Lib
                                           "AND (sitDataFim IS NULL OR sitDataFim >= ?) ORDER BY sitDataInicio DESC",
                                           CInt(CodPessoa), dFim.Value, dIni.Value)
             SitAfast = sCod
-            If sCod = "" Then Return ""
-            Return CR_fGetDescrCarac("SITUACAO", sCod)
+            Return sCod
         End Function
 
         ' True when the person is on vacation (HIST_FERIAS_GOZO) in the period (Tipo 2).

@@ -1,4 +1,6 @@
 ' Stand-in for VBLibrary.VB6CommonDialog (VB6 migration runtime): VB6's CommonDialog driven by Action (1 open, 2 save) with FileName/FileTitle/Filter/DialogTitle/InitDir; with CancelError set, Cancel raises error 32755 as in VB6.
+' Test hook: CRStubs.DialogAnswers answers the open and save dialogs too: a String is the file chosen,
+' 1 or the default button (0) takes the offered FileName (none offered: cancel), 2 cancels.
 Namespace VBLibrary
 
     Public Class VB6CommonDialog
@@ -59,6 +61,13 @@ Namespace VBLibrary
                 Case Else
                     Return False
             End Select
+            Dim oResp As Object = CRStubs.DialogAnswers.Pending(DialogTitle, FileName)
+            If TypeOf oResp Is String Then
+                FileName = CStr(oResp)
+                Return True
+            ElseIf oResp IsNot Nothing Then
+                Return (CInt(oResp) = 0 OrElse CInt(oResp) = 1) AndAlso FileName <> ""
+            End If
             d.FileName = FileName
             d.Filter = Filter
             d.Title = DialogTitle
