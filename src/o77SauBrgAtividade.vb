@@ -450,14 +450,14 @@ Monta_SQL:
 			Else
 				I = I & "@" & mdtInicio & ","
 			End If
-			If Trim(mdtFim) = "" Then
+			If Trim("" & mdtFim) = "" Then
 				I = I & "NULL,"
 			Else
 				I = I & "@" & mdtFim & ","
 			End If
 			I = I & "$[" & mhrInicio & "],"
 			I = I & "$[" & mhrFim & "],"
-			If Trim(mdtRegistro) = "" Then
+			If Trim("" & mdtRegistro) = "" Then
 				I = I & "NULL,"
 			Else
 				I = I & "@" & mdtRegistro & ","

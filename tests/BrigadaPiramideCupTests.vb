@@ -85,6 +85,184 @@ Public Class BrigadaPiramideCupTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub AtividadeIsSavedWithItsResponsibleMember()
+        Brg.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição da Atividade', 'DDA1701', 1701, 'Inspeção de extintores 17')")
+        Brg.Membro("17T", 3)
+        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17T")
+        f.SSTab2.Tab = 1
+        Brg.Escolhe("DDA1701")
+        f.cmdPlst(4).PerformClick()
+        f.txtLocAtividade.Text = "Galpão"
+        f.cboRespAtividade.ListIndex = 0
+        f.mskDtRegistroAtiv.Text = "05/03/2024"
+        f.mskDtPrivIni.Text = "10/03/2024"
+        f.optAtivconcluida(1).Value = True
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("3|Galpão|0|2024-03-10", Sessao.Valor("SELECT CONCAT(CodPessoaResp, '|', Local, '|', AtivConcluida, '|', DATE(dtInicio)) FROM SAU_BRGDI_ATIVIDADE WHERE CodBrigada = '17T' AND CodAtividade = 'DDA1701'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub CalendarioIsSavedAndAHeldMeetingNeedsItsDate()
+        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17K")
+        f.SSTab2.Tab = 2
+        f.txtDescricao.Text = "Reunião de março"
+        f.txtLocal.Text = "Refeitório"
+        f.txtObserv.Text = "Rotas de fuga"
+        f.txtDtPrevReu.Text = "12/03/2024"
+        f.optRealizadaSim.Value = True
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("data de Realização", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Null(Sessao.Valor("SELECT Descricao FROM SAU_BRGDI_CALENDARIO WHERE CodBrigada = '17K'"))
+        f.txtDtReuRealizada.Text = "13/03/2024"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Reunião de março|1|1|2024-03-13", Sessao.Valor("SELECT CONCAT(Descricao, '|', NroReuniao, '|', ReuniaoRealizada, '|', DATE(DataReuniaoEfetiva)) FROM SAU_BRGDI_CALENDARIO WHERE CodBrigada = '17K'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub ReunioesOrdinariaAndExtraordinariaAreRecorded()
+        Brg.Calendario("17R", 1, "2024-03-10")
+        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17R")
+        f.SSTab2.Tab = 3
+        Brg.Escolhe("1")
+        f.cmdPlst(6).PerformClick()
+        Assert.Equal("10/03/2024", f.mskDtReuOrd.FormattedText)
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("1|0", Sessao.Valor("SELECT CONCAT(NroReuniao, '|', TipoReuniao) FROM SAU_BRGDI_REUNIAO WHERE CodBrigada = '17R' AND DataReuniao = '2024-03-10'"))
+        f.optTpReu(1).Value = True
+        f.mskDtReuOrd.Text = "20/03/2024"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("2|1", Sessao.Valor("SELECT CONCAT(NroReuniao, '|', TipoReuniao) FROM SAU_BRGDI_REUNIAO WHERE CodBrigada = '17R' AND DataReuniao = '2024-03-20'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub ReuniaoAnexoIsAddedShownExportedAndRemoved()
+        Brg.Calendario("17N", 1, "2024-03-10")
+        Brg.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17N', '2024-03-10', 1, 0)")
+        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17N")
+        f.SSTab2.Tab = 3
+        f.grdReunioes.ClickCell(1, 0)
+        Dim sOrigem As String = Brg.Imagem("ata17.bmp")
+        CRStubs.DialogAnswers.Queue.Enqueue(sOrigem)
+        f.cmdAdicAnexoReu.PerformClick()
+        Assert.Equal("01-ata17.bmp", f.lstReuAnexos(0).List(0))
+        Assert.Equal(1L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ANEXO A JOIN SAU_BRGDI_ARQUIVO Q ON Q.ChavePrincipal = A.ChavePrincipal WHERE A.CodBrigada = '17N' AND A.TelaOrigem = 'R' AND A.NroReuSimu = 1"))
+        f.lstReuAnexos(0).ListIndex = 0
+        Assert.NotNull(f.picBoxReunioes.Image)
+        Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "exportada17.bmp")
+        IO.File.Delete(sDestino)
+        CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
+        Brg.FechaCaixaDeMensagem()
+        f.Command1.PerformClick()
+        Dim vOrigem As Byte() = IO.File.ReadAllBytes(sOrigem)
+        Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
+        f.cmdRemovAnexoReu.PerformClick()
+        Assert.Equal(0, f.lstReuAnexos(0).ListCount)
+        Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ARQUIVO WHERE ChavePrincipal LIKE '001_1_17N_%'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub AtaIsWrittenForTheChosenMeeting()
+        Brg.Calendario("17Q", 1, "2024-03-10")
+        Brg.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17Q', '2024-03-10', 1, 0)")
+        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17Q")
+        f.SSTab2.Tab = 3
+        f.grdReunioes.ClickCell(1, 0)
+        Dim sTitulo As String = Nothing
+        Sessao.AoAbrir(Of Saude.f77BRGDI_Ata)(
+            Sub(a)
+                sTitulo = a.lblTitulo.Caption
+                a.txtAta.Text = "Aberta a reunião pelo coordenador."
+                a.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdAtaReu.PerformClick()
+        Assert.Equal("1 - Reunião 17Q - 10/03/2024", sTitulo)
+        Assert.Equal("Aberta a reunião pelo coordenador.", Sessao.Valor("SELECT TextoAta FROM SAU_BRGDI_ATA WHERE CodBrigada = '17Q' AND NroReuniao = 1"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub PresencaIsMarkedForEveryMember()
+        Brg.Membro("17P", 1)
+        Brg.Membro("17P", 2)
+        Brg.Calendario("17P", 1, "2024-03-10")
+        Brg.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17P', '2024-03-10', 1, 0)")
+        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17P")
+        f.SSTab2.Tab = 4
+        f.grdPresencaReu.ClickCell(1, 0)
+        f.chkMarcaTodos.Value = 1
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("1:1,2:1", Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa, ':', Presenca ORDER BY CodPessoa) FROM SAU_BRGDI_PRESENCA WHERE CodBrigada = '17P' AND NroReuniao = 1"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub SimuladoIsSavedWithParticipantsDescriptionAndAnexo()
+        Brg.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição do Simulado', 'DDS1701', 1701, 'Abandono 17')")
+        Brg.Membro("17S", 1)
+        Brg.Membro("17S", 2)
+        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17S")
+        f.SSTab2.Tab = 5
+        Brg.Escolhe("DDS1701")
+        f.cmdPlst(5).PerformClick()
+        f.mskDtSimulado.Text = "15/04/2024"
+        f.lstSimuladoPart.Selected(1) = True
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("1|DDS1701|2024-04-15", Sessao.Valor("SELECT CONCAT(SeqSimulado, '|', CodSimulado, '|', DATE(DataRealiz)) FROM SAU_BRGDI_SIMULADO WHERE CodBrigada = '17S'"))
+        Assert.Equal("2", Convert.ToString(Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa) FROM SAU_BRGDI_SIMULAPART WHERE CodBrigada = '17S' AND SeqSimulado = 1")))
+
+        f.grdSimulado.ClickCell(1, 0)
+        Assert.True(f.lstSimuladoPart.Selected(1))
+        Sessao.AoAbrir(Of Saude.f77BRGDI_Simulado)(Sub(d) d.txObserv.Text = "Evacuação em 4 minutos.")
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.cmdDescAtaSimulado.PerformClick()
+        Assert.Equal("Evacuação em 4 minutos.", Sessao.Valor("SELECT Descricao1 FROM SAU_BRGDI_SIMULADO WHERE CodBrigada = '17S' AND SeqSimulado = 1"))
+
+        f.grdSimulado.ClickCell(1, 0)
+        CRStubs.DialogAnswers.Queue.Enqueue(Brg.Imagem("foto17.jpg"))
+        f.cmdAdicAnexoSimu.PerformClick()
+        Assert.Equal("01-foto17.jpg", f.lstSimuladoAnexos(0).List(0))
+        f.lstSimuladoAnexos(0).ListIndex = 0
+        Assert.NotNull(f.picBoxSimulado.Image)
+        Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "simulado17.jpg")
+        IO.File.Delete(sDestino)
+        CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
+        f.cmdExportaAnexoSimu.PerformClick()
+        Assert.True(IO.File.Exists(sDestino))
+        f.cmdRemovAnexoSimu.PerformClick()
+        Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ANEXO WHERE CodBrigada = '17S'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub RelatoriosAreRequestedForTheChosenMeetingOrDrill()
+        Brg.Membro("17L", 1)
+        Brg.Calendario("17L", 3, "2024-03-10")
+        Brg.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17L', '2024-03-10', 3, 0)")
+        Brg.Executa("INSERT INTO SAU_BRGDI_SIMULADO (CodEmpresa, NroFilial, CodBrigada, SeqSimulado, CodSimulado, DataRealiz) VALUES ('001', 1, '17L', 3, 'DDS1799', '2024-04-15')")
+        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17L")
+        f.SSTab1.Tab = 1
+        Dim vRelatorios() As String = {"brgdi_conv", "brgdi_freq", "brgdi_ata", "brgdi_sim"}
+        For i As Integer = 0 To 3
+            f.optRelatorios(i).Value = True
+            Brg.Escolhe("3")
+            f.cmdPlst(7).PerformClick()
+            f.CRTBAR1.CR_ClicaBotao(9)
+            Dim sPedido As String = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+            Assert.Contains(vRelatorios(i) & ".rpt", sPedido)
+            Assert.Contains("{SAU_BRGDI_CADASTRO.CodBrigada} = '17L' AND {SAU_BRGDI_" & If(i = 0, "CALENDARIO.NroReuniao", If(i = 3, "SIMULADO.SeqSimulado", "REUNIAO.NroReuniao")) & "} = 3", sPedido)
+            Assert.Contains("Vigencia= '2024/2024'", sPedido)
+        Next
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -93,6 +271,7 @@ End Class
 Friend Module Brg
 
     Public Sub Executa(ByVal pSQL As String)
+        Sessao.Abre()
         CR77LibLogin.HSIS.BDConexao.Execute(pSQL)
     End Sub
 
@@ -120,11 +299,57 @@ Friend Module Brg
     Public Function Abre(ByVal pCodBrigada As String) As Saude.f77BRGDI_Cadastro
         Executa("INSERT INTO SAU_BRGDI_CADASTRO (CodEmpresa, NroFilial, CodBrigada, DescBrigada, dtVigIni, dtVigFim, dtFormacao) VALUES ('001', 1, '" & pCodBrigada & "', 'Brigada " & pCodBrigada & "', '2024-01-01', '2024-12-31', '2023-12-15')")
         CRPLst80.PL.AutoEscolha = Nothing
+        CRStubs.DialogAnswers.Queue.Clear()
         Dim m As Saude.MDISaude = Sessao.MDI()
+        For Each a As Form In Application.OpenForms.OfType(Of Saude.f77BRGDI_Cadastro)().ToList()
+            VBLibrary.VB6Methods.Unload6(a)
+        Next
         m.mnuCadOpc(25).PerformClick()
         Dim f As Saude.f77BRGDI_Cadastro = Application.OpenForms.OfType(Of Saude.f77BRGDI_Cadastro)().First()
         f.grdBrigada.ClickCell(Linha(f.grdBrigada, pCodBrigada), 0)
         Return f
     End Function
+
+    ''' <summary>
+    ''' A member of brigade pCodBrigada (filial 1) with no exit date.
+    ''' </summary>
+    Public Sub Membro(ByVal pCodBrigada As String, ByVal pCodPessoa As Integer)
+        Executa("INSERT INTO SAU_BRGDI_MEMBRO (CodEmpresa, NroFilial, CodBrigada, CodPessoa, dtEngajamento, CodFuncao) VALUES ('001', 1, '" & pCodBrigada & "', " & pCodPessoa & ", '2024-01-10', 'FCB1799')")
+    End Sub
+
+    ''' <summary>
+    ''' A held meeting of the calendar of brigade pCodBrigada, described "Reunião " and the code.
+    ''' </summary>
+    Public Sub Calendario(ByVal pCodBrigada As String, ByVal pNro As Integer, ByVal pData As String)
+        Executa("INSERT INTO SAU_BRGDI_CALENDARIO (CodEmpresa, NroFilial, CodBrigada, NroReuniao, DataReuniao, Descricao, Local, Assunto1, ReuniaoRealizada) VALUES ('001', 1, '" & pCodBrigada & "', " & pNro & ", '" & pData & "', 'Reunião " & pCodBrigada & "', 'Sala 1', CONCAT('Pauta', CHAR(13, 10)), 1)")
+    End Sub
+
+    ''' <summary>
+    ''' A small picture file of that name in the temporary folder (its format from the name).
+    ''' </summary>
+    Public Function Imagem(ByVal pNome As String) As String
+        Dim sArquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), pNome)
+        Using b As New Drawing.Bitmap(4, 3)
+            b.SetPixel(1, 1, Drawing.Color.Red)
+            b.Save(sArquivo, If(pNome.EndsWith(".jpg"), Drawing.Imaging.ImageFormat.Jpeg, Drawing.Imaging.ImageFormat.Bmp))
+        End Using
+        Return sArquivo
+    End Function
+
+    ''' <summary>
+    ''' Closes the next plain message box (one the code shows with MsgBox, not through the stand-ins).
+    ''' </summary>
+    Public Sub FechaCaixaDeMensagem()
+        Dim vTimer As New Timer With {.Interval = 50}
+        AddHandler vTimer.Tick,
+            Sub()
+                Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name.Contains("MessageBox"))
+                If f Is Nothing Then Return
+                vTimer.Stop()
+                vTimer.Dispose()
+                f.Close()
+            End Sub
+        vTimer.Start()
+    End Sub
 
 End Module
