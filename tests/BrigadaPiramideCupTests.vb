@@ -263,6 +263,127 @@ Public Class BrigadaPiramideCupTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub PiramideOcorrenciaWithPendingPlanMailsTheResponsibleAndOpensACupItem()
+        Brg.CodigosPiramide()
+        Brg.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1702, '001', 1, 1702, 'Responsável 17', 'EMP', 0, '01')")
+        Brg.Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa, pesEmail) VALUES (1702, '01', 'resp17@empresa.com')")
+        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.txCodPiram.Text = "17PA"
+        f.txNomePiram.Text = "Pirâmide 17"
+        f.cbFilial.ListIndex = 0
+        f.mskData.Text = "05/03/2024"
+        f.txDescricao.Text = "Piso escorregadio no galpão"
+        Brg.Seleciona(f.cbLocal, 1701)
+        Brg.Seleciona(f.cbNatureza, 1701)
+        Brg.Seleciona(f.cbClassificacao, 1701)
+        f.CRMATR1.CR_SetPessoa(1)
+        f.CRMATR2.CR_SetPessoa(1702)
+        f.SSTab2.Tab = 1
+        f.cbStatus.ListIndex = 0
+        f.mskPrazo.Text = "30/03/2024"
+        f.CRMATR3.CR_SetPessoa(1702)
+        Dim dAntes As Date = Now.AddSeconds(-1)
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("Controle Único de Pendência gerado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("Pirâmide 17|1", Sessao.Valor("SELECT CONCAT(Nome, '|', NroFilial) FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PA'"))
+        Assert.Equal("1|1701|1701|1701|1|1702", Sessao.Valor("SELECT CONCAT(NroControle, '|', CodLocal, '|', CodNatureza, '|', CodClassificacao, '|', CodPesEmitente, '|', CodPesResponsavel) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PA'"))
+        Assert.Equal("0|1702|2024-03-30", Sessao.Valor("SELECT CONCAT(Status, '|', CodPesResp, '|', DATE(Prazo)) FROM SAU_PIRAM_ACAO WHERE CodPiramide = '17PA' AND NroControle = 1"))
+        Dim sMensagem As String = Brg.Mensagem("17PA", dAntes)
+        Assert.Contains("Para: resp17@empresa.com", sMensagem)
+        Assert.Equal("Pirâmide 17|1|1|1702|Piso escorregadio no galpão|0", Sessao.Valor("SELECT CONCAT(C.Nome, '|', D.CodOrigem, '|', D.CodPesEmitente, '|', D.CodPesResponsavel, '|', D.AcaoRealizar1, '|', A.Status) FROM SAU_CUP_CADASTRO C JOIN SAU_CUP_DET D ON D.CodCUP = C.CodCUP JOIN SAU_CUP_ACAO A ON A.CodCUP = D.CodCUP AND A.NroControle = D.NroControle WHERE C.Nome = 'Pirâmide 17'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub PiramideSaveNeedsDescriptionAndResponsible()
+        Brg.CodigosPiramide()
+        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.txCodPiram.Text = "17PB"
+        f.mskData.Text = "05/03/2024"
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Single(CRStubs.DialogAnswers.Shown)
+        f.txDescricao.Text = "Sem responsável"
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("Responsável pelo cadastro não informado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Null(Sessao.Valor("SELECT Nome FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PB'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub PiramideCadastroAuxiliarAddsEditsAndRemovesANatureza()
+        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
+        f.SSTab2.Tab = 3
+        f.opTipo(1).Value = True
+        Dim sCod As String = f.txtCodDescAux.Text
+        f.txtDescAux.Text = "Queda 17"
+        f.cmdAdicionarAux.PerformClick()
+        Assert.Equal("Queda 17|0", Sessao.Valor("SELECT CONCAT(Descricao, '|', Habilitado) FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
+        Assert.Contains("Queda 17", f.cbNatureza.Items.Cast(Of Object)().Select(Function(o) o.ToString()))
+        f.grdCadAux.ClickCell(Brg.Linha(f.grdCadAux, sCod), 0)
+        f.chkHabilitado.Value = 1
+        f.cmdAdicionarAux.PerformClick()
+        Assert.Equal("Queda 17|1", Sessao.Valor("SELECT CONCAT(Descricao, '|', Habilitado) FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
+        f.grdCadAux.ClickCell(Brg.Linha(f.grdCadAux, sCod), 0)
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.cmdRemoverAux.PerformClick()
+        Assert.Null(Sessao.Valor("SELECT Descricao FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub PiramideImagemIsAttachedShownExportedAndRemoved()
+        Brg.Piramide("17PI", 1)
+        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
+        f.grdPiramide.ClickCell(Brg.Linha(f.grdPiramide, "17PI"), 0)
+        f.grdPiramideSeq.ClickCell(1, 0)
+        f.SSTab2.Tab = 2
+        Dim sOrigem As String = Brg.Imagem("local17.bmp")
+        CRStubs.DialogAnswers.Queue.Enqueue(sOrigem)
+        f.cmdAdicAnexoReu.PerformClick()
+        Assert.Equal("01-local17.bmp", f.lstReuAnexos.List(0))
+        Assert.Equal(1L, Sessao.Valor("SELECT COUNT(*) FROM SAU_PIRAM_ANEXO A JOIN SAU_PIRAM_ARQUIVO Q ON Q.ChavePrincipal = A.ChavePrincipal WHERE A.CodPiram = '17PI' AND A.NroControle = 1"))
+        f.lstReuAnexos.ListIndex = 0
+        Assert.NotNull(f.picBoxReunioes.Image)
+        Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "piramide17.bmp")
+        IO.File.Delete(sDestino)
+        CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
+        f.Command1.PerformClick()
+        Dim vOrigem As Byte() = IO.File.ReadAllBytes(sOrigem)
+        Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
+        f.cmdRemovAnexoReu.PerformClick()
+        Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_PIRAM_ARQUIVO WHERE ChavePrincipal LIKE '001_17PI_%'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub PiramideImprimeFiltersTheChosenOccurrence()
+        Brg.Piramide("17PR", 1)
+        Brg.Piramide("17PS", 1)
+        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim p As Saude.f77Piram_Imprime = Application.OpenForms.OfType(Of Saude.f77Piram_Imprime)().First()
+        p.mskDataIni.Text = "01/01/2024"
+        p.mskDataFim.Text = "31/12/2024"
+        p.lstPiramide.Selected(p.lstPiramide.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString().StartsWith("17PS "))) = True
+        p.cbStatus.ListIndex = 0
+        p.opTipoRelat(3).Value = True
+        p.CRTBAR1.CR_ClicaBotao(9)
+        Dim sPedido As String = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        Assert.Contains("sauCadPiram4.rpt", sPedido)
+        Assert.Contains("{SAU_PIRAM_DET.DATACAD} In Date(2024,1,1) To Date(2024,12,31)", sPedido)
+        Assert.Contains("AND (({SAU_PIRAM_CADASTRO.CODPIRAMIDE} = '17PS' AND {SAU_PIRAM_DET.NROCONTROLE} = 1))", sPedido)
+        Assert.Contains("{SAU_PIRAM_ACAO.STATUS} = 0", sPedido)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -351,5 +472,61 @@ Friend Module Brg
             End Sub
         vTimer.Start()
     End Sub
+
+    ''' <summary>
+    ''' Local, nature and classification 1701 of the pyramid's lists (once a run).
+    ''' </summary>
+    Public Sub CodigosPiramide()
+        If Sessao.Valor("SELECT Codigo FROM SAU_PIRAM_LOCAL WHERE Codigo = 1701") IsNot Nothing Then Return
+        Executa("INSERT INTO SAU_PIRAM_LOCAL (Codigo, Descricao, Habilitado) VALUES (1701, 'Galpão 17', 0)")
+        Executa("INSERT INTO SAU_PIRAM_NATUREZA (Codigo, Descricao, Habilitado) VALUES (1701, 'Escorregão 17', 0)")
+        Executa("INSERT INTO SAU_PIRAM_CLASSIFICACAO (Codigo, Descricao, Habilitado) VALUES (1701, 'Quase acidente 17', 0)")
+    End Sub
+
+    ''' <summary>
+    ''' A pyramid with one occurrence (pNroControle) of 10/03/2024 and its pending action.
+    ''' </summary>
+    Public Sub Piramide(ByVal pCodigo As String, ByVal pNroControle As Integer)
+        CodigosPiramide()
+        Executa("INSERT INTO SAU_PIRAM_CADASTRO (CodEmpresa, CodPiramide, Nome, NroFilial) VALUES ('001', '" & pCodigo & "', 'Pirâmide " & pCodigo & "', 1)")
+        Executa("INSERT INTO SAU_PIRAM_DET (CodEmpresa, CodPiramide, NroControle, DataCad, CodLocal, CodNatureza, CodClassificacao, CodPesEmitente, CodPesResponsavel, Descricao1, Turno, Prioridade) VALUES ('001', '" & pCodigo & "', " & pNroControle & ", '2024-03-10', 1701, 1701, 1701, 1, 2, 'Ocorrência', 0, 0)")
+        Executa("INSERT INTO SAU_PIRAM_ACAO (CodEmpresa, CodPiramide, NroControle, Status, CodPesResp) VALUES ('001', '" & pCodigo & "', " & pNroControle & ", 0, 2)")
+    End Sub
+
+    Public Function AbrePiramide() As Saude.F77Piram_Cadastro
+        CRStubs.DialogAnswers.Queue.Clear()
+        Dim m As Saude.MDISaude = Sessao.MDI()
+        For Each a As Form In Application.OpenForms.OfType(Of Saude.F77Piram_Cadastro)().ToList()
+            VBLibrary.VB6Methods.Unload6(a)
+        Next
+        m.mnuCadOpc(26).PerformClick()
+        Return Application.OpenForms.OfType(Of Saude.F77Piram_Cadastro)().First()
+    End Function
+
+    ''' <summary>
+    ''' Chooses the combo item whose ItemData is pCodigo.
+    ''' </summary>
+    Public Sub Seleciona(ByVal pCombo As VBLibrary.VB6ComboBox, ByVal pCodigo As Integer)
+        For i As Integer = 0 To pCombo.ListCount - 1
+            If pCombo.ItemData(i) = pCodigo Then
+                pCombo.ListIndex = i
+                Return
+            End If
+        Next
+        Throw New Xunit.Sdk.XunitException("no item " & pCodigo)
+    End Sub
+
+    ''' <summary>
+    ''' The text of the outbox message written since pDesde that mentions pTexto.
+    ''' </summary>
+    Public Function Mensagem(ByVal pTexto As String, ByVal pDesde As Date) As String
+        Dim sPasta As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "saida_email")
+        For Each s As String In IO.Directory.GetFiles(sPasta)
+            If IO.File.GetLastWriteTime(s) < pDesde Then Continue For
+            Dim sTexto As String = IO.File.ReadAllText(s)
+            If sTexto.Contains(pTexto) Then Return sTexto
+        Next
+        Throw New Xunit.Sdk.XunitException("no message about " & pTexto)
+    End Function
 
 End Module

@@ -40,7 +40,8 @@ Namespace CR77Email
         Public vEmailExameAusente() As CtlEmailSaude
 
         ' Tipo 7 sends the notices of the three lists and empties them; another type sends one
-        ' notice about CodPessoa (Texto1/Texto2 describe it) to the session user.
+        ' notice about CodPessoa (Texto1/Texto2 describe it) to that person's e-mail (PESSOA_PESS),
+        ' or to the session user when no person is named or the person has none.
         Public Sub CR_s77EnviaEmail(Origem As Object, CodPessoa As Integer, CodAux As Integer, Tipo As Integer, Confirma As Boolean,
                                     Texto1 As String, Texto2 As String)
             If Tipo = 7 Then
@@ -60,7 +61,8 @@ Namespace CR77Email
             If Texto1 <> "" Then sb.AppendLine(Texto1)
             If Texto2 <> "" Then sb.AppendLine("Referência: " & Texto2)
             sb.AppendLine("Usuário: " & CR77LibLogin.HSIS.UsrNome)
-            Dim sEmail As String = BD.Texto("SELECT Email FROM SIS_USUARIO WHERE CodUsuario = ?", UCase(CR77LibLogin.HSIS.UsrNome))
+            Dim sEmail As String = If(CodPessoa > 0, BD.Texto("SELECT pesEmail FROM PESSOA_PESS WHERE pesCodPessoa = ?", CodPessoa), "")
+            If sEmail = "" Then sEmail = BD.Texto("SELECT Email FROM SIS_USUARIO WHERE CodUsuario = ?", UCase(CR77LibLogin.HSIS.UsrNome))
             Grava({sEmail}, "Aviso " & Tipo & " - " & CR77LibLogin.HSIS.NomeEmpresa, sb.ToString())
             If Confirma Then CRStubs.DialogAnswers.Mostra("E-mail enviado.", MsgBoxStyle.Information, "E-mail")
         End Sub
