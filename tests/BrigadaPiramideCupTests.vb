@@ -19,9 +19,12 @@ Public Class BrigadaPiramideCupTests
         f.txeDataFim.Text = "31/12/2024"
         f.txtDataFormacao.Text = "15/12/2023"
         f.cbFilial.ListIndex = 0
+        Brg.Escolhe("02")
+        f.cmdPlst(0).PerformClick()
+        CRPLst80.PL.AutoEscolha = Nothing
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
-        Assert.Equal("Brigada 17|1|2024-12-31", Sessao.Valor("SELECT CONCAT(DescBrigada, '|', NroFilial, '|', DATE(dtVigFim)) FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17A'"))
+        Assert.Equal("Brigada 17|1|02|2024-12-31", Sessao.Valor("SELECT CONCAT(DescBrigada, '|', NroFilial, '|', CodLotacao, '|', DATE(dtVigFim)) FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17A'"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
