@@ -1,17 +1,16 @@
 Imports Xunit
 
 ''' <summary>
-''' Fire brigade (f77BRGDI_Cadastro, f77BRGDI_Ata, f77BRGDI_Simulado), driven from Cadastros ›
-''' Gestão da Brigada de Incêndio. Test rows use codes starting with 17.
+''' Fire brigade (f77BRGDI_Cadastro, f77BRGDI_Ata, f77BRGDI_Simulado) from Cadastros › Gestão da
+''' Brigada de Incêndio; the safety pyramid and the pending items are in the other parts of this
+''' class. Test rows use codes starting with 17.
 ''' </summary>
-Public Class BrigadaPiramideCupTests
+Partial Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub BrigadaIsSavedFromItsScreen()
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.AbreBrigada()
         CRStubs.DialogAnswers.Shown.Clear()
-        Dim m As Saude.MDISaude = Sessao.MDI()
-        m.mnuCadOpc(25).PerformClick()
-        Dim f As Saude.f77BRGDI_Cadastro = Application.OpenForms.OfType(Of Saude.f77BRGDI_Cadastro)().First()
         f.CRTBAR1.CR_ClicaBotao(3)
         f.txCodBrigada.Text = "17A"
         f.txDescricao.Text = "Brigada 17"
@@ -19,7 +18,7 @@ Public Class BrigadaPiramideCupTests
         f.txeDataFim.Text = "31/12/2024"
         f.txtDataFormacao.Text = "15/12/2023"
         f.cbFilial.ListIndex = 0
-        Brg.Escolhe("02")
+        Bpc.Escolhe("02")
         f.cmdPlst(0).PerformClick()
         CRPLst80.PL.AutoEscolha = Nothing
         f.CRTBAR1.CR_ClicaBotao(6)
@@ -30,9 +29,7 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub BrigadaSaveRefusesMissingCodeAndBadDate()
-        Dim m As Saude.MDISaude = Sessao.MDI()
-        m.mnuCadOpc(25).PerformClick()
-        Dim f As Saude.f77BRGDI_Cadastro = Application.OpenForms.OfType(Of Saude.f77BRGDI_Cadastro)().First()
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.AbreBrigada()
         f.CRTBAR1.CR_ClicaBotao(3)
         f.txDescricao.Text = "Brigada sem código"
         CRStubs.DialogAnswers.Shown.Clear()
@@ -49,7 +46,7 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub CadastroAuxiliarIsAddedAndRemoved()
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17C")
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17C")
         f.SSTab2.Tab = 6
         f.lstTpCad.ListIndex = 1
         Dim sCod As String = f.txtCodDescAux.Text
@@ -57,7 +54,7 @@ Public Class BrigadaPiramideCupTests
         f.txtDescAux.Text = "Transferência 17"
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("Motivo da Saída", Sessao.Valor("SELECT TipoCad FROM SAU_BRGDI_CADAUX WHERE DescCadAux = 'Transferência 17'"))
-        f.grdCadAux.ClickCell(Brg.Linha(f.grdCadAux, sCod), 0)
+        f.grdCadAux.ClickCell(Bpc.Linha(f.grdCadAux, sCod), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Null(Sessao.Valor("SELECT TipoCad FROM SAU_BRGDI_CADAUX WHERE DescCadAux = 'Transferência 17'"))
@@ -66,12 +63,12 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub MembroIsSavedAndAnAwayEmployeeIsRefused()
-        Brg.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Função/Cargo do Brigadista', 'FCB1701', 1701, 'Líder 17')")
-        Brg.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1701, '001', 1, 1701, 'Pessoa Afastada 17', 'EMP', 0, '02')")
-        Brg.Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitDataFim, sitCodSituacao) VALUES (1701, '2020-01-01', NULL, '02')")
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17M")
+        Bpc.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Função/Cargo do Brigadista', 'FCB1701', 1701, 'Líder 17')")
+        Bpc.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1701, '001', 1, 1701, 'Pessoa Afastada 17', 'EMP', 0, '02')")
+        Bpc.Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitDataFim, sitCodSituacao) VALUES (1701, '2020-01-01', NULL, '02')")
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17M")
         f.CRMATR1.CR_SetPessoa(2)
-        Brg.Escolhe("FCB1701")
+        Bpc.Escolhe("FCB1701")
         f.cmdPlst(2).PerformClick()
         f.mskEngaj.Text = "01/02/2024"
         CRStubs.DialogAnswers.Shown.Clear()
@@ -86,7 +83,7 @@ Public Class BrigadaPiramideCupTests
         Assert.Contains("afastamento de (Afastado)", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT CodFuncao FROM SAU_BRGDI_MEMBRO WHERE CodBrigada = '17M' AND CodPessoa = 1701"))
 
-        f.grdMembros.ClickCell(Brg.Linha(f.grdMembros, "102"), 0)
+        f.grdMembros.ClickCell(Bpc.Linha(f.grdMembros, "102"), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Null(Sessao.Valor("SELECT CodFuncao FROM SAU_BRGDI_MEMBRO WHERE CodBrigada = '17M' AND CodPessoa = 2"))
@@ -95,11 +92,11 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub AtividadeIsSavedWithItsResponsibleMember()
-        Brg.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição da Atividade', 'DDA1701', 1701, 'Inspeção de extintores 17')")
-        Brg.Membro("17T", 3)
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17T")
+        Bpc.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição da Atividade', 'DDA1701', 1701, 'Inspeção de extintores 17')")
+        Bpc.Membro("17T", 3)
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17T")
         f.SSTab2.Tab = 1
-        Brg.Escolhe("DDA1701")
+        Bpc.Escolhe("DDA1701")
         f.cmdPlst(4).PerformClick()
         f.txtLocAtividade.Text = "Galpão"
         f.cboRespAtividade.ListIndex = 0
@@ -115,7 +112,7 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub CalendarioIsSavedAndAHeldMeetingNeedsItsDate()
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17K")
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17K")
         f.SSTab2.Tab = 2
         f.txtDescricao.Text = "Reunião de março"
         f.txtLocal.Text = "Refeitório"
@@ -134,10 +131,10 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub ReunioesOrdinariaAndExtraordinariaAreRecorded()
-        Brg.Calendario("17R", 1, "2024-03-10")
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17R")
+        Bpc.Calendario("17R", 1, "2024-03-10")
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17R")
         f.SSTab2.Tab = 3
-        Brg.Escolhe("1")
+        Bpc.Escolhe("1")
         f.cmdPlst(6).PerformClick()
         Assert.Equal("10/03/2024", f.mskDtReuOrd.FormattedText)
         f.CRTBAR1.CR_ClicaBotao(6)
@@ -151,12 +148,12 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub ReuniaoAnexoIsAddedShownExportedAndRemoved()
-        Brg.Calendario("17N", 1, "2024-03-10")
-        Brg.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17N', '2024-03-10', 1, 0)")
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17N")
+        Bpc.Calendario("17N", 1, "2024-03-10")
+        Bpc.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17N', '2024-03-10', 1, 0)")
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17N")
         f.SSTab2.Tab = 3
         f.grdReunioes.ClickCell(1, 0)
-        Dim sOrigem As String = Brg.Imagem("ata17.bmp")
+        Dim sOrigem As String = Bpc.Imagem("ata17.bmp")
         CRStubs.DialogAnswers.Queue.Enqueue(sOrigem)
         f.cmdAdicAnexoReu.PerformClick()
         Assert.Equal("01-ata17.bmp", f.lstReuAnexos(0).List(0))
@@ -166,7 +163,7 @@ Public Class BrigadaPiramideCupTests
         Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "exportada17.bmp")
         IO.File.Delete(sDestino)
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
-        Brg.FechaCaixaDeMensagem()
+        Bpc.FechaCaixaDeMensagem()
         f.Command1.PerformClick()
         Dim vOrigem As Byte() = IO.File.ReadAllBytes(sOrigem)
         Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
@@ -178,9 +175,9 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub AtaIsWrittenForTheChosenMeeting()
-        Brg.Calendario("17Q", 1, "2024-03-10")
-        Brg.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17Q', '2024-03-10', 1, 0)")
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17Q")
+        Bpc.Calendario("17Q", 1, "2024-03-10")
+        Bpc.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17Q', '2024-03-10', 1, 0)")
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17Q")
         f.SSTab2.Tab = 3
         f.grdReunioes.ClickCell(1, 0)
         Dim sTitulo As String = Nothing
@@ -198,11 +195,11 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub PresencaIsMarkedForEveryMember()
-        Brg.Membro("17P", 1)
-        Brg.Membro("17P", 2)
-        Brg.Calendario("17P", 1, "2024-03-10")
-        Brg.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17P', '2024-03-10', 1, 0)")
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17P")
+        Bpc.Membro("17P", 1)
+        Bpc.Membro("17P", 2)
+        Bpc.Calendario("17P", 1, "2024-03-10")
+        Bpc.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17P', '2024-03-10', 1, 0)")
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17P")
         f.SSTab2.Tab = 4
         f.grdPresencaReu.ClickCell(1, 0)
         f.chkMarcaTodos.Value = 1
@@ -213,12 +210,12 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub SimuladoIsSavedWithParticipantsDescriptionAndAnexo()
-        Brg.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição do Simulado', 'DDS1701', 1701, 'Abandono 17')")
-        Brg.Membro("17S", 1)
-        Brg.Membro("17S", 2)
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17S")
+        Bpc.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição do Simulado', 'DDS1701', 1701, 'Abandono 17')")
+        Bpc.Membro("17S", 1)
+        Bpc.Membro("17S", 2)
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17S")
         f.SSTab2.Tab = 5
-        Brg.Escolhe("DDS1701")
+        Bpc.Escolhe("DDS1701")
         f.cmdPlst(5).PerformClick()
         f.mskDtSimulado.Text = "15/04/2024"
         f.lstSimuladoPart.Selected(1) = True
@@ -234,7 +231,7 @@ Public Class BrigadaPiramideCupTests
         Assert.Equal("Evacuação em 4 minutos.", Sessao.Valor("SELECT Descricao1 FROM SAU_BRGDI_SIMULADO WHERE CodBrigada = '17S' AND SeqSimulado = 1"))
 
         f.grdSimulado.ClickCell(1, 0)
-        CRStubs.DialogAnswers.Queue.Enqueue(Brg.Imagem("foto17.jpg"))
+        CRStubs.DialogAnswers.Queue.Enqueue(Bpc.Imagem("foto17.jpg"))
         f.cmdAdicAnexoSimu.PerformClick()
         Assert.Equal("01-foto17.jpg", f.lstSimuladoAnexos(0).List(0))
         f.lstSimuladoAnexos(0).ListIndex = 0
@@ -251,16 +248,16 @@ Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub RelatoriosAreRequestedForTheChosenMeetingOrDrill()
-        Brg.Membro("17L", 1)
-        Brg.Calendario("17L", 3, "2024-03-10")
-        Brg.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17L', '2024-03-10', 3, 0)")
-        Brg.Executa("INSERT INTO SAU_BRGDI_SIMULADO (CodEmpresa, NroFilial, CodBrigada, SeqSimulado, CodSimulado, DataRealiz) VALUES ('001', 1, '17L', 3, 'DDS1799', '2024-04-15')")
-        Dim f As Saude.f77BRGDI_Cadastro = Brg.Abre("17L")
+        Bpc.Membro("17L", 1)
+        Bpc.Calendario("17L", 3, "2024-03-10")
+        Bpc.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17L', '2024-03-10', 3, 0)")
+        Bpc.Executa("INSERT INTO SAU_BRGDI_SIMULADO (CodEmpresa, NroFilial, CodBrigada, SeqSimulado, CodSimulado, DataRealiz) VALUES ('001', 1, '17L', 3, 'DDS1799', '2024-04-15')")
+        Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17L")
         f.SSTab1.Tab = 1
         Dim vRelatorios() As String = {"brgdi_conv", "brgdi_freq", "brgdi_ata", "brgdi_sim"}
         For i As Integer = 0 To 3
             f.optRelatorios(i).Value = True
-            Brg.Escolhe("3")
+            Bpc.Escolhe("3")
             f.cmdPlst(7).PerformClick()
             f.CRTBAR1.CR_ClicaBotao(9)
             Dim sPedido As String = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
@@ -271,280 +268,12 @@ Public Class BrigadaPiramideCupTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
-    <Fact>
-    Public Sub PiramideOcorrenciaWithPendingPlanMailsTheResponsibleAndOpensACupItem()
-        Brg.CodigosPiramide()
-        Brg.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1702, '001', 1, 1702, 'Responsável 17', 'EMP', 0, '01')")
-        Brg.Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa, pesEmail) VALUES (1702, '01', 'resp17@empresa.com')")
-        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
-        f.CRTBAR1.CR_ClicaBotao(3)
-        f.txCodPiram.Text = "17PA"
-        f.txNomePiram.Text = "Pirâmide 17"
-        f.cbFilial.ListIndex = 0
-        f.mskData.Text = "05/03/2024"
-        f.txDescricao.Text = "Piso escorregadio no galpão"
-        Brg.Seleciona(f.cbLocal, 1701)
-        Brg.Seleciona(f.cbNatureza, 1701)
-        Brg.Seleciona(f.cbClassificacao, 1701)
-        f.CRMATR1.CR_SetPessoa(1)
-        f.CRMATR2.CR_SetPessoa(1702)
-        f.SSTab2.Tab = 1
-        f.cbStatus.ListIndex = 0
-        f.mskPrazo.Text = "30/03/2024"
-        f.CRMATR3.CR_SetPessoa(1702)
-        Dim dAntes As Date = Now.AddSeconds(-1)
-        CRStubs.DialogAnswers.Queue.Enqueue(6)
-        CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
-        Assert.Contains("Controle Único de Pendência gerado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
-        Assert.Equal("Pirâmide 17|1", Sessao.Valor("SELECT CONCAT(Nome, '|', NroFilial) FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PA'"))
-        Assert.Equal("1|1701|1701|1701|1|1702", Sessao.Valor("SELECT CONCAT(NroControle, '|', CodLocal, '|', CodNatureza, '|', CodClassificacao, '|', CodPesEmitente, '|', CodPesResponsavel) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PA'"))
-        Assert.Equal("0|1702|2024-03-30", Sessao.Valor("SELECT CONCAT(Status, '|', CodPesResp, '|', DATE(Prazo)) FROM SAU_PIRAM_ACAO WHERE CodPiramide = '17PA' AND NroControle = 1"))
-        Dim sMensagem As String = Brg.Mensagem("17PA", dAntes)
-        Assert.Contains("Para: resp17@empresa.com", sMensagem)
-        Assert.Equal("Pirâmide 17|1|1|1702|Piso escorregadio no galpão|0", Sessao.Valor("SELECT CONCAT(C.Nome, '|', D.CodOrigem, '|', D.CodPesEmitente, '|', D.CodPesResponsavel, '|', D.AcaoRealizar1, '|', A.Status) FROM SAU_CUP_CADASTRO C JOIN SAU_CUP_DET D ON D.CodCUP = C.CodCUP JOIN SAU_CUP_ACAO A ON A.CodCUP = D.CodCUP AND A.NroControle = D.NroControle WHERE C.Nome = 'Pirâmide 17'"))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub PiramideSaveNeedsDescriptionAndResponsible()
-        Brg.CodigosPiramide()
-        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
-        f.CRTBAR1.CR_ClicaBotao(3)
-        f.txCodPiram.Text = "17PB"
-        f.mskData.Text = "05/03/2024"
-        CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
-        Assert.Single(CRStubs.DialogAnswers.Shown)
-        f.txDescricao.Text = "Sem responsável"
-        CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
-        Assert.Contains("Responsável pelo cadastro não informado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
-        Assert.Null(Sessao.Valor("SELECT Nome FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PB'"))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub PiramideCadastroAuxiliarAddsEditsAndRemovesANatureza()
-        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
-        f.SSTab2.Tab = 3
-        f.opTipo(1).Value = True
-        Dim sCod As String = f.txtCodDescAux.Text
-        f.txtDescAux.Text = "Queda 17"
-        f.cmdAdicionarAux.PerformClick()
-        Assert.Equal("Queda 17|0", Sessao.Valor("SELECT CONCAT(Descricao, '|', Habilitado) FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
-        Assert.Contains("Queda 17", f.cbNatureza.Items.Cast(Of Object)().Select(Function(o) o.ToString()))
-        f.grdCadAux.ClickCell(Brg.Linha(f.grdCadAux, sCod), 0)
-        f.chkHabilitado.Value = 1
-        f.cmdAdicionarAux.PerformClick()
-        Assert.Equal("Queda 17|1", Sessao.Valor("SELECT CONCAT(Descricao, '|', Habilitado) FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
-        f.grdCadAux.ClickCell(Brg.Linha(f.grdCadAux, sCod), 0)
-        CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.cmdRemoverAux.PerformClick()
-        Assert.Null(Sessao.Valor("SELECT Descricao FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub PiramideImagemIsAttachedShownExportedAndRemoved()
-        Brg.Piramide("17PI", 1)
-        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
-        f.grdPiramide.ClickCell(Brg.Linha(f.grdPiramide, "17PI"), 0)
-        f.grdPiramideSeq.ClickCell(1, 0)
-        f.SSTab2.Tab = 2
-        Dim sOrigem As String = Brg.Imagem("local17.bmp")
-        CRStubs.DialogAnswers.Queue.Enqueue(sOrigem)
-        f.cmdAdicAnexoReu.PerformClick()
-        Assert.Equal("01-local17.bmp", f.lstReuAnexos.List(0))
-        Assert.Equal(1L, Sessao.Valor("SELECT COUNT(*) FROM SAU_PIRAM_ANEXO A JOIN SAU_PIRAM_ARQUIVO Q ON Q.ChavePrincipal = A.ChavePrincipal WHERE A.CodPiram = '17PI' AND A.NroControle = 1"))
-        f.lstReuAnexos.ListIndex = 0
-        Assert.NotNull(f.picBoxReunioes.Image)
-        Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "piramide17.bmp")
-        IO.File.Delete(sDestino)
-        CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
-        f.Command1.PerformClick()
-        Dim vOrigem As Byte() = IO.File.ReadAllBytes(sOrigem)
-        Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
-        f.cmdRemovAnexoReu.PerformClick()
-        Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_PIRAM_ARQUIVO WHERE ChavePrincipal LIKE '001_17PI_%'"))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub PiramideImprimeFiltersTheChosenOccurrence()
-        Brg.Piramide("17PR", 1)
-        Brg.Piramide("17PS", 1)
-        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
-        f.CRTBAR1.CR_ClicaBotao(9)
-        Dim p As Saude.f77Piram_Imprime = Application.OpenForms.OfType(Of Saude.f77Piram_Imprime)().First()
-        p.mskDataIni.Text = "01/01/2024"
-        p.mskDataFim.Text = "31/12/2024"
-        p.lstPiramide.Selected(p.lstPiramide.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString().StartsWith("17PS "))) = True
-        p.cbStatus.ListIndex = 0
-        p.opTipoRelat(3).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
-        Dim sPedido As String = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
-        Assert.Contains("sauCadPiram4.rpt", sPedido)
-        Assert.Contains("{SAU_PIRAM_DET.DATACAD} In Date(2024,1,1) To Date(2024,12,31)", sPedido)
-        Assert.Contains("AND (({SAU_PIRAM_CADASTRO.CODPIRAMIDE} = '17PS' AND {SAU_PIRAM_DET.NROCONTROLE} = 1))", sPedido)
-        Assert.Contains("{SAU_PIRAM_ACAO.STATUS} = 0", sPedido)
-        VBLibrary.VB6Methods.Unload6(p)
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub PendenciaIsSavedWithItsExecution()
-        Brg.CodigosCup()
-        Dim f As Saude.F77CUP_Cadastro = Brg.AbreCup()
-        f.CRTBAR1.CR_ClicaBotao(3)
-        f.txNomeCUP.Text = "Pendência 17"
-        f.cbFilial.ListIndex = 0
-        f.mskData.Text = "04/03/2024"
-        f.mskPrazo.Text = "29/03/2024"
-        Brg.Seleciona(f.cbTipoPlano, 1701)
-        Brg.Seleciona(f.cbOrigem, 1701)
-        Brg.Seleciona(f.cbResp, 1701)
-        f.CRMATR1.CR_SetPessoa(1)
-        f.CRMATR2.CR_SetPessoa(3)
-        f.txAcao.Text = "Trocar o corrimão"
-        f.cbStatus1.ListIndex = 2
-        f.SSTab2.Tab = 1
-        f.mskConclusao.Text = "20/03/2024"
-        f.txDescricao.Text = "Corrimão trocado"
-        CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
-        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
-        Assert.Equal("1|1701|1701|1701|1|3|Trocar o corrimão|2024-03-29|2|2024-03-20|Corrimão trocado",
-                     Sessao.Valor("SELECT CONCAT(D.NroControle, '|', D.CodTipoPlano, '|', D.CodOrigem, '|', D.CodResp, '|', D.CodPesEmitente, '|', D.CodPesResponsavel, '|', D.AcaoRealizar1, '|', DATE(D.PrazoExec), '|', A.Status, '|', DATE(A.Conclusao), '|', A.Obs1) FROM SAU_CUP_CADASTRO C JOIN SAU_CUP_DET D ON D.CodCUP = C.CodCUP JOIN SAU_CUP_ACAO A ON A.CodCUP = D.CodCUP AND A.NroControle = D.NroControle WHERE C.Nome = 'Pendência 17'"))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub PendenciaSaveNeedsActionAndACancellationNeedsItsReason()
-        Brg.CodigosCup()
-        Dim f As Saude.F77CUP_Cadastro = Brg.AbreCup()
-        f.CRTBAR1.CR_ClicaBotao(3)
-        f.txNomeCUP.Text = "Pendência 17 cancelada"
-        f.mskData.Text = "04/03/2024"
-        f.mskPrazo.Text = "29/03/2024"
-        f.CRMATR1.CR_SetPessoa(1)
-        f.CRMATR2.CR_SetPessoa(3)
-        CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
-        Assert.Single(CRStubs.DialogAnswers.Shown)
-        f.txAcao.Text = "Cancelar a compra"
-        f.cbStatus1.ListIndex = 3
-        CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
-        Assert.Contains("justificativa para o cancelamento", String.Join(" | ", CRStubs.DialogAnswers.Shown))
-        Assert.Null(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_CADASTRO WHERE Nome = 'Pendência 17 cancelada'"))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub CupCadastroAuxiliarAddsAnOrigemAndKeepsOrigemOneLocked()
-        Brg.CodigosCup()
-        Dim f As Saude.F77CUP_Cadastro = Brg.AbreCup()
-        f.SSTab2.Tab = 3
-        f.opTipo(1).Value = True
-        Dim sCod As String = f.txtCodDescAux.Text
-        f.txtDescAux.Text = "Auditoria 17"
-        f.cmdAdicionarAux.PerformClick()
-        Assert.Equal("Auditoria 17|0", Sessao.Valor("SELECT CONCAT(Descricao, '|', Habilitado) FROM SAU_CUP_ORIGEM WHERE Codigo = " & sCod))
-        Assert.Contains("Auditoria 17", f.cbOrigem.Items.Cast(Of Object)().Select(Function(o) o.ToString()))
-        f.grdCadAux.ClickCell(Brg.Linha(f.grdCadAux, "1"), 0)
-        f.txtDescAux.Text = "Outra origem"
-        CRStubs.DialogAnswers.Shown.Clear()
-        f.cmdAdicionarAux.PerformClick()
-        Assert.Contains("Registro Bloqueado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
-        Assert.Equal("Pirâmide de Segurança", Sessao.Valor("SELECT Descricao FROM SAU_CUP_ORIGEM WHERE Codigo = 1"))
-        f.grdCadAux.ClickCell(Brg.Linha(f.grdCadAux, sCod), 0)
-        CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.cmdRemoverAux.PerformClick()
-        Assert.Null(Sessao.Valor("SELECT Descricao FROM SAU_CUP_ORIGEM WHERE Codigo = " & sCod))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub CupAnexoIsAddedShownExportedAndRemoved()
-        Dim iCod As Integer = Brg.Cup("Pendência 17 anexo")
-        Dim f As Saude.F77CUP_Cadastro = Brg.AbreCup()
-        f.grdCUP.ClickCell(Brg.Linha(f.grdCUP, CStr(iCod)), 0)
-        f.SSTab2.Tab = 2
-        Dim sOrigem As String = Brg.Imagem("cup17.bmp")
-        CRStubs.DialogAnswers.Queue.Enqueue(sOrigem)
-        f.cmdAdicAnexoReu.PerformClick()
-        Assert.Equal("01-cup17.bmp", f.lstReuAnexos.List(0))
-        Assert.Equal(1L, Sessao.Valor("SELECT COUNT(*) FROM SAU_CUP_ANEXO A JOIN SAU_CUP_ARQUIVO Q ON Q.ChavePrincipal = A.ChavePrincipal WHERE A.CodCUP = " & iCod & " AND A.NroControle = 1"))
-        f.lstReuAnexos.ListIndex = 0
-        Assert.NotNull(f.picBoxReunioes.Image)
-        Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "cup17exportado.bmp")
-        IO.File.Delete(sDestino)
-        CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
-        f.Command1.PerformClick()
-        Dim vOrigem As Byte() = IO.File.ReadAllBytes(sOrigem)
-        Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
-        f.cmdRemovAnexoReu.PerformClick()
-        Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_CUP_ARQUIVO WHERE ChavePrincipal LIKE '001\_" & iCod & "\_%'"))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub CupImprimeFiltersTheChosenItemAndOrigem()
-        Dim iCod As Integer = Brg.Cup("Pendência 17 impressa")
-        Brg.Cup("Pendência 17 fora")
-        Dim f As Saude.F77CUP_Cadastro = Brg.AbreCup()
-        f.CRTBAR1.CR_ClicaBotao(9)
-        Dim p As Saude.f77CUP_Imprime = Application.OpenForms.OfType(Of Saude.f77CUP_Imprime)().First()
-        p.mskDataIni.Text = "01/01/2024"
-        p.mskDataFim.Text = "31/12/2024"
-        p.lstCUP.Selected(p.lstCUP.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString().StartsWith(CStr(iCod) & " "))) = True
-        p.lstOrigem.Selected(p.lstOrigem.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString().StartsWith("1701 "))) = True
-        p.cbStatus.ListIndex = 1
-        p.CRTBAR1.CR_ClicaBotao(9)
-        Dim sPedido As String = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
-        Assert.Contains("sauCadCUP.rpt", sPedido)
-        Assert.Contains("{SAU_CUP_DET.DATACAD} In Date(2024,1,1) To Date(2024,12,31)", sPedido)
-        Assert.Contains("AND (({SAU_CUP_CADASTRO.CODCUP} = " & iCod & " AND {SAU_CUP_DET.NROCONTROLE} = 1))", sPedido)
-        Assert.Contains("{SAU_CUP_DET.CodOrigem} IN [1701]", sPedido)
-        Assert.Contains("{SAU_CUP_ACAO.STATUS} = 1", sPedido)
-        VBLibrary.VB6Methods.Unload6(p)
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub PiramideExcluiRemovesItsOccurrencesActionsAndImages()
-        Brg.Piramide("17PX", 1)
-        Brg.Executa("INSERT INTO SAU_PIRAM_ANEXO (ChavePrincipal, CodEmpresa, CodPiram, NroControle, Sequencial, NomeArquivo, ExtArquivo) VALUES ('001_17PX_1_1', '001', '17PX', 1, 1, 'a', 'bmp')")
-        Brg.Executa("INSERT INTO SAU_PIRAM_ARQUIVO (ChavePrincipal, Arquivo) VALUES ('001_17PX_1_1', 'x')")
-        Dim f As Saude.F77Piram_Cadastro = Brg.AbrePiramide()
-        f.grdPiramide.ClickCell(Brg.Linha(f.grdPiramide, "17PX"), 0)
-        CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
-        Assert.Equal("0|0|0|0|0", Sessao.Valor("SELECT CONCAT((SELECT COUNT(*) FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ACAO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ANEXO WHERE CodPiram = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ARQUIVO WHERE ChavePrincipal = '001_17PX_1_1'))"))
-        Assert.Throws(Of Xunit.Sdk.XunitException)(Function() Brg.Linha(f.grdPiramide, "17PX"))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
-    <Fact>
-    Public Sub CupExcluiRemovesTheChosenEntryAndItsAnexos()
-        Dim iCod As Integer = Brg.Cup("Pendência 17 excluída")
-        Brg.Executa("INSERT INTO SAU_CUP_ANEXO (ChavePrincipal, CodEmpresa, CodCUP, NroControle, Sequencial, NomeArquivo, ExtArquivo) VALUES ('001_" & iCod & "_1_1', '001', " & iCod & ", 1, 1, 'a', 'bmp')")
-        Brg.Executa("INSERT INTO SAU_CUP_ARQUIVO (ChavePrincipal, Arquivo) VALUES ('001_" & iCod & "_1_1', 'x')")
-        Dim f As Saude.F77CUP_Cadastro = Brg.AbreCup()
-        f.grdCUP.ClickCell(Brg.Linha(f.grdCUP, CStr(iCod)), 0)
-        CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
-        Assert.Equal("1|0|0|0", Sessao.Valor("SELECT CONCAT((SELECT COUNT(*) FROM SAU_CUP_CADASTRO WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_DET WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_ACAO WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_ANEXO WHERE CodCUP = " & iCod & "))"))
-        VBLibrary.VB6Methods.Unload6(f)
-    End Sub
-
 End Class
 
 ''' <summary>
 ''' Test data and steps shared by the brigade, pyramid and pending-items tests.
 ''' </summary>
-Friend Module Brg
+Friend Module Bpc
 
     Public Sub Executa(ByVal pSQL As String)
         Sessao.Abre()
@@ -574,6 +303,16 @@ Friend Module Brg
     ''' </summary>
     Public Function Abre(ByVal pCodBrigada As String) As Saude.f77BRGDI_Cadastro
         Executa("INSERT INTO SAU_BRGDI_CADASTRO (CodEmpresa, NroFilial, CodBrigada, DescBrigada, dtVigIni, dtVigFim, dtFormacao) VALUES ('001', 1, '" & pCodBrigada & "', 'Brigada " & pCodBrigada & "', '2024-01-01', '2024-12-31', '2023-12-15')")
+        Dim f As Saude.f77BRGDI_Cadastro = AbreBrigada()
+        f.grdBrigada.ClickCell(Linha(f.grdBrigada, pCodBrigada), 0)
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' The brigade screen opened from its menu entry (a screen left open by a failed test is
+    ''' closed first); no pick list or dialog answer is pending.
+    ''' </summary>
+    Public Function AbreBrigada() As Saude.f77BRGDI_Cadastro
         CRPLst80.PL.AutoEscolha = Nothing
         CRStubs.DialogAnswers.Queue.Clear()
         Dim m As Saude.MDISaude = Sessao.MDI()
@@ -581,9 +320,7 @@ Friend Module Brg
             VBLibrary.VB6Methods.Unload6(a)
         Next
         m.mnuCadOpc(25).PerformClick()
-        Dim f As Saude.f77BRGDI_Cadastro = Application.OpenForms.OfType(Of Saude.f77BRGDI_Cadastro)().First()
-        f.grdBrigada.ClickCell(Linha(f.grdBrigada, pCodBrigada), 0)
-        Return f
+        Return Application.OpenForms.OfType(Of Saude.f77BRGDI_Cadastro)().First()
     End Function
 
     ''' <summary>
@@ -648,6 +385,9 @@ Friend Module Brg
         Executa("INSERT INTO SAU_PIRAM_ACAO (CodEmpresa, CodPiramide, NroControle, Status, CodPesResp) VALUES ('001', '" & pCodigo & "', " & pNroControle & ", 0, 2)")
     End Sub
 
+    ''' <summary>
+    ''' The pyramid screen opened from its menu entry (a screen left open is closed first).
+    ''' </summary>
     Public Function AbrePiramide() As Saude.F77Piram_Cadastro
         CRStubs.DialogAnswers.Queue.Clear()
         Dim m As Saude.MDISaude = Sessao.MDI()
@@ -708,6 +448,9 @@ Friend Module Brg
         Return iCod
     End Function
 
+    ''' <summary>
+    ''' The pending-items screen opened from its menu entry (a screen left open is closed first).
+    ''' </summary>
     Public Function AbreCup() As Saude.F77CUP_Cadastro
         CRStubs.DialogAnswers.Queue.Clear()
         Dim m As Saude.MDISaude = Sessao.MDI()
