@@ -30,7 +30,6 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("1|1701|1701|1701|1|3|Trocar o corrimão|2024-03-29|2|2024-03-20|Corrimão trocado",
                      Sessao.Valor("SELECT CONCAT(D.NroControle, '|', D.CodTipoPlano, '|', D.CodOrigem, '|', D.CodResp, '|', D.CodPesEmitente, '|', D.CodPesResponsavel, '|', D.AcaoRealizar1, '|', DATE(D.PrazoExec), '|', A.Status, '|', DATE(A.Conclusao), '|', A.Obs1) FROM SAU_CUP_CADASTRO C JOIN SAU_CUP_DET D ON D.CodCUP = C.CodCUP JOIN SAU_CUP_ACAO A ON A.CodCUP = D.CodCUP AND A.NroControle = D.NroControle WHERE C.Nome = 'Pendência 17'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -52,7 +51,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Contains("justificativa para o cancelamento", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_CADASTRO WHERE Nome = 'Pendência 17 cancelada'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -76,7 +74,6 @@ Partial Public Class BrigadaPiramideCupTests
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.cmdRemoverAux.PerformClick()
         Assert.Null(Sessao.Valor("SELECT Descricao FROM SAU_CUP_ORIGEM WHERE Codigo = " & sCod))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -100,7 +97,6 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
         f.cmdRemovAnexoReu.PerformClick()
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_CUP_ARQUIVO WHERE ChavePrincipal LIKE '001\_" & iCod & "\_%'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -122,8 +118,6 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Contains("AND (({SAU_CUP_CADASTRO.CODCUP} = " & iCod & " AND {SAU_CUP_DET.NROCONTROLE} = 1))", sPedido)
         Assert.Contains("{SAU_CUP_DET.CodOrigem} IN [1701]", sPedido)
         Assert.Contains("{SAU_CUP_ACAO.STATUS} = 1", sPedido)
-        VBLibrary.VB6Methods.Unload6(p)
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -136,7 +130,6 @@ Partial Public Class BrigadaPiramideCupTests
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Equal("1|0|0|0", Sessao.Valor("SELECT CONCAT((SELECT COUNT(*) FROM SAU_CUP_CADASTRO WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_DET WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_ACAO WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_ANEXO WHERE CodCUP = " & iCod & "))"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
 End Class

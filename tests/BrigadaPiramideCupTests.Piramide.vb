@@ -38,7 +38,6 @@ Partial Public Class BrigadaPiramideCupTests
         Dim sMensagem As String = Bpc.Mensagem("17PA", dAntes)
         Assert.Contains("Para: resp17@empresa.com", sMensagem)
         Assert.Equal("Pirâmide 17|1|1|1702|Piso escorregadio no galpão|0", Sessao.Valor("SELECT CONCAT(C.Nome, '|', D.CodOrigem, '|', D.CodPesEmitente, '|', D.CodPesResponsavel, '|', D.AcaoRealizar1, '|', A.Status) FROM SAU_CUP_CADASTRO C JOIN SAU_CUP_DET D ON D.CodCUP = C.CodCUP JOIN SAU_CUP_ACAO A ON A.CodCUP = D.CodCUP AND A.NroControle = D.NroControle WHERE C.Nome = 'Pirâmide 17'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -56,7 +55,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Contains("Responsável pelo cadastro não informado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT Nome FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PB'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -77,7 +75,6 @@ Partial Public Class BrigadaPiramideCupTests
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.cmdRemoverAux.PerformClick()
         Assert.Null(Sessao.Valor("SELECT Descricao FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -102,7 +99,6 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
         f.cmdRemovAnexoReu.PerformClick()
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_PIRAM_ARQUIVO WHERE ChavePrincipal LIKE '001_17PI_%'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -123,8 +119,6 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Contains("{SAU_PIRAM_DET.DATACAD} In Date(2024,1,1) To Date(2024,12,31)", sPedido)
         Assert.Contains("AND (({SAU_PIRAM_CADASTRO.CODPIRAMIDE} = '17PS' AND {SAU_PIRAM_DET.NROCONTROLE} = 1))", sPedido)
         Assert.Contains("{SAU_PIRAM_ACAO.STATUS} = 0", sPedido)
-        VBLibrary.VB6Methods.Unload6(p)
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -138,7 +132,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Equal("0|0|0|0|0", Sessao.Valor("SELECT CONCAT((SELECT COUNT(*) FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ACAO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ANEXO WHERE CodPiram = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ARQUIVO WHERE ChavePrincipal = '001_17PX_1_1'))"))
         Assert.Throws(Of Xunit.Sdk.XunitException)(Function() Bpc.Linha(f.grdPiramide, "17PX"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
 End Class

@@ -6,6 +6,20 @@ Imports Xunit
 ''' class. Test rows use codes starting with 17.
 ''' </summary>
 Partial Public Class BrigadaPiramideCupTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' After each test: no pick-list or dialog answer left pending, no screen of these tests open.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CRPLst80.PL.AutoEscolha = Nothing
+        CRStubs.DialogAnswers.Queue.Clear()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is Saude.f77BRGDI_Cadastro OrElse TypeOf x Is Saude.F77Piram_Cadastro OrElse
+                                                                             TypeOf x Is Saude.f77Piram_Imprime OrElse TypeOf x Is Saude.F77CUP_Cadastro OrElse
+                                                                             TypeOf x Is Saude.f77CUP_Imprime).ToList()
+            VBLibrary.VB6Methods.Unload6(f)
+        Next
+    End Sub
 
     <Fact>
     Public Sub BrigadaIsSavedFromItsScreen()
@@ -20,11 +34,9 @@ Partial Public Class BrigadaPiramideCupTests
         f.cbFilial.ListIndex = 0
         Bpc.Escolhe("02")
         f.cmdPlst(0).PerformClick()
-        CRPLst80.PL.AutoEscolha = Nothing
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Brigada 17|1|02|2024-12-31", Sessao.Valor("SELECT CONCAT(DescBrigada, '|', NroFilial, '|', CodLotacao, '|', DATE(dtVigFim)) FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17A'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -41,7 +53,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Single(CRStubs.DialogAnswers.Shown)
         Assert.Null(Sessao.Valor("SELECT CodBrigada FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17X'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -58,7 +69,6 @@ Partial Public Class BrigadaPiramideCupTests
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Null(Sessao.Valor("SELECT TipoCad FROM SAU_BRGDI_CADAUX WHERE DescCadAux = 'Transferência 17'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -87,7 +97,6 @@ Partial Public Class BrigadaPiramideCupTests
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Null(Sessao.Valor("SELECT CodFuncao FROM SAU_BRGDI_MEMBRO WHERE CodBrigada = '17M' AND CodPessoa = 2"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -107,7 +116,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("3|Galpão|0|2024-03-10", Sessao.Valor("SELECT CONCAT(CodPessoaResp, '|', Local, '|', AtivConcluida, '|', DATE(dtInicio)) FROM SAU_BRGDI_ATIVIDADE WHERE CodBrigada = '17T' AND CodAtividade = 'DDA1701'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -126,7 +134,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.txtDtReuRealizada.Text = "13/03/2024"
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("Reunião de março|1|1|2024-03-13", Sessao.Valor("SELECT CONCAT(Descricao, '|', NroReuniao, '|', ReuniaoRealizada, '|', DATE(DataReuniaoEfetiva)) FROM SAU_BRGDI_CALENDARIO WHERE CodBrigada = '17K'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -143,7 +150,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.mskDtReuOrd.Text = "20/03/2024"
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("2|1", Sessao.Valor("SELECT CONCAT(NroReuniao, '|', TipoReuniao) FROM SAU_BRGDI_REUNIAO WHERE CodBrigada = '17R' AND DataReuniao = '2024-03-20'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -170,7 +176,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.cmdRemovAnexoReu.PerformClick()
         Assert.Equal(0, f.lstReuAnexos(0).ListCount)
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ARQUIVO WHERE ChavePrincipal LIKE '001_1_17N_%'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -190,7 +195,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.cmdAtaReu.PerformClick()
         Assert.Equal("1 - Reunião 17Q - 10/03/2024", sTitulo)
         Assert.Equal("Aberta a reunião pelo coordenador.", Sessao.Valor("SELECT TextoAta FROM SAU_BRGDI_ATA WHERE CodBrigada = '17Q' AND NroReuniao = 1"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -205,7 +209,6 @@ Partial Public Class BrigadaPiramideCupTests
         f.chkMarcaTodos.Value = 1
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("1:1,2:1", Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa, ':', Presenca ORDER BY CodPessoa) FROM SAU_BRGDI_PRESENCA WHERE CodBrigada = '17P' AND NroReuniao = 1"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -243,7 +246,6 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.True(IO.File.Exists(sDestino))
         f.cmdRemovAnexoSimu.PerformClick()
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ANEXO WHERE CodBrigada = '17S'"))
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
     <Fact>
@@ -265,7 +267,6 @@ Partial Public Class BrigadaPiramideCupTests
             Assert.Contains("{SAU_BRGDI_CADASTRO.CodBrigada} = '17L' AND {SAU_BRGDI_" & If(i = 0, "CALENDARIO.NroReuniao", If(i = 3, "SIMULADO.SeqSimulado", "REUNIAO.NroReuniao")) & "} = 3", sPedido)
             Assert.Contains("Vigencia= '2024/2024'", sPedido)
         Next
-        VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
 End Class
