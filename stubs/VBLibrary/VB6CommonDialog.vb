@@ -1,6 +1,4 @@
 ' Stand-in for VBLibrary.VB6CommonDialog (VB6 migration runtime): VB6's CommonDialog driven by Action (1 open, 2 save) with FileName/FileTitle/Filter/DialogTitle/InitDir; with CancelError set, Cancel raises error 32755 as in VB6.
-' Test hook: CRStubs.DialogAnswers answers the open and save dialogs too: a String is the file chosen,
-' 1 or the default button (0) takes the offered FileName (none offered: cancel), 2 cancels.
 Namespace VBLibrary
 
     Public Class VB6CommonDialog
@@ -50,6 +48,12 @@ Namespace VBLibrary
         End Sub
 
         Protected Overrides Function RunDialog(hwndOwner As IntPtr) As Boolean
+            ' A queued answer (tests): a file name is chosen, 2 cancels, another number keeps the offered name.
+            If mAction = 1 OrElse mAction = 2 Then
+                Dim oResp As Object = CRStubs.DialogAnswers.Pending(DialogTitle, FileName)
+                If TypeOf oResp Is String Then FileName = CStr(oResp) : Return True
+                If oResp IsNot Nothing Then Return CInt(oResp) <> 2
+            End If
             Dim d As FileDialog
             Select Case mAction
                 Case 1
@@ -61,13 +65,6 @@ Namespace VBLibrary
                 Case Else
                     Return False
             End Select
-            Dim oResp As Object = CRStubs.DialogAnswers.Pending(DialogTitle, FileName)
-            If TypeOf oResp Is String Then
-                FileName = CStr(oResp)
-                Return True
-            ElseIf oResp IsNot Nothing Then
-                Return (CInt(oResp) = 0 OrElse CInt(oResp) = 1) AndAlso FileName <> ""
-            End If
             d.FileName = FileName
             d.Filter = Filter
             d.Title = DialogTitle
