@@ -163,9 +163,9 @@ Partial Friend Class f76MapaRiscoEditaNew
                     .CodRisco = O_SAU.S_mapCodRisco
                     .DataRegistro = O_SAU.S_mapDtRegistro
                     .CodExame = sCodExameVinc
-                    ' A combination that already has this exam is skipped, with no save and no
-                    ' audit entry, so repeating the inclusion adds no duplicates.
-                    If Not .BuscaChavePrinc() Then
+                    ' Only a combination that has this risk record gets the exam, as the
+                    ' equipment inclusion does.
+                    If .BuscaChavePrinc() Then
                         .BuscaChave()
 
                         .Salva(1)

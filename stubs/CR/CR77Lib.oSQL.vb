@@ -8,6 +8,8 @@
 '   @date    dd/mm/yyyy [hh:mm[:ss]] in the current culture, or yyyy-mm-dd → 'yyyy-mm-dd[ hh:mm:ss]';
 '            a blank date (nothing, or a blank mask "  /  /    ") gives NULL.
 '   #decimal "12,5", "0,25", "1.234,56" or "12.5" → 12.5; nothing after # gives NULL.
+' A NULL right after a column ("ON A.x = B.y NULL)") marks the outer side of a join, which the
+' LEFT/RIGHT JOIN already says in MariaDB: it is dropped.
 ' CR77Lib.oSQL also converts to CRSql80.CRSql, since callers assign it to variables of that type.
 Imports System.Globalization
 Imports System.Text
@@ -31,6 +33,8 @@ Namespace CR77Lib
         Private Shared ReadOnly rxDataVazia As New Regex("^[ _]{0,2}/[ _]{0,2}/[ _]{0,4}")
         Private Shared ReadOnly rxInteiro As New Regex("^[+-]?\d+(\.\d+)?")
         Private Shared ReadOnly rxDecimal As New Regex("^[+-]?\d+([.,]\d+)*([eE][+-]?\d+)?")
+        Private Shared ReadOnly rxColunaAntes As New Regex("(?<![\w.])([A-Za-z_][\w]*\.)?[A-Za-z_]\w*\s+$")
+        Private Shared ReadOnly PalavrasAntesDeNull As String() = {"IS", "NOT", "SELECT", "THEN", "ELSE", "DEFAULT", "WHEN", "AND", "OR", "BY", "VALUES", "SET", "AS", "RETURN", "IN", "LIKE"}
 
         Public ReadOnly Property CR_SQLGerado As String
             Get
@@ -145,6 +149,8 @@ Namespace CR77Lib
                             Return False
                         End If
                     End If
+                ElseIf (c = "N"c OrElse c = "n"c) AndAlso MarcaJuncao(SQL, i, sb) Then
+                    i += 4
                 Else
                     sb.Append(c)
                     i += 1
@@ -152,6 +158,16 @@ Namespace CR77Lib
             End While
             SQLGerado = sb.ToString()
             Return True
+        End Function
+
+        ' The word NULL at i follows a column name (not a keyword such as IS or NOT): an outer-join mark.
+        Private Shared Function MarcaJuncao(s As String, i As Integer, sb As StringBuilder) As Boolean
+            If i + 4 > s.Length OrElse String.Compare(s, i, "NULL", 0, 4, True) <> 0 Then Return False
+            If i > 0 AndAlso (Char.IsLetterOrDigit(s(i - 1)) OrElse s(i - 1) = "_"c OrElse s(i - 1) = "."c) Then Return False
+            If i + 4 < s.Length AndAlso (Char.IsLetterOrDigit(s(i + 4)) OrElse s(i + 4) = "_"c) Then Return False
+            Dim m As Match = rxColunaAntes.Match(sb.ToString())
+            If Not m.Success Then Return False
+            Return Not PalavrasAntesDeNull.Contains(m.Value.Trim().ToUpperInvariant())
         End Function
 
         ' Index of the quote closing the literal opened at i ('' and "" inside are kept).

@@ -1,0 +1,159 @@
+Imports Xunit
+
+Public Class MapasTests
+    ''' <summary>
+    ''' Mapa de Riscos › INCLUI: lotação, cargo, group, risk and date picked as a user does, then
+    ''' SALVA writes the record.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoIncluiPeloMapa()
+        Dim m = Sessao.MDI()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1801, 'Poeira 1801', 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                Try
+                    Mapas.Escolhe(e.cmdPLst(0), "01")
+                    Mapas.Escolhe(e.cmdPLst(3), "001")
+                    e.cbGrupoRisco.ListIndex = 1
+                    Mapas.Escolhe(e.cmdPLst(1), "1801")
+                    e.txeData.Text = "10/01/2024"
+                    e.txNomeAmbiente.Text = "Galpão 18"
+                    e.CRTBAR1.CR_ClicaBotao(6)
+                Catch ex As Exception
+                    sErro = ex.ToString()
+                End Try
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(3)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("", sErro & String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("Galpão 18", Sessao.Valor("SELECT slrGerNomeAmbiente FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1801 AND slrNroFilial = 1 AND slrCodLotacao = '01' AND slrCodCargo = '001' AND slrCodGrupoRisco = 2 AND slrDataRegistro = '2024-01-10'"))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos: a department opens its cargos and risks; a date node selects the record
+    ''' and EXCLUI, confirmed, deletes it.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoExcluiPeloMapa()
+        Dim m = Sessao.MDI()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1802, 'Ruído 1802', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 1, 1802, '2024-02-01', 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@02"))
+        Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1802%"))
+        f.TWMpRsc.SelectedItem = nData
+        f.TWMpRsc.ClickNode(nData)
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1802")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › EDITA on a date node: an EPI (f76MapaRiscoEquip) and an exam are linked,
+    ''' the environment is changed and saved; then every risk of the cargo is copied to another
+    ''' cargo (cmdConfirmaGeral) with its equipment and exams.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoEditaEquipamentoExameECopiaParaCargo()
+        Dim m = Sessao.MDI()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1803, 'Ruído 1803', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 1, 1803, '2024-03-01', 0)")
+        Mapas.Exec("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1803', 'Protetor auricular', 'EPI', '18031', 0)")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1803', 'Audiometria 1803', 1, 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@01"))
+        Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1803%"))
+        f.TWMpRsc.SelectedItem = nData
+        f.TWMpRsc.ClickNode(nData)
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                Try
+                    Sessao.AoAbrir(Of Saude.f76MapaRiscoEquip)(
+                        Sub(q)
+                            Mapas.Escolhe(q.cmdPlst(1), "E1803")
+                            q.CRTBAR1.CR_ClicaBotao(6)
+                        End Sub)
+                    e.SSTab1.Tab = 13
+                    e.cmdInclui.PerformClick()
+                    ' The exams tab is hidden by Form_Load; shown here to reach its handler.
+                    e.SSTab1.TabVisible(14) = True
+                    e.SSTab1.Tab = 14
+                    Mapas.Escolhe(e.cmdIncluiExame, "X1803")
+                    e.SSTab1.Tab = 12
+                    e.txObserv.Text = "Caldeiraria"
+                    e.CRTBAR1.CR_ClicaBotao(6)
+                    Mapas.Escolhe(e.cmdPLst(4), "002")
+                    e.txeDataRegNovo.Text = "05/03/2024"
+                    e.cmdConfirmaGeral.PerformClick()
+                Catch ex As Exception
+                    sErro = ex.ToString()
+                End Try
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(4)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("", sErro & String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("Caldeiraria", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1803 AND slrCodCargo = '001'"))
+        Assert.Equal("18031", Sessao.Valor("SELECT sreNroCaEpi FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 1803 AND sreCodCargo = '001' AND sreCodEquipamento = 'E1803'"))
+        Assert.Equal("Caldeiraria", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1803 AND slrCodCargo = '002' AND slrDataRegistro = '2024-03-05'"))
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 1803 AND sreCodCargo = '002'")))
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO_EXAME WHERE sreCodRisco = 1803 AND sreCodCargo = '002'")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › IMPRIME asks for report romprs of the company.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoImprime()
+        Dim m = Sessao.MDI()
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim p = Application.OpenForms.OfType(Of Saude.f76MapaRiscoImprime)().First()
+        p.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Dim s = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        Assert.Contains("romprs", s)
+        Assert.Contains("{SAU_LOT_CARGO_RISCO.slrCodEmpresa} = '001'", s)
+    End Sub
+End Class
+
+Friend Module Mapas
+    Public Sub Exec(ByVal pSQL As String)
+        CR77LibLogin.HSIS.BDConexao.Execute(pSQL)
+    End Sub
+
+    ''' <summary>
+    ''' Both lotações placed in filial 1's units (the seed's option 13 uses units), once.
+    ''' </summary>
+    Public Sub Unidades()
+        Exec("INSERT IGNORE INTO SAU_LOTACAO_LOCAL (sllCodEmpresa, sllNroFilial, sllCodLotacao) VALUES ('001', 1, '01'), ('001', 1, '02')")
+    End Sub
+
+    ''' <summary>
+    ''' Clicks pBotao with the pick list answering the row whose first column is pCodigo.
+    ''' </summary>
+    Public Sub Escolhe(ByVal pBotao As Object, ByVal pCodigo As String)
+        CRPLst80.PL.AutoEscolha = Function(t As DataTable) t.Rows.IndexOf(t.Rows.Cast(Of DataRow)().FirstOrDefault(Function(r) Trim(CStr(r(0))) = pCodigo))
+        Try
+            pBotao.PerformClick()
+        Finally
+            CRPLst80.PL.AutoEscolha = Nothing
+        End Try
+    End Sub
+End Module
