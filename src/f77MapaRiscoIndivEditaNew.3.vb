@@ -382,9 +382,8 @@ Sai_sSalva:
         ' combo stays unselected and enabled. Zero selects the first entry.
         If mAmbNroFilial Then
             For laCod = 0 To cbFilial.ListCount - 1
-                ' CShort requires every branch entry to start as a number, or Err_Form_Load is
-                ' raised.
-                If CShort(cbFilial.List(laCod)) = mAmbNroFilial Then
+                ' Val reads the leading "TODAS" entry as 0, so it never matches.
+                If Val(cbFilial.List(laCod)) = mAmbNroFilial Then
                     cbFilial.ListIndex = laCod
                     cbFilial.Enabled = False
                     Exit For

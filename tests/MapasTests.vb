@@ -30,7 +30,7 @@ Public Class MapasTests
             End Sub)
         f.CRTBAR1.CR_ClicaBotao(3)
         VBLibrary.VB6Methods.Unload6(f)
-        Assert.Equal("", sErro & String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Mapas.SemDialogos(sErro)
         Assert.Equal("Galpão 18", Sessao.Valor("SELECT slrGerNomeAmbiente FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1801 AND slrNroFilial = 1 AND slrCodLotacao = '01' AND slrCodCargo = '001' AND slrCodGrupoRisco = 2 AND slrDataRegistro = '2024-01-10'"))
     End Sub
 
@@ -104,12 +104,65 @@ Public Class MapasTests
             End Sub)
         f.CRTBAR1.CR_ClicaBotao(4)
         VBLibrary.VB6Methods.Unload6(f)
-        Assert.Equal("", sErro & String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Mapas.SemDialogos(sErro)
         Assert.Equal("Caldeiraria", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1803 AND slrCodCargo = '001'"))
         Assert.Equal("18031", Sessao.Valor("SELECT sreNroCaEpi FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 1803 AND sreCodCargo = '001' AND sreCodEquipamento = 'E1803'"))
         Assert.Equal("Caldeiraria", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1803 AND slrCodCargo = '002' AND slrDataRegistro = '2024-03-05'"))
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 1803 AND sreCodCargo = '002'")))
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO_EXAME WHERE sreCodRisco = 1803 AND sreCodCargo = '002'")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › EDITA › [Mapeamento Individual]: INCLUI for an employee saves the person's
+    ''' risk; the employee's node then takes an EPI through f76MapaRiscoEquipIndiv.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoMapeamentoIndividualComEquipamento()
+        Dim m = Sessao.MDI()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 4, 1804, 'Postura 1804', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 4, 1804, '2024-04-01', 0)")
+        Mapas.Exec("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1804', 'Cinta lombar', 'EPI', '18041', 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@02"))
+        Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1804%"))
+        f.TWMpRsc.SelectedItem = nData
+        f.TWMpRsc.ClickNode(nData)
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                Sessao.AoAbrir(Of Saude.f77MapaRiscoIndivEditaNew)(
+                    Sub(i)
+                        Try
+                            i.CRTBAR1.CR_ClicaBotao(3)
+                            i.CRMATR1.CR_SetPessoa(2)
+                            i.SSTab1.Tab = 12
+                            i.txObserv.Text = "Trabalha sentado"
+                            i.CRTBAR1.CR_ClicaBotao(6)
+                            Dim nPes = i.TWMpRsc.Nodes("P2")
+                            i.TWMpRsc.SelectedItem = nPes
+                            i.TWMpRsc.ClickNode(nPes)
+                            i.CRTBAR1.CR_ClicaBotao(4)
+                            Sessao.AoAbrir(Of Saude.f76MapaRiscoEquipIndiv)(
+                                Sub(q)
+                                    Mapas.Escolhe(q.cmdPlst(1), "E1804")
+                                    q.CRTBAR1.CR_ClicaBotao(6)
+                                End Sub)
+                            i.SSTab1.Tab = 13
+                            i.cmdInclui.PerformClick()
+                        Catch ex As Exception
+                            sErro = ex.ToString()
+                        End Try
+                    End Sub)
+                e.cmdMapaRiscoIndiv.PerformClick()
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(4)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos(sErro)
+        Assert.Equal("Trabalha sentado", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO_PESS WHERE slrCodRisco = 1804 AND slrCodPessoa = 2 AND slrCodCargo = '002'"))
+        Assert.Equal("18041", Sessao.Valor("SELECT sreNroCaEpi FROM SAU_LOT_CARGO_RISCO_EQUIP_PESS WHERE sreCodRisco = 1804 AND sreCodPessoa = 2 AND sreCodEquipamento = 'E1804'"))
     End Sub
 
     ''' <summary>
@@ -126,7 +179,7 @@ Public Class MapasTests
         p.CRTBAR1.CR_ClicaBotao(9)
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
-        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Mapas.SemDialogos("")
         Dim s = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         Assert.Contains("romprs", s)
         Assert.Contains("{SAU_LOT_CARGO_RISCO.slrCodEmpresa} = '001'", s)
@@ -134,6 +187,14 @@ Public Class MapasTests
 End Class
 
 Friend Module Mapas
+    ''' <summary>
+    ''' No error caught (pErro) and no dialog shown since Shown was cleared.
+    ''' </summary>
+    Public Sub SemDialogos(ByVal pErro As String)
+        Dim s As String = pErro & String.Join(" | ", CRStubs.DialogAnswers.Shown)
+        Assert.True(s = "", s)
+    End Sub
+
     Public Sub Exec(ByVal pSQL As String)
         CR77LibLogin.HSIS.BDConexao.Execute(pSQL)
     End Sub
