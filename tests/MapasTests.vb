@@ -166,6 +166,38 @@ Public Class MapasTests
     End Sub
 
     ''' <summary>
+    ''' Mapa de Riscos › [Verificação Mapa Riscos] (CST0080): lists the employees whose
+    ''' lotação/cargo has no risk map and asks for report rovrmr.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoVerificacaoListaQuemNaoTemMapa()
+        Dim m = Sessao.MDI()
+        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '018', 'Soldador 18', 0), ('001', '019', 'Pintor 19', 0)")
+        Mapas.Colaborador(1818, "02", "018")
+        Mapas.Colaborador(1819, "01", "019")
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1805, 'Tinta 1805', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '019', 2, 1805, '2024-05-01', 0)")
+        Mapas.Cliente("CST0080")
+        Try
+            m.mnuExmOpc(0).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+            f.cmdAusenciaMapaRiscos.PerformClick()
+            Dim p = Application.OpenForms.OfType(Of Saude.f77AusenciaMapaRiscosImprime)().First()
+            CRStubs.DialogAnswers.Shown.Clear()
+            p.cmdSelTpPess.PerformClick()
+            p.CRTBAR1.CR_ClicaBotao(9)
+            VBLibrary.VB6Methods.Unload6(p)
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Mapas.Cliente("0")
+        End Try
+        Mapas.SemDialogos("")
+        Assert.Contains("rovrmr", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
+        Assert.Equal("Soldador 18", Sessao.Valor("SELECT NomeCargo FROM SAU_CONS_RISCOS WHERE CodPessoa = 1818 AND CodLotacao = '02' AND CodCargo = '018'"))
+        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONS_RISCOS WHERE CodPessoa = 1819"))
+    End Sub
+
+    ''' <summary>
     ''' Mapa de Riscos › IMPRIME asks for report romprs of the company.
     ''' </summary>
     <Fact>
@@ -193,6 +225,28 @@ Friend Module Mapas
     Public Sub SemDialogos(ByVal pErro As String)
         Dim s As String = pErro & String.Join(" | ", CRStubs.DialogAnswers.Shown)
         Assert.True(s = "", s)
+    End Sub
+
+    ''' <summary>
+    ''' An active employee of filial 1 (code pCod, matrícula pCod) in lotação pLot and cargo pCargo
+    ''' since 2020.
+    ''' </summary>
+    Public Sub Colaborador(ByVal pCod As Integer, ByVal pLot As String, ByVal pCargo As String)
+        Exec("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & pCod & ", '001', 1, " & pCod & ", 'Colaborador " & pCod & "', 'EMP', 0, '01')")
+        Exec("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & pCod & ", '01')")
+        Exec("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & pCod & ", '1980-01-01', 1)")
+        Exec("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01')")
+        Exec("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo) VALUES (" & pCod & ", '" & pCargo & "')")
+        Exec("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01', '001', 1, " & pCod & ")")
+        Exec("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlteracao) VALUES (" & pCod & ", '001', '" & pCargo & "', '2020-01-01')")
+        Exec("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitCodSituacao) VALUES (" & pCod & ", '2020-01-01', '01')")
+    End Sub
+
+    ''' <summary>
+    ''' The customer id of the session (the settings file's), for the jobs behind one.
+    ''' </summary>
+    Public Sub Cliente(ByVal pId As String)
+        GetType(CR77LibLogin.HSIS).GetField("mCustomID", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, pId)
     End Sub
 
     Public Sub Exec(ByVal pSQL As String)

@@ -9,7 +9,7 @@
 '            a blank date (nothing, or a blank mask "  /  /    ") gives NULL.
 '   #decimal "12,5", "0,25", "1.234,56" or "12.5" → 12.5; nothing after # gives NULL.
 ' A NULL right after a column ("ON A.x = B.y NULL)") marks the outer side of a join, which the
-' LEFT/RIGHT JOIN already says in MariaDB: it is dropped.
+' LEFT/RIGHT JOIN already says in MariaDB: it is dropped. "IN LIST (…)" is "IN (…)".
 ' CR77Lib.oSQL also converts to CRSql80.CRSql, since callers assign it to variables of that type.
 Imports System.Globalization
 Imports System.Text
@@ -151,6 +151,9 @@ Namespace CR77Lib
                     End If
                 ElseIf (c = "N"c OrElse c = "n"c) AndAlso MarcaJuncao(SQL, i, sb) Then
                     i += 4
+                ElseIf (c = "L"c OrElse c = "l"c) AndAlso Palavra(SQL, i, "LIST") AndAlso
+                       Regex.IsMatch(sb.ToString(), "(?<![\w.])IN\s+$", RegexOptions.IgnoreCase) Then
+                    i += 4
                 Else
                     sb.Append(c)
                     i += 1
@@ -162,12 +165,18 @@ Namespace CR77Lib
 
         ' The word NULL at i follows a column name (not a keyword such as IS or NOT): an outer-join mark.
         Private Shared Function MarcaJuncao(s As String, i As Integer, sb As StringBuilder) As Boolean
-            If i + 4 > s.Length OrElse String.Compare(s, i, "NULL", 0, 4, True) <> 0 Then Return False
-            If i > 0 AndAlso (Char.IsLetterOrDigit(s(i - 1)) OrElse s(i - 1) = "_"c OrElse s(i - 1) = "."c) Then Return False
-            If i + 4 < s.Length AndAlso (Char.IsLetterOrDigit(s(i + 4)) OrElse s(i + 4) = "_"c) Then Return False
+            If Not Palavra(s, i, "NULL") Then Return False
             Dim m As Match = rxColunaAntes.Match(sb.ToString())
             If Not m.Success Then Return False
             Return Not PalavrasAntesDeNull.Contains(m.Value.Trim().ToUpperInvariant())
+        End Function
+
+        ' The whole word pPalavra (any case) stands at i.
+        Private Shared Function Palavra(s As String, i As Integer, pPalavra As String) As Boolean
+            Dim n As Integer = pPalavra.Length
+            If i + n > s.Length OrElse String.Compare(s, i, pPalavra, 0, n, True) <> 0 Then Return False
+            If i > 0 AndAlso (Char.IsLetterOrDigit(s(i - 1)) OrElse s(i - 1) = "_"c OrElse s(i - 1) = "."c) Then Return False
+            Return i + n = s.Length OrElse Not (Char.IsLetterOrDigit(s(i + n)) OrElse s(i + n) = "_"c)
         End Function
 
         ' Index of the quote closing the literal opened at i ('' and "" inside are kept).
