@@ -250,6 +250,101 @@ Public Class MapasTests
         Assert.Contains("romprs", s)
         Assert.Contains("{SAU_LOT_CARGO_RISCO.slrCodEmpresa} = '001'", s)
     End Sub
+    ''' <summary>
+    ''' Mapa de Exames › INCLUI: an occupational exam (type 1) for a lotação/cargo with its
+    ''' intervals by age (tab 1) writes the map and the periods.
+    ''' </summary>
+    <Fact>
+    Public Sub ExameIncluiOcupacionalComPeriodos()
+        Dim m = Sessao.MDI()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1810', 'Clínico 1810', 1, 0)")
+        m.mnuExmOpc(2).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaExameEdita)(
+            Sub(e)
+                Try
+                    Mapas.Escolhe(e.cmdPLst(0), "01")
+                    Mapas.Escolhe(e.cmdPLst(3), "001")
+                    Mapas.Escolhe(e.cmdPLst(1), "X1810")
+                    e.txMenor18.Text = "6"
+                    e.tx18a45.Text = "12"
+                    e.txMaior45.Text = "6"
+                    e.CRTBAR1.CR_ClicaBotao(6)
+                Catch ex As Exception
+                    sErro = ex.ToString()
+                End Try
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(3)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos(sErro)
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_EXAME WHERE sleNroFilial = 1 AND sleCodLotacao = '01' AND sleCodCargo = '001' AND sleCodExameMedico = 'X1810'")))
+        Assert.Equal(12, CInt(Sessao.Valor("SELECT slpExmMedPer18a45 FROM SAU_LOT_CARGO_EX_PER WHERE slpCodLotacao = '01' AND slpCodCargo = '001' AND slpCodExameMedico = 'X1810'")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Exames › EDITA on an exam node: the periodicity is changed and saved; then all
+    ''' exams of the cargo are copied to another cargo (cmdConfirmaGeral).
+    ''' </summary>
+    <Fact>
+    Public Sub ExameEditaECopiaParaCargo()
+        Dim m = Sessao.MDI()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1811', 'Hemograma 1811', 2, 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico, slePeriodExCompl) VALUES ('001', 1, '02', '002', 'X1811', 5)")
+        m.mnuExmOpc(2).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
+        f.TWMpExm.ClickNode(f.TWMpExm.Nodes("F1@02"))
+        Dim nExame = f.TWMpExm.Nodes("F1@02$002+X1811")
+        f.TWMpExm.SelectedItem = nExame
+        f.TWMpExm.ClickNode(nExame)
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaExameEdita)(
+            Sub(e)
+                Try
+                    e.cbPeriodicidade.ListIndex = 3
+                    e.CRTBAR1.CR_ClicaBotao(6)
+                    Mapas.Escolhe(e.cmdPLst(2), "001")
+                    e.cmdConfirmaGeral.PerformClick()
+                Catch ex As Exception
+                    sErro = ex.ToString()
+                End Try
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(4)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos(sErro)
+        Assert.Equal(4, CInt(Sessao.Valor("SELECT slePeriodExCompl FROM SAU_LOT_CARGO_EXAME WHERE sleCodLotacao = '02' AND sleCodCargo = '002' AND sleCodExameMedico = 'X1811'")))
+        Assert.Equal(4, CInt(Sessao.Valor("SELECT slePeriodExCompl FROM SAU_LOT_CARGO_EXAME WHERE sleCodLotacao = '02' AND sleCodCargo = '001' AND sleCodExameMedico = 'X1811'")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Exames: an exam node of a department selects the entry; EXCLUI, confirmed, deletes
+    ''' it with its periods.
+    ''' </summary>
+    <Fact>
+    Public Sub ExameExcluiPeloMapa()
+        Dim m = Sessao.MDI()
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1812', 'Clínico 1812', 1, 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '01', '002', 'X1812')")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EX_PER (slpCodEmpresa, slpNroFilial, slpCodLotacao, slpCodCargo, slpCodExameMedico, slpExmMedPer18a45) VALUES ('001', 1, '01', '002', 'X1812', 12)")
+        m.mnuExmOpc(2).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
+        f.TWMpExm.ClickNode(f.TWMpExm.Nodes("F1@01"))
+        Dim nExame = f.TWMpExm.Nodes("F1@01$002+X1812")
+        f.TWMpExm.SelectedItem = nExame
+        f.TWMpExm.ClickNode(nExame)
+        CRStubs.DialogAnswers.Shown.Clear()
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Null(Sessao.Valor("SELECT sleCodExameMedico FROM SAU_LOT_CARGO_EXAME WHERE sleCodExameMedico = 'X1812'"))
+        Assert.Null(Sessao.Valor("SELECT slpCodExameMedico FROM SAU_LOT_CARGO_EX_PER WHERE slpCodExameMedico = 'X1812'"))
+    End Sub
+
 End Class
 
 Friend Module Mapas
