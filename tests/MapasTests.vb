@@ -345,6 +345,91 @@ Public Class MapasTests
         Assert.Null(Sessao.Valor("SELECT slpCodExameMedico FROM SAU_LOT_CARGO_EX_PER WHERE slpCodExameMedico = 'X1812'"))
     End Sub
 
+    ''' <summary>
+    ''' Mapa de Exames › IMPRIME with "lotação" chosen asks for report rompex of the department
+    ''' clicked in the tree.
+    ''' </summary>
+    <Fact>
+    Public Sub ExameImprimeDaLotacao()
+        Dim m = Sessao.MDI()
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1813', 'Raio X 1813', 2, 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '02', '0', 'X1813')")
+        m.mnuExmOpc(2).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
+        f.TWMpExm.ClickNode(f.TWMpExm.Nodes("F1@02"))
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim p = Application.OpenForms.OfType(Of Saude.f76MapaExameImprime)().First()
+        p.optOpc(2).Value = True
+        p.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Dim s = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        Assert.Contains("rompex", s)
+        Assert.Contains("{SAU_LOT_CARGO_Exame.sleNroFilial} = 1 AND {SAU_LOT_CARGO_Exame.sleCodLotacao} = '02'", s)
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Exames › [Verificação Mapa Exames] (CST0080) lists the employees whose
+    ''' lotação/cargo has no exam map (report rovrme).
+    ''' </summary>
+    <Fact>
+    Public Sub ExameVerificacaoListaQuemNaoTemMapa()
+        Dim m = Sessao.MDI()
+        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '028', 'Eletricista 28', 0), ('001', '029', 'Mecânico 29', 0)")
+        Mapas.Colaborador(1828, "01", "028")
+        Mapas.Colaborador(1829, "02", "029")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1814', 'Clínico 1814', 1, 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '02', '029', 'X1814')")
+        Mapas.Cliente("CST0080")
+        Try
+            m.mnuExmOpc(2).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
+            f.cmdAusenciaMapaExames.PerformClick()
+            Dim p = Application.OpenForms.OfType(Of Saude.f77AusenciaMapaExamesImprime)().First()
+            CRStubs.DialogAnswers.Shown.Clear()
+            p.lstTpPess.Selected(0) = True
+            p.CRTBAR1.CR_ClicaBotao(9)
+            VBLibrary.VB6Methods.Unload6(p)
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Mapas.Cliente("0")
+        End Try
+        Mapas.SemDialogos("")
+        Assert.Contains("rovrme", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
+        Assert.Equal("Eletricista 28", Sessao.Valor("SELECT NomeCargo FROM SAU_CONS_EXAMES WHERE CodPessoa = 1828 AND CodLotacao = '01' AND CodCargo = '028'"))
+        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONS_EXAMES WHERE CodPessoa = 1829"))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Exames › [Relatório de Inconsistências]: an employee without an exam for his
+    ''' lotação/cargo (nor for the whole lotação, cargo "0") is listed (report mapexam_o).
+    ''' </summary>
+    <Fact>
+    Public Sub ExameInconsistencias()
+        Dim m = Sessao.MDI()
+        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '030', 'Caldeireiro 30', 0), ('001', '031', 'Motorista 31', 0)")
+        Mapas.Colaborador(1830, "02", "030")
+        Mapas.Colaborador(1831, "01", "031")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1815', 'Clínico 1815', 1, 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '02', '030', 'X1815')")
+        m.mnuExmOpc(2).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
+        f.cmdInconsistencia.PerformClick()
+        Dim p = Application.OpenForms.OfType(Of Saude.f77MapaExameIncons)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        p.lstDados(0).Selected(0) = True
+        p.mskData.Text = "2024/05"
+        p.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Assert.Contains("mapexam_o", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
+        Assert.Equal("031", Sessao.Valor("SELECT CodCargo FROM SAU_CONSIST_MAPA_EXAME WHERE CodPessoa = 1831"))
+        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_EXAME WHERE CodPessoa = 1830"))
+    End Sub
+
 End Class
 
 Friend Module Mapas
