@@ -430,6 +430,90 @@ Public Class MapasTests
         Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_EXAME WHERE CodPessoa = 1830"))
     End Sub
 
+    ''' <summary>
+    ''' Mapeamento Individual de Exames: the employee is found by name; INCLUI gives him an exam
+    ''' with a periodicity of his own, which then shows under him in the list.
+    ''' </summary>
+    <Fact>
+    Public Sub ExameIndividualIncluiParaQuemAchouPeloNome()
+        Dim m = Sessao.MDI()
+        Mapas.Colaborador(1840, "01", "001")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1840', 'Espirometria 1840', 2, 0)")
+        m.mnuExmOpc(3).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExameIndiv)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.SSTab1.Tab = 2
+        f.txArgumento.Text = "Colaborador 1840"
+        f.cmdBuscaNome.PerformClick()
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaExameIndivEdita)(
+            Sub(e)
+                Try
+                    e.CRMATR1.CR_SetPessoa(1840)
+                    Mapas.Escolhe(e.cmdPLst, "X1840")
+                    e.cbPeriodicidade.ListIndex = 4
+                    e.CRTBAR1.CR_ClicaBotao(6)
+                Catch ex As Exception
+                    sErro = ex.ToString()
+                End Try
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(3)
+        Dim bNo As Boolean = f.LWMatr.Nodes.Cast(Of VBLibrary.VB6Node)().Any(Function(n) n.Key = "P1840@X1840")
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos(sErro)
+        Assert.Equal(5, CInt(Sessao.Valor("SELECT seiPeriodExCompl FROM SAU_EXAME_INDIV WHERE seiCodPessoa = 1840 AND seiCodExameMedico = 'X1840'")))
+        Assert.True(bNo)
+    End Sub
+
+    ''' <summary>
+    ''' Mapeamento Individual de Exames: an employee's exam node, EXCLUI confirmed, deletes it.
+    ''' </summary>
+    <Fact>
+    Public Sub ExameIndividualExclui()
+        Dim m = Sessao.MDI()
+        Mapas.Colaborador(1841, "01", "001")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1841', 'Clínico 1841', 1, 0)")
+        Mapas.Exec("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiPeriodExCompl) VALUES (1841, 'X1841', 5)")
+        Mapas.Exec("INSERT INTO SAU_EXAME_PER_INDIV (sepCodPessoa, sepCodExameMedico, sepExmMedPer18a45) VALUES (1841, 'X1841', 12)")
+        m.mnuExmOpc(3).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExameIndiv)().First()
+        f.txMatrInicial.Text = "1841"
+        f.cmdBusca.PerformClick()
+        f.LWMatr.ClickNode(f.LWMatr.Nodes("P1841@X1841"))
+        CRStubs.DialogAnswers.Shown.Clear()
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Null(Sessao.Valor("SELECT seiCodPessoa FROM SAU_EXAME_INDIV WHERE seiCodPessoa = 1841"))
+        Assert.Null(Sessao.Valor("SELECT sepCodPessoa FROM SAU_EXAME_PER_INDIV WHERE sepCodPessoa = 1841"))
+    End Sub
+
+    ''' <summary>
+    ''' Mapeamento Individual de Exames › IMPRIME for one employee (type and matrícula) asks for
+    ''' report rompin of that person.
+    ''' </summary>
+    <Fact>
+    Public Sub ExameIndividualImprimeDoColaborador()
+        Dim m = Sessao.MDI()
+        m.mnuExmOpc(3).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExameIndiv)().First()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim p = Application.OpenForms.OfType(Of Saude.f76MapaExameIndivImprime)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        p.cbTpPess.ListIndex = 1
+        p.optOpc(3).Value = True
+        p.txNroMatric.Text = "102"
+        p.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Dim s = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        Assert.Contains("rompin", s)
+        Assert.Contains("{MATRICULA_EXTERNA.mteCodAgrupMatr} = 'EMP'", s)
+        Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2", s)
+    End Sub
+
 End Class
 
 Friend Module Mapas
