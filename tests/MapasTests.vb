@@ -514,6 +514,91 @@ Public Class MapasTests
         Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2", s)
     End Sub
 
+    ''' <summary>
+    ''' Convocação Individual: INCLUI for an employee (exam, date, place) writes the convocation,
+    ''' which shows under him; its node and EXCLUI, confirmed, delete it.
+    ''' </summary>
+    <Fact>
+    Public Sub ConvocacaoIncluiEExclui()
+        Dim m = Sessao.MDI()
+        Mapas.Colaborador(1850, "01", "001")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado, exmSexo) VALUES ('001', 'X1850', 'Glicemia 1850', 2, 0, 3)")
+        m.mnuExmOpcConv(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRMATR1.CR_SetPessoa(1850)
+        Mapas.Escolhe(f.cmdPLst(1), "X1850")
+        f.txeData.Text = "10/06/2024"
+        f.txLocal.Text = "Ambulatório"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Dim sLocal = Sessao.Valor("SELECT scnLocalExame FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1850 AND scnCodExameMedico = 'X1850' AND scnDataExame = '2024-06-10'")
+        f.txMatrInicial.Text = "1850"
+        f.cmdBusca.PerformClick()
+        Dim nConv = f.LWMatr.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) n.Key.StartsWith("P1850@X1850%"))
+        f.LWMatr.ClickNode(nConv)
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("Ambulatório", sLocal)
+        Assert.Null(Sessao.Valor("SELECT scnCodPessoa FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1850"))
+    End Sub
+
+    ''' <summary>
+    ''' Convocação Individual › [Inicialização da Lista de Convocados], confirmed, clears every
+    ''' convocation of the company.
+    ''' </summary>
+    <Fact>
+    Public Sub ConvocacaoInicializaALista()
+        Dim m = Sessao.MDI()
+        Mapas.Colaborador(1851, "01", "001")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1851', 'Clínico 1851', 2, 0)")
+        Mapas.Exec("INSERT INTO SAU_CONVOCACAO (scnCodPessoa, scnCodExameMedico, scnDataExame) VALUES (1851, 'X1851', '2024-07-01'), (2, 'X1851', '2024-07-02')")
+        m.mnuExmOpcConv(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.cmdExclGeral.PerformClick()
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CONVOCACAO")))
+    End Sub
+
+    ''' <summary>
+    ''' Convocação Individual › IMPRIME: the letters of the chosen employee (roconv) and the due
+    ''' exams of a period (roexvc).
+    ''' </summary>
+    <Fact>
+    Public Sub ConvocacaoImprimeCartasEVencimentos()
+        Dim m = Sessao.MDI()
+        m.mnuExmOpcConv(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRMATR1.CR_SetPessoa(3)
+        f.CRTBAR1.CR_ClicaBotao(7)
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim p = Application.OpenForms.OfType(Of Saude.f76CEMConvocImprime)().First()
+        p.optOpc(3).Value = True
+        p.opRel(0).Value = True
+        p.CRTBAR1.CR_ClicaBotao(9)
+        Dim sCartas = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        p.optOpc(0).Value = True
+        p.opRel(1).Value = True
+        p.txeDataInicio.Text = "01/06/2024"
+        p.txeDataFinal.Text = "30/06/2024"
+        p.CRTBAR1.CR_ClicaBotao(9)
+        Dim sVencidos = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Assert.Contains("roconv", sCartas)
+        Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 3", sCartas)
+        Assert.Contains("roexvc", sVencidos)
+        Assert.Contains("{SAU_CONVOCACAO.scnDataExame} In Date(2024,6,1) To Date(2024,6,30)", sVencidos)
+    End Sub
+
 End Class
 
 Friend Module Mapas
