@@ -599,6 +599,70 @@ Public Class MapasTests
         Assert.Contains("{SAU_CONVOCACAO.scnDataExame} In Date(2024,6,1) To Date(2024,6,30)", sVencidos)
     End Sub
 
+    ''' <summary>
+    ''' Controle de Vencimentos: for a period, an employee whose annual exam of the map falls due
+    ''' in it is convoked on the chosen date; one away (an absence type checked) is not.
+    ''' </summary>
+    <Fact>
+    Public Sub VencimentosConvocaPelaPeriodicidadeExcetoAfastados()
+        Dim m = Sessao.MDI()
+        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '060', 'Pedreiro 60', 0)")
+        Mapas.Colaborador(1860, "02", "060")
+        Mapas.Colaborador(1861, "02", "060")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado, exmSexo) VALUES ('001', 'X1860', 'Raio X 1860', 2, 0, 3)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico, slePeriodExCompl, sleComplPartExPer) VALUES ('001', 1, '02', '060', 'X1860', 5, 1)")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodEmpresa, expCodPessoa, expCodExameMedico, expDataExame, expParecer) VALUES ('001', 1860, 'X1860', '2023-06-15', '1'), ('001', 1861, 'X1860', '2023-06-15', '1')")
+        Mapas.Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento) VALUES (1861, '2024-05-01', '01')")
+        Mapas.Exec("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha) VALUES ('001', 'F18', 'Ficha 18')")
+        m.mnuExmOpcConv(1).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76CEMControleVenctoNew)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.cbFilial.ListIndex = 1
+        Mapas.Escolhe(f.cmdPLst(3), "060")
+        Mapas.Escolhe(f.cmdPLst(4), "F18")
+        f.txeDataInicio.Text = "01/06/2024"
+        f.txeDataFinal.Text = "30/06/2024"
+        f.txeData.Text = "20/06/2024"
+        f.lstTpAfast.Selected(0) = True
+        f.cmdContrlVcto.PerformClick()
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Assert.StartsWith("Últ.Exame: 15/06/2023  Vencto.: 15/06/2024", "" & Sessao.Valor("SELECT scnObservacao FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1860 AND scnCodExameMedico = 'X1860' AND scnDataExame = '2024-06-20'"))
+        Assert.Null(Sessao.Valor("SELECT scnCodPessoa FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1861"))
+    End Sub
+
+    ''' <summary>
+    ''' Controle de Vencimentos › [Executa Controle Direto no Vencimento do Exame] (CST0080):
+    ''' convokes by the due date stored with the last exam, whatever the map says.
+    ''' </summary>
+    <Fact>
+    Public Sub VencimentosConvocaPeloVencimentoGravado()
+        Dim m = Sessao.MDI()
+        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '062', 'Vigia 62', 0)")
+        Mapas.Colaborador(1862, "01", "062")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1862', 'Acuidade 1862', 2, 0)")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodEmpresa, expCodPessoa, expCodExameMedico, expDataExame, expDataVecto, expParecer) VALUES ('001', 1862, 'X1862', '2024-01-10', '2024-07-10', '1')")
+        Mapas.Exec("INSERT IGNORE INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha) VALUES ('001', 'F18', 'Ficha 18')")
+        Mapas.Cliente("CST0080")
+        Try
+            m.mnuExmOpcConv(1).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f76CEMControleVenctoNew)().First()
+            CRStubs.DialogAnswers.Shown.Clear()
+            f.cbFilial.ListIndex = 1
+            Mapas.Escolhe(f.cmdPLst(3), "062")
+            Mapas.Escolhe(f.cmdPLst(4), "F18")
+            f.txeDataInicio.Text = "01/07/2024"
+            f.txeDataFinal.Text = "31/07/2024"
+            f.txeData.Text = "05/07/2024"
+            f.cmdContrlDiretoVcto.PerformClick()
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Mapas.Cliente("0")
+        End Try
+        Mapas.SemDialogos("")
+        Assert.StartsWith("Últ.Exame: 10/01/2024  Vencto.: 10/07/2024", "" & Sessao.Valor("SELECT scnObservacao FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1862 AND scnCodExameMedico = 'X1862' AND scnDataExame = '2024-07-05'"))
+    End Sub
+
 End Class
 
 Friend Module Mapas
