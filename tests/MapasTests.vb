@@ -663,6 +663,36 @@ Public Class MapasTests
         Assert.StartsWith("Últ.Exame: 10/01/2024  Vencto.: 10/07/2024", "" & Sessao.Valor("SELECT scnObservacao FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1862 AND scnCodExameMedico = 'X1862' AND scnDataExame = '2024-07-05'"))
     End Sub
 
+    ''' <summary>
+    ''' Emissão da Ficha do Exame Ocupacional: the forms of the employees convoked for an exam on
+    ''' a date are prepared with their function (SAU_FICHA_AVAL) and report rofich is asked for
+    ''' with the doctor chosen.
+    ''' </summary>
+    <Fact>
+    Public Sub FichaDoExameDosConvocados()
+        Dim m = Sessao.MDI()
+        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '070', 'Soldador 70', 0)")
+        Mapas.Colaborador(1870, "02", "070")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1870', 'Periódico 1870', 1, 0)")
+        Mapas.Exec("INSERT INTO SAU_CONVOCACAO (scnCodPessoa, scnCodExameMedico, scnDataExame) VALUES (1870, 'X1870', '2024-08-05')")
+        Mapas.Exec("INSERT INTO SAU_LOTACAO_CARGO (slcCodEmpresa, slcNroFilial, slcCodLotacao, slcCodCargo, slcCodFuncao, slcDenominacaoFuncao) VALUES ('001', 1, '02', '070', 7, 'Solda MIG')")
+        Mapas.Exec("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 18, 'Dra. Lúcia')")
+        m.mnuExmOpcConv(2).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76CEMFichaMedica)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.cbFilial.ListIndex = 1
+        Mapas.Escolhe(f.cmdPLst(1), "X1870")
+        f.txeData.Text = "05/08/2024"
+        Mapas.Escolhe(f.cmdPLst(5), "18")
+        f.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Assert.Equal(7, CInt(Sessao.Valor("SELECT sfaCodFuncao FROM SAU_FICHA_AVAL WHERE sfaCodPessoa = 1870 AND sfaCodExameMedico = 'X1870' AND sfaDataExame = '2024-08-05'")))
+        Dim s = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        Assert.Contains("rofich", s)
+        Assert.Contains("NomeMedico= 'Dra. Lúcia'", s)
+    End Sub
+
 End Class
 
 Friend Module Mapas
