@@ -45,9 +45,9 @@ Friend Class f77CEMEmail
         sCodAgrupMatr = ""
 
         Dim nRetorno As Short
-        ' The code is the text before the first hyphen. An item without a hyphen gives Mid a
-        ' length of -1. That raises an error which L1 reports, leaving sCodAgrupMatr empty.
-        nRetorno = CR77Lib.oFAD.CR_fGetAgrupMatricula(Mid(cbTpPess.Text, 1, InStr(1, cbTpPess.Text, "-") - 1), sCodAgrupMatr)
+        ' The code is the text before the first hyphen; an item without one ("TODOS") leaves
+        ' sCodAgrupMatr empty.
+        If InStr(1, cbTpPess.Text, "-") > 0 Then nRetorno = CR77Lib.oFAD.CR_fGetAgrupMatricula(Mid(cbTpPess.Text, 1, InStr(1, cbTpPess.Text, "-") - 1), sCodAgrupMatr)
 
 L0:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault

@@ -8,11 +8,11 @@ Public Class MapasTests
     <Fact>
     Public Sub RiscoIncluiPeloMapa()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
         Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1801, 'Poeira 1801', 0)")
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         Dim sErro As String = ""
         Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
             Sub(e)
@@ -41,11 +41,11 @@ Public Class MapasTests
     <Fact>
     Public Sub RiscoExcluiPeloMapa()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1802, 'Ruído 1802', 0)")
         Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 1, 1802, '2024-02-01', 0)")
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@02"))
         Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1802%"))
         f.TWMpRsc.SelectedItem = nData
@@ -65,6 +65,7 @@ Public Class MapasTests
     <Fact>
     Public Sub RiscoEditaEquipamentoExameECopiaParaCargo()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
         Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1803, 'Ruído 1803', 0)")
         Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 1, 1803, '2024-03-01', 0)")
@@ -76,7 +77,6 @@ Public Class MapasTests
         Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1803%"))
         f.TWMpRsc.SelectedItem = nData
         f.TWMpRsc.ClickNode(nData)
-        CRStubs.DialogAnswers.Shown.Clear()
         Dim sErro As String = ""
         Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
             Sub(e)
@@ -119,6 +119,7 @@ Public Class MapasTests
     <Fact>
     Public Sub RiscoMapeamentoIndividualComEquipamento()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
         Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 4, 1804, 'Postura 1804', 0)")
         Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 4, 1804, '2024-04-01', 0)")
@@ -129,7 +130,6 @@ Public Class MapasTests
         Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1804%"))
         f.TWMpRsc.SelectedItem = nData
         f.TWMpRsc.ClickNode(nData)
-        CRStubs.DialogAnswers.Shown.Clear()
         Dim sErro As String = ""
         Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
             Sub(e)
@@ -172,6 +172,7 @@ Public Class MapasTests
     <Fact>
     Public Sub RiscoVerificacaoListaQuemNaoTemMapa()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '018', 'Soldador 18', 0), ('001', '019', 'Pintor 19', 0)")
         Mapas.Colaborador(1818, "02", "018")
         Mapas.Colaborador(1819, "01", "019")
@@ -183,7 +184,6 @@ Public Class MapasTests
             Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
             f.cmdAusenciaMapaRiscos.PerformClick()
             Dim p = Application.OpenForms.OfType(Of Saude.f77AusenciaMapaRiscosImprime)().First()
-            CRStubs.DialogAnswers.Shown.Clear()
             p.cmdSelTpPess.PerformClick()
             p.CRTBAR1.CR_ClicaBotao(9)
             VBLibrary.VB6Methods.Unload6(p)
@@ -205,6 +205,7 @@ Public Class MapasTests
     <Fact>
     Public Sub RiscoInconsistenciasDoMes()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '020', 'Torneiro 20', 0), ('001', '021', 'Fresador 21', 0)")
         Mapas.Colaborador(1820, "02", "020")
         Mapas.Colaborador(1821, "01", "021")
@@ -216,7 +217,6 @@ Public Class MapasTests
             Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
             f.cmdInconsistencia.PerformClick()
             Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
-            CRStubs.DialogAnswers.Shown.Clear()
             p.lstDados(0).Selected(0) = True
             p.mskData.Text = "2024/05"
             p.CRTBAR1.CR_ClicaBotao(9)
@@ -237,9 +237,9 @@ Public Class MapasTests
     <Fact>
     Public Sub RiscoImprime()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         f.CRTBAR1.CR_ClicaBotao(9)
         Dim p = Application.OpenForms.OfType(Of Saude.f76MapaRiscoImprime)().First()
         p.CRTBAR1.CR_ClicaBotao(9)
@@ -257,11 +257,11 @@ Public Class MapasTests
     <Fact>
     Public Sub ExameIncluiOcupacionalComPeriodos()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1810', 'Clínico 1810', 1, 0)")
         m.mnuExmOpc(2).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         Dim sErro As String = ""
         Sessao.AoAbrir(Of Saude.f76MapaExameEdita)(
             Sub(e)
@@ -291,6 +291,7 @@ Public Class MapasTests
     <Fact>
     Public Sub ExameEditaECopiaParaCargo()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1811', 'Hemograma 1811', 2, 0)")
         Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico, slePeriodExCompl) VALUES ('001', 1, '02', '002', 'X1811', 5)")
@@ -300,7 +301,6 @@ Public Class MapasTests
         Dim nExame = f.TWMpExm.Nodes("F1@02$002+X1811")
         f.TWMpExm.SelectedItem = nExame
         f.TWMpExm.ClickNode(nExame)
-        CRStubs.DialogAnswers.Shown.Clear()
         Dim sErro As String = ""
         Sessao.AoAbrir(Of Saude.f76MapaExameEdita)(
             Sub(e)
@@ -327,6 +327,7 @@ Public Class MapasTests
     <Fact>
     Public Sub ExameExcluiPeloMapa()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1812', 'Clínico 1812', 1, 0)")
         Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '01', '002', 'X1812')")
         Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EX_PER (slpCodEmpresa, slpNroFilial, slpCodLotacao, slpCodCargo, slpCodExameMedico, slpExmMedPer18a45) VALUES ('001', 1, '01', '002', 'X1812', 12)")
@@ -336,7 +337,6 @@ Public Class MapasTests
         Dim nExame = f.TWMpExm.Nodes("F1@01$002+X1812")
         f.TWMpExm.SelectedItem = nExame
         f.TWMpExm.ClickNode(nExame)
-        CRStubs.DialogAnswers.Shown.Clear()
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         VBLibrary.VB6Methods.Unload6(f)
@@ -352,12 +352,12 @@ Public Class MapasTests
     <Fact>
     Public Sub ExameImprimeDaLotacao()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1813', 'Raio X 1813', 2, 0)")
         Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '02', '0', 'X1813')")
         m.mnuExmOpc(2).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
         f.TWMpExm.ClickNode(f.TWMpExm.Nodes("F1@02"))
-        CRStubs.DialogAnswers.Shown.Clear()
         f.CRTBAR1.CR_ClicaBotao(9)
         Dim p = Application.OpenForms.OfType(Of Saude.f76MapaExameImprime)().First()
         p.optOpc(2).Value = True
@@ -377,6 +377,7 @@ Public Class MapasTests
     <Fact>
     Public Sub ExameVerificacaoListaQuemNaoTemMapa()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '028', 'Eletricista 28', 0), ('001', '029', 'Mecânico 29', 0)")
         Mapas.Colaborador(1828, "01", "028")
         Mapas.Colaborador(1829, "02", "029")
@@ -388,7 +389,6 @@ Public Class MapasTests
             Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
             f.cmdAusenciaMapaExames.PerformClick()
             Dim p = Application.OpenForms.OfType(Of Saude.f77AusenciaMapaExamesImprime)().First()
-            CRStubs.DialogAnswers.Shown.Clear()
             p.lstTpPess.Selected(0) = True
             p.CRTBAR1.CR_ClicaBotao(9)
             VBLibrary.VB6Methods.Unload6(p)
@@ -409,6 +409,7 @@ Public Class MapasTests
     <Fact>
     Public Sub ExameInconsistencias()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '030', 'Caldeireiro 30', 0), ('001', '031', 'Motorista 31', 0)")
         Mapas.Colaborador(1830, "02", "030")
         Mapas.Colaborador(1831, "01", "031")
@@ -418,7 +419,6 @@ Public Class MapasTests
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
         f.cmdInconsistencia.PerformClick()
         Dim p = Application.OpenForms.OfType(Of Saude.f77MapaExameIncons)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         p.lstDados(0).Selected(0) = True
         p.mskData.Text = "2024/05"
         p.CRTBAR1.CR_ClicaBotao(9)
@@ -437,11 +437,11 @@ Public Class MapasTests
     <Fact>
     Public Sub ExameIndividualIncluiParaQuemAchouPeloNome()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Colaborador(1840, "01", "001")
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1840', 'Espirometria 1840', 2, 0)")
         m.mnuExmOpc(3).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExameIndiv)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         f.SSTab1.Tab = 2
         f.txArgumento.Text = "Colaborador 1840"
         f.cmdBuscaNome.PerformClick()
@@ -471,6 +471,7 @@ Public Class MapasTests
     <Fact>
     Public Sub ExameIndividualExclui()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Colaborador(1841, "01", "001")
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1841', 'Clínico 1841', 1, 0)")
         Mapas.Exec("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiPeriodExCompl) VALUES (1841, 'X1841', 5)")
@@ -480,7 +481,6 @@ Public Class MapasTests
         f.txMatrInicial.Text = "1841"
         f.cmdBusca.PerformClick()
         f.LWMatr.ClickNode(f.LWMatr.Nodes("P1841@X1841"))
-        CRStubs.DialogAnswers.Shown.Clear()
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         VBLibrary.VB6Methods.Unload6(f)
@@ -496,11 +496,11 @@ Public Class MapasTests
     <Fact>
     Public Sub ExameIndividualImprimeDoColaborador()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         m.mnuExmOpc(3).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExameIndiv)().First()
         f.CRTBAR1.CR_ClicaBotao(9)
         Dim p = Application.OpenForms.OfType(Of Saude.f76MapaExameIndivImprime)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         p.cbTpPess.ListIndex = 1
         p.optOpc(3).Value = True
         p.txNroMatric.Text = "102"
@@ -521,11 +521,11 @@ Public Class MapasTests
     <Fact>
     Public Sub ConvocacaoIncluiEExclui()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Colaborador(1850, "01", "001")
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado, exmSexo) VALUES ('001', 'X1850', 'Glicemia 1850', 2, 0, 3)")
         m.mnuExmOpcConv(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         f.CRTBAR1.CR_ClicaBotao(3)
         f.CRMATR1.CR_SetPessoa(1850)
         Mapas.Escolhe(f.cmdPLst(1), "X1850")
@@ -552,12 +552,12 @@ Public Class MapasTests
     <Fact>
     Public Sub ConvocacaoInicializaALista()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Colaborador(1851, "01", "001")
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1851', 'Clínico 1851', 2, 0)")
         Mapas.Exec("INSERT INTO SAU_CONVOCACAO (scnCodPessoa, scnCodExameMedico, scnDataExame) VALUES (1851, 'X1851', '2024-07-01'), (2, 'X1851', '2024-07-02')")
         m.mnuExmOpcConv(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.cmdExclGeral.PerformClick()
         VBLibrary.VB6Methods.Unload6(f)
@@ -572,12 +572,12 @@ Public Class MapasTests
     <Fact>
     Public Sub ConvocacaoImprimeCartasEVencimentos()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         m.mnuExmOpcConv(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
         f.CRTBAR1.CR_ClicaBotao(3)
         f.CRMATR1.CR_SetPessoa(3)
         f.CRTBAR1.CR_ClicaBotao(7)
-        CRStubs.DialogAnswers.Shown.Clear()
         f.CRTBAR1.CR_ClicaBotao(9)
         Dim p = Application.OpenForms.OfType(Of Saude.f76CEMConvocImprime)().First()
         p.optOpc(3).Value = True
@@ -606,6 +606,7 @@ Public Class MapasTests
     <Fact>
     Public Sub VencimentosConvocaPelaPeriodicidadeExcetoAfastados()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '060', 'Pedreiro 60', 0)")
         Mapas.Colaborador(1860, "02", "060")
         Mapas.Colaborador(1861, "02", "060")
@@ -616,7 +617,6 @@ Public Class MapasTests
         Mapas.Exec("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha) VALUES ('001', 'F18', 'Ficha 18')")
         m.mnuExmOpcConv(1).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMControleVenctoNew)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         f.cbFilial.ListIndex = 1
         Mapas.Escolhe(f.cmdPLst(3), "060")
         Mapas.Escolhe(f.cmdPLst(4), "F18")
@@ -638,6 +638,7 @@ Public Class MapasTests
     <Fact>
     Public Sub VencimentosConvocaPeloVencimentoGravado()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '062', 'Vigia 62', 0)")
         Mapas.Colaborador(1862, "01", "062")
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1862', 'Acuidade 1862', 2, 0)")
@@ -647,7 +648,6 @@ Public Class MapasTests
         Try
             m.mnuExmOpcConv(1).PerformClick()
             Dim f = Application.OpenForms.OfType(Of Saude.f76CEMControleVenctoNew)().First()
-            CRStubs.DialogAnswers.Shown.Clear()
             f.cbFilial.ListIndex = 1
             Mapas.Escolhe(f.cmdPLst(3), "062")
             Mapas.Escolhe(f.cmdPLst(4), "F18")
@@ -671,6 +671,7 @@ Public Class MapasTests
     <Fact>
     Public Sub FichaDoExameDosConvocados()
         Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '070', 'Soldador 70', 0)")
         Mapas.Colaborador(1870, "02", "070")
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1870', 'Periódico 1870', 1, 0)")
@@ -679,7 +680,6 @@ Public Class MapasTests
         Mapas.Exec("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 18, 'Dra. Lúcia')")
         m.mnuExmOpcConv(2).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMFichaMedica)().First()
-        CRStubs.DialogAnswers.Shown.Clear()
         f.cbFilial.ListIndex = 1
         Mapas.Escolhe(f.cmdPLst(1), "X1870")
         f.txeData.Text = "05/08/2024"
@@ -691,6 +691,42 @@ Public Class MapasTests
         Dim s = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         Assert.Contains("rofich", s)
         Assert.Contains("NomeMedico= 'Dra. Lúcia'", s)
+    End Sub
+
+    ''' <summary>
+    ''' Convocação › Via Email (CST0080) › [Processa]: an employee whose individual exam was never
+    ''' done gets a "not done" notice to his supervisor in the outbox, and the notice is recorded
+    ''' (SAU_CTL_EML_EXAME) so it is not sent again the same day.
+    ''' </summary>
+    <Fact>
+    Public Sub EmailAvisaSupervisorDoExameNaoRealizado()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Colaborador(1881, "01", "001")
+        Mapas.Colaborador(1880, "01", "001")
+        Mapas.Exec("UPDATE PESSOA_PESS SET pesEmail = 'chefe1881@empresa.test' WHERE pesCodPessoa = 1881")
+        Mapas.Exec("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 1881 WHERE pfuCodPessoa = 1880")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1880', 'Periódico 1880', 1, 0)")
+        Mapas.Exec("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiComplPartExPer) VALUES (1880, 'X1880', 1)")
+        Mapas.Exec("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, Habilitado) VALUES ('7', 'Vencimento de exame', 1)")
+        Dim sPasta = CStr(GetType(CRRelMgr80.CRGerenciadorRelatorios).Assembly.GetType("CRStubs.StubSettings").GetProperty("PastaEmail", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
+        Dim vAntes = IO.Directory.GetFiles(sPasta)
+        Mapas.Cliente("CST0080")
+        Try
+            m.mnuExmOpcConv(3).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f77CEMEmail)().First()
+            f.cbFilial.ListIndex = 1
+            f.cmdEmail.PerformClick()
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Mapas.Cliente("0")
+        End Try
+        Mapas.SemDialogos("")
+        Dim sNovo = IO.Directory.GetFiles(sPasta).Except(vAntes).Select(Function(a) IO.File.ReadAllText(a)).Where(Function(t) t.Contains("Colaborador 1880")).ToList()
+        Assert.Single(sNovo)
+        Assert.StartsWith("Para: chefe1881@empresa.test", sNovo(0))
+        Assert.Contains("Exame médico não realizado", sNovo(0))
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodPessoa = 1880 AND CodExameMedico = 'X1880'")))
     End Sub
 
 End Class
