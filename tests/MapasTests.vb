@@ -729,6 +729,123 @@ Public Class MapasTests
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodPessoa = 1880 AND CodExameMedico = 'X1880'")))
     End Sub
 
+    ''' <summary>
+    ''' Mapa de Riscos › INCLUI refuses a save without lotação, with a bad date, and of a record
+    ''' already there (same lotação, cargo, risk and date); nothing is written.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoInclusaoRecusaFaltasDataInvalidaERepetido()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1807, 'Vapor 1807', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 2, 1807, '2024-09-01', 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        Dim vMsg As New List(Of String)
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                e.CRTBAR1.CR_ClicaBotao(6)
+                Mapas.Escolhe(e.cmdPLst(0), "01")
+                Mapas.Escolhe(e.cmdPLst(3), "001")
+                e.cbGrupoRisco.ListIndex = 1
+                Mapas.Escolhe(e.cmdPLst(1), "1807")
+                e.txeData.Text = "31/02/2024"
+                e.CRTBAR1.CR_ClicaBotao(6)
+                e.txeData.Text = "01/09/2024"
+                e.CRTBAR1.CR_ClicaBotao(6)
+                vMsg.AddRange(CRStubs.DialogAnswers.Shown)
+                e.CRTBAR1.CR_ClicaBotao(7)
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(3)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal({"Crítica: Campo obrigatório não informado ou com valor inválido!", "Crítica: Data inválida!"}, vMsg.Take(2))
+        Assert.Contains("Registro já cadastrado!", vMsg.Last())
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1807")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Exames › INCLUI refuses a save without an exam and of an exam the lotação/cargo
+    ''' already requires.
+    ''' </summary>
+    <Fact>
+    Public Sub ExameInclusaoRecusaSemExameERepetido()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1816', 'Urina 1816', 2, 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico, slePeriodExCompl) VALUES ('001', 1, '01', '001', 'X1816', 5)")
+        m.mnuExmOpc(2).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
+        Dim vMsg As New List(Of String)
+        Sessao.AoAbrir(Of Saude.f76MapaExameEdita)(
+            Sub(e)
+                Mapas.Escolhe(e.cmdPLst(0), "01")
+                Mapas.Escolhe(e.cmdPLst(3), "001")
+                e.CRTBAR1.CR_ClicaBotao(6)
+                Mapas.Escolhe(e.cmdPLst(1), "X1816")
+                e.cbPeriodicidade.ListIndex = 3
+                e.CRTBAR1.CR_ClicaBotao(6)
+                vMsg.AddRange(CRStubs.DialogAnswers.Shown)
+                e.CRTBAR1.CR_ClicaBotao(7)
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(3)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal(2, vMsg.Count)
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", vMsg(0))
+        Assert.Contains("Registro já cadastrado!", vMsg(1))
+        Assert.Equal(5, CInt(Sessao.Valor("SELECT slePeriodExCompl FROM SAU_LOT_CARGO_EXAME WHERE sleCodExameMedico = 'X1816'")))
+    End Sub
+
+    ''' <summary>
+    ''' Convocação Individual refuses a convocation without a valid date and one that is already
+    ''' there (same employee, exam and date).
+    ''' </summary>
+    <Fact>
+    Public Sub ConvocacaoRecusaDataInvalidaERepetida()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Colaborador(1852, "01", "001")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado, exmSexo) VALUES ('001', 'X1852', 'Glicemia 1852', 2, 0, 3)")
+        Mapas.Exec("INSERT INTO SAU_CONVOCACAO (scnCodPessoa, scnCodExameMedico, scnDataExame, scnLocalExame) VALUES (1852, 'X1852', '2024-06-11', 'Clínica')")
+        m.mnuExmOpcConv(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRMATR1.CR_SetPessoa(1852)
+        Mapas.Escolhe(f.cmdPLst(1), "X1852")
+        f.txeData.Text = "32/06/2024"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        f.txeData.Text = "11/06/2024"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("Crítica: Data inválida! | Crítica: Registro já cadastrado!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("Clínica", Sessao.Valor("SELECT scnLocalExame FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1852"))
+    End Sub
+
+    ''' <summary>
+    ''' Controle de Vencimentos refuses to run without the evaluation form (ficha) and with a final
+    ''' date before the initial one; no convocation is made.
+    ''' </summary>
+    <Fact>
+    Public Sub VencimentosRecusaSemFichaEPeriodoInvertido()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Exec("INSERT IGNORE INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha) VALUES ('001', 'F18', 'Ficha 18')")
+        Dim nAntes = CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CONVOCACAO"))
+        m.mnuExmOpcConv(1).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76CEMControleVenctoNew)().First()
+        f.cbFilial.ListIndex = 1
+        f.txeData.Text = "20/06/2024"
+        f.cmdContrlVcto.PerformClick()
+        Mapas.Escolhe(f.cmdPLst(4), "F18")
+        f.txeDataInicio.Text = "30/06/2024"
+        f.txeDataFinal.Text = "01/06/2024"
+        f.cmdContrlVcto.PerformClick()
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido! | Crítica: A data inicial é maior que a data final!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal(nAntes, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CONVOCACAO")))
+    End Sub
+
 End Class
 
 Friend Module Mapas
