@@ -69,8 +69,9 @@ Partial Public Class MapasTests
     End Sub
 
     ''' <summary>
-    ''' Mapa de Exames › EDITA on an exam node: the periodicity is changed and saved; then all
-    ''' exams of the cargo are copied to another cargo (cmdConfirmaGeral).
+    ''' Mapa de Exames › EDITA on an exam node: the periodicity is changed and saved; then this
+    ''' exam alone is copied to a new cargo (cmdConfirma) and all exams of the cargo to another one
+    ''' (cmdConfirmaGeral).
     ''' </summary>
     <Fact>
     Public Sub ExameEditaECopiaParaCargo()
@@ -78,7 +79,9 @@ Partial Public Class MapasTests
         CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
         Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1811', 'Hemograma 1811', 2, 0)")
-        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico, slePeriodExCompl) VALUES ('001', 1, '02', '002', 'X1811', 5)")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1817', 'Creatinina 1817', 2, 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico, slePeriodExCompl) VALUES ('001', 1, '02', '002', 'X1811', 5), ('001', 1, '02', '002', 'X1817', 5)")
+        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '011', 'Almoxarife 11', 0)")
         m.mnuExmOpc(2).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
         f.TWMpExm.ClickNode(f.TWMpExm.Nodes("F1@02"))
@@ -91,6 +94,8 @@ Partial Public Class MapasTests
                 Try
                     e.cbPeriodicidade.ListIndex = 3
                     e.CRTBAR1.CR_ClicaBotao(6)
+                    Mapas.Escolhe(e.cmdPLst(2), "011")
+                    e.cmdConfirma.PerformClick()
                     Mapas.Escolhe(e.cmdPLst(2), "001")
                     e.cmdConfirmaGeral.PerformClick()
                 Catch ex As Exception
@@ -101,7 +106,9 @@ Partial Public Class MapasTests
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos(sErro)
         Assert.Equal(4, CInt(Sessao.Valor("SELECT slePeriodExCompl FROM SAU_LOT_CARGO_EXAME WHERE sleCodLotacao = '02' AND sleCodCargo = '002' AND sleCodExameMedico = 'X1811'")))
-        Assert.Equal(4, CInt(Sessao.Valor("SELECT slePeriodExCompl FROM SAU_LOT_CARGO_EXAME WHERE sleCodLotacao = '02' AND sleCodCargo = '001' AND sleCodExameMedico = 'X1811'")))
+        Assert.Equal(4, CInt(Sessao.Valor("SELECT slePeriodExCompl FROM SAU_LOT_CARGO_EXAME WHERE sleCodLotacao = '02' AND sleCodCargo = '011' AND sleCodExameMedico = 'X1811'")))
+        Assert.Null(Sessao.Valor("SELECT sleCodExameMedico FROM SAU_LOT_CARGO_EXAME WHERE sleCodCargo = '011' AND sleCodExameMedico = 'X1817'"))
+        Assert.Equal("X1811 X1817", String.Join(" ", {"X1811", "X1817"}.Where(Function(x) Sessao.Valor("SELECT sleCodExameMedico FROM SAU_LOT_CARGO_EXAME WHERE sleCodLotacao = '02' AND sleCodCargo = '001' AND sleCodExameMedico = '" & x & "'") IsNot Nothing)))
     End Sub
 
     ''' <summary>
