@@ -7,15 +7,16 @@ Imports Xunit
 ''' </summary>
 Partial Public Class MapasTests
     ''' <summary>
-    ''' Mapa de Riscos › INCLUI: lotação, cargo, group, risk and date picked as a user does, then
-    ''' SALVA writes the record.
+    ''' Mapa de Riscos › INCLUI: lotação, cargo, group, a noise risk and date picked as a user does;
+    ''' the noise tab opens for the measured level, and SALVA writes the record.
     ''' </summary>
     <Fact>
     Public Sub RiscoIncluiPeloMapa()
         Dim m = Sessao.MDI()
         CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
-        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1801, 'Poeira 1801', 0)")
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1801, 'Ruído 1801', 0)")
+        Mapas.Exec("UPDATE SAU_CAD_RISCO SET srsIdRuido = 1 WHERE srsCodRisco = 1801")
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
         Dim sErro As String = ""
@@ -24,10 +25,13 @@ Partial Public Class MapasTests
                 Try
                     Mapas.Escolhe(e.cmdPLst(0), "01")
                     Mapas.Escolhe(e.cmdPLst(3), "001")
-                    e.cbGrupoRisco.ListIndex = 1
+                    e.cbGrupoRisco.ListIndex = 0
                     Mapas.Escolhe(e.cmdPLst(1), "1801")
                     e.txeData.Text = "10/01/2024"
-                    e.txNomeAmbiente.Text = "Galpão 18"
+                    e.SSTab1.Tab = 2
+                    e.SSTab3.Tab = 1
+                    e.txFRNivMed.Text = "88"
+                    e.txFRNivToler.Text = "85"
                     e.CRTBAR1.CR_ClicaBotao(6)
                 Catch ex As Exception
                     sErro = ex.ToString()
@@ -36,7 +40,7 @@ Partial Public Class MapasTests
         f.CRTBAR1.CR_ClicaBotao(3)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos(sErro)
-        Assert.Equal("Galpão 18", Sessao.Valor("SELECT slrGerNomeAmbiente FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1801 AND slrNroFilial = 1 AND slrCodLotacao = '01' AND slrCodCargo = '001' AND slrCodGrupoRisco = 2 AND slrDataRegistro = '2024-01-10'"))
+        Assert.Equal(88.0, CDbl(Sessao.Valor("SELECT slrGerNiveisMedidos FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1801 AND slrNroFilial = 1 AND slrCodLotacao = '01' AND slrCodCargo = '001' AND slrCodGrupoRisco = 1 AND slrDataRegistro = '2024-01-10'")))
     End Sub
 
     ''' <summary>
