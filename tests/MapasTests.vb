@@ -1,0 +1,352 @@
+Imports Xunit
+
+''' <summary>
+''' Mapas/Exames, part 1: the jobs of the risk map (this file), of the exam maps
+''' (MapasTests.Exames.vb) and of the convocations (MapasTests.Convocacao.vb), driven from MDISaude's
+''' menus. Test rows use codes from 18.. (risks 18xx, exams X18xx, employees 18xx).
+''' </summary>
+Partial Public Class MapasTests
+    ''' <summary>
+    ''' Mapa de Riscos › INCLUI: lotação, cargo, group, a noise risk and date picked as a user does;
+    ''' the noise tab opens for the measured level, and SALVA writes the record.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoIncluiPeloMapa()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1801, 'Ruído 1801', 0)")
+        Mapas.Exec("UPDATE SAU_CAD_RISCO SET srsIdRuido = 1 WHERE srsCodRisco = 1801")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                Try
+                    Mapas.Escolhe(e.cmdPLst(0), "01")
+                    Mapas.Escolhe(e.cmdPLst(3), "001")
+                    e.cbGrupoRisco.ListIndex = 0
+                    Mapas.Escolhe(e.cmdPLst(1), "1801")
+                    e.txeData.Text = "10/01/2024"
+                    e.SSTab1.Tab = 2
+                    e.SSTab3.Tab = 1
+                    e.txFRNivMed.Text = "88"
+                    e.txFRNivToler.Text = "85"
+                    e.CRTBAR1.CR_ClicaBotao(6)
+                Catch ex As Exception
+                    sErro = ex.ToString()
+                End Try
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(3)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos(sErro)
+        Assert.Equal(88.0, CDbl(Sessao.Valor("SELECT slrGerNiveisMedidos FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1801 AND slrNroFilial = 1 AND slrCodLotacao = '01' AND slrCodCargo = '001' AND slrCodGrupoRisco = 1 AND slrDataRegistro = '2024-01-10'")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › INCLUI refuses a save without lotação, with a bad date, and of a record
+    ''' already there (same lotação, cargo, risk and date); nothing is written.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoInclusaoRecusaFaltasDataInvalidaERepetido()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1807, 'Vapor 1807', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 2, 1807, '2024-09-01', 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        Dim vMsg As New List(Of String)
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                e.CRTBAR1.CR_ClicaBotao(6)
+                Mapas.Escolhe(e.cmdPLst(0), "01")
+                Mapas.Escolhe(e.cmdPLst(3), "001")
+                e.cbGrupoRisco.ListIndex = 1
+                Mapas.Escolhe(e.cmdPLst(1), "1807")
+                e.txeData.Text = "31/02/2024"
+                e.CRTBAR1.CR_ClicaBotao(6)
+                e.txeData.Text = "01/09/2024"
+                e.CRTBAR1.CR_ClicaBotao(6)
+                vMsg.AddRange(CRStubs.DialogAnswers.Shown)
+                e.CRTBAR1.CR_ClicaBotao(7)
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(3)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal({"Crítica: Campo obrigatório não informado ou com valor inválido!", "Crítica: Data inválida!"}, vMsg.Take(2))
+        Assert.Contains("Registro já cadastrado!", vMsg.Last())
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1807")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › EDITA on a date node: an EPI (f76MapaRiscoEquip) and an exam are linked,
+    ''' the environment is changed and saved; then every risk of the cargo is copied to another
+    ''' cargo (cmdConfirmaGeral) with its equipment and exams.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoEditaEquipamentoExameECopiaParaCargo()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1803, 'Ruído 1803', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 1, 1803, '2024-03-01', 0)")
+        Mapas.Exec("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1803', 'Protetor auricular', 'EPI', '18031', 0)")
+        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1803', 'Audiometria 1803', 1, 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@01"))
+        Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1803%"))
+        f.TWMpRsc.SelectedItem = nData
+        f.TWMpRsc.ClickNode(nData)
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                Try
+                    Sessao.AoAbrir(Of Saude.f76MapaRiscoEquip)(
+                        Sub(q)
+                            Mapas.Escolhe(q.cmdPlst(1), "E1803")
+                            q.CRTBAR1.CR_ClicaBotao(6)
+                        End Sub)
+                    e.SSTab1.Tab = 13
+                    e.cmdInclui.PerformClick()
+                    ' The exams tab is hidden by Form_Load; shown here to reach its handler.
+                    e.SSTab1.TabVisible(14) = True
+                    e.SSTab1.Tab = 14
+                    Mapas.Escolhe(e.cmdIncluiExame, "X1803")
+                    e.SSTab1.Tab = 12
+                    e.txObserv.Text = "Caldeiraria"
+                    e.CRTBAR1.CR_ClicaBotao(6)
+                    Mapas.Escolhe(e.cmdPLst(4), "002")
+                    e.txeDataRegNovo.Text = "05/03/2024"
+                    e.cmdConfirmaGeral.PerformClick()
+                Catch ex As Exception
+                    sErro = ex.ToString()
+                End Try
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(4)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos(sErro)
+        Assert.Equal("Caldeiraria", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1803 AND slrCodCargo = '001'"))
+        Assert.Equal("18031", Sessao.Valor("SELECT sreNroCaEpi FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 1803 AND sreCodCargo = '001' AND sreCodEquipamento = 'E1803'"))
+        Assert.Equal("Caldeiraria", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1803 AND slrCodCargo = '002' AND slrDataRegistro = '2024-03-05'"))
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 1803 AND sreCodCargo = '002'")))
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO_EXAME WHERE sreCodRisco = 1803 AND sreCodCargo = '002'")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › EDITA › [Mapeamento Individual]: INCLUI for an employee saves the person's
+    ''' risk; the employee's node then takes an EPI through f76MapaRiscoEquipIndiv.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoMapeamentoIndividualComEquipamento()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Unidades()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 4, 1804, 'Postura 1804', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 4, 1804, '2024-04-01', 0)")
+        Mapas.Exec("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1804', 'Cinta lombar', 'EPI', '18041', 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@02"))
+        Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1804%"))
+        f.TWMpRsc.SelectedItem = nData
+        f.TWMpRsc.ClickNode(nData)
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                Sessao.AoAbrir(Of Saude.f77MapaRiscoIndivEditaNew)(
+                    Sub(i)
+                        Try
+                            i.CRTBAR1.CR_ClicaBotao(3)
+                            i.CRMATR1.CR_SetPessoa(2)
+                            i.SSTab1.Tab = 12
+                            i.txObserv.Text = "Trabalha sentado"
+                            i.CRTBAR1.CR_ClicaBotao(6)
+                            Dim nPes = i.TWMpRsc.Nodes("P2")
+                            i.TWMpRsc.SelectedItem = nPes
+                            i.TWMpRsc.ClickNode(nPes)
+                            i.CRTBAR1.CR_ClicaBotao(4)
+                            Sessao.AoAbrir(Of Saude.f76MapaRiscoEquipIndiv)(
+                                Sub(q)
+                                    Mapas.Escolhe(q.cmdPlst(1), "E1804")
+                                    q.CRTBAR1.CR_ClicaBotao(6)
+                                End Sub)
+                            i.SSTab1.Tab = 13
+                            i.cmdInclui.PerformClick()
+                        Catch ex As Exception
+                            sErro = ex.ToString()
+                        End Try
+                    End Sub)
+                e.cmdMapaRiscoIndiv.PerformClick()
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(4)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos(sErro)
+        Assert.Equal("Trabalha sentado", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO_PESS WHERE slrCodRisco = 1804 AND slrCodPessoa = 2 AND slrCodCargo = '002'"))
+        Assert.Equal("18041", Sessao.Valor("SELECT sreNroCaEpi FROM SAU_LOT_CARGO_RISCO_EQUIP_PESS WHERE sreCodRisco = 1804 AND sreCodPessoa = 2 AND sreCodEquipamento = 'E1804'"))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos: a department opens its cargos and risks; a date node selects the record
+    ''' and EXCLUI, confirmed, deletes it.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoExcluiPeloMapa()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1802, 'Ruído 1802', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 1, 1802, '2024-02-01', 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@02"))
+        Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1802%"))
+        f.TWMpRsc.SelectedItem = nData
+        f.TWMpRsc.ClickNode(nData)
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1802")))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › IMPRIME asks for report romprs of the company.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoImprime()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim p = Application.OpenForms.OfType(Of Saude.f76MapaRiscoImprime)().First()
+        p.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Dim s = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        Assert.Contains("romprs", s)
+        Assert.Contains("{SAU_LOT_CARGO_RISCO.slrCodEmpresa} = '001'", s)
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › [Verificação Mapa Riscos] (CST0080): lists the employees whose
+    ''' lotação/cargo has no risk map and asks for report rovrmr.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoVerificacaoListaQuemNaoTemMapa()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '018', 'Soldador 18', 0), ('001', '019', 'Pintor 19', 0)")
+        Mapas.Colaborador(1818, "02", "018")
+        Mapas.Colaborador(1819, "01", "019")
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1805, 'Tinta 1805', 0)")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '019', 2, 1805, '2024-05-01', 0)")
+        Mapas.Cliente("CST0080")
+        Try
+            m.mnuExmOpc(0).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+            f.cmdAusenciaMapaRiscos.PerformClick()
+            Dim p = Application.OpenForms.OfType(Of Saude.f77AusenciaMapaRiscosImprime)().First()
+            p.cmdSelTpPess.PerformClick()
+            p.CRTBAR1.CR_ClicaBotao(9)
+            VBLibrary.VB6Methods.Unload6(p)
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Mapas.Cliente("0")
+        End Try
+        Mapas.SemDialogos("")
+        Assert.Contains("rovrmr", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
+        Assert.Equal("Soldador 18", Sessao.Valor("SELECT NomeCargo FROM SAU_CONS_RISCOS WHERE CodPessoa = 1818 AND CodLotacao = '02' AND CodCargo = '018'"))
+        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONS_RISCOS WHERE CodPessoa = 1819"))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › [Relatório de Inconsistências] for a month: with the cargo in the
+    ''' environment code (option 15), an employee whose lotação/cargo has no current risk is listed,
+    ''' one whose lotação/cargo has is not; the report maprisc_o is asked for.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoInconsistenciasDoMes()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '020', 'Torneiro 20', 0), ('001', '021', 'Fresador 21', 0)")
+        Mapas.Colaborador(1820, "02", "020")
+        Mapas.Colaborador(1821, "01", "021")
+        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1806, 'Torno 1806', 0, '05.01.001')")
+        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '02', '020', 5, 1806, '2024-04-01', 0, 0)")
+        Mapas.Exec("UPDATE SIS_MODULO_OPCAO SET Valor = '2' WHERE NroModulo = 7 AND NroOpcao = 15")
+        Try
+            m.mnuExmOpc(0).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+            f.cmdInconsistencia.PerformClick()
+            Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
+            p.lstDados(0).Selected(0) = True
+            p.mskData.Text = "2024/05"
+            p.CRTBAR1.CR_ClicaBotao(9)
+            VBLibrary.VB6Methods.Unload6(p)
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Mapas.Exec("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
+        End Try
+        Mapas.SemDialogos("")
+        Assert.Contains("maprisc_o", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
+        Assert.Equal("021", Sessao.Valor("SELECT CodCargoMp FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1821"))
+        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1820"))
+    End Sub
+End Class
+
+Friend Module Mapas
+    ''' <summary>
+    ''' No error caught (pErro) and no dialog shown since Shown was cleared.
+    ''' </summary>
+    Public Sub SemDialogos(ByVal pErro As String)
+        Dim s As String = pErro & String.Join(" | ", CRStubs.DialogAnswers.Shown)
+        Assert.True(s = "", s)
+    End Sub
+
+    ''' <summary>
+    ''' An active employee of filial 1 (code pCod, matrícula pCod) in lotação pLot and cargo pCargo
+    ''' since 2020.
+    ''' </summary>
+    Public Sub Colaborador(ByVal pCod As Integer, ByVal pLot As String, ByVal pCargo As String)
+        Exec("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & pCod & ", '001', 1, " & pCod & ", 'Colaborador " & pCod & "', 'EMP', 0, '01')")
+        Exec("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & pCod & ", '01')")
+        Exec("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & pCod & ", '1980-01-01', 1)")
+        Exec("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01')")
+        Exec("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo) VALUES (" & pCod & ", '" & pCargo & "')")
+        Exec("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01', '001', 1, " & pCod & ")")
+        Exec("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlteracao) VALUES (" & pCod & ", '001', '" & pCargo & "', '2020-01-01')")
+        Exec("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitCodSituacao) VALUES (" & pCod & ", '2020-01-01', '01')")
+    End Sub
+
+    ''' <summary>
+    ''' The customer id of the session (the settings file's), for the jobs behind one.
+    ''' </summary>
+    Public Sub Cliente(ByVal pId As String)
+        GetType(CR77LibLogin.HSIS).GetField("mCustomID", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, pId)
+    End Sub
+
+    Public Sub Exec(ByVal pSQL As String)
+        CR77LibLogin.HSIS.BDConexao.Execute(pSQL)
+    End Sub
+
+    ''' <summary>
+    ''' Both lotações placed in filial 1's units (the seed's option 13 uses units), once.
+    ''' </summary>
+    Public Sub Unidades()
+        Exec("INSERT IGNORE INTO SAU_LOTACAO_LOCAL (sllCodEmpresa, sllNroFilial, sllCodLotacao) VALUES ('001', 1, '01'), ('001', 1, '02')")
+    End Sub
+
+    ''' <summary>
+    ''' Clicks pBotao with the pick list answering the row whose first column is pCodigo.
+    ''' </summary>
+    Public Sub Escolhe(ByVal pBotao As Object, ByVal pCodigo As String)
+        CRPLst80.PL.AutoEscolha = Function(t As DataTable) t.Rows.IndexOf(t.Rows.Cast(Of DataRow)().FirstOrDefault(Function(r) Trim(CStr(r(0))) = pCodigo))
+        Try
+            pBotao.PerformClick()
+        Finally
+            CRPLst80.PL.AutoEscolha = Nothing
+        End Try
+    End Sub
+End Module
