@@ -160,6 +160,7 @@ Partial Friend Class MDISaude
 		'
 		'Timer1
 		'
+		Me.Timer1.Interval = 1000
 		Me.Timer1.Name6 = "Timer1"
 		Me.Timer1.ParentForm = CType(Me, VBLibrary.IVB6ComponentContainer)
 		'

@@ -19,6 +19,13 @@ Namespace VBLibrary
             End Get
         End Property
 
+        ' VB6 MDIForm.ActiveForm: the active child form, Nothing while none is open.
+        Public Shadows ReadOnly Property ActiveForm As Form
+            Get
+                Return ActiveMdiChild
+            End Get
+        End Property
+
     End Class
 
 End Namespace

@@ -1,0 +1,313 @@
+Imports System.IO
+Imports CR77LibLogin
+Imports Xunit
+
+''' <summary>
+''' The jobs of the main window: Arquivo, Opções, Customização, Ajuda, its toolbar, the menu access
+''' and the jobs it runs by itself at load, on show and on its timer.
+''' </summary>
+Public Class MainWindowTests
+
+    <Fact>
+    Public Sub EmpresaChosenIsSavedAndLoadedAndNeedsTheScreensClosed()
+        Principal.Executa("INSERT INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES ('014', 'Empresa Quatorze')")
+        Dim m As Saude.MDISaude = Principal.Reabre()
+        Try
+            CRStubs.DialogAnswers.Shown.Clear()
+            m.mnuCadOpc(4).PerformClick()
+            m.Toolbar_Button2.PerformClick()
+            Assert.Contains("Feche todas as telas para selecionar Empresa!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+            Assert.False(m.picSelEmp.Visible)
+            VBLibrary.VB6Methods.Unload6(Saude.My.MyProject.Forms.f76DoencasCadastro)
+            Application.DoEvents()
+
+            m.Toolbar_Button2.PerformClick()
+            Assert.True(m.picSelEmp.Visible)
+            Assert.False(m.mnuCadastros.Enabled)
+            m.cbEmpresa.ListIndex = Principal.Item(m, "014")
+            Assert.Equal("014", HSIS.CodEmpresa)
+            Assert.Equal("Empresa Quatorze", HSIS.NomeEmpresa)
+            Assert.Equal("014-Empresa Quatorze", m.stBar.Panels(2).Text)
+            Assert.Equal("014", CR77Lib.P_EmpExMed)
+            Assert.Equal("014", Principal.UltimaEmpresa())
+            Assert.False(m.picSelEmp.Visible)
+            Assert.True(m.mnuCadastros.Enabled)
+        Finally
+            m.Toolbar_Button2.PerformClick()
+            m.cbEmpresa.ListIndex = Principal.Item(m, "001")
+        End Try
+        Assert.Equal("001", HSIS.CodEmpresa)
+        Assert.Equal("001", CR77Lib.P_EmpExMed)
+    End Sub
+
+    <Fact>
+    Public Sub AlteraSenhaChecksTheCurrentOneAndAudits()
+        Dim m As Saude.MDISaude = Sessao.MDI()
+        Dim sSenha As String = CStr(Sessao.Valor("SELECT Senha FROM SIS_USUARIO WHERE CodUsuario = 'SAUDE'"))
+        CRStubs.DialogAnswers.Shown.Clear()
+        CRStubs.DialogAnswers.Queue.Enqueue("errada|nova14x")
+        m.mnuArqOpc(2).PerformClick()
+        Assert.Contains("Senha atual inválida!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal(sSenha, CStr(Sessao.Valor("SELECT Senha FROM SIS_USUARIO WHERE CodUsuario = 'SAUDE'")))
+        Try
+            CRStubs.DialogAnswers.Queue.Enqueue("saude|nova14x")
+            m.mnuArqOpc(2).PerformClick()
+            Assert.NotEqual(sSenha, CStr(Sessao.Valor("SELECT Senha FROM SIS_USUARIO WHERE CodUsuario = 'SAUDE'")))
+            Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Troca de Senha'")))
+        Finally
+            Principal.Executa("UPDATE SIS_USUARIO SET Senha = ? WHERE CodUsuario = 'SAUDE'", sSenha)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BloqueiaModuloLocksUntilTheUserLogsInAgain()
+        Dim m As Saude.MDISaude = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        m.mnuArqOpc(3).PerformClick()
+        Try
+            Assert.Equal("BLOQUEADO", m.stBar.Panels(3).Text)
+            Assert.Equal("&Desbloqueia Módulo...", m.mnuArqOpc(3).Caption)
+            Assert.False(m.mnuArqOpc(0).Enabled)
+            Assert.False(m.mnuCadastros.Enabled)
+            Assert.False(m.Toolbar_Button2.Enabled)
+            ' Sair is refused while locked.
+            m.Toolbar_Button1.PerformClick()
+            Assert.Contains("Desbloqueie o Módulo para encerrar!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+            Assert.True(m.Visible)
+            ' A wrong password leaves it locked.
+            CRStubs.DialogAnswers.Queue.Enqueue("SAUDE|errada")
+            m.mnuArqOpc(3).PerformClick()
+            Assert.Equal("BLOQUEADO", m.stBar.Panels(3).Text)
+        Finally
+            CRStubs.DialogAnswers.Queue.Enqueue("SAUDE|saude")
+            m.mnuArqOpc(3).PerformClick()
+        End Try
+        Assert.Equal("ATIVO", m.stBar.Panels(3).Text)
+        Assert.Equal("&Bloqueia Módulo...", m.mnuArqOpc(3).Caption)
+        Assert.True(m.mnuArqOpc(0).Enabled)
+        Assert.True(m.mnuCadastros.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub MostraTitulosToolbarGivesTheScreensTheirCaptions()
+        Dim m As Saude.MDISaude = Sessao.MDI()
+        Dim bAntes As Boolean = HSIS.MostraTituloTBar
+        m.mnuArqOpc(4).PerformClick()
+        Try
+            Assert.NotEqual(bAntes, HSIS.MostraTituloTBar)
+            Assert.Equal(HSIS.MostraTituloTBar, m.mnuArqOpc(4).Checked)
+        Finally
+            m.mnuArqOpc(4).PerformClick()
+        End Try
+        Assert.Equal(bAntes, HSIS.MostraTituloTBar)
+    End Sub
+
+    <Fact>
+    Public Sub SairAsksAndClosesTheModule()
+        Dim m As Saude.MDISaude = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        CRStubs.DialogAnswers.Queue.Enqueue(7)
+        m.Toolbar_Button1.PerformClick()
+        Assert.Contains("Deseja encerrar o módulo?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.True(m.Visible)
+        Assert.NotNull(HSIS.BDConexao)
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        m.mnuArqOpc(6).PerformClick()
+        Assert.True(m.IsDisposed)
+        Assert.Null(HSIS.BDConexao)
+        Principal.Reabre()
+    End Sub
+
+    <Fact>
+    Public Sub OpcoesAreSavedAndReadBack()
+        Dim m As Saude.MDISaude = Sessao.MDI()
+        Try
+            CRStubs.DialogAnswers.AutoAnswer = Nothing
+            Principal.AoAbrirJanela("Opções", Sub(f) Principal.Opcao(f, 19, "45", True))
+            m.mnuOpcoes.PerformClick()
+            CRStubs.DialogAnswers.AutoAnswer = 0
+            Assert.Equal("45", CStr(Sessao.Valor("SELECT Valor FROM SIS_MODULO_OPCAO WHERE NroModulo = 7 AND NroOpcao = 19")))
+            Assert.Equal(45, CInt(Saude.O_SAU.O_Opcoes.DiasVctoCA))
+            ' Cancelled, nothing changes.
+            CRStubs.DialogAnswers.AutoAnswer = Nothing
+            Principal.AoAbrirJanela("Opções", Sub(f) Principal.Opcao(f, 19, "60", False))
+            m.mnuOpcoes.PerformClick()
+            CRStubs.DialogAnswers.AutoAnswer = 0
+            Assert.Equal(45, CInt(Saude.O_SAU.O_Opcoes.DiasVctoCA))
+        Finally
+            CRStubs.DialogAnswers.AutoAnswer = 0
+            Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 19")
+            Saude.O_SAU.O_sCarregaOpcoes()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CustomizacaoIsListedAndRunAndGravaTelaFollowsTheOption()
+        Dim sMarca As String = Path.Combine(Path.GetTempPath(), "custom14_" & Guid.NewGuid().ToString("N"))
+        Dim sScript As String = sMarca & ".sh"
+        File.WriteAllText(sScript, "#!/bin/sh" & vbLf & "echo ok > '" & sMarca & "'" & vbLf)
+        Process.Start("chmod", "+x " & sScript).WaitForExit()
+        Principal.Executa("INSERT INTO SIS_CUSTOMIZACAO (NroModulo, NroOrdem, CustomID, Descricao, Comando) VALUES (7, 14, '', 'Rotina Quatorze', ?)", sScript)
+        Principal.Executa("INSERT INTO SIS_MODULO_OPCAO (NroModulo, NroOpcao, Descricao, Valor) VALUES (9, 26, 'Portal', '1')")
+        Try
+            Dim m As Saude.MDISaude = Principal.Reabre()
+            Assert.Equal("Rotina Quatorze", m.mnuCustomOpc(0).Text)
+            Assert.False(m.Toolbar_Button99.Visible)
+            m.mnuCustomOpc(0).PerformClick()
+            Assert.True(Principal.Espera(Function() File.Exists(sMarca)))
+        Finally
+            Principal.Executa("DELETE FROM SIS_CUSTOMIZACAO WHERE NroOrdem = 14")
+            Principal.Executa("DELETE FROM SIS_MODULO_OPCAO WHERE NroModulo = 9 AND NroOpcao = 26")
+            Principal.Reabre()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AjudaAndToolbarUtilities()
+        Dim m As Saude.MDISaude = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        m.Toolbar_Button6.PerformClick()
+        Assert.Contains("CRSau77.chm", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+
+        Dim sTexto As String = Nothing
+        Sessao.AoAbrir(Of Saude.f77InfoSessao)(Sub(d) sTexto = String.Join(" ", d.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+        m.mnuAjuOpc(2).PerformClick()
+        Assert.Contains("SAUDE", sTexto)
+
+        CRStubs.DialogAnswers.Queue.Enqueue("15/03/2024")
+        m.Toolbar_Button4.PerformClick()
+        Assert.Equal("15/03/2024", CStr(CR77Lib.I_dArgRet))
+
+        CRStubs.DialogAnswers.Shown.Clear()
+        m.Toolbar_Button99.PerformClick()
+        Assert.Contains("gravador de tela", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+
+        Dim vAntes As HashSet(Of Integer) = Principal.Calculadoras()
+        m.Toolbar_Button5.PerformClick()
+        Dim vNovas As New List(Of Integer)
+        Assert.True(Principal.Espera(Function()
+                                         vNovas = Principal.Calculadoras().Except(vAntes).ToList()
+                                         Return vNovas.Count > 0
+                                     End Function))
+        For Each iPid As Integer In vNovas
+            Process.GetProcessById(iPid).Kill()
+        Next
+    End Sub
+
+End Class
+
+''' <summary>
+''' Helpers of the main window's tests.
+''' </summary>
+Friend Module Principal
+
+    ''' <summary>
+    ''' Pumps messages until pCond holds or pMs milliseconds pass; whether it held.
+    ''' </summary>
+    Public Function Espera(ByVal pCond As Func(Of Boolean), Optional ByVal pMs As Integer = 10000) As Boolean
+        Dim t As Stopwatch = Stopwatch.StartNew()
+        Do
+            Application.DoEvents()
+            If pCond() Then Return True
+            Threading.Thread.Sleep(20)
+        Loop While t.ElapsedMilliseconds < pMs
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Runs pSQL with its ? taking pValores.
+    ''' </summary>
+    Public Sub Executa(ByVal pSQL As String, ByVal ParamArray pValores() As Object)
+        Saude.O_SAU.O_fAbreConsulta(HSIS.BDConexao, pSQL, pValores)
+    End Sub
+
+    ''' <summary>
+    ''' Closes the main window as Arquivo › Sair does and starts it again on a new connection, as
+    ''' the next start of the program would; waits for the check it starts when shown.
+    ''' </summary>
+    Public Function Reabre() As Saude.MDISaude
+        Sessao.Abre()
+        Dim m As Saude.MDISaude = Application.OpenForms.OfType(Of Saude.MDISaude)().FirstOrDefault()
+        If m IsNot Nothing Then
+            Espera(Function() Not m.BackgroundWorker1.IsBusy)
+            CRStubs.DialogAnswers.Queue.Enqueue(6)
+            VBLibrary.VB6Methods.Unload6(m)
+            Assert.True(m.IsDisposed)
+        End If
+        If HSIS.BDConexao Is Nothing Then Assert.True(CR_f77AbreConexao(0, False, 0, False, "", ""))
+        m = Sessao.MDI()
+        Espera(Function() False, 300)
+        Espera(Function() Not m.BackgroundWorker1.IsBusy)
+        Return m
+    End Function
+
+    ''' <summary>
+    ''' The index of the company pCodigo in the main window's company list.
+    ''' </summary>
+    Public Function Item(ByVal m As Saude.MDISaude, ByVal pCodigo As String) As Integer
+        For i As Integer = 0 To m.cbEmpresa.Items.Count - 1
+            If m.cbEmpresa.Items(i).ToString().StartsWith(pCodigo & " ") Then Return i
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>
+    ''' The company the main window saved as last chosen, under the version's key.
+    ''' </summary>
+    Public Function UltimaEmpresa() As String
+        Using k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE")
+            For Each sNome As String In k.GetSubKeyNames()
+                Using s As Microsoft.Win32.RegistryKey = k.OpenSubKey(sNome & "\" & HSIS.VERSAO & "\UltimaSelecao")
+                    If s IsNot Nothing Then Return CStr(s.GetValue("Empresa"))
+                End Using
+            Next
+        End Using
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Runs pAcao on the first visible window whose title starts with pTitulo once it shows (a
+    ''' library dialog that has no class of the program).
+    ''' </summary>
+    Public Sub AoAbrirJanela(ByVal pTitulo As String, ByVal pAcao As Action(Of Form))
+        Dim vTimer As New Timer With {.Interval = 50}
+        AddHandler vTimer.Tick,
+            Sub()
+                Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.Text.StartsWith(pTitulo) AndAlso Not TypeOf x Is Saude.MDISaude)
+                If f Is Nothing Then Return
+                vTimer.Stop()
+                vTimer.Dispose()
+                pAcao(f)
+            End Sub
+        vTimer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' In the options dialog, types pValor for option pNro and confirms (or cancels).
+    ''' </summary>
+    Public Sub Opcao(ByVal f As Form, ByVal pNro As Integer, ByVal pValor As String, ByVal pConfirma As Boolean)
+        Dim g As DataGridView = f.Controls.OfType(Of DataGridView)().First()
+        For Each r As DataGridViewRow In g.Rows
+            If CInt(r.Cells(0).Value) = pNro Then r.Cells(2).Value = pValor
+        Next
+        Dim b As Button = f.Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Button)().First(Function(x) x.Text = If(pConfirma, "OK", "Cancelar"))
+        b.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Ids of the running processes started from a file named calc.exe.
+    ''' </summary>
+    Public Function Calculadoras() As HashSet(Of Integer)
+        Dim v As New HashSet(Of Integer)
+        For Each p As Process In Process.GetProcesses()
+            Try
+                Dim s As String = File.ReadAllText("/proc/" & p.Id & "/cmdline")
+                If s.Split(ChrW(0)).Any(Function(x) Path.GetFileName(x) = "calc.exe") Then v.Add(p.Id)
+            Catch ex As IOException
+            Catch ex As UnauthorizedAccessException
+            End Try
+        Next
+        Return v
+    End Function
+
+End Module
