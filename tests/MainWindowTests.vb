@@ -194,6 +194,163 @@ Public Class MainWindowTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub IdleTimerLocksOutsideHoursAndOnIdleAndTheLoginUnlocksWithItsPrivileges()
+        Principal.Executa("INSERT INTO SIS_USUARIO (CodUsuario, Senha, NomeCompleto, Nivel, NomeNivel, PrivilegioNivel, Bloqueado, HoraInicio, HoraFim) " &
+                          "VALUES ('U14', SHA2('u14senha', 256), 'Usuário Quatorze', 1, 'Operador', '0000', 0, ?, ?)",
+                          If(Now.Hour < 12, "13:00", "01:00"), If(Now.Hour < 12, "14:00", "02:00"))
+        Principal.Executa("INSERT INTO SIS_USUARIO_PRIVILEGIO (NroModulo, CodUsuario, CodRecurso, Privilegio) VALUES (7, 'U14', 'CADASTRO', '1111'), (7, 'U14', 'DOENCA', '1111')")
+        Dim m As Saude.MDISaude = Sessao.MDI()
+        Try
+            ' Idle beyond the options' minutes: locked; a cancelled login leaves it locked.
+            I_TempoMaxInatividade = 1
+            Saude.EntradaUsuario.UltimaEntrada = Environment.TickCount - 61000
+            CRStubs.DialogAnswers.Queue.Enqueue(2)
+            Assert.True(Principal.Espera(Function() m.stBar.Panels(3).Text = "BLOQUEADO", 5000))
+            Assert.False(m.mnuArqOpc(0).Enabled)
+            Assert.False(m.Toolbar_Button2.Enabled)
+            Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Módulo bloqueado por limite do tempo de inatividade'")))
+            ' Whoever logs in takes the session, with the menus of his privileges.
+            I_TempoMaxInatividade = 0
+            CRStubs.DialogAnswers.Queue.Enqueue("U14|u14senha")
+            Assert.True(Principal.Espera(Function() m.stBar.Panels(3).Text = "ATIVO", 5000))
+            Assert.Equal("U14", HSIS.UsrNome)
+            Assert.True(m.mnuCadastros.Enabled)
+            Assert.True(m.mnuCadOpc(4).Enabled)
+            Assert.False(m.mnuCadOpc(0).Enabled)
+            Assert.False(m.Toolbar_Button8.Enabled)
+            Assert.False(m.mnuRelat.Enabled)
+            ' Outside the user's hours it locks at once.
+            I_RestricaoHorario = 1
+            CRStubs.DialogAnswers.Queue.Enqueue(2)
+            Assert.True(Principal.Espera(Function() m.stBar.Panels(3).Text = "BLOQUEADO", 5000))
+            Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Módulo bloqueado por entrada em horário restrito'")))
+        Finally
+            I_TempoMaxInatividade = 0
+            I_RestricaoHorario = 0
+            CRStubs.DialogAnswers.Queue.Clear()
+            CRStubs.DialogAnswers.Queue.Enqueue("SAUDE|saude")
+            Assert.True(Principal.Espera(Function() m.stBar.Panels(3).Text = "ATIVO", 5000))
+            Saude.EntradaUsuario.UltimaEntrada = Environment.TickCount
+            Principal.Reabre()
+        End Try
+        Assert.Equal("SAUDE", HSIS.UsrNome)
+        Assert.Equal(2, CInt(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Módulo desbloqueado'")))
+    End Sub
+
+    <Fact>
+    Public Sub DoctorOnlyMenusFollowTheUsersDoctorRecord()
+        Dim m As Saude.MDISaude = Principal.Reabre()
+        Assert.False(m.mnuExmOpc(8).Enabled)
+        Assert.False(m.mnuExmOpc(12).Enabled)
+        Assert.False(m.Toolbar_Button18.Enabled)
+        Assert.True(m.mnuExmOpc(6).Enabled)
+        Principal.Executa("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdCodigoUsr) VALUES ('001', 1401, 'SAUDE')")
+        Try
+            m = Principal.Reabre()
+            Assert.True(m.mnuExmOpc(8).Enabled)
+            Assert.True(m.mnuExmOpc(12).Enabled)
+            Assert.True(m.Toolbar_Button18.Enabled)
+        Finally
+            Principal.Executa("DELETE FROM SAU_MEDICO WHERE smdCodMedico = 1401")
+            Principal.Reabre()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoadWarnsOfApprovalCertificatesDueWithinTheOptionsDays()
+        Principal.Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiValidadeCA) " &
+                          "VALUES ('001', '14CA', 'Capacete 14', 'EPI', '14140', ?)", Today.AddDays(10))
+        Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 19")
+        Try
+            CRStubs.DialogAnswers.Shown.Clear()
+            Principal.Reabre(6)
+            Dim sVistos As String = String.Join(" | ", CRStubs.DialogAnswers.Shown)
+            Assert.Contains("Há vencimento de Certificado de Aprovação nos próximos 30 dias!", sVistos)
+            Assert.Contains("14CA - Capacete 14  CA 14140", sVistos)
+            Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Aviso - Vencimento de CA próximo'")))
+        Finally
+            Principal.Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento = '14CA'")
+            Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 19")
+            Saude.O_SAU.O_sCarregaOpcoes()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ShownChecksTheEpisDueSummarisesAndMailsOnceADay()
+        Principal.Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
+                          "VALUES ('001', '14EPI', 'Luva 14', 'EPI', 1, 30)")
+        Principal.Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EPI', 1, ?, 1)", Today.AddDays(-25))
+        Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 21")
+        Principal.Executa("INSERT INTO SIS_MODULO_OPCAO (NroModulo, NroOpcao, Descricao, Valor) VALUES (9, 18, 'Usuário dos avisos', 'SAUDE')")
+        Principal.Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('20', 'Vencimento de EPI', 'C14', 1)")
+        Principal.Executa("INSERT INTO EML_SERVIDOR (CodServidor, Descricao, Habilitado, SMTP, Porta) VALUES ('S14', 'Servidor 14', 1, 'localhost', '25')")
+        Principal.Executa("INSERT INTO EML_EMAIL_CORPOR (CodEmailCorp, Sequencia, Email) VALUES ('C14', 1, 'corp14@localhost')")
+        Dim vAntes As List(Of String) = Principal.Arquivos()
+        Try
+            CRStubs.DialogAnswers.Shown.Clear()
+            Principal.Reabre(6)
+            Assert.Contains("Há vencimento de EPIS Individuais nos próximos 30 dias!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+            Dim sVcto As String = Today.AddDays(4).ToString("dd/MM/yyyy")
+            Dim vNovos As List(Of String) = Principal.Arquivos().Except(vAntes).ToList()
+            Dim sResumo As String = vNovos.Where(Function(a) Path.GetFileName(a).StartsWith("Vcto")).Select(Function(a) File.ReadAllText(a)).Single()
+            Assert.Contains("Matr.: 101 - Ana Souza - EPI Tipo: EPI / Equip.:14EPI - Luva 14 - Vencto: " & sVcto, sResumo)
+            Dim sEmail As String = vNovos.Where(Function(a) a.EndsWith(".eml")).Select(Function(a) File.ReadAllText(a)).Single()
+            Assert.Contains("To: saude@localhost", sEmail)
+            Assert.Contains("Subject: <Mensagem Automática>: Aviso de vencimento de EPIs", sEmail)
+            Assert.Contains("Matr.: 101 - Ana Souza - EPI Tipo: EPI / Equip.:14EPI - Luva 14 - Vencto: " & sVcto, sEmail)
+            Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM EML_AVISO WHERE emlCodPessoa = 0 AND emlCodAviso = 20")))
+            ' The next start of the day warns again but mails no more.
+            vAntes = Principal.Arquivos()
+            Principal.Reabre(7)
+            Assert.Empty(Principal.Arquivos().Except(vAntes).Where(Function(a) a.EndsWith(".eml")))
+        Finally
+            Principal.Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento = '14EPI'")
+            Principal.Executa("DELETE FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento = '14EPI'")
+            Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 21")
+            Principal.Executa("DELETE FROM SIS_MODULO_OPCAO WHERE NroModulo = 9 AND NroOpcao = 18")
+            Principal.Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '20'")
+            Principal.Executa("DELETE FROM EML_SERVIDOR WHERE CodServidor = 'S14'")
+            Principal.Executa("DELETE FROM EML_EMAIL_CORPOR WHERE CodEmailCorp = 'C14'")
+            Saude.O_SAU.O_sCarregaOpcoes()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoadMailsTheMissingExamsForTheCustomersThatHaveIt()
+        Principal.Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '3000', '1')")
+        Principal.Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14EX', 'Audiometria 14', 1)")
+        Principal.Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa) VALUES ('14EX', 1)")
+        Principal.Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa = 1")
+        Principal.Executa("UPDATE PESSOA_PESS SET pesEmail = 'superv14@localhost' WHERE pesCodPessoa = 2")
+        Try
+            Principal.Cliente("DMS0000")
+            ' No e-mail type 7 enabled: the user is told and nothing is sent.
+            CRStubs.DialogAnswers.Shown.Clear()
+            Dim vAntes As List(Of String) = Principal.Arquivos()
+            Principal.Reabre()
+            Assert.Contains("Nenhum tipo de e-mail habilitado para o tipo de Email (7 - Vencimento Exame)!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+            Assert.Empty(Principal.Arquivos().Except(vAntes))
+
+            Principal.Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('7', 'Vencimento de Exame', 'C14', 1)")
+            Principal.Reabre()
+            Dim sEmail As String = Principal.Arquivos().Except(vAntes).Select(Function(a) File.ReadAllText(a)).Single()
+            Assert.Contains("Para: superv14@localhost", sEmail)
+            Assert.Contains("Assunto: Exame médico não realizado - Ana Souza", sEmail)
+            Assert.Contains("Exame: 14EX", sEmail)
+            Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodExameMedico = '14EX' AND CodPessoa = 1 AND TipoVcto = 0")))
+        Finally
+            Principal.Cliente("0")
+            Principal.Executa("DELETE FROM SIS_PARAMETRO WHERE CodParametro = '3000'")
+            Principal.Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14EX'")
+            Principal.Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico = '14EX'")
+            Principal.Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
+            Principal.Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa = 1")
+            Principal.Executa("UPDATE PESSOA_PESS SET pesEmail = NULL WHERE pesCodPessoa = 2")
+            Principal.Reabre()
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -223,9 +380,10 @@ Friend Module Principal
 
     ''' <summary>
     ''' Closes the main window as Arquivo › Sair does and starts it again on a new connection, as
-    ''' the next start of the program would; waits for the check it starts when shown.
+    ''' the next start of the program would, pRespostas answering its dialogs; waits for the check
+    ''' it starts when shown.
     ''' </summary>
-    Public Function Reabre() As Saude.MDISaude
+    Public Function Reabre(ByVal ParamArray pRespostas() As Object) As Saude.MDISaude
         Sessao.Abre()
         Dim m As Saude.MDISaude = Application.OpenForms.OfType(Of Saude.MDISaude)().FirstOrDefault()
         If m IsNot Nothing Then
@@ -235,6 +393,9 @@ Friend Module Principal
             Assert.True(m.IsDisposed)
         End If
         If HSIS.BDConexao Is Nothing Then Assert.True(CR_f77AbreConexao(0, False, 0, False, "", ""))
+        For Each r As Object In pRespostas
+            CRStubs.DialogAnswers.Queue.Enqueue(r)
+        Next
         m = Sessao.MDI()
         Espera(Function() False, 300)
         Espera(Function() Not m.BackgroundWorker1.IsBusy)
@@ -309,5 +470,25 @@ Friend Module Principal
         Next
         Return v
     End Function
+
+    ''' <summary>
+    ''' The files of the outbox and of the temporary folder (summaries).
+    ''' </summary>
+    Public Function Arquivos() As List(Of String)
+        Dim sSaida As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "saida_email")
+        Directory.CreateDirectory(sSaida)
+        Return Directory.GetFiles(sSaida).Concat(Directory.GetFiles(HSIS.DiretorioTemp)).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Makes pId the customer of the installation, as its settings file names it.
+    ''' </summary>
+    Public Sub Cliente(ByVal pId As String)
+        Dim sArq As String = Environment.GetEnvironmentVariable("SAUDE_INI")
+        If String.IsNullOrEmpty(sArq) Then sArq = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Saude.ini")
+        File.WriteAllLines(sArq, File.ReadAllLines(sArq).Select(Function(l) If(l.StartsWith("CustomID="), "CustomID=" & pId, l)).ToArray())
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.Equal(pId, HSIS.CustomID)
+    End Sub
 
 End Module

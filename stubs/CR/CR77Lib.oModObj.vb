@@ -908,7 +908,7 @@ Namespace CR77Lib
                        Empresa, Evento, Now, UCase(CR77LibLogin.HSIS.UsrNome))
         End Sub
 
-        ' The user may work now: no hours set for the user, or now within them.
+        ' The user is in restricted hours: hours are set for the user and now is outside them.
         Public Function CR_f77VerificaRestrHorario(UsrNome As String, ProcAtivo As Integer) As Boolean
             Dim rs As ADODB.Recordset = BD.Consulta("SELECT HoraInicio, HoraFim FROM SIS_USUARIO WHERE CodUsuario = ?", UCase(Trim(UsrNome)))
             Dim b As Boolean = True
@@ -921,7 +921,7 @@ Namespace CR77Lib
                 End If
             End If
             rs.Close()
-            Return b
+            Return Not b
         End Function
 
         ' Full name and e-mail of a user.
