@@ -96,6 +96,10 @@ Public Class MainWindowTests
         Try
             Assert.NotEqual(bAntes, HSIS.MostraTituloTBar)
             Assert.Equal(HSIS.MostraTituloTBar, m.mnuArqOpc(4).Checked)
+            m.mnuCadOpc(4).PerformClick()
+            Dim f As Saude.f76DoencasCadastro = Saude.My.MyProject.Forms.f76DoencasCadastro
+            Assert.Equal(If(HSIS.MostraTituloTBar, "Incluir", "Inc"), f.CRTBAR1.Botao("INCLUI").Text)
+            VBLibrary.VB6Methods.Unload6(f)
         Finally
             m.mnuArqOpc(4).PerformClick()
         End Try
@@ -351,6 +355,64 @@ Public Class MainWindowTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub EpiCheckRunningMakesSairAskAndACompanyChangeRestartsIt()
+        Principal.Executa("INSERT INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES ('140', 'Empresa Cento e Quarenta')")
+        Principal.Executa("INSERT INTO EMPRESA_DESCRITOR (dcrCodEmpresa, dcrCodEmpEquip) VALUES ('140', '140')")
+        Principal.Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
+                          "VALUES ('140', '14EPJ', 'Bota 14', 'EPI', 1, 30)")
+        Principal.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) " &
+                          "VALUES (1401, '140', 1, 1401, 'Davi Quatorze', 'EMP', 0, '01')")
+        Principal.Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (1401, '01', '2020-01-06')")
+        Principal.Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EPJ', 1401, ?, 1)", Today.AddDays(-25))
+        Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 21")
+        Saude.O_SAU.O_sCarregaOpcoes()
+        Principal.Fecha()
+        ' Another station holds the table the check starts with, so the check keeps running.
+        Dim c As New ADODB.Connection
+        c.Open(HSIS.BDConexao.ConnectionString)
+        c.Execute("LOCK TABLES EQUIP_VENC WRITE")
+        Dim m As Saude.MDISaude = Nothing
+        Try
+            m = Sessao.MDI()
+            Assert.True(Principal.Espera(Function() m.BackgroundWorker1.IsBusy, 3000))
+            Dim sAviso As String = Nothing
+            CRStubs.DialogAnswers.Shown.Clear()
+            CRStubs.DialogAnswers.Queue.Enqueue(6)
+            Principal.AoAbrirJanela("Aviso", Sub(f)
+                                                 sAviso = f.Text
+                                                 f.DialogResult = DialogResult.No
+                                             End Sub)
+            m.Toolbar_Button1.PerformClick()
+            Assert.Equal("Aviso", sAviso)
+            Assert.False(m.IsDisposed)
+            Assert.NotNull(HSIS.BDConexao)
+
+            m.Toolbar_Button2.PerformClick()
+            Dim t As New Threading.Thread(Sub()
+                                              Threading.Thread.Sleep(500)
+                                              c.Execute("UNLOCK TABLES")
+                                          End Sub)
+            t.Start()
+            CRStubs.DialogAnswers.Queue.Enqueue(7)
+            m.cbEmpresa.ListIndex = Principal.Item(m, "140")
+            Assert.True(Principal.Espera(Function() Not m.BackgroundWorker1.IsBusy))
+            Assert.Contains("Há vencimento de EPIS Individuais nos próximos 30 dias!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+            t.Join()
+        Finally
+            c.Execute("UNLOCK TABLES")
+            c.Close()
+            If m IsNot Nothing AndAlso Not m.IsDisposed Then
+                Principal.Espera(Function() Not m.BackgroundWorker1.IsBusy)
+                m.Toolbar_Button2.PerformClick()
+                m.cbEmpresa.ListIndex = Principal.Item(m, "001")
+            End If
+            Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 21")
+            Saude.O_SAU.O_sCarregaOpcoes()
+        End Try
+        Assert.Equal("001", HSIS.CodEmpresa)
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -375,15 +437,15 @@ Friend Module Principal
     ''' Runs pSQL with its ? taking pValores.
     ''' </summary>
     Public Sub Executa(ByVal pSQL As String, ByVal ParamArray pValores() As Object)
+        Sessao.Abre()
         Saude.O_SAU.O_fAbreConsulta(HSIS.BDConexao, pSQL, pValores)
     End Sub
 
     ''' <summary>
-    ''' Closes the main window as Arquivo › Sair does and starts it again on a new connection, as
-    ''' the next start of the program would, pRespostas answering its dialogs; waits for the check
-    ''' it starts when shown.
+    ''' Closes the main window, if open, as Arquivo › Sair does (answering Yes), and opens the
+    ''' connection again for the next start.
     ''' </summary>
-    Public Function Reabre(ByVal ParamArray pRespostas() As Object) As Saude.MDISaude
+    Public Sub Fecha()
         Sessao.Abre()
         Dim m As Saude.MDISaude = Application.OpenForms.OfType(Of Saude.MDISaude)().FirstOrDefault()
         If m IsNot Nothing Then
@@ -393,10 +455,18 @@ Friend Module Principal
             Assert.True(m.IsDisposed)
         End If
         If HSIS.BDConexao Is Nothing Then Assert.True(CR_f77AbreConexao(0, False, 0, False, "", ""))
+    End Sub
+
+    ''' <summary>
+    ''' Closes the main window and starts it again, as the next start of the program would,
+    ''' pRespostas answering its dialogs; waits for the check it starts when shown.
+    ''' </summary>
+    Public Function Reabre(ByVal ParamArray pRespostas() As Object) As Saude.MDISaude
+        Fecha()
         For Each r As Object In pRespostas
             CRStubs.DialogAnswers.Queue.Enqueue(r)
         Next
-        m = Sessao.MDI()
+        Dim m As Saude.MDISaude = Sessao.MDI()
         Espera(Function() False, 300)
         Espera(Function() Not m.BackgroundWorker1.IsBusy)
         Return m

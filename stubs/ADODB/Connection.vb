@@ -78,18 +78,21 @@ Namespace ADODB
         End Function
 
         ' Runs Cmd; rows go into Target (or a new Recordset), other statements give the count of rows affected.
-        ' adExecuteNoRecords gives Nothing, as ADO does.
+        ' adExecuteNoRecords gives Nothing, as ADO does. One statement at a time: a connection shared with a
+        ' background worker takes the threads' statements in turn, as COM serialises calls to ADO.
         Friend Function Run(Cmd As MySqlCommand, ByRef RecordsAffected As Object, Options As Integer, Target As Recordset, MaxRecords As Integer) As Recordset
             Dim Result = If(Target, New Recordset)
             Try
-                Using Cmd
-                    Using Reader = Cmd.ExecuteReader()
-                        If Reader.FieldCount > 0 Then Result.Fill(Reader, MaxRecords)
-                        Do While Reader.NextResult()
-                        Loop
-                        RecordsAffected = Reader.RecordsAffected
+                SyncLock Me
+                    Using Cmd
+                        Using Reader = Cmd.ExecuteReader()
+                            If Reader.FieldCount > 0 Then Result.Fill(Reader, MaxRecords)
+                            Do While Reader.NextResult()
+                            Loop
+                            RecordsAffected = Reader.RecordsAffected
+                        End Using
                     End Using
-                End Using
+                End SyncLock
             Catch Ex As MySqlException
                 Throw ProviderError(Ex)
             End Try
