@@ -119,7 +119,11 @@ Public Class MainWindowTests
         m.mnuArqOpc(6).PerformClick()
         Assert.True(m.IsDisposed)
         Assert.Null(HSIS.BDConexao)
-        Principal.Reabre()
+        ' The next start loads without a word.
+        CRStubs.DialogAnswers.Shown.Clear()
+        m = Principal.Reabre()
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("ATIVO", m.stBar.Panels(3).Text)
     End Sub
 
     <Fact>
@@ -160,6 +164,8 @@ Public Class MainWindowTests
             m.mnuCustomOpc(0).PerformClick()
             Assert.True(Principal.Espera(Function() File.Exists(sMarca)))
         Finally
+            File.Delete(sScript)
+            File.Delete(sMarca)
             Principal.Executa("DELETE FROM SIS_CUSTOMIZACAO WHERE NroOrdem = 14")
             Principal.Executa("DELETE FROM SIS_MODULO_OPCAO WHERE NroModulo = 9 AND NroOpcao = 26")
             Principal.Reabre()
