@@ -312,7 +312,9 @@ Public Class MainWindowTests
             Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM EML_AVISO WHERE emlCodPessoa = 0 AND emlCodAviso = 20")))
             ' The next start of the day warns again but mails no more.
             vAntes = Principal.Arquivos()
+            CRStubs.DialogAnswers.Shown.Clear()
             Principal.Reabre(7)
+            Assert.Contains("Há vencimento de EPIS Individuais nos próximos 30 dias!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
             Assert.Empty(Principal.Arquivos().Except(vAntes).Where(Function(a) a.EndsWith(".eml")))
         Finally
             Principal.Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento = '14EPI'")
