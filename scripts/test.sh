@@ -8,7 +8,7 @@ if [ -n "${SAUDE_DB_PORT:-}" ]; then
   export SAUDE_INI="$PWD/.db/Saude.ini"
 fi
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :77 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  Xvfb :77 -screen 0 1280x1024x24 -noreset >/dev/null 2>&1 &
   export DISPLAY=:77
   for i in $(seq 1 50); do [ -e /tmp/.X11-unix/X77 ] && break; sleep 0.2; done
 fi

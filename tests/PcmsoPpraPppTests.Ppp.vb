@@ -144,6 +144,8 @@ Partial Public Class PcmsoPpraPppTests
     <Fact>
     Public Sub PppExposicaoRecordsARiskWithItsProtection()
         Dim f = AbrePPP()
+        ' The screen takes the first risk of the group: other tests' risks are cleared first.
+        HSIS.BDConexao.Execute("DELETE FROM SAU_CAD_RISCO WHERE srsCodEmpresa = '001' AND srsCodGrupoRisco = 1")
         HSIS.BDConexao.Execute("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 2001, 'Ruído contínuo', 0)")
         Dim sLinha As String = ""
         Sessao.AoAbrir(Of Saude.f76PPPExposicao)(Sub(x)

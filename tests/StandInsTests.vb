@@ -39,7 +39,9 @@ Public Class StandInsTests
         Assert.False(f.CRTBAR1.CR_BotaoAtivo(6))
         f.txDenomArea.Text = "Novo"
         Assert.True(f.CRTBAR1.CR_BotaoAtivo(6))
+        f.CRTBAR1.CR_ClicaBotao(7)
         VBLibrary.VB6Methods.Unload6(f)
+        Assert.False(f.Visible)
         HSIS.BDConexao.Execute("DELETE FROM GSE_CARGO WHERE CodGSE LIKE 'T5%'")
     End Sub
 
