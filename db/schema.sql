@@ -3477,14 +3477,6 @@ CREATE TABLE SIS_CUSTOMIZACAO (
   PRIMARY KEY (NroModulo, NroOrdem, CustomID)
 );
 
--- Report files of the special reports of a subject.
-CREATE TABLE SIS_RELATORIO_ESPECIAL (
-  CodAssunto VARCHAR(20) NOT NULL,
-  CodRelatorio VARCHAR(20) NOT NULL,
-  NomeArquivo VARCHAR(60) NOT NULL,
-  PRIMARY KEY (CodAssunto, CodRelatorio)
-);
-
 -- Option manager (stubs/CR: CROpcMgr80.CRGerenciadorOpcoes).
 -- SIS_MODULO_OPCAO: the options of each module, numbered from 0. CROpcMgr80.CRGerenciadorOpcoes
 -- reads, shows and saves them; CR77Lib.oFAD.CR_fGetOpcaoModulo reads the same rows.

@@ -85,6 +85,53 @@ Partial Friend Class f76EstatisMedic
         End With
     End Sub
     ''' <summary>
+    ''' Counts the person whose values are in vtQuesPes (1 pressure "AxB", 2 sex, 3 age, 4 IMC,
+    ''' 5 weight, 6 smoking answer, 7 triglycerides, 8 cholesterol, 9 glycaemia) in the levels
+    ''' that fGravaNiveis saves, and widens the group's age and weight range. A blank or zero
+    ''' value (no evaluation in the period) is not counted.
+    ''' </summary>
+    Private Sub sAcumulaNiveis()
+        Dim vValor As Double
+
+        vValor = fValorNivel(Mid(vtQuesPes(1), InStr(vtQuesPes(1), "x") + 1))
+        If vValor > 0 Then vtPA(If(vValor <= 90, 1, If(vValor < 100, 2, 3))).Quant += 1
+
+        If vtQuesPes(2) = "M" Then vtSx(1).Quant += 1
+        If vtQuesPes(2) = "F" Then vtSx(2).Quant += 1
+
+        vValor = fValorNivel(vtQuesPes(3))
+        If vValor > 0 Then
+            vtIdade(Math.Min(8, Math.Max(1, CInt(Math.Ceiling((vValor - 10) / 10))))).Quant += 1
+            If vValor > MaiorIdade Then MaiorIdade = vValor
+            If MenorIdade = 0 Or vValor < MenorIdade Then MenorIdade = vValor
+        End If
+
+        vValor = fValorNivel(vtQuesPes(4))
+        If vValor > 0 Then vtIMC(If(vValor <= 20, 1, If(vValor <= 25, 2, If(vValor <= 30, 3, If(vValor <= 40, 4, 5))))).Quant += 1
+
+        vValor = fValorNivel(vtQuesPes(5))
+        If vValor > 0 Then
+            vtPeso(Math.Min(12, Math.Max(1, CInt(Math.Ceiling((vValor - 30) / 10))))).Quant += 1
+            If vValor > MaiorPeso Then MaiorPeso = vValor
+            If MenorPeso = 0 Or vValor < MenorPeso Then MenorPeso = vValor
+        End If
+
+        If Trim(vtQuesPes(6)) <> "" Then vtTabag(If(UCase(VB.Left(Trim(vtQuesPes(6)), 1)) = "N", 1, 2)).Quant += 1
+
+        vValor = fValorNivel(vtQuesPes(7))
+        If vValor > 0 Then vtTrig(If(vValor < 180, 1, If(vValor <= 240, 2, 3))).Quant += 1
+
+        vValor = fValorNivel(vtQuesPes(8))
+        If vValor > 0 Then vtCol(If(vValor <= 200, 1, If(vValor <= 240, 2, 3))).Quant += 1
+
+        vValor = fValorNivel(vtQuesPes(9))
+        If vValor > 0 Then vtGlic(If(vValor <= 100, 1, If(vValor <= 140, 2, 3))).Quant += 1
+    End Sub
+
+    Private Function fValorNivel(ByVal pValor As String) As Double
+        fValorNivel = If(VB6Methods.IsNumeric6(Trim(pValor)), CDbl(Trim(pValor)), 0)
+    End Function
+    ''' <summary>
     ''' Returns 0 when every row is saved. Returns True (-1) when an error is not resumed, so
     ''' callers must treat any nonzero value as failure.
     ''' </summary>

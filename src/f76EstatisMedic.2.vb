@@ -286,6 +286,7 @@ Retorno1:
                 'quebra quando não for o primeiro
                 If nroCodPessoa <> 0 Then
                     If (optRel(2).Value = True) Or (optRel(3).Value = True) Then
+                        sAcumulaNiveis()
                         Idade = CShort(0 & rs.Fields("savIdade").Value)
                         Peso = CDbl(0 & rs.Fields("savPeso").Value)
                         iContStack.Push(2) : GoTo Niveis
@@ -498,6 +499,7 @@ Retorno3:
             rs.MoveNext()
         Loop
         If (optRel(2).Value = True) Or (optRel(3).Value = True) Then
+            sAcumulaNiveis()
             iContStack.Push(4) : GoTo Niveis
 Retorno4:
         Else

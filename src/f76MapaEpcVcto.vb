@@ -285,7 +285,7 @@ Friend Class f76MapaEpcVcto
                                 ' operation 7, whatever the check boxes say.
                                 If oSauEpcHist.Operacao = 7 Then
                                     If vtSitEquip(7) = 2 Or vtSitEquip(7) = 0 Then
-                                        i = fVerifVenc(VB6SpecialMethods.ByVal6(Of String)(oSauEpcHist.DataOperacao), oSauEpcHist.ExtTpValidadeTH, oSauEpcHist.ExtValidadeTH, vDtVencimento)
+                                        i = fVerifVenc(VB6SpecialMethods.ByVal6(Of String)(oSauEpcHist.DataOperacao), oSauEpcHist.TpValidade, oSauEpcHist.ValidadeEquipamento, vDtVencimento)
                                         If i = 1 Then
                                             vtSitEquip(7) = 1
                                         ElseIf i = 0 Then

@@ -867,9 +867,11 @@ Namespace CR77Lib
             Return BD.Texto("SELECT itrNome FROM TRN_INSTRUTOR WHERE itrCodEmpresa = ? AND itrCodInstrutor = ?", EmpCurso, Trim(CStr(If(CodInstrutor, ""))))
         End Function
 
-        ' The report file of a special report (SIS_RELATORIO_ESPECIAL) of a subject.
+        ' The report file of a special report of a subject (RELDOC_DETAL's external name), in the
+        ' report folder; "" when the report is not registered.
         Public Function CR_f76GetNomeExtRel(CodAssunto As Object, CodRelat As String) As String
-            Return BD.Texto("SELECT NomeArquivo FROM SIS_RELATORIO_ESPECIAL WHERE CodAssunto = ? AND CodRelatorio = ?", Trim(CStr(If(CodAssunto, ""))), Trim(CodRelat))
+            Dim sNome As String = Trim(BD.Texto("SELECT rldNomeExt FROM RELDOC_DETAL WHERE rldCodIdent = ? AND rldCodDetal = ?", Trim(CStr(If(CodAssunto, ""))), Trim(CodRelat)))
+            Return If(sNome = "", "", CR77Lib.CR_f76MontaNomeExterno(sNome))
         End Function
 
         ' ---- parameters, options, users ------------------------------------------------------

@@ -8,6 +8,7 @@
 '   @date    dd/mm/yyyy [hh:mm[:ss]] in the current culture, or yyyy-mm-dd → 'yyyy-mm-dd[ hh:mm:ss]';
 '            a blank date (nothing, or a blank mask "  /  /    ") gives NULL.
 '   #decimal "12,5", "0,25", "1.234,56" or "12.5" → 12.5; nothing after # gives NULL.
+'   NULL after the columns of a join condition ("ON A.x=B.y NULL)"), the outer-join mark, is dropped.
 ' CR77Lib.oSQL also converts to CRSql80.CRSql, since callers assign it to variables of that type.
 Imports System.Globalization
 Imports System.Text
@@ -145,6 +146,8 @@ Namespace CR77Lib
                             Return False
                         End If
                     End If
+                ElseIf MarcaJuncao(SQL, i, sb) Then
+                    i += 4
                 Else
                     sb.Append(c)
                     i += 1
@@ -152,6 +155,18 @@ Namespace CR77Lib
             End While
             SQLGerado = sb.ToString()
             Return True
+        End Function
+
+        ' A NULL written right after the second column of a join condition ("ON A.x=B.y NULL)")
+        ' marks the outer side of the join; MariaDB's LEFT JOIN needs no marker, so it is dropped.
+        ' Any other NULL ("IS NULL", "= NULL", "THEN NULL") is a value and stays.
+        Private Shared Function MarcaJuncao(s As String, i As Integer, sb As StringBuilder) As Boolean
+            If i = 0 OrElse Not Char.IsWhiteSpace(s(i - 1)) OrElse i + 4 > s.Length Then Return False
+            If String.Compare(s, i, "NULL", 0, 4, StringComparison.OrdinalIgnoreCase) <> 0 Then Return False
+            If i + 4 < s.Length AndAlso (Char.IsLetterOrDigit(s(i + 4)) OrElse s(i + 4) = "_"c) Then Return False
+            Dim sAntes As String = sb.ToString().TrimEnd()
+            Dim m As Match = Regex.Match(sAntes, "\w+\.\w+$")
+            Return m.Success AndAlso Regex.IsMatch(sAntes.Substring(0, m.Index).TrimEnd(), "(=|<>|<|>)$")
         End Function
 
         ' Index of the quote closing the literal opened at i ('' and "" inside are kept).

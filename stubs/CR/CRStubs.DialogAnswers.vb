@@ -6,7 +6,9 @@
 '                                     6 Yes, 7 No); for the login dialog 1 accepts the offered
 '                                     user and password, 2 cancels, or a String "USER|password";
 '                                     for the password change "current|new"; for the calendar a
-'                                     date text, 1 for the offered date, 2 to cancel.
+'                                     date text, 1 for the offered date, 2 to cancel; for a
+'                                     file dialog (VB6CommonDialog) a file name, 2 to cancel,
+'                                     another number for the offered name.
 '   CRStubs.DialogAnswers.AutoAnswer  used when the queue is empty: Nothing shows the real
 '                                     dialog; 0 presses the dialog's default button (login and
 '                                     calendar: accept); another number is returned as it is.
