@@ -144,9 +144,9 @@ Friend Class f76MapaEpcHistoricoEdita
 
                 If I <> -1 Then
 
-                    For J = 0 To cbFilialResp.ListCount - 1
+                    ' Entry 0 is "TODAS" (branches loaded with mode 0), which CType could not convert.
+                    For J = 1 To cbFilialResp.ListCount - 1
 
-                        ' Each branch entry must be numeric text for this conversion.
                         If CType(cbFilialResp.List(J), Short) = I Then
                             cbFilialResp.ListIndex = J
                             Exit For

@@ -271,15 +271,22 @@ Public Class EquipamentosRelatoriosTests
                         sAvisos = String.Join(" | ", CRStubs.DialogAnswers.Shown)
                         e.txeDataRegistro.Text = dOperacao.ToString("dd/MM/yyyy")
                         e.txeDataOperacao.Text = dOperacao.ToString("dd/MM/yyyy")
+                        e.cbTpPess.ListIndex = 0
+                        e.cbFilialResp.ListIndex = 1
+                        CRPLst80.PL.AutoEscolha = Escolhe("mteNroMatrExterno", "101")
+                        e.cmdPLst(0).PerformClick()
+                        CRPLst80.PL.AutoEscolha = Nothing
+                        CRStubs.DialogAnswers.Shown.Clear()
                         e.CRTBAR1.CR_ClicaBotao(6)
+                        sAvisos &= " / " & String.Join(" | ", CRStubs.DialogAnswers.Shown) & e.txMatr.Text
                     End Sub)
                 h.CRTBAR1.CR_ClicaBotao(3)
                 sStatus = h.StatusBar1.Panels(1).Text & "|" & h.grHsEpc.TextMatrix(1, 1)
             End Sub)
         f.cmdHistMov.PerformClick()
-        Assert.Equal("Crítica: Data inválida!", sAvisos)
+        Assert.Equal("Crítica: Data inválida! / 101", sAvisos)
         Assert.Equal("Validade: OK|7-Validade", sStatus)
-        Assert.Equal("7|" & dOperacao.ToString("dd/MM/yyyy"), Texto("SELECT CONCAT(lemOperacao, '|', DATE_FORMAT(lemDataOperacao, '%d/%m/%Y')) FROM SAU_LOT_EPC_HIST WHERE lemCodEquipamento = 'C2101'"))
+        Assert.Equal("7|" & dOperacao.ToString("dd/MM/yyyy") & "|1", Texto("SELECT CONCAT(lemOperacao, '|', DATE_FORMAT(lemDataOperacao, '%d/%m/%Y'), '|', lemCodResponsavel) FROM SAU_LOT_EPC_HIST WHERE lemCodEquipamento = 'C2101'"))
 
         Dim v = Tela(Of Saude.f76MapaEpcVcto)(Sub() f.cmdEqpVcdo.PerformClick())
         v.optOpc(2).Value = True
