@@ -5,6 +5,45 @@ Imports Xunit
 ''' run from its menu entry. Test rows use codes with 21 (equipment E21xx/C21xx, material 21xx).
 ''' </summary>
 Public Class EquipamentosRelatoriosTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' Takes the rows of these tests out again, so that other tests' lists and counts (units,
+    ''' EPI maps and deliveries, absences, evaluations, exams) stay as the seed has them.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each sSQL As String In {
+            "DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento LIKE 'E21%' OR eqiCodEquipamento = 'C2101'",
+            "DELETE FROM SAU_LOT_CARGO_EPI WHERE lciCodEquipamento LIKE 'E21%'",
+            "DELETE FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento LIKE 'E21%'",
+            "DELETE FROM EQUIP_VENC WHERE eqvCodEquipamento LIKE 'E21%'",
+            "DELETE FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodEquipamento LIKE 'E21%'",
+            "DELETE FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 21 AND slrDataRegistro = '2024-01-01'",
+            "DELETE FROM SAU_LOTACAO_LOCAL WHERE sllCodEmpresa = '001' AND sllNroFilial = 1",
+            "DELETE FROM SIS_PARAMETRO WHERE CodEmpresa = '001' AND NroFilial = 0 AND CodParametro = '2050'",
+            "DELETE FROM DOCUMENTO_DETALHE WHERE CodGrupo = 'G21'",
+            "DELETE FROM DOCUMENTO_GRUPO WHERE CodGrupo = 'G21'",
+            "DELETE FROM SAU_LOT_EPC WHERE lcpCodEquipamento = 'C2101'",
+            "DELETE FROM SAU_LOT_EPC_HIST WHERE lemCodEquipamento = 'C2101'",
+            "DELETE FROM SAU_LOT_EPC_VENC WHERE levCodEquipamento = 'C2101'",
+            "DELETE FROM SAU_MEDICAMENTO WHERE mdcCodMedicamento IN (2101, 2121)",
+            "DELETE FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento IN (2101, 2121)",
+            "DELETE FROM SAU_MEDICAMENTO_MOVIM WHERE mmvCodMedicamento = 2101",
+            "DELETE FROM SAU_LOCAL_MEDICAMENTO WHERE slmDenominacao = 'Kit da producao'",
+            "DELETE FROM HIST_AFASTAMENTO WHERE hafCodPessoa = 1 AND hafDataInicioAfast = '2021-03-01'",
+            "DELETE FROM SAU_CONVOCACAO WHERE scnCodExameMedico = 'X21'",
+            "DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('X21', 'X22')",
+            "DELETE FROM RELDOC_DETAL WHERE rldCodIdent = 'SAU21'",
+            "DELETE FROM RELDOC_HEADER WHERE rlhCodident = 'SAU21'",
+            "DELETE FROM SAU_AVALIACAO_QUISITOS WHERE saqCodQuesito IN ('Q21', 'Q22')",
+            "DELETE FROM SAU_AVALIACAO WHERE savCodFicha = 'F21'",
+            "DELETE FROM SAU_ESTRUT_FICHA_AVAL WHERE sfaCodFicha = 'F21'",
+            "DELETE FROM SAU_QUESITOS WHERE sqsCodQuisito IN ('Q21', 'Q22')",
+            "DELETE FROM SAU_TITCOL WHERE sttTipoQuestao = 2101",
+            "DELETE FROM SAU_TPQUESTAO WHERE stqTipoQuestao IN (2101, 2102)"}
+            Executa(sSQL)
+        Next
+    End Sub
 
     ' ---- Equipamentos por Colaborador ---------------------------------------------------------
 
@@ -165,6 +204,7 @@ Public Class EquipamentosRelatoriosTests
         Dim sPasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "saude21epi") & IO.Path.DirectorySeparatorChar
         If IO.Directory.Exists(sPasta) Then IO.Directory.Delete(sPasta, True)
         IO.Directory.CreateDirectory(sPasta)
+        Executa("DELETE FROM SIS_PARAMETRO WHERE CodEmpresa = '001' AND NroFilial = 0 AND CodParametro = '2050'")
         Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '2050', '" & sPasta & "')")
         Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiEquipDescartavel, eqiValidadeEquipamento, eqiTpValidade) VALUES ('001', 'E2115', 'Abafador 21', 'EPI', 0, 0, 2)")
         Dim f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
@@ -202,7 +242,7 @@ Public Class EquipamentosRelatoriosTests
     Public Sub MapaDeEpiExigeEquipamentoIncluiImprimeEExclui()
         Dim m = Sessao.MDI()
         Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E2116', 'Protetor auricular 21', 'EPI', '2116', 0)")
-        Executa("INSERT INTO SAU_LOTACAO_LOCAL (sllCodEmpresa, sllNroFilial, sllCodLotacao) VALUES ('001', 1, '02')")
+        Executa("INSERT IGNORE INTO SAU_LOTACAO_LOCAL (sllCodEmpresa, sllNroFilial, sllCodLotacao) VALUES ('001', 1, '02')")
         Dim f = Tela(Of Saude.f76MapaEpi)(Sub() m.mnuEquipOpc(1).PerformClick())
         CRStubs.DialogAnswers.Shown.Clear()
         Sessao.AoAbrir(Of Saude.f76MapaEpiEdita)(
@@ -240,7 +280,7 @@ Public Class EquipamentosRelatoriosTests
     Public Sub MapaDeEpcHistoricoCriticaDataEVencimentoPelaValidade()
         Dim m = Sessao.MDI()
         Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiEquipDescartavel, eqiValidadeEquipamento, eqiTpValidade) VALUES ('001', 'C2101', 'Exaustor 21', 'EPC', 0, 12, 2)")
-        Executa("INSERT INTO SAU_LOTACAO_LOCAL (sllCodEmpresa, sllNroFilial, sllCodLotacao) VALUES ('001', 1, '01')")
+        Executa("INSERT IGNORE INTO SAU_LOTACAO_LOCAL (sllCodEmpresa, sllNroFilial, sllCodLotacao) VALUES ('001', 1, '01')")
         Dim f = Tela(Of Saude.f76MapaEpc)(Sub() m.mnuEquipOpc(2).PerformClick())
         Sessao.AoAbrir(Of Saude.f76MapaEpcEdita)(
             Sub(e)
@@ -614,10 +654,9 @@ Public Class EquipamentosRelatoriosTests
 
     ''' <summary>
     ''' An evaluation form F21 with two questions (smoker, yes/no; cholesterol, a number) and the
-    ''' 2024 evaluations of Ana (39, smoker, 180) and Bruno (34, non-smoker, 250); once a run.
+    ''' 2024 evaluations of Ana (39, smoker, 180) and Bruno (34, non-smoker, 250).
     ''' </summary>
     Private Shared Sub FichaDeAvaliacao21()
-        If Texto("SELECT sfaCodFicha FROM SAU_ESTRUT_FICHA_AVAL WHERE sfaCodFicha = 'F21' LIMIT 1") <> "" Then Return
         Executa("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqTipoResposta, stqNroColunas) VALUES (2101, 'Sim/Nao', 0, 2), (2102, 'Valor', 3, 0)")
         Executa("INSERT INTO SAU_TITCOL (sttTipoQuestao, sttNroOrdem, sttTituloColuna, sttDenomColuna) VALUES (2101, 1, 'S', 'Sim'), (2101, 2, 'N', 'Nao')")
         Executa("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('01', 'Q21', 'Fumante', 2101), ('01', 'Q22', 'Colesterol total', 2102)")
