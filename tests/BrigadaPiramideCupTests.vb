@@ -7,6 +7,10 @@ Imports Xunit
 ''' </summary>
 Partial Public Class BrigadaPiramideCupTests
     Implements IDisposable
+    Public Sub New()
+        Sessao.BaseDaClasse(Me)
+    End Sub
+
 
     ''' <summary>
     ''' After each test: no pick-list or dialog answer left pending, no screen of these tests open.

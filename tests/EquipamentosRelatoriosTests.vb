@@ -6,6 +6,10 @@ Imports Xunit
 ''' </summary>
 Public Class EquipamentosRelatoriosTests
     Implements IDisposable
+    Public Sub New()
+        Sessao.BaseDaClasse(Me)
+    End Sub
+
 
     ''' <summary>
     ''' Takes the rows of these tests out again, so that other tests' lists and counts (units,

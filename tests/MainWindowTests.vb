@@ -7,6 +7,10 @@ Imports Xunit
 ''' and the jobs it runs by itself at load, on show and on its timer.
 ''' </summary>
 Public Class MainWindowTests
+    Public Sub New()
+        Sessao.BaseDaClasse(Me)
+    End Sub
+
 
     <Fact>
     Public Sub EmpresaChosenIsSavedAndLoadedAndNeedsTheScreensClosed()
@@ -330,6 +334,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub LoadMailsTheMissingExamsForTheCustomersThatHaveIt()
+        Principal.Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
         Principal.Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '3000', '1')")
         Principal.Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14EX', 'Audiometria 14', 1)")
         Principal.Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa) VALUES ('14EX', 1)")

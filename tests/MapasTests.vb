@@ -6,6 +6,10 @@ Imports Xunit
 ''' menus. Test rows use codes from 18.. (risks 18xx, exams X18xx, employees 18xx).
 ''' </summary>
 Partial Public Class MapasTests
+    Public Sub New()
+        Sessao.BaseDaClasse(Me)
+    End Sub
+
     ''' <summary>
     ''' Mapa de Riscos › INCLUI: lotação, cargo, group, a noise risk and date picked as a user does;
     ''' the noise tab opens for the measured level, and SALVA writes the record.

@@ -3,6 +3,10 @@ Imports Xunit
 
 ' P.C.M.S.O. and P.P.R.A. screens, opened from their menus; helpers shared with the P.P.P. part.
 Partial Public Class PcmsoPpraPppTests
+    Public Sub New()
+        Sessao.BaseDaClasse(Me)
+    End Sub
+
 
     Private Shared Function Relatorio() As String
         Return IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)

@@ -27,6 +27,26 @@ Friend Module Sessao
         mAberta = True
     End Sub
 
+    Private mClasseAtual As String
+
+    ''' <summary>
+    ''' Brings the database back to the seed when a test class other than the last one starts, so
+    ''' that each class sees the seed and its own rows only.
+    ''' </summary>
+    Public Sub BaseDaClasse(ByVal pTeste As Object)
+        Abre()
+        If pTeste.GetType().Name = mClasseAtual Then Return
+        mClasseAtual = pTeste.GetType().Name
+        Dim vComandos As New List(Of String)
+        Dim vRds As ADODB.Recordset = HSIS.BDConexao.Execute("SELECT TABLE_NAME FROM information_schema.TABLES WHERE TABLE_SCHEMA = DATABASE()")
+        Do While Not vRds.EOF
+            vComandos.Add("DELETE FROM " & vRds.Fields(0).Value)
+            vRds.MoveNext()
+        Loop
+        HSIS.BDConexao.Execute(String.Join(";", vComandos))
+        HSIS.BDConexao.Execute(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "seed.sql")))
+    End Sub
+
     ''' <summary>
     ''' The main window, loaded as Main loads it after the licence (once).
     ''' </summary>

@@ -6,6 +6,10 @@ Imports Xunit
 ''' classes.
 ''' </summary>
 Public Class StandInsTests
+    Public Sub New()
+        Sessao.BaseDaClasse(Me)
+    End Sub
+
     <Fact>
     Public Sub ModalFormRunsLoadThenUnloadWithItsOptionArray()
         Sessao.MDI()
