@@ -58,8 +58,12 @@ Namespace CRObsoletas
             CarregaEmpresas(Combo, CStr(UsrNome), CInt(UsrNivel), CStr(CodEmpresa), True)
         End Sub
 
+        ' Lists the user's companies with the current one (CodEmpresa) selected.
         Public Sub CR_sCarregaEmpresasLstBox(Lista As Object, UsrNome As Object, UsrNivel As Object, CodEmpresa As Object)
             CarregaEmpresas(Lista, CStr(UsrNome), CInt(UsrNivel), CStr(CodEmpresa), False)
+            For i As Integer = 0 To CInt(Lista.ListCount) - 1
+                If CStr(Lista.List(i)).StartsWith(Trim(CStr(CodEmpresa)) & " - ") Then Lista.Selected(i) = True
+            Next
         End Sub
 
         ' Selects the item of a company combo whose code is CodEmpresa.
