@@ -42,6 +42,90 @@ Public Class ExamesAfastamentosTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub ExamePorColaboradorEditaComCustoDetalhado()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19CU', 'Exame 19 custo', 1, 3)")
+        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19CU', '2024-02-05', '001', 1, 1, '1')")
+        m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
+        f.opCand(0).Value = True
+        f.CRMATR1.CR_SetPessoa(2)
+        f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19CU"), 0)
+        Dim sCusto As String = Nothing
+        Sessao.AoAbrir(Of Saude.f76ExamePorColabEditaNew)(
+            Sub(d)
+                Sessao.AoAbrir(Of Saude.f77CadCustoExamePessoa)(
+                    Sub(c)
+                        c.CRTBAR1.CR_ClicaBotao(INCLUI)
+                        Ctl(Of VBLibrary.VB6TextBox)(c, "txtDescricao").Text = "Consulta"
+                        Ctl(Of Control)(c, "mskValor").Text = "25,50"
+                        c.CRTBAR1.CR_ClicaBotao(SALVA)
+                        c.CRTBAR1.CR_ClicaBotao(SAI)
+                    End Sub)
+                Ctl(Of VBLibrary.VB6CommandButton)(d, "cmdCustoExame").PerformClick()
+                sCusto = Ctl(Of VBLibrary.VB6TextBox)(d, "txCustoExame").Text
+                Ctl(Of VBLibrary.VB6TextBox)(d, "txAnalise").Text = "Revisto"
+                d.CRTBAR1.CR_ClicaBotao(SALVA)
+            End Sub)
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(EDITA)
+        Assert.Equal("", Vistos())
+        Assert.Equal("25,50", sCusto)
+        Assert.Equal(25.5, CDbl(Sessao.Valor("SELECT Valor FROM SAU_EXAME_MEDICO_CUSTO_PESSOA WHERE CodExameMedico='19CU' AND CodPessoa=2")))
+        Assert.Equal(25.5, CDbl(Sessao.Valor("SELECT expCustoExame FROM EXAME_MEDICO_PESSOA WHERE expCodExameMedico='19CU'")))
+        Assert.Equal("Revisto", Sessao.Valor("SELECT expAnalise FROM EXAME_MEDICO_PESSOA WHERE expCodExameMedico='19CU'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub FichaDeAvaliacaoMedicaSalvaDadosEResposta()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AV', 'Exame 19 aval', 1, 3)")
+        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19AV', '2024-03-04', '001', 1, 1, '1')")
+        Exec("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 19, 'Dra. Dezenove')")
+        Exec("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (19, 'Texto curto', 1, 1)")
+        Exec("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('01', '19Q', 'Fumante', 19)")
+        Exec("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha, sfaCodAvaliacao, sfaCodQuesito, sfaTipoQuestao, sfaPartExmAdm, sfaSexo) VALUES ('001', 'F19', 'Ficha 19', '01', '19Q', 19, 1, 3)")
+        m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
+        f.opCand(0).Value = True
+        f.CRMATR1.CR_SetPessoa(1)
+        Dim bMedico = Saude.O_SAU.O_UsuarioMedico
+        Saude.O_SAU.O_UsuarioMedico = True
+        Try
+            f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AV"), 0)
+            Assert.True(f.cmdParExmOcup.Enabled)
+            Dim sNo As String = Nothing
+            Sessao.AoAbrir(Of Saude.f76AvalClinica)(
+                Sub(a)
+                    Ctl(Of VBLibrary.VB6TextBox)(a, "txCodFuncao").Text = "1"
+                    Ctl(Of VBLibrary.VB6TextBox)(a, "txAltura").Text = "1,70"
+                    Ctl(Of VBLibrary.VB6TextBox)(a, "txPeso").Text = "65"
+                    Ctl(Of VBLibrary.VB6TextBox)(a, "txCodMedico").Text = "19"
+                    Ctl(Of VBLibrary.VB6TextBox)(a, "txCodFicha").Text = "F19"
+                    a.CRTBAR1.CR_ClicaBotao(SALVA)
+                    Ctl(Of VBLibrary.VB6SSTab)(a, "SSTab1").Tab = 1
+                    Dim tw = Ctl(Of VBLibrary.VB6TreeView)(a, "TWFuncao")
+                    Dim no = tw.Nodes.Item(3)
+                    tw.ClickNode(no)
+                    Ctl(Of VBLibrary.VB6TextBox)(a, "txRespTextoCurta").Text = "Não"
+                    Ctl(Of VBLibrary.VB6CommandButton)(a, "cmdSalvaAvl").PerformClick()
+                    sNo = no.Text
+                End Sub)
+            CRStubs.DialogAnswers.Shown.Clear()
+            f.cmdParExmOcup.PerformClick()
+            Assert.Equal("", Vistos())
+            Assert.StartsWith("Fumante", sNo)
+            Assert.Equal("001", Sessao.Valor("SELECT savCodCargo FROM SAU_AVALIACAO WHERE savCodPessoa=1 AND savCodExameMedico='19AV'"))
+            Assert.Equal(19, CInt(Sessao.Valor("SELECT savCodMedico FROM SAU_AVALIACAO WHERE savCodExameMedico='19AV'")))
+            Assert.Equal("Não", Sessao.Valor("SELECT saqRespTextoCurta FROM SAU_AVALIACAO_QUISITOS WHERE saqCodExameMedico='19AV' AND saqCodQuesito='19Q'"))
+        Finally
+            Saude.O_SAU.O_UsuarioMedico = bMedico
+            VBLibrary.VB6Methods.Unload6(f)
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>

@@ -8,6 +8,8 @@
 '   @date    dd/mm/yyyy [hh:mm[:ss]] in the current culture, or yyyy-mm-dd → 'yyyy-mm-dd[ hh:mm:ss]';
 '            a blank date (nothing, or a blank mask "  /  /    ") gives NULL.
 '   #decimal "12,5", "0,25", "1.234,56" or "12.5" → 12.5; nothing after # gives NULL.
+'   col@     an "@" right after a column name and before a delimiter marks that side of a join
+'            as the outer one; MariaDB's LEFT/RIGHT JOIN already says so, so it is dropped.
 ' CR77Lib.oSQL also converts to CRSql80.CRSql, since callers assign it to variables of that type.
 Imports System.Globalization
 Imports System.Text
@@ -132,6 +134,8 @@ Namespace CR77Lib
                         End If
                         sb.Append(oLib.LiteralData(d.Value, 3))
                         i += 1 + m.Length
+                    ElseIf i > 0 AndAlso (Char.IsLetterOrDigit(SQL(i - 1)) OrElse SQL(i - 1) = "_"c) AndAlso FimDeValor(sResto) Then
+                        i += 1
                     Else
                         Dim mv As Match = rxDataVazia.Match(sResto)
                         If mv.Success Then
