@@ -126,6 +126,32 @@ Public Class ExamesAfastamentosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub EmissaoDoASOGravaOsRegistrosEPedeORelatorio()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AS', 'Clínico 19', 1, 3), ('001', '19HM', 'Hemograma 19', 4, 3)")
+        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19AS', '2024-04-08', '001', 1, 3, '1'), (3, '19HM', '2024-04-01', '001', 1, 3, '1')")
+        m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
+        f.opCand(0).Value = True
+        f.CRMATR1.CR_SetPessoa(3)
+        f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AS"), 0)
+        f.cmdEmissaoAso.PerformClick()
+        Dim a = Application.OpenForms.OfType(Of Saude.f76ExColAtestSauOcupNew)().Single()
+        Ctl(Of VBLibrary.VB6TextBox)(a, "txNroDias").Text = "30"
+        Ctl(Of VBLibrary.VB6MaskEdBox)(a, "txeDataEmissao").Text = "09/04/2024"
+        CRStubs.DialogAnswers.Shown.Clear()
+        a.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Assert.Equal("", Vistos())
+        Assert.Equal("Hemograma 19", Sessao.Valor("SELECT asoDenomExame FROM SAU_ASO WHERE asoCodPessoa=3 AND asoCodExameMedico='19AS' AND asoTipoReg=3"))
+        Assert.Equal(#4/9/2024#, CDate(Sessao.Valor("SELECT MAX(asoESDtAso) FROM SAU_ASO WHERE asoCodPessoa=3 AND asoCodExameMedico='19AS'")))
+        Dim sRel = Relatorio()
+        Assert.Contains("roraso", sRel)
+        Assert.Contains("{SAU_ASO.asoCodPessoa} = 3", sRel)
+        VBLibrary.VB6Methods.Unload6(a)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -157,6 +183,13 @@ Friend Module ExA
     Public Sub Escolhe(ByVal pCodigo As String)
         CRPLst80.PL.AutoEscolha = Function(t As DataTable) t.Rows.IndexOf(t.Select().FirstOrDefault(Function(x) Trim(CStr(x(0))) = pCodigo))
     End Sub
+
+    ''' <summary>
+    ''' The text of the last report request.
+    ''' </summary>
+    Public Function Relatorio() As String
+        Return System.IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+    End Function
 
     ''' <summary>
     ''' The control named pNome on pForm (for the designer's private fields).
