@@ -152,6 +152,51 @@ Public Class ExamesAfastamentosTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub ExameAudiometricoSalvaGraficoEHistoricoImprimem()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AU', 'Audiometria 19', 5, 3)")
+        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19AU', '2024-05-06', '001', 1, 3, '1')")
+        m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
+        f.opCand(0).Value = True
+        f.CRMATR1.CR_SetPessoa(2)
+        Dim bMedico = Saude.O_SAU.O_UsuarioMedico
+        Saude.O_SAU.O_UsuarioMedico = True
+        Try
+            f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AU"), 0)
+            f.cmdExmAudiometrico.PerformClick()
+            Dim a = Application.OpenForms.OfType(Of Saude.f76ExameAudiometricoIndividual)().Single()
+            CRStubs.DialogAnswers.Shown.Clear()
+            a.txeHoraExame.Text = "08:30"
+            a.txLAOD(2).Text = "25"
+            a.txIntODAtual.Text = "1"
+            a.CRTBAR1.CR_ClicaBotao(SALVA)
+            Assert.Equal("", Vistos())
+            Assert.Equal(25, CInt(Sessao.Valor("SELECT seaODLimAereo10 FROM SAU_EXAME_AUDIOMETRICO WHERE seaCodPessoa=2 AND seaCodExameMedico='19AU'")))
+            Assert.True(a.cmdGrafico.Enabled)
+
+            a.cmdGrafico.PerformClick()
+            Dim g = Application.OpenForms.OfType(Of Saude.f76ExameAudiometricoGrafico)().Single()
+            Assert.Equal(25, CInt(Sessao.Valor("SELECT LimiarAereo FROM SAU_EXAME_AUDIO_IMPRESSAO WHERE CodPessoa=2 AND CodExameMedico='19AU' AND CodOrelha=1 AND Frequencia=1")))
+            g.CRTBAR1.CR_ClicaBotao(IMPRIME)
+            Assert.Contains("rogfad", Relatorio())
+            Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2", Relatorio())
+            VBLibrary.VB6Methods.Unload6(g)
+
+            a.cmdHistorico.PerformClick()
+            Dim h = Application.OpenForms.OfType(Of Saude.f76ExameAudiometricoHistorico)().Single()
+            h.CRTBAR1.CR_ClicaBotao(IMPRIME)
+            Assert.Contains("rohsad", Relatorio())
+            Assert.Equal("", Vistos())
+            VBLibrary.VB6Methods.Unload6(h)
+            VBLibrary.VB6Methods.Unload6(a)
+        Finally
+            Saude.O_SAU.O_UsuarioMedico = bMedico
+            VBLibrary.VB6Methods.Unload6(f)
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>
