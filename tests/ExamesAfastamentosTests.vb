@@ -197,6 +197,37 @@ Public Class ExamesAfastamentosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ASOAssinadoListaODocumentoDoExame()
+        Dim m = Sessao.MDI()
+        Dim sPasta = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "i19docs") & "/"
+        System.IO.Directory.CreateDirectory(sPasta)
+        System.IO.File.WriteAllText(sPasta & "ASO_3_103_19DC_07052024_20240507_101010.PDF", "pdf")
+        System.IO.File.WriteAllText(sPasta & "ASO_3_103_19XX_07052024_20240507_101010.PDF", "pdf")
+        Exec("INSERT INTO DOCUMENTO_GRUPO (CodGrupo, Denominacao) VALUES ('19G', 'Saúde 19')")
+        Exec("INSERT INTO DOCUMENTO_DETALHE (CodGrupo, CodDocumento, CodIdentificacao, Denominacao, Localizacao) VALUES ('19G', '19D', 'ASO_', 'aso assinado', '" & sPasta & "')")
+        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19DC', 'Clínico 19 doc', 1, 3)")
+        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19DC', '2024-05-07', '001', 1, 3, '1')")
+        m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
+        f.opCand(0).Value = True
+        f.CRMATR1.CR_SetPessoa(3)
+        f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19DC"), 0)
+        Dim sItens As String = Nothing, sDoc As String = Nothing
+        Sessao.AoAbrir(Of Saude.f77CadDocumentoNew)(
+            Sub(d)
+                sItens = String.Join("|", Enumerable.Range(0, d.lstDocsColab.ListCount).Select(Function(i) Trim(Left(d.lstDocsColab.List(i), 199))))
+                d.lstDocsColab.Selected(1) = True
+                sDoc = d.lbldoc.Caption
+            End Sub)
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.cmdDocumentos.PerformClick()
+        Assert.Equal("", Vistos())
+        Assert.Equal("- Aso Assinado|Aso_3_103_19dc_07052024_20240507_101010.pdf|", sItens)
+        Assert.Equal(sPasta & "Aso_3_103_19dc_07052024_20240507_101010.pdf", Trim(sDoc))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
 
 ''' <summary>
