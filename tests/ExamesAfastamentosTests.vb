@@ -228,6 +228,74 @@ Public Class ExamesAfastamentosTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub ImpressaoDeExamesPorColaboradorFiltraEPedeORelatorio()
+        Dim m = Sessao.MDI()
+        m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
+        f.opCand(0).Value = True
+        f.CRMATR1.CR_SetPessoa(2)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Dim p = Application.OpenForms.OfType(Of Saude.f76ExamePorColaboradorImprime)().Single()
+        p.optOpc(2).Value = True
+        p.mskDataInicio.Text = "01/02/2024"
+        p.mskDataFinal.Text = "01/01/2024"
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim sAntes = CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Assert.Contains("A data inicial é maior que a data final!", Vistos())
+        Assert.Equal(sAntes, CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+
+        p.mskDataFinal.Text = "31/12/2024"
+        CRStubs.DialogAnswers.Shown.Clear()
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Assert.Equal("", Vistos())
+        Dim sRel = Relatorio()
+        Assert.Contains("roexcl", sRel)
+        Assert.Contains("{MATRICULA_EXTERNA.mteCandidato} = 0 AND {MATRICULA_EXTERNA.mteCodPessoa} = 2 AND {EXAME_MEDICO_PESSOA.expDataExame} >= Date(2024,2,1) AND {EXAME_MEDICO_PESSOA.expDataExame} <= Date(2024,12,31)", sRel)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub EditorDeExameRecusaSemExameDataInvalidaEExameRepetido()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19RP', 'Exame 19 repetido', 1, 3)")
+        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19RP', '2024-06-03', '001', 1, 1, '1')")
+        m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
+        f.opCand(0).Value = True
+        f.CRMATR1.CR_SetPessoa(1)
+        Dim vVistos As New List(Of String)
+        Sessao.AoAbrir(Of Saude.f76ExamePorColabEditaNew)(
+            Sub(d)
+                Dim txeData = Ctl(Of VBLibrary.VB6MaskEdBox)(d, "txeData")
+                txeData.Text = "03/06/2024"
+                d.CRTBAR1.CR_ClicaBotao(SALVA)
+                vVistos.Add(Vistos())
+                CRStubs.DialogAnswers.Shown.Clear()
+                Escolhe("19RP")
+                d.cmdPLst(0).PerformClick()
+                txeData.Text = "31/02/2024"
+                d.CRTBAR1.CR_ClicaBotao(SALVA)
+                vVistos.Add(Vistos())
+                CRStubs.DialogAnswers.Shown.Clear()
+                txeData.Text = "03/06/2024"
+                d.CRTBAR1.CR_ClicaBotao(SALVA)
+                vVistos.Add(Vistos())
+                CRStubs.DialogAnswers.Queue.Enqueue(7)
+            End Sub)
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
+        CRPLst80.PL.AutoEscolha = Nothing
+        Assert.Equal(3, vVistos.Count)
+        Assert.Contains("Código não informado", vVistos(0))
+        Assert.Contains("Data inválida", vVistos(1))
+        Assert.Contains("já cadastrado", vVistos(2))
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM EXAME_MEDICO_PESSOA WHERE expCodExameMedico='19RP'")))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
 
 ''' <summary>
