@@ -352,6 +352,9 @@ Trata_Erro:
                 ' Called for each person before any of their rows are written.
                 .ExcluiPessoa()
             End With
+            ' The row type is per person, so the blank risk row below is not skipped for a
+            ' person because the one before ended on a risk row.
+            iNroReg = 0
             vCodCargo = oModObj.CR_f76GetCodCargoPessoa(oSauASO.CodPessoa)
             ' When a specific cargo is chosen, people with any other cargo are skipped.
             If Me.txCodCargo.Text <> "" Then

@@ -296,6 +296,37 @@ Public Class ExamesAfastamentosTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub AtestadoDeSaudeOcupacionalEmiteParaQuemFezOExame()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AO', 'Periódico 19', 1, 3)")
+        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES " &
+             "(1, '19AO', '2024-07-01', '001', 1, 3, '1'), (2, '19AO', '2024-07-01', '001', 1, 3, '1'), (3, '19AO', '2024-07-02', '001', 1, 3, '1')")
+        m.Toolbar.Buttons("ASO").PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76AtestSauOcupNew)().Single()
+        f.cbFilial.ListIndex = 0
+        f.txeData.Text = "01/07/2024"
+        f.txeDataEmissao.Text = "02/07/2024"
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Assert.Contains("Campo obrigatório", Vistos())
+
+        Escolhe("19AO")
+        f.cmdPLst(1).PerformClick()
+        CRPLst80.PL.AutoEscolha = Nothing
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Assert.Equal("", Vistos())
+        Assert.Equal("1,2", Sessao.Valor("SELECT GROUP_CONCAT(DISTINCT asoCodPessoa ORDER BY asoCodPessoa) FROM SAU_ASO WHERE asoCodExameMedico='19AO'"))
+        Assert.Equal(#7/2/2024#, CDate(Sessao.Valor("SELECT MIN(asoESDtAso) FROM SAU_ASO WHERE asoCodExameMedico='19AO'")))
+        Dim iLote = CInt(Sessao.Valor("SELECT MAX(asoNroReg) FROM SAU_ASO WHERE asoCodExameMedico='19AO'"))
+        Dim sRel = Relatorio()
+        Assert.Contains("roraso", sRel)
+        Assert.Contains("{SAU_ASO.asoNroReg}=" & iLote, sRel)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal(0, CInt(Sessao.Valor("SELECT MAX(asoNroReg) FROM SAU_ASO WHERE asoCodExameMedico='19AO'")))
+    End Sub
+
 End Class
 
 ''' <summary>
