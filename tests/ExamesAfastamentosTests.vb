@@ -327,6 +327,47 @@ Public Class ExamesAfastamentosTests
         Assert.Equal(0, CInt(Sessao.Valor("SELECT MAX(asoNroReg) FROM SAU_ASO WHERE asoCodExameMedico='19AO'")))
     End Sub
 
+    <Fact>
+    Public Sub ConsultaIncluiListaImprimeEExclui()
+        Dim m = Sessao.MDI()
+        ComoMedico(
+            Sub()
+                m.mnuExmOpc(8).PerformClick()
+                Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
+                f.CRMATR1.CR_SetPessoa(2)
+                f.CRTBAR1.CR_ClicaBotao(INCLUI)
+                f.txeDataConsulta.Text = "05/08/2024"
+                f.txeHorario.Text = "09:15"
+                f.opTpAtend(0).Value = True
+                f.txMotivo.Text = "Dor lombar"
+                CRStubs.DialogAnswers.Shown.Clear()
+                f.CRTBAR1.CR_ClicaBotao(SALVA)
+                Assert.Equal("", Vistos())
+                Assert.Equal("Dor lombar", Sessao.Valor("SELECT cslMotivo FROM SAU_CONSULTA WHERE cslCodPessoa=2 AND cslHoraConsulta='0915'"))
+                Assert.Equal(1, CInt(Sessao.Valor("SELECT cslTipoAtendimento FROM SAU_CONSULTA WHERE cslCodPessoa=2 AND cslHoraConsulta='0915'")))
+
+                f.grConslt.ClickCell(Linha(f.grConslt, 0, "05/08/2024"), 0)
+                Assert.Equal("09:15", f.grConslt.TextMatrix(Linha(f.grConslt, 0, "05/08/2024"), 1))
+                f.cmdAtestado.PerformClick()
+                Assert.Contains("roates", Relatorio())
+                Assert.Contains("{SAU_CONSULTA.cslCodPessoa} = 2 AND {SAU_CONSULTA.cslDataConsulta} = Date(2024,8,5) AND {SAU_CONSULTA.cslHoraConsulta} = '0915'", Relatorio())
+                f.cmdReceita.PerformClick()
+                Assert.Contains("rorcmd", Relatorio())
+                f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+                Dim p = Application.OpenForms.OfType(Of Saude.f76ConsultaImprime)().Single()
+                p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+                Assert.Contains("rocons", Relatorio())
+                Assert.Contains("cslCodPessoa} = 2", Relatorio())
+                VBLibrary.VB6Methods.Unload6(p)
+                Assert.Equal("", Vistos())
+
+                CRStubs.DialogAnswers.Queue.Enqueue(6)
+                f.CRTBAR1.CR_ClicaBotao(EXCLUI)
+                Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CONSULTA WHERE cslCodPessoa=2 AND cslHoraConsulta='0915'")))
+                VBLibrary.VB6Methods.Unload6(f)
+            End Sub)
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -357,6 +398,27 @@ Friend Module ExA
     ''' </summary>
     Public Sub Escolhe(ByVal pCodigo As String)
         CRPLst80.PL.AutoEscolha = Function(t As DataTable) t.Rows.IndexOf(t.Select().FirstOrDefault(Function(x) Trim(CStr(x(0))) = pCodigo))
+    End Sub
+
+    ''' <summary>
+    ''' Runs pAcao with the session's user taken as a doctor, as O_fVerificaAcesso leaves the
+    ''' doctors' menu entries and toolbar buttons (Consultas, Histórico de Avaliação Clínica).
+    ''' </summary>
+    Public Sub ComoMedico(ByVal pAcao As Action)
+        Dim m = Sessao.MDI()
+        Dim bMedico = Saude.O_SAU.O_UsuarioMedico
+        Saude.O_SAU.O_UsuarioMedico = True
+        m.mnuExmOpc(8).Enabled = True
+        m.mnuExmOpc(12).Enabled = True
+        m.Toolbar.Buttons("HIST_AVAL").Enabled = True
+        Try
+            pAcao()
+        Finally
+            Saude.O_SAU.O_UsuarioMedico = bMedico
+            m.mnuExmOpc(8).Enabled = bMedico
+            m.mnuExmOpc(12).Enabled = bMedico
+            m.Toolbar.Buttons("HIST_AVAL").Enabled = bMedico
+        End Try
     End Sub
 
     ''' <summary>
