@@ -368,6 +368,74 @@ Public Class ExamesAfastamentosTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ConsultaProvidenciasEMedicamentosMovemOEstoque()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (3, '2024-08-06', '1030', 'Cefaleia')")
+        Exec("INSERT INTO SAU_LOCAL_MEDICAMENTO (slmCodEmpresa, slmNroFilial, slmCodLotacao, slmDenominacao) VALUES ('001', 1, '01', 'Ambulatório 19')")
+        Exec("INSERT INTO SAU_MEDICAMENTO (mdcCodEmpresa, mdcCodMedicamento, mdcDenomMedicamento, mdcTipoMedicamento, mdcTipoQuantidade) VALUES ('001', 1901, 'Dipirona 19', '01', 'CX')")
+        Exec("INSERT INTO SAU_MEDICAM_FARMACIA (smfCodEmpresa, smfNroFilial, smfCodLotacao, smfCodMedicamento, smfQuantidade) VALUES ('001', 1, '01', 1901, 10)")
+        Dim sHoje = "'" & Today.ToString("yyyy-MM-dd") & "'"
+        ComoMedico(
+            Sub()
+                m.mnuExmOpc(8).PerformClick()
+                Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
+                f.CRMATR1.CR_SetPessoa(3)
+                f.grConslt.ClickCell(Linha(f.grConslt, 0, "06/08/2024"), 0)
+                CRStubs.DialogAnswers.Shown.Clear()
+
+                f.SSTab1.Tab = 2
+                Escolhe("02")
+                f.cmdIncProvid.PerformClick()
+                Assert.Equal("02", Sessao.Valor("SELECT cspCodProvidencia FROM SAU_CONSULTA_PROVID WHERE cspCodPessoa=3 AND cspHoraConsulta='1030'"))
+                Assert.Equal("02 - Encaminhamento", f.lstProvid.List(0))
+                f.lstProvid.ListIndex = 0
+                CRStubs.DialogAnswers.Queue.Enqueue(6)
+                f.cmdExcProvid.PerformClick()
+                Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CONSULTA_PROVID WHERE cspCodPessoa=3")))
+
+                f.SSTab1.Tab = 3
+                Sessao.AoAbrir(Of Saude.f77ConsultaAgendaMedicam)(
+                    Sub(d)
+                        Escolhe("1")
+                        d.cmdPlst(0).PerformClick()
+                        d.grComposFarm.ClickCell(Linha(d.grComposFarm, 0, "1901"), 0)
+                        d.txQtde.Text = "3"
+                        d.CRTBAR1.CR_ClicaBotao(SALVA)
+                    End Sub)
+                f.cmdInclMedic.PerformClick()
+                Assert.Equal(3.0, CDbl(Sessao.Valor("SELECT scmQuantidade FROM SAU_CONSULTA_MEDICAMENTO WHERE scmCodPessoa=3 AND scmCodMedicamento=1901")))
+                Assert.Equal(7.0, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
+                Assert.Equal(3.0, CDbl(Sessao.Valor("SELECT mmvQtdeMovimentada FROM SAU_MEDICAMENTO_MOVIM WHERE mmvCodMedicamento=1901 AND mmvOperacao='S' AND mmvDataRegistro=" & sHoje)))
+
+                Sessao.AoAbrir(Of Saude.f77ConsultaAgendaMedicam)(
+                    Sub(d)
+                        d.cmdPlst(0).PerformClick()
+                        d.grComposFarm.ClickCell(Linha(d.grComposFarm, 0, "1901"), 0)
+                        d.txQtde.Text = "2"
+                        d.CRTBAR1.CR_ClicaBotao(SALVA)
+                    End Sub)
+                f.cmdInclMedic.PerformClick()
+                Assert.Contains("Registro já cadastrado", Vistos())
+                Assert.Equal(7.0, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
+                CRStubs.DialogAnswers.Shown.Clear()
+
+                f.grComposFarm.ClickCell(Linha(f.grComposFarm, 0, "1901"), 0)
+                f.cmdExcMedic.PerformClick()
+                Assert.Contains("Informe a farmácia", Vistos())
+                f.cmdPlst(4).PerformClick()
+                CRStubs.DialogAnswers.Shown.Clear()
+                CRStubs.DialogAnswers.Queue.Enqueue(6)
+                f.cmdExcMedic.PerformClick()
+                CRPLst80.PL.AutoEscolha = Nothing
+                Assert.Equal("Exclusão: Confirma a exclusão?", Vistos())
+                Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CONSULTA_MEDICAMENTO WHERE scmCodMedicamento=1901")))
+                Assert.Equal(10.0, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
+                Assert.Equal(3.0, CDbl(Sessao.Valor("SELECT mmvQtdeMovimentada FROM SAU_MEDICAMENTO_MOVIM WHERE mmvCodMedicamento=1901 AND mmvOperacao='E' AND mmvDataRegistro=" & sHoje)))
+                VBLibrary.VB6Methods.Unload6(f)
+            End Sub)
+    End Sub
+
 End Class
 
 ''' <summary>
