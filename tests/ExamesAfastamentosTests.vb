@@ -436,6 +436,39 @@ Public Class ExamesAfastamentosTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ProntuarioDaConsultaIncluiEExcluiDiagnostico()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (1, '2024-08-07', '1400', 'Febre')")
+        Exec("INSERT INTO SAU_DOENCA (sdcCodEmpresa, sdcCodDoenca, sdcDenomDoenca, sdcCID) VALUES ('001', 1919, 'Gripe 19', 'J11')")
+        ComoMedico(
+            Sub()
+                m.mnuExmOpc(8).PerformClick()
+                Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
+                f.CRMATR1.CR_SetPessoa(1)
+                f.grConslt.ClickCell(Linha(f.grConslt, 0, "07/08/2024"), 0)
+                Dim sLinha As String = Nothing
+                Sessao.AoAbrir(Of Saude.f76ConsultaProntuario)(
+                    Sub(d)
+                        Escolhe("1919")
+                        d.CRTBAR1.CR_ClicaBotao(INCLUI)
+                        CRPLst80.PL.AutoEscolha = Nothing
+                        Dim r = Linha(d.grDcPess, 2, "1919")
+                        sLinha = String.Join("|", Enumerable.Range(0, 5).Select(Function(c) d.grDcPess.TextMatrix(r, c)))
+                        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_DOENCA_PESSOA WHERE sdpCodPessoa=1 AND sdpCodDoenca=1919 AND sdpHoraConsulta='1400'")))
+                        d.grDcPess.ClickCell(r, 0)
+                        CRStubs.DialogAnswers.Queue.Enqueue(6)
+                        d.CRTBAR1.CR_ClicaBotao(EXCLUI)
+                    End Sub)
+                CRStubs.DialogAnswers.Shown.Clear()
+                f.cmdDoencas.PerformClick()
+                Assert.Equal("Confirmação: Confirma a exclusão?", Vistos())
+                Assert.Equal("07/08/2024|14:00|1919|Gripe 19|J11", sLinha)
+                Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_DOENCA_PESSOA WHERE sdpCodDoenca=1919")))
+                VBLibrary.VB6Methods.Unload6(f)
+            End Sub)
+    End Sub
+
 End Class
 
 ''' <summary>
