@@ -3,8 +3,8 @@ Imports VBLibrary
 Friend Class f76HistoricoAfastamentosConsNv
 	Inherits VBLibrary.VB6Form
 
-    ' Names this screen uses unqualified: toolbar buttons (Sai, as f76HistoricoAfastamentosNv does there; Edita; Cancela re-lists), privileges.
-    Private Const enTBFiltra As Short = CRToolBar80.crEnumTBBotoes.SAI
+    ' Names this screen uses unqualified: toolbar buttons (Salva writes what the edit form handed back, as f76HistoricoAfastamentosNv does there; Edita; Cancela re-lists), privileges.
+    Private Const enTBFiltra As Short = CRToolBar80.crEnumTBBotoes.CR_TB_SALVA
     Private Const enTBAltera As Short = CRToolBar80.crEnumTBBotoes.EDITA
     Private Const enTBAtualiza As Short = CRToolBar80.crEnumTBBotoes.CANCELA
     Private Const enPrivInclusao As Integer = CRSegMgr80.crEnumPrivilegios.Incluir

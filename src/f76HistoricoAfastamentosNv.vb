@@ -8,8 +8,8 @@ Imports CRLibMatric
 Friend Class f76HistoricoAfastamentosNv
     Inherits VBLibrary.VB6Form
 
-    ' Names this screen uses unqualified: toolbar buttons (INCLUI is the Cancela that re-lists), privileges W/A/P, the person selector's settings.
-    Private Const SAI As Short = CRToolBar80.crEnumTBBotoes.SAI
+    ' Names this screen uses unqualified: toolbar buttons (SAI is the Salva that writes what the edit form handed back, INCLUI is the Cancela that re-lists), privileges W/A/P, the person selector's settings.
+    Private Const SAI As Short = CRToolBar80.crEnumTBBotoes.CR_TB_SALVA
     Private Const CONSULTA As Short = CRToolBar80.crEnumTBBotoes.EDITA
     Private Const INCLUI As Short = CRToolBar80.crEnumTBBotoes.CANCELA
     Private Const W As Integer = CRSegMgr80.crEnumPrivilegios.Incluir

@@ -469,6 +469,49 @@ Public Class ExamesAfastamentosTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AfastamentoIncluiEditaEExclui()
+        Dim m = Sessao.MDI()
+        Dim dIni = New Date(Today.Year, Today.Month, 1)
+        m.mnuExmOpc(9).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
+        f.CRMATR1.CR_SetPessoa(2)
+        Sessao.AoAbrir(Of Saude.f76HistoricoAfastEditaNv)(
+            Sub(d)
+                Escolhe("01")
+                d.cmdPlst1(0).PerformClick()
+                CRPLst80.PL.AutoEscolha = Nothing
+                d.txeData.Text = dIni.ToString("dd/MM/yyyy")
+                d.txeDataRetorno.Text = dIni.AddDays(2).ToString("dd/MM/yyyy")
+                d.txNroRegistro.Text = "1902"
+                d.CRTBAR1.CR_ClicaBotao(SALVA)
+            End Sub)
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
+        Assert.Equal("", Vistos())
+        Dim sChave = " FROM HIST_AFASTAMENTO WHERE hafCodPessoa=2 AND hafTipoAfastamento='01' AND hafDataInicioAfast='" & dIni.ToString("yyyy-MM-dd") & "'"
+        Assert.Equal(dIni.AddDays(2), CDate(Sessao.Valor("SELECT hafDataRetorno" & sChave)))
+        Assert.Equal(102, CInt(Sessao.Valor("SELECT hafNroMatrExterno" & sChave)))
+        Assert.Equal("4|" & dIni.AddDays(2).ToString("yyyy-MM-dd") & " 00:00:00", Sessao.Valor("SELECT CONCAT(sitCodSituacao, '|', sitDataFim) FROM SITUACAO_PESSOA WHERE sitCodPessoa=2 AND sitDataInicio='" & dIni.ToString("yyyy-MM-dd") & "'"))
+        Dim r = Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy"))
+        Assert.Equal("Doença", f.grCot.TextMatrix(r, 2))
+
+        f.grCot.ClickCell(r, 0)
+        Sessao.AoAbrir(Of Saude.f76HistoricoAfastEditaNv)(
+            Sub(d)
+                d.txeDataRetorno.Text = dIni.AddDays(4).ToString("dd/MM/yyyy")
+                d.CRTBAR1.CR_ClicaBotao(SALVA)
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(EDITA)
+        Assert.Equal(dIni.AddDays(4), CDate(Sessao.Valor("SELECT hafDataRetorno" & sChave)))
+
+        f.grCot.ClickCell(Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy")), 0)
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*)" & sChave)))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
 
 ''' <summary>
