@@ -512,6 +512,67 @@ Public Class ExamesAfastamentosTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub ComplementacaoDoAcidenteSalvaCustosEEmiteCAT()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (3, '2024-09-02', '02', '001', 1, 103)")
+        m.mnuExmOpc(9).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
+        f.CRMATR1.CR_SetPessoa(3)
+        Dim r = Linha(f.grCot, 0, "02/09/2024")
+        Assert.Equal("Sim", f.grCot.TextMatrix(r, 21))
+        f.grCot.ClickCell(r, 0)
+        ' The costs tab is CST0068's.
+        ComoCliente("CST0068", Sub() f.cmdComplem.PerformClick())
+        Dim c = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastComplemento)().Single()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Escolhe("1")
+        c.SSTab1.Tab = 2
+        c.cmdPlst(1).PerformClick()
+        c.cmdPlst(4).PerformClick()
+        Escolhe("753030000")
+        Sessao.AoAbrir(Of Saude.f77InfLatPartAtingida)(
+            Sub(l)
+                l.opESLateralidade(1).Value = True
+                l.cmdOK.PerformClick()
+            End Sub)
+        c.SSTab1.Tab = 3
+        c.cmdIncPAtg.PerformClick()
+        CRPLst80.PL.AutoEscolha = Nothing
+        Assert.Equal("753030000(Lat.:E)-Cabeça", c.lstPartAtg.List(0))
+        c.CRTBAR1.CR_ClicaBotao(SALVA)
+        Assert.Equal("", Vistos())
+        Dim sChave = " FROM HIST_ACIDTRAB_DOENCA_OCUP WHERE hacCodPessoa=3 AND hacTipoAfastamento='02' AND hacDataInicioAfast='2024-09-02'"
+        Assert.Equal("1|1|753030000(Lat.:E)-Cabeça&", Sessao.Valor("SELECT CONCAT(hacCodAcidTrabalho, '|', hacGravidade, '|', hacLocalAtingido)" & sChave))
+
+        Sessao.AoAbrir(Of Saude.f77CadCustoAcidente)(
+            Sub(k)
+                k.CRTBAR1.CR_ClicaBotao(INCLUI)
+                k.txeDataOcorrencia.Text = "03/09/2024"
+                Escolhe("02")
+                k.cmdCodigoCusto.PerformClick()
+                k.txValorCusto.Text = "80,00"
+                k.CRTBAR1.CR_ClicaBotao(SALVA)
+                k.CRTBAR1.CR_ClicaBotao(SAI)
+            End Sub)
+        c.SSTab1.Tab = 6
+        c.SSTab2.Tab = 0
+        c.cmdCustos.PerformClick()
+        CRPLst80.PL.AutoEscolha = Nothing
+        Assert.Equal(80.0, CDbl(Sessao.Valor("SELECT ValorCusto FROM SAU_POS_ACID_TRAB_CUSTO WHERE CodPessoa=3 AND TipoAfastamento='02' AND CodigoCusto='02'")))
+        Assert.Equal("02", Ctl(Of VBLibrary.VB6MSFlexGrid)(c, "grGrid").TextMatrix(1, 1))
+
+        c.cmdImprime.PerformClick()
+        Dim p = Application.OpenForms.OfType(Of Saude.fCatImp)().Single()
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Assert.Equal("", Vistos())
+        Assert.Contains("rorcat", Relatorio())
+        Assert.Contains("{HIST_ACIDTRAB_DOENCA_OCUP.hacCodPessoa} = 3 AND {HIST_ACIDTRAB_DOENCA_OCUP.hacDataInicioAfast} = Date(2024,9,2)", Relatorio())
+        Assert.Contains("CNAE= '8610101'", Relatorio())
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -562,6 +623,25 @@ Friend Module ExA
             m.mnuExmOpc(8).Enabled = bMedico
             m.mnuExmOpc(12).Enabled = bMedico
             m.Toolbar.Buttons("HIST_AVAL").Enabled = bMedico
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs pAcao with pId as the installation's customer id (the settings file's), for the jobs
+    ''' behind one, then puts the file's own back.
+    ''' </summary>
+    Public Sub ComoCliente(ByVal pId As String, ByVal pAcao As Action)
+        Dim sArq As String = Environment.GetEnvironmentVariable("SAUDE_INI")
+        If String.IsNullOrEmpty(sArq) Then sArq = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Saude.ini")
+        Dim vLinhas = System.IO.File.ReadAllLines(sArq)
+        Try
+            System.IO.File.WriteAllLines(sArq, vLinhas.Select(Function(l) If(l.StartsWith("CustomID="), "CustomID=" & pId, l)).ToArray())
+            Assert.True(CR77LibLogin.CR_f77BuscaConfiguracao())
+            Assert.Equal(pId, CR77LibLogin.HSIS.CustomID)
+            pAcao()
+        Finally
+            System.IO.File.WriteAllLines(sArq, vLinhas)
+            CR77LibLogin.CR_f77BuscaConfiguracao()
         End Try
     End Sub
 
