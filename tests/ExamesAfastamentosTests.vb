@@ -573,6 +573,62 @@ Public Class ExamesAfastamentosTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub AfastamentosImprimeHistoricoEProtocolo()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (1, '2024-10-01', '01', '001', 1, 101)")
+        m.mnuExmOpc(9).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
+        f.CRMATR1.CR_SetPessoa(1)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Dim p = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastImp)().Single()
+        p.cmdDesmTpAfTodos.PerformClick()
+        CRStubs.DialogAnswers.Shown.Clear()
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Assert.Contains("Nenhum Tipo de Afastamente foi selecionado", Vistos())
+        p.lstTpAfast.Selected(0) = True
+        p.optOpc(2).Value = True
+        p.txeDataInicio.Text = "01/10/2024"
+        p.txeDataFinal.Text = "31/10/2024"
+        CRStubs.DialogAnswers.Shown.Clear()
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Assert.Equal("", Vistos())
+        Dim sRel = Relatorio()
+        Assert.Contains("rahsaf", sRel)
+        Assert.Contains("{MATRICULA_EXTERNA.mteNroMatrExterno} = 101", sRel)
+        Assert.Contains("{HIST_AFASTAMENTO.hafDataInicioAfast} In Date(2024,10,1) To Date(2024,10,31) AND {HIST_AFASTAMENTO.hafTipoAfastamento} in ['01']", sRel)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+
+        ComoCliente("CST0132",
+            Sub()
+                m.mnuExmOpc(9).PerformClick()
+                f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
+                f.CRMATR1.CR_SetPessoa(1)
+                f.grCot.ClickCell(Linha(f.grCot, 0, "01/10/2024"), 0)
+                f.cmdNroProtocolo.PerformClick()
+                Assert.Contains("pratme", Relatorio())
+                Assert.Contains("{MATRICULA_EXTERNA.mtecodPessoa}=1 AND {HIST_AFASTAMENTO.HAFDATAINICIOAFAST}=Date(2024,10,1) AND {HIST_AFASTAMENTO.HAFTIPOAFASTAMENTO}='01'", Relatorio())
+                VBLibrary.VB6Methods.Unload6(f)
+            End Sub)
+
+        ComoCliente("CST0068",
+            Sub()
+                m.mnuExmOpc(9).PerformClick()
+                f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
+                f.CRMATR1.CR_SetPessoa(1)
+                f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+                Dim n = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastImpNew)().Single()
+                n.opAfast(1).Value = True
+                n.chkCustos.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+                n.CRTBAR1.CR_ClicaBotao(IMPRIME)
+                Assert.Equal("", Vistos())
+                Assert.Contains("racsac", Relatorio())
+                VBLibrary.VB6Methods.Unload6(n)
+                VBLibrary.VB6Methods.Unload6(f)
+            End Sub)
+    End Sub
+
 End Class
 
 ''' <summary>
