@@ -629,6 +629,43 @@ Public Class ExamesAfastamentosTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AfastamentosDaConsultaIncluiEImprime()
+        Dim m = Sessao.MDI()
+        Dim dIni = New Date(Today.Year, Today.Month, 1)
+        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAfastamento, cslDataAfastamento, cslTipoAfastamento) VALUES (3, '2024-08-08', '0800', 'Entorse', 1, '" & dIni.ToString("yyyy-MM-dd") & "', '01')")
+        ComoMedico(
+            Sub()
+                m.mnuExmOpc(8).PerformClick()
+                Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
+                f.CRMATR1.CR_SetPessoa(3)
+                f.grConslt.ClickCell(Linha(f.grConslt, 0, "08/08/2024"), 0)
+                f.cmdAfastamentos.PerformClick()
+                Dim a = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosConsNv)().Single()
+                Sessao.AoAbrir(Of Saude.f76HistoricoAfastEditaNv)(
+                    Sub(d)
+                        d.txNroRegistro.Text = "1903"
+                        d.CRTBAR1.CR_ClicaBotao(SALVA)
+                    End Sub)
+                CRStubs.DialogAnswers.Shown.Clear()
+                a.CRTBAR1.CR_ClicaBotao(INCLUI)
+                Assert.Equal("", Vistos())
+                Assert.Equal(1903, CInt(Sessao.Valor("SELECT hafNroRegistro FROM HIST_AFASTAMENTO WHERE hafCodPessoa=3 AND hafTipoAfastamento='01' AND hafDataInicioAfast='" & dIni.ToString("yyyy-MM-dd") & "'")))
+                Assert.Equal("01", a.grCot.TextMatrix(Linha(a.grCot, 0, dIni.ToString("dd/MM/yyyy")), 1))
+
+                a.CRTBAR1.CR_ClicaBotao(IMPRIME)
+                Dim p = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastImpConsNv)().Single()
+                p.opAfast(0).Value = True
+                p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+                Assert.Equal("", Vistos())
+                Assert.Contains("rahsaf", Relatorio())
+                Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 3", Relatorio())
+                VBLibrary.VB6Methods.Unload6(p)
+                VBLibrary.VB6Methods.Unload6(a)
+                VBLibrary.VB6Methods.Unload6(f)
+            End Sub)
+    End Sub
+
 End Class
 
 ''' <summary>
