@@ -666,6 +666,35 @@ Public Class ExamesAfastamentosTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub RegistroDeAtestadosEditaEImprime()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAtestado) VALUES (2, '2024-08-09', '1115', 'Atestado 19', 1), (2, '2024-08-10', '1115', 'Sem atestado', 0)")
+        m.mnuExmOpc(10).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f77Atestado)().Single()
+        f.CRMATR1.CR_SetPessoa(2)
+        Assert.Equal("09/08/2024", f.grConslt.TextMatrix(1, 0))
+        Assert.Equal("", f.grConslt.TextMatrix(2, 0))
+        f.grConslt.ClickCell(1, 0)
+        f.CRTBAR1.CR_ClicaBotao(EDITA)
+        f.txNroDiasAfast.Text = "3"
+        f.txObservacao.Text = "Repouso de 3 dias"
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
+        Assert.Equal("", Vistos())
+        Assert.Equal("3|Repouso de 3 dias|Atestado 19", Sessao.Valor("SELECT CONCAT(cslNroDiasAfastamento, '|', cslObservacao, '|', cslMotivo) FROM SAU_CONSULTA WHERE cslCodPessoa=2 AND cslHoraConsulta='1115' AND cslAtestado=1"))
+
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Dim p = Application.OpenForms.OfType(Of Saude.f77AtestadosImprime)().Single()
+        p.optOpc(1).Value = True
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Assert.Equal("", Vistos())
+        Assert.Contains("rocoat", Relatorio())
+        Assert.Contains("{SAU_CONSULTA.cslCodPessoa} = 2 AND {SAU_CONSULTA.cslDataConsulta} = Date(2024,8,9) AND {SAU_CONSULTA.cslHoraConsulta} = '1115' AND {SAU_CONSULTA.cslAtestado}=1", Relatorio())
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
 
 ''' <summary>
