@@ -124,6 +124,9 @@ Friend Class f76HistAvalClinica
 					tbGrupos(iNroQst) = .CodDetAssunto
 					tbQuesitos(iNroQst) = .CodQuisito
 					tbQuesVld(iNroQst) = 1
+				Else
+					' A group without items adds no row, so its slot is given back.
+					iNroQst = iNroQst - 1
 				End If 
 				.LeProximo()
 			Loop 

@@ -695,6 +695,35 @@ Public Class ExamesAfastamentosTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub HistoricoDeAvaliacaoClinicaMostraRespostasPorData()
+        Dim m = Sessao.MDI()
+        Exec("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (91, 'Texto 19', 1, 1)")
+        Exec("INSERT INTO GRUPAVAL (cadCodDetAssunto, cadDenominacao) VALUES ('18', 'Grupo sem quesitos'), ('19', 'Hábitos')")
+        Exec("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('19', '19H', 'Pratica esporte', 91)")
+        Exec("INSERT INTO SAU_AVALIACAO (savCodPessoa, savCodExameMedico, savDataExame, savPeso, savAltura) VALUES (2, '19HA', '2023-03-01', 70.5, 1.8), (2, '19HA', '2024-03-01', 72, 1.8)")
+        Exec("INSERT INTO SAU_AVALIACAO_QUISITOS (saqCodPessoa, saqCodExameMedico, saqDataExame, saqCodGrupoAval, saqCodQuesito, saqRespTextoCurta, saqIdRespLongo) VALUES (2, '19HA', '2024-03-01', '19', '19H', 'Futebol', 0)")
+        ComoMedico(
+            Sub()
+                m.Toolbar.Buttons("HIST_AVAL").PerformClick()
+                Dim f = Application.OpenForms.OfType(Of Saude.f76HistAvalClinica)().Single()
+                Dim vItens = Enumerable.Range(0, f.lstQuesitos.ListCount).Select(Function(i) Trim(f.lstQuesitos.List(i))).ToList()
+                f.lstQuesitos.Selected(vItens.IndexOf("Peso")) = True
+                f.lstQuesitos.Selected(vItens.IndexOf("Pratica esporte")) = True
+                CRStubs.DialogAnswers.Shown.Clear()
+                f.CRMATR1.CR_SetPessoa(2)
+                Assert.Equal("", Vistos())
+                Dim g = f.grExmPess
+                Dim vLinhas = Enumerable.Range(0, 3).Select(Function(r) String.Join("|", Enumerable.Range(3, 3).Select(Function(c) Trim(g.TextMatrix(r, c))))).ToArray()
+                Assert.Equal("Denominação|01/03/2023|01/03/2024", vLinhas(0))
+                Assert.Equal("Peso|70,50|72,00", vLinhas(1))
+                Assert.Equal("Pratica esporte||Clique Aqui        Futebol", vLinhas(2))
+                g.ClickCell(2, 5)
+                Assert.Equal("Futebol", f.txObserv.Text)
+                VBLibrary.VB6Methods.Unload6(f)
+            End Sub)
+    End Sub
+
 End Class
 
 ''' <summary>
