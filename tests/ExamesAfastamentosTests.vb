@@ -476,18 +476,24 @@ Public Class ExamesAfastamentosTests
         m.mnuExmOpc(9).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
         f.CRMATR1.CR_SetPessoa(2)
+        Dim sRecusa As String = Nothing
         Sessao.AoAbrir(Of Saude.f76HistoricoAfastEditaNv)(
             Sub(d)
                 Escolhe("01")
                 d.cmdPlst1(0).PerformClick()
                 CRPLst80.PL.AutoEscolha = Nothing
-                d.txeData.Text = dIni.ToString("dd/MM/yyyy")
+                d.txeData.Text = dIni.AddDays(3).ToString("dd/MM/yyyy")
                 d.txeDataRetorno.Text = dIni.AddDays(2).ToString("dd/MM/yyyy")
                 d.txNroRegistro.Text = "1902"
+                d.CRTBAR1.CR_ClicaBotao(SALVA)
+                sRecusa = Vistos()
+                CRStubs.DialogAnswers.Shown.Clear()
+                d.txeData.Text = dIni.ToString("dd/MM/yyyy")
                 d.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         CRStubs.DialogAnswers.Shown.Clear()
         f.CRTBAR1.CR_ClicaBotao(INCLUI)
+        Assert.Equal("Crítica: A data inicial é maior que a data final!", sRecusa)
         Assert.Equal("", Vistos())
         Dim sChave = " FROM HIST_AFASTAMENTO WHERE hafCodPessoa=2 AND hafTipoAfastamento='01' AND hafDataInicioAfast='" & dIni.ToString("yyyy-MM-dd") & "'"
         Assert.Equal(dIni.AddDays(2), CDate(Sessao.Valor("SELECT hafDataRetorno" & sChave)))
@@ -738,7 +744,6 @@ Friend Module ExA
     ''' Every dialog text seen since Shown was last cleared.
     ''' </summary>
     Public Function Vistos() As String
-        System.IO.File.AppendAllText("/tmp/i19/vistos.txt", String.Join(" | ", CRStubs.DialogAnswers.Shown) & vbLf) 'DEBUG
         Return String.Join(" | ", CRStubs.DialogAnswers.Shown)
     End Function
 
