@@ -475,7 +475,7 @@ Public Class ExamesAfastamentosTests
         Dim dIni = New Date(Today.Year, Today.Month, 1)
         m.mnuExmOpc(9).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
-        f.CRMATR1.CR_SetPessoa(2)
+        f.CRMATR1.CR_SetPessoa(Pessoa(1901))
         Dim sRecusa As String = Nothing
         Sessao.AoAbrir(Of Saude.f76HistoricoAfastEditaNv)(
             Sub(d)
@@ -495,10 +495,10 @@ Public Class ExamesAfastamentosTests
         f.CRTBAR1.CR_ClicaBotao(INCLUI)
         Assert.Equal("Crítica: A data inicial é maior que a data final!", sRecusa)
         Assert.Equal("", Vistos())
-        Dim sChave = " FROM HIST_AFASTAMENTO WHERE hafCodPessoa=2 AND hafTipoAfastamento='01' AND hafDataInicioAfast='" & dIni.ToString("yyyy-MM-dd") & "'"
+        Dim sChave = " FROM HIST_AFASTAMENTO WHERE hafCodPessoa=1901 AND hafTipoAfastamento='01' AND hafDataInicioAfast='" & dIni.ToString("yyyy-MM-dd") & "'"
         Assert.Equal(dIni.AddDays(2), CDate(Sessao.Valor("SELECT hafDataRetorno" & sChave)))
-        Assert.Equal(102, CInt(Sessao.Valor("SELECT hafNroMatrExterno" & sChave)))
-        Assert.Equal("4|" & dIni.AddDays(2).ToString("yyyy-MM-dd") & " 00:00:00", Sessao.Valor("SELECT CONCAT(sitCodSituacao, '|', sitDataFim) FROM SITUACAO_PESSOA WHERE sitCodPessoa=2 AND sitDataInicio='" & dIni.ToString("yyyy-MM-dd") & "'"))
+        Assert.Equal(2001, CInt(Sessao.Valor("SELECT hafNroMatrExterno" & sChave)))
+        Assert.Equal("4|" & dIni.AddDays(2).ToString("yyyy-MM-dd") & " 00:00:00", Sessao.Valor("SELECT CONCAT(sitCodSituacao, '|', sitDataFim) FROM SITUACAO_PESSOA WHERE sitCodPessoa=1901 AND sitDataInicio='" & dIni.ToString("yyyy-MM-dd") & "'"))
         Dim r = Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy"))
         Assert.Equal("Doença", f.grCot.TextMatrix(r, 2))
 
@@ -521,7 +521,7 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ComplementacaoDoAcidenteSalvaCustosEEmiteCAT()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (3, '2024-09-02', '02', '001', 1, 103)")
+        Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (3, '2024-09-02', '02', '2024-09-10', '001', 1, 103)")
         m.mnuExmOpc(9).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
         f.CRMATR1.CR_SetPessoa(3)
@@ -582,7 +582,7 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub AfastamentosImprimeHistoricoEProtocolo()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (1, '2024-10-01', '01', '001', 1, 101)")
+        Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (1, '2024-10-01', '01', '2024-10-03', '001', 1, 101)")
         m.mnuExmOpc(9).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
         f.CRMATR1.CR_SetPessoa(1)
@@ -639,12 +639,12 @@ Public Class ExamesAfastamentosTests
     Public Sub AfastamentosDaConsultaIncluiEImprime()
         Dim m = Sessao.MDI()
         Dim dIni = New Date(Today.Year, Today.Month, 1)
-        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAfastamento, cslDataAfastamento, cslTipoAfastamento) VALUES (3, '2024-08-08', '0800', 'Entorse', 1, '" & dIni.ToString("yyyy-MM-dd") & "', '01')")
+        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAfastamento, cslDataAfastamento, cslTipoAfastamento) VALUES (1902, '2024-08-08', '0800', 'Entorse', 1, '" & dIni.ToString("yyyy-MM-dd") & "', '01')")
         ComoMedico(
             Sub()
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
-                f.CRMATR1.CR_SetPessoa(3)
+                f.CRMATR1.CR_SetPessoa(Pessoa(1902))
                 f.grConslt.ClickCell(Linha(f.grConslt, 0, "08/08/2024"), 0)
                 f.cmdAfastamentos.PerformClick()
                 Dim a = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosConsNv)().Single()
@@ -656,7 +656,7 @@ Public Class ExamesAfastamentosTests
                 CRStubs.DialogAnswers.Shown.Clear()
                 a.CRTBAR1.CR_ClicaBotao(INCLUI)
                 Assert.Equal("", Vistos())
-                Assert.Equal(1903, CInt(Sessao.Valor("SELECT hafNroRegistro FROM HIST_AFASTAMENTO WHERE hafCodPessoa=3 AND hafTipoAfastamento='01' AND hafDataInicioAfast='" & dIni.ToString("yyyy-MM-dd") & "'")))
+                Assert.Equal(1903, CInt(Sessao.Valor("SELECT hafNroRegistro FROM HIST_AFASTAMENTO WHERE hafCodPessoa=1902 AND hafTipoAfastamento='01' AND hafDataInicioAfast='" & dIni.ToString("yyyy-MM-dd") & "'")))
                 Assert.Equal("01", a.grCot.TextMatrix(Linha(a.grCot, 0, dIni.ToString("dd/MM/yyyy")), 1))
 
                 a.CRTBAR1.CR_ClicaBotao(IMPRIME)
@@ -665,7 +665,7 @@ Public Class ExamesAfastamentosTests
                 p.CRTBAR1.CR_ClicaBotao(IMPRIME)
                 Assert.Equal("", Vistos())
                 Assert.Contains("rahsaf", Relatorio())
-                Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 3", Relatorio())
+                Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 1902", Relatorio())
                 VBLibrary.VB6Methods.Unload6(p)
                 VBLibrary.VB6Methods.Unload6(a)
                 VBLibrary.VB6Methods.Unload6(f)
@@ -753,6 +753,20 @@ Friend Module ExA
     Public Sub Exec(ByVal pSQL As String)
         CR77LibLogin.HSIS.BDConexao.Execute(pSQL)
     End Sub
+
+    ''' <summary>
+    ''' An employee of filial 1 (lotação 02) of this test file's own, whose absences no other test
+    ''' touches; pMatricula is pCodigo + 100.
+    ''' </summary>
+    Public Function Pessoa(ByVal pCodigo As Integer) As Integer
+        Dim sCod = CStr(pCodigo)
+        Exec("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & sCod & ", '001', 1, " & (pCodigo + 100) & ", 'Pessoa " & sCod & "', 'EMP', 0, '01')")
+        Exec("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & sCod & ", '01')")
+        Exec("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & sCod & ", '1980-01-01', 1)")
+        Exec("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & sCod & ", '02', '2019-01-02')")
+        Exec("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & sCod & ", '02', '2019-01-02', '001', 1, " & (pCodigo + 100) & ")")
+        Return pCodigo
+    End Function
 
     ''' <summary>
     ''' Pick lists answer with the row whose first column is pCodigo.
