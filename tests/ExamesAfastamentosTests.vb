@@ -756,7 +756,7 @@ Friend Module ExA
 
     ''' <summary>
     ''' An employee of filial 1 (lotação 02) of this test file's own, whose absences no other test
-    ''' touches; pMatricula is pCodigo + 100.
+    ''' touches; the matrícula is pCodigo + 100.
     ''' </summary>
     Public Function Pessoa(ByVal pCodigo As Integer) As Integer
         Dim sCod = CStr(pCodigo)
