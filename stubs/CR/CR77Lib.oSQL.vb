@@ -10,6 +10,8 @@
 '   #decimal "12,5", "0,25", "1.234,56" or "12.5" → 12.5; nothing after # gives NULL.
 ' A NULL right after a column ("ON A.x = B.y NULL)") marks the outer side of a join, which the
 ' LEFT/RIGHT JOIN already says in MariaDB: it is dropped. "IN LIST (…)" is "IN (…)".
+'   col@     an "@" right after a column name and before a delimiter marks that side of a join
+'            as the outer one; MariaDB's LEFT/RIGHT JOIN already says so, so it is dropped.
 ' CR77Lib.oSQL also converts to CRSql80.CRSql, since callers assign it to variables of that type.
 Imports System.Globalization
 Imports System.Text
@@ -136,6 +138,8 @@ Namespace CR77Lib
                         End If
                         sb.Append(oLib.LiteralData(d.Value, 3))
                         i += 1 + m.Length
+                    ElseIf i > 0 AndAlso (Char.IsLetterOrDigit(SQL(i - 1)) OrElse SQL(i - 1) = "_"c) AndAlso FimDeValor(sResto) Then
+                        i += 1
                     Else
                         Dim mv As Match = rxDataVazia.Match(sResto)
                         If mv.Success Then
