@@ -7,18 +7,22 @@ Imports Saude.Tests.ExA
 ''' button and checked in the database or the report request.
 ''' </summary>
 Public Class ExamesAfastamentosTests
+    Public Sub New()
+        Sessao.BaseDaClasse(Me)
+    End Sub
+
 
     <Fact>
     Public Sub ExamesPorColaboradorIncluiListaEExcluiComCusto()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19EX', 'Exame 19', 1, 3)")
+        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19EX', 'Exame 19', 1, 3)")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
         f.CRMATR1.CR_SetPessoa(1)
         Sessao.AoAbrir(Of Saude.f76ExamePorColabEditaNew)(
             Sub(d)
-                Escolhe("19EX")
+                ExA.Escolhe("19EX")
                 d.cmdPLst(0).PerformClick()
                 Ctl(Of VBLibrary.VB6MaskEdBox)(d, "txeData").Text = "10/01/2024"
                 Ctl(Of VBLibrary.VB6ComboBox)(d, "cbTpExmOcup").ListIndex = 2
@@ -30,10 +34,10 @@ Public Class ExamesAfastamentosTests
         CRPLst80.PL.AutoEscolha = Nothing
         Assert.Equal("", Vistos())
         Assert.Equal(3, CInt(Sessao.Valor("SELECT expTipoExameOcup FROM EXAME_MEDICO_PESSOA WHERE expCodPessoa=1 AND expCodExameMedico='19EX'")))
-        Dim r = Linha(f.grExmPess, 0, "19EX")
+        Dim r = ExA.Linha(f.grExmPess, 0, "19EX")
         Assert.Equal("10/01/2024", f.grExmPess.TextMatrix(r, 3))
 
-        Exec("INSERT INTO SAU_EXAME_MEDICO_CUSTO_PESSOA (P_EmpExMed, CodExameMedico, CodPessoa, DataExame) VALUES ('001', '19EX', 1, '2024-01-10')")
+        ExA.Exec("INSERT INTO SAU_EXAME_MEDICO_CUSTO_PESSOA (P_EmpExMed, CodExameMedico, CodPessoa, DataExame) VALUES ('001', '19EX', 1, '2024-01-10')")
         f.grExmPess.ClickCell(r, 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(EXCLUI)
@@ -45,13 +49,13 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ExamePorColaboradorEditaComCustoDetalhado()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19CU', 'Exame 19 custo', 1, 3)")
-        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19CU', '2024-02-05', '001', 1, 1, '1')")
+        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19CU', 'Exame 19 custo', 1, 3)")
+        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19CU', '2024-02-05', '001', 1, 1, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
         f.CRMATR1.CR_SetPessoa(2)
-        f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19CU"), 0)
+        f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19CU"), 0)
         Dim sCusto As String = Nothing
         Sessao.AoAbrir(Of Saude.f76ExamePorColabEditaNew)(
             Sub(d)
@@ -81,12 +85,12 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub FichaDeAvaliacaoMedicaSalvaDadosEResposta()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AV', 'Exame 19 aval', 1, 3)")
-        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19AV', '2024-03-04', '001', 1, 1, '1')")
-        Exec("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 19, 'Dra. Dezenove')")
-        Exec("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (19, 'Texto curto', 1, 1)")
-        Exec("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('01', '19Q', 'Fumante', 19)")
-        Exec("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha, sfaCodAvaliacao, sfaCodQuesito, sfaTipoQuestao, sfaPartExmAdm, sfaSexo) VALUES ('001', 'F19', 'Ficha 19', '01', '19Q', 19, 1, 3)")
+        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AV', 'Exame 19 aval', 1, 3)")
+        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19AV', '2024-03-04', '001', 1, 1, '1')")
+        ExA.Exec("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 19, 'Dra. Dezenove')")
+        ExA.Exec("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (19, 'Texto curto', 1, 1)")
+        ExA.Exec("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('01', '19Q', 'Fumante', 19)")
+        ExA.Exec("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha, sfaCodAvaliacao, sfaCodQuesito, sfaTipoQuestao, sfaPartExmAdm, sfaSexo) VALUES ('001', 'F19', 'Ficha 19', '01', '19Q', 19, 1, 3)")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
@@ -94,7 +98,7 @@ Public Class ExamesAfastamentosTests
         Dim bMedico = Saude.O_SAU.O_UsuarioMedico
         Saude.O_SAU.O_UsuarioMedico = True
         Try
-            f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AV"), 0)
+            f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19AV"), 0)
             Assert.True(f.cmdParExmOcup.Enabled)
             Dim sNo As String = Nothing
             Sessao.AoAbrir(Of Saude.f76AvalClinica)(
@@ -129,13 +133,13 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub EmissaoDoASOGravaOsRegistrosEPedeORelatorio()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AS', 'Clínico 19', 1, 3), ('001', '19HM', 'Hemograma 19', 4, 3)")
-        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19AS', '2024-04-08', '001', 1, 3, '1'), (3, '19HM', '2024-04-01', '001', 1, 3, '1')")
+        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AS', 'Clínico 19', 1, 3), ('001', '19HM', 'Hemograma 19', 4, 3)")
+        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19AS', '2024-04-08', '001', 1, 3, '1'), (3, '19HM', '2024-04-01', '001', 1, 3, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
         f.CRMATR1.CR_SetPessoa(3)
-        f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AS"), 0)
+        f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19AS"), 0)
         f.cmdEmissaoAso.PerformClick()
         Dim a = Application.OpenForms.OfType(Of Saude.f76ExColAtestSauOcupNew)().Single()
         Ctl(Of VBLibrary.VB6TextBox)(a, "txNroDias").Text = "30"
@@ -155,8 +159,8 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ExameAudiometricoSalvaGraficoEHistoricoImprimem()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AU', 'Audiometria 19', 5, 3)")
-        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19AU', '2024-05-06', '001', 1, 3, '1')")
+        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AU', 'Audiometria 19', 5, 3)")
+        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19AU', '2024-05-06', '001', 1, 3, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
@@ -164,7 +168,7 @@ Public Class ExamesAfastamentosTests
         Dim bMedico = Saude.O_SAU.O_UsuarioMedico
         Saude.O_SAU.O_UsuarioMedico = True
         Try
-            f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AU"), 0)
+            f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19AU"), 0)
             f.cmdExmAudiometrico.PerformClick()
             Dim a = Application.OpenForms.OfType(Of Saude.f76ExameAudiometricoIndividual)().Single()
             CRStubs.DialogAnswers.Shown.Clear()
@@ -204,15 +208,15 @@ Public Class ExamesAfastamentosTests
         System.IO.Directory.CreateDirectory(sPasta)
         System.IO.File.WriteAllText(sPasta & "ASO_3_103_19DC_07052024_20240507_101010.PDF", "pdf")
         System.IO.File.WriteAllText(sPasta & "ASO_3_103_19XX_07052024_20240507_101010.PDF", "pdf")
-        Exec("INSERT INTO DOCUMENTO_GRUPO (CodGrupo, Denominacao) VALUES ('19G', 'Saúde 19')")
-        Exec("INSERT INTO DOCUMENTO_DETALHE (CodGrupo, CodDocumento, CodIdentificacao, Denominacao, Localizacao) VALUES ('19G', '19D', 'ASO_', 'aso assinado', '" & sPasta & "')")
-        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19DC', 'Clínico 19 doc', 1, 3)")
-        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19DC', '2024-05-07', '001', 1, 3, '1')")
+        ExA.Exec("INSERT INTO DOCUMENTO_GRUPO (CodGrupo, Denominacao) VALUES ('19G', 'Saúde 19')")
+        ExA.Exec("INSERT INTO DOCUMENTO_DETALHE (CodGrupo, CodDocumento, CodIdentificacao, Denominacao, Localizacao) VALUES ('19G', '19D', 'ASO_', 'aso assinado', '" & sPasta & "')")
+        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19DC', 'Clínico 19 doc', 1, 3)")
+        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19DC', '2024-05-07', '001', 1, 3, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
         f.CRMATR1.CR_SetPessoa(3)
-        f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19DC"), 0)
+        f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19DC"), 0)
         Dim sItens As String = Nothing, sDoc As String = Nothing
         Sessao.AoAbrir(Of Saude.f77CadDocumentoNew)(
             Sub(d)
@@ -260,8 +264,8 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub EditorDeExameRecusaSemExameDataInvalidaEExameRepetido()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19RP', 'Exame 19 repetido', 1, 3)")
-        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19RP', '2024-06-03', '001', 1, 1, '1')")
+        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19RP', 'Exame 19 repetido', 1, 3)")
+        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19RP', '2024-06-03', '001', 1, 1, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
@@ -274,7 +278,7 @@ Public Class ExamesAfastamentosTests
                 d.CRTBAR1.CR_ClicaBotao(SALVA)
                 vVistos.Add(Vistos())
                 CRStubs.DialogAnswers.Shown.Clear()
-                Escolhe("19RP")
+                ExA.Escolhe("19RP")
                 d.cmdPLst(0).PerformClick()
                 txeData.Text = "31/02/2024"
                 d.CRTBAR1.CR_ClicaBotao(SALVA)
@@ -299,8 +303,8 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub AtestadoDeSaudeOcupacionalEmiteParaQuemFezOExame()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AO', 'Periódico 19', 1, 3)")
-        Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES " &
+        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AO', 'Periódico 19', 1, 3)")
+        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES " &
              "(1, '19AO', '2024-07-01', '001', 1, 3, '1'), (2, '19AO', '2024-07-01', '001', 1, 3, '1'), (3, '19AO', '2024-07-02', '001', 1, 3, '1')")
         m.Toolbar.Buttons("ASO").PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76AtestSauOcupNew)().Single()
@@ -311,7 +315,7 @@ Public Class ExamesAfastamentosTests
         f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("Campo obrigatório", Vistos())
 
-        Escolhe("19AO")
+        ExA.Escolhe("19AO")
         f.cmdPLst(1).PerformClick()
         CRPLst80.PL.AutoEscolha = Nothing
         CRStubs.DialogAnswers.Shown.Clear()
@@ -346,8 +350,8 @@ Public Class ExamesAfastamentosTests
                 Assert.Equal("Dor lombar", Sessao.Valor("SELECT cslMotivo FROM SAU_CONSULTA WHERE cslCodPessoa=2 AND cslHoraConsulta='0915'"))
                 Assert.Equal(1, CInt(Sessao.Valor("SELECT cslTipoAtendimento FROM SAU_CONSULTA WHERE cslCodPessoa=2 AND cslHoraConsulta='0915'")))
 
-                f.grConslt.ClickCell(Linha(f.grConslt, 0, "05/08/2024"), 0)
-                Assert.Equal("09:15", f.grConslt.TextMatrix(Linha(f.grConslt, 0, "05/08/2024"), 1))
+                f.grConslt.ClickCell(ExA.Linha(f.grConslt, 0, "05/08/2024"), 0)
+                Assert.Equal("09:15", f.grConslt.TextMatrix(ExA.Linha(f.grConslt, 0, "05/08/2024"), 1))
                 f.cmdAtestado.PerformClick()
                 Assert.Contains("roates", Relatorio())
                 Assert.Contains("{SAU_CONSULTA.cslCodPessoa} = 2 AND {SAU_CONSULTA.cslDataConsulta} = Date(2024,8,5) AND {SAU_CONSULTA.cslHoraConsulta} = '0915'", Relatorio())
@@ -371,21 +375,21 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ConsultaProvidenciasEMedicamentosMovemOEstoque()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (3, '2024-08-06', '1030', 'Cefaleia')")
-        Exec("INSERT INTO SAU_LOCAL_MEDICAMENTO (slmCodEmpresa, slmNroFilial, slmCodLotacao, slmDenominacao) VALUES ('001', 1, '01', 'Ambulatório 19')")
-        Exec("INSERT INTO SAU_MEDICAMENTO (mdcCodEmpresa, mdcCodMedicamento, mdcDenomMedicamento, mdcTipoMedicamento, mdcTipoQuantidade) VALUES ('001', 1901, 'Dipirona 19', '01', 'CX')")
-        Exec("INSERT INTO SAU_MEDICAM_FARMACIA (smfCodEmpresa, smfNroFilial, smfCodLotacao, smfCodMedicamento, smfQuantidade) VALUES ('001', 1, '01', 1901, 10)")
+        ExA.Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (3, '2024-08-06', '1030', 'Cefaleia')")
+        ExA.Exec("INSERT INTO SAU_LOCAL_MEDICAMENTO (slmCodEmpresa, slmNroFilial, slmCodLotacao, slmDenominacao) VALUES ('001', 1, '01', 'Ambulatório 19')")
+        ExA.Exec("INSERT INTO SAU_MEDICAMENTO (mdcCodEmpresa, mdcCodMedicamento, mdcDenomMedicamento, mdcTipoMedicamento, mdcTipoQuantidade) VALUES ('001', 1901, 'Dipirona 19', '01', 'CX')")
+        ExA.Exec("INSERT INTO SAU_MEDICAM_FARMACIA (smfCodEmpresa, smfNroFilial, smfCodLotacao, smfCodMedicamento, smfQuantidade) VALUES ('001', 1, '01', 1901, 10)")
         Dim sHoje = "'" & Today.ToString("yyyy-MM-dd") & "'"
         ComoMedico(
             Sub()
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(3)
-                f.grConslt.ClickCell(Linha(f.grConslt, 0, "06/08/2024"), 0)
+                f.grConslt.ClickCell(ExA.Linha(f.grConslt, 0, "06/08/2024"), 0)
                 CRStubs.DialogAnswers.Shown.Clear()
 
                 f.SSTab1.Tab = 2
-                Escolhe("02")
+                ExA.Escolhe("02")
                 f.cmdIncProvid.PerformClick()
                 Assert.Equal("02", Sessao.Valor("SELECT cspCodProvidencia FROM SAU_CONSULTA_PROVID WHERE cspCodPessoa=3 AND cspHoraConsulta='1030'"))
                 Assert.Equal("02 - Encaminhamento", f.lstProvid.List(0))
@@ -397,9 +401,9 @@ Public Class ExamesAfastamentosTests
                 f.SSTab1.Tab = 3
                 Sessao.AoAbrir(Of Saude.f77ConsultaAgendaMedicam)(
                     Sub(d)
-                        Escolhe("1")
+                        ExA.Escolhe("1")
                         d.cmdPlst(0).PerformClick()
-                        d.grComposFarm.ClickCell(Linha(d.grComposFarm, 0, "1901"), 0)
+                        d.grComposFarm.ClickCell(ExA.Linha(d.grComposFarm, 0, "1901"), 0)
                         d.txQtde.Text = "3"
                         d.CRTBAR1.CR_ClicaBotao(SALVA)
                     End Sub)
@@ -411,7 +415,7 @@ Public Class ExamesAfastamentosTests
                 Sessao.AoAbrir(Of Saude.f77ConsultaAgendaMedicam)(
                     Sub(d)
                         d.cmdPlst(0).PerformClick()
-                        d.grComposFarm.ClickCell(Linha(d.grComposFarm, 0, "1901"), 0)
+                        d.grComposFarm.ClickCell(ExA.Linha(d.grComposFarm, 0, "1901"), 0)
                         d.txQtde.Text = "2"
                         d.CRTBAR1.CR_ClicaBotao(SALVA)
                     End Sub)
@@ -420,7 +424,7 @@ Public Class ExamesAfastamentosTests
                 Assert.Equal(7.0, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
                 CRStubs.DialogAnswers.Shown.Clear()
 
-                f.grComposFarm.ClickCell(Linha(f.grComposFarm, 0, "1901"), 0)
+                f.grComposFarm.ClickCell(ExA.Linha(f.grComposFarm, 0, "1901"), 0)
                 f.cmdExcMedic.PerformClick()
                 Assert.Contains("Informe a farmácia", Vistos())
                 f.cmdPlst(4).PerformClick()
@@ -439,21 +443,21 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ProntuarioDaConsultaIncluiEExcluiDiagnostico()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (1, '2024-08-07', '1400', 'Febre')")
-        Exec("INSERT INTO SAU_DOENCA (sdcCodEmpresa, sdcCodDoenca, sdcDenomDoenca, sdcCID) VALUES ('001', 1919, 'Gripe 19', 'J11')")
+        ExA.Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (1, '2024-08-07', '1400', 'Febre')")
+        ExA.Exec("INSERT INTO SAU_DOENCA (sdcCodEmpresa, sdcCodDoenca, sdcDenomDoenca, sdcCID) VALUES ('001', 1919, 'Gripe 19', 'J11')")
         ComoMedico(
             Sub()
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(1)
-                f.grConslt.ClickCell(Linha(f.grConslt, 0, "07/08/2024"), 0)
+                f.grConslt.ClickCell(ExA.Linha(f.grConslt, 0, "07/08/2024"), 0)
                 Dim sLinha As String = Nothing
                 Sessao.AoAbrir(Of Saude.f76ConsultaProntuario)(
                     Sub(d)
-                        Escolhe("1919")
+                        ExA.Escolhe("1919")
                         d.CRTBAR1.CR_ClicaBotao(INCLUI)
                         CRPLst80.PL.AutoEscolha = Nothing
-                        Dim r = Linha(d.grDcPess, 2, "1919")
+                        Dim r = ExA.Linha(d.grDcPess, 2, "1919")
                         sLinha = String.Join("|", Enumerable.Range(0, 5).Select(Function(c) d.grDcPess.TextMatrix(r, c)))
                         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_DOENCA_PESSOA WHERE sdpCodPessoa=1 AND sdpCodDoenca=1919 AND sdpHoraConsulta='1400'")))
                         d.grDcPess.ClickCell(r, 0)
@@ -479,7 +483,7 @@ Public Class ExamesAfastamentosTests
         Dim sRecusa As String = Nothing
         Sessao.AoAbrir(Of Saude.f76HistoricoAfastEditaNv)(
             Sub(d)
-                Escolhe("01")
+                ExA.Escolhe("01")
                 d.cmdPlst1(0).PerformClick()
                 CRPLst80.PL.AutoEscolha = Nothing
                 d.txeData.Text = dIni.AddDays(3).ToString("dd/MM/yyyy")
@@ -499,7 +503,7 @@ Public Class ExamesAfastamentosTests
         Assert.Equal(dIni.AddDays(2), CDate(Sessao.Valor("SELECT hafDataRetorno" & sChave)))
         Assert.Equal(2001, CInt(Sessao.Valor("SELECT hafNroMatrExterno" & sChave)))
         Assert.Equal("4|" & dIni.AddDays(2).ToString("yyyy-MM-dd") & " 00:00:00", Sessao.Valor("SELECT CONCAT(sitCodSituacao, '|', sitDataFim) FROM SITUACAO_PESSOA WHERE sitCodPessoa=1901 AND sitDataInicio='" & dIni.ToString("yyyy-MM-dd") & "'"))
-        Dim r = Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy"))
+        Dim r = ExA.Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy"))
         Assert.Equal("Doença", f.grCot.TextMatrix(r, 2))
 
         f.grCot.ClickCell(r, 0)
@@ -511,7 +515,7 @@ Public Class ExamesAfastamentosTests
         f.CRTBAR1.CR_ClicaBotao(EDITA)
         Assert.Equal(dIni.AddDays(4), CDate(Sessao.Valor("SELECT hafDataRetorno" & sChave)))
 
-        f.grCot.ClickCell(Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy")), 0)
+        f.grCot.ClickCell(ExA.Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy")), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*)" & sChave)))
@@ -521,22 +525,22 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ComplementacaoDoAcidenteSalvaCustosEEmiteCAT()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (3, '2024-09-02', '02', '2024-09-10', '001', 1, 103)")
+        ExA.Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (3, '2024-09-02', '02', '2024-09-10', '001', 1, 103)")
         m.mnuExmOpc(9).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
         f.CRMATR1.CR_SetPessoa(3)
-        Dim r = Linha(f.grCot, 0, "02/09/2024")
+        Dim r = ExA.Linha(f.grCot, 0, "02/09/2024")
         Assert.Equal("Sim", f.grCot.TextMatrix(r, 21))
         f.grCot.ClickCell(r, 0)
         ' The costs tab is CST0068's.
         ComoCliente("CST0068", Sub() f.cmdComplem.PerformClick())
         Dim c = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastComplemento)().Single()
         CRStubs.DialogAnswers.Shown.Clear()
-        Escolhe("1")
+        ExA.Escolhe("1")
         c.SSTab1.Tab = 2
         c.cmdPlst(1).PerformClick()
         c.cmdPlst(4).PerformClick()
-        Escolhe("753030000")
+        ExA.Escolhe("753030000")
         Sessao.AoAbrir(Of Saude.f77InfLatPartAtingida)(
             Sub(l)
                 l.opESLateralidade(1).Value = True
@@ -555,7 +559,7 @@ Public Class ExamesAfastamentosTests
             Sub(k)
                 k.CRTBAR1.CR_ClicaBotao(INCLUI)
                 k.txeDataOcorrencia.Text = "03/09/2024"
-                Escolhe("02")
+                ExA.Escolhe("02")
                 k.cmdCodigoCusto.PerformClick()
                 k.txValorCusto.Text = "80,00"
                 k.CRTBAR1.CR_ClicaBotao(SALVA)
@@ -582,7 +586,7 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub AfastamentosImprimeHistoricoEProtocolo()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (1, '2024-10-01', '01', '2024-10-03', '001', 1, 101)")
+        ExA.Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (1, '2024-10-01', '01', '2024-10-03', '001', 1, 101)")
         m.mnuExmOpc(9).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
         f.CRMATR1.CR_SetPessoa(1)
@@ -611,7 +615,7 @@ Public Class ExamesAfastamentosTests
                 m.mnuExmOpc(9).PerformClick()
                 f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
                 f.CRMATR1.CR_SetPessoa(1)
-                f.grCot.ClickCell(Linha(f.grCot, 0, "01/10/2024"), 0)
+                f.grCot.ClickCell(ExA.Linha(f.grCot, 0, "01/10/2024"), 0)
                 f.cmdNroProtocolo.PerformClick()
                 Assert.Contains("pratme", Relatorio())
                 Assert.Contains("{MATRICULA_EXTERNA.mtecodPessoa}=1 AND {HIST_AFASTAMENTO.HAFDATAINICIOAFAST}=Date(2024,10,1) AND {HIST_AFASTAMENTO.HAFTIPOAFASTAMENTO}='01'", Relatorio())
@@ -639,13 +643,13 @@ Public Class ExamesAfastamentosTests
     Public Sub AfastamentosDaConsultaIncluiEImprime()
         Dim m = Sessao.MDI()
         Dim dIni = New Date(Today.Year, Today.Month, 1)
-        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAfastamento, cslDataAfastamento, cslTipoAfastamento) VALUES (1902, '2024-08-08', '0800', 'Entorse', 1, '" & dIni.ToString("yyyy-MM-dd") & "', '01')")
+        ExA.Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAfastamento, cslDataAfastamento, cslTipoAfastamento) VALUES (1902, '2024-08-08', '0800', 'Entorse', 1, '" & dIni.ToString("yyyy-MM-dd") & "', '01')")
         ComoMedico(
             Sub()
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(Pessoa(1902))
-                f.grConslt.ClickCell(Linha(f.grConslt, 0, "08/08/2024"), 0)
+                f.grConslt.ClickCell(ExA.Linha(f.grConslt, 0, "08/08/2024"), 0)
                 f.cmdAfastamentos.PerformClick()
                 Dim a = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosConsNv)().Single()
                 Sessao.AoAbrir(Of Saude.f76HistoricoAfastEditaNv)(
@@ -657,7 +661,7 @@ Public Class ExamesAfastamentosTests
                 a.CRTBAR1.CR_ClicaBotao(INCLUI)
                 Assert.Equal("", Vistos())
                 Assert.Equal(1903, CInt(Sessao.Valor("SELECT hafNroRegistro FROM HIST_AFASTAMENTO WHERE hafCodPessoa=1902 AND hafTipoAfastamento='01' AND hafDataInicioAfast='" & dIni.ToString("yyyy-MM-dd") & "'")))
-                Assert.Equal("01", a.grCot.TextMatrix(Linha(a.grCot, 0, dIni.ToString("dd/MM/yyyy")), 1))
+                Assert.Equal("01", a.grCot.TextMatrix(ExA.Linha(a.grCot, 0, dIni.ToString("dd/MM/yyyy")), 1))
 
                 a.CRTBAR1.CR_ClicaBotao(IMPRIME)
                 Dim p = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastImpConsNv)().Single()
@@ -675,7 +679,7 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub RegistroDeAtestadosEditaEImprime()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAtestado) VALUES (2, '2024-08-09', '1115', 'Atestado 19', 1), (2, '2024-08-10', '1115', 'Sem atestado', 0)")
+        ExA.Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAtestado) VALUES (2, '2024-08-09', '1115', 'Atestado 19', 1), (2, '2024-08-10', '1115', 'Sem atestado', 0)")
         m.mnuExmOpc(10).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f77Atestado)().Single()
         f.CRMATR1.CR_SetPessoa(2)
@@ -704,11 +708,11 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub HistoricoDeAvaliacaoClinicaMostraRespostasPorData()
         Dim m = Sessao.MDI()
-        Exec("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (91, 'Texto 19', 1, 1)")
-        Exec("INSERT INTO GRUPAVAL (cadCodDetAssunto, cadDenominacao) VALUES ('18', 'Grupo sem quesitos'), ('19', 'Hábitos')")
-        Exec("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('19', '19H', 'Pratica esporte', 91)")
-        Exec("INSERT INTO SAU_AVALIACAO (savCodPessoa, savCodExameMedico, savDataExame, savPeso, savAltura) VALUES (2, '19HA', '2023-03-01', 70.5, 1.8), (2, '19HA', '2024-03-01', 72, 1.8)")
-        Exec("INSERT INTO SAU_AVALIACAO_QUISITOS (saqCodPessoa, saqCodExameMedico, saqDataExame, saqCodGrupoAval, saqCodQuesito, saqRespTextoCurta, saqIdRespLongo) VALUES (2, '19HA', '2024-03-01', '19', '19H', 'Futebol', 0)")
+        ExA.Exec("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (91, 'Texto 19', 1, 1)")
+        ExA.Exec("INSERT INTO GRUPAVAL (cadCodDetAssunto, cadDenominacao) VALUES ('18', 'Grupo sem quesitos'), ('19', 'Hábitos')")
+        ExA.Exec("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('19', '19H', 'Pratica esporte', 91)")
+        ExA.Exec("INSERT INTO SAU_AVALIACAO (savCodPessoa, savCodExameMedico, savDataExame, savPeso, savAltura) VALUES (2, '19HA', '2023-03-01', 70.5, 1.8), (2, '19HA', '2024-03-01', 72, 1.8)")
+        ExA.Exec("INSERT INTO SAU_AVALIACAO_QUISITOS (saqCodPessoa, saqCodExameMedico, saqDataExame, saqCodGrupoAval, saqCodQuesito, saqRespTextoCurta, saqIdRespLongo) VALUES (2, '19HA', '2024-03-01', '19', '19H', 'Futebol', 0)")
         ComoMedico(
             Sub()
                 m.Toolbar.Buttons("HIST_AVAL").PerformClick()
@@ -760,11 +764,11 @@ Friend Module ExA
     ''' </summary>
     Public Function Pessoa(ByVal pCodigo As Integer) As Integer
         Dim sCod = CStr(pCodigo)
-        Exec("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & sCod & ", '001', 1, " & (pCodigo + 100) & ", 'Pessoa " & sCod & "', 'EMP', 0, '01')")
-        Exec("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & sCod & ", '01')")
-        Exec("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & sCod & ", '1980-01-01', 1)")
-        Exec("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & sCod & ", '02', '2019-01-02')")
-        Exec("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & sCod & ", '02', '2019-01-02', '001', 1, " & (pCodigo + 100) & ")")
+        ExA.Exec("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & sCod & ", '001', 1, " & (pCodigo + 100) & ", 'Pessoa " & sCod & "', 'EMP', 0, '01')")
+        ExA.Exec("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & sCod & ", '01')")
+        ExA.Exec("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & sCod & ", '1980-01-01', 1)")
+        ExA.Exec("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & sCod & ", '02', '2019-01-02')")
+        ExA.Exec("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & sCod & ", '02', '2019-01-02', '001', 1, " & (pCodigo + 100) & ")")
         Return pCodigo
     End Function
 
