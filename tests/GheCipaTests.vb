@@ -1,0 +1,109 @@
+Imports System.IO
+Imports Xunit
+
+Public Class GheCipaTests
+
+    ' The text of the report request written by the last IMPRIME.
+    Private Shared Function Relatorio() As String
+        Return File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+    End Function
+
+    <Fact>
+    Public Sub GheLotacaoIncluiVinculaEExclusaoRecusada()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim m = Sessao.MDI()
+        m.mnuCadGSEOpc(0).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f77GSELotacao
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.txCodArea.Text = "16L1"
+        f.txDenomArea.Text = "GHE Teste 16"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("GHE Teste 16", Sessao.Valor("SELECT Denominacao FROM GSE_LOTACAO WHERE CodGSE='16L1'"))
+        f.grArea.ClickCell(1, 0)
+        Sessao.AoAbrir(Of Saude.f77GSELotacaoVinc)(
+            Sub(v)
+                v.grCot.ClickCell(2, 0)
+                v.CRTBAR1.CR_ClicaBotao(1)
+            End Sub)
+        f.cmdVcLotac.PerformClick()
+        Assert.Equal("02", Sessao.Valor("SELECT CodLotacao FROM GSE_LOTACAO_VINC WHERE CodGSE='16L1'"))
+        f.grArea.ClickCell(1, 0)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        Assert.Contains("em uso", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM GSE_LOTACAO WHERE CodGSE='16L1'")))
+
+        ' Print: groups, links, groups without lotações.
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim p = Saude.My.MyProject.Forms.f77GSELotacaoImprime
+        Dim sRels As New List(Of String)
+        For i As Integer = 0 To 2
+            p.optOpc(i).Value = True
+            p.CRTBAR1.CR_ClicaBotao(9)
+            sRels.Add(Relatorio())
+        Next
+        Assert.Contains("rogsel", sRels(0))
+        Assert.Contains("rovcgl", sRels(1))
+        Assert.Contains("{LOTACAO.lotCodEmpresa} in ['001','']", sRels(1))
+        Assert.Contains("rovcgl", sRels(2))
+        Assert.Contains("{LOTACAO.lotCodEmpresa} in ['']", sRels(2))
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub GheCargoIncluiLeVinculaEExclui()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim m = Sessao.MDI()
+        m.mnuCadGSEOpc(1).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f77GSECargo
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.txCodArea.Text = "16C1"
+        f.txDenomArea.Text = "GHE Cargo 16"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("GHE Cargo 16", Sessao.Valor("SELECT Denominacao FROM GSE_CARGO WHERE CodGSE='16C1'"))
+
+        ' Read back: Edita loads the row clicked.
+        f.grArea.ClickCell(1, 0)
+        f.CRTBAR1.CR_ClicaBotao(4)
+        Assert.Equal("GHE Cargo 16", f.txDenomArea.Text)
+        f.CRTBAR1.CR_ClicaBotao(7)
+
+        ' Link cargo 002, then unlink it.
+        f.grArea.ClickCell(1, 0)
+        Sessao.AoAbrir(Of Saude.f77GSECargoVinc)(
+            Sub(v)
+                v.grCot.ClickCell(2, 0)
+                v.CRTBAR1.CR_ClicaBotao(1)
+            End Sub)
+        f.cmdVcLotac.PerformClick()
+        Assert.Equal("002", Sessao.Valor("SELECT CodCargo FROM GSE_CARGO_VINC WHERE CodGSE='16C1'"))
+        f.grArea.ClickCell(1, 0)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        Assert.Contains("em uso", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Sessao.AoAbrir(Of Saude.f77GSECargoVinc)(
+            Sub(v)
+                v.grCot.ClickCell(2, 0)
+                v.CRTBAR1.CR_ClicaBotao(1)
+            End Sub)
+        f.grArea.ClickCell(1, 0)
+        f.cmdVcLotac.PerformClick()
+        Assert.Null(Sessao.Valor("SELECT CodCargo FROM GSE_CARGO_VINC WHERE CodGSE='16C1'"))
+
+        ' Print the links.
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim p = Saude.My.MyProject.Forms.f77GSECargoImprime
+        p.optOpc(1).Value = True
+        p.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Contains("rovcgc", Relatorio())
+        VBLibrary.VB6Methods.Unload6(p)
+
+        ' Delete, confirmed.
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.grArea.ClickCell(1, 0)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        Assert.Null(Sessao.Valor("SELECT CodGSE FROM GSE_CARGO WHERE CodGSE='16C1'"))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+End Class
