@@ -180,10 +180,10 @@ Erro_Busca:
                     '  Localiza Chave Primária
                     Dim iChave As Short
                     iChave = CShort(.BuscaChave)
-                    '  Verifica se Grava
+                    '  Atualiza Dados
+                    .Salva(lfModoEdicao)
+                    '  Verifica se Gravou
                     If .Retorno = 0 Then
-                        '  Atualiza Dados
-                        .Salva(lfModoEdicao)
                         ' registra log de auditoria
                         oAudit.CR_Registra("Grupos da CIPA/" & If(lfModoEdicao = 1, "Inclui", "Edita"))
                         '  Recarrega Set

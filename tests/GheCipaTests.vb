@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-Public Class GheCipaTests
+Partial Public Class GheCipaTests
 
     ' The text of the report request written by the last IMPRIME.
     Private Shared Function Relatorio() As String

@@ -1,0 +1,120 @@
+Imports System.IO
+Imports Xunit
+
+Partial Public Class GheCipaTests
+
+    <Fact>
+    Public Sub CipaAntigaIncluiMembroEImprime()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim m = Sessao.MDI()
+        m.mnuCadOpc(11).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f77CIPA_Cadastro
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.txCodCIPA.Text = "16A"
+        f.txDescricao.Text = "CIPA 16"
+        f.cbFilial.ListIndex = 0
+        f.txeDataInicio.Text = "01012024"
+        f.txeDataFim.Text = "31132024"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
+        f.txeDataFim.Text = "31122024"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
+        Assert.Equal("CIPA 16", Sessao.Valor("SELECT cipDenominacao FROM SAU_CIPA WHERE cipCodCIPA='16A'"))
+
+        f.grCIPA.ClickCell(1, 0)
+        Assert.Equal("CIPA 16", f.txDescricao.Text)
+        Sessao.AoAbrir(Of Saude.f77CIPA_Membros)(
+            Sub(mb)
+                mb.CRTBAR1.CR_ClicaBotao(3)
+                mb.CRMATR1.CR_SetPessoa(1)
+                CRPLst80.PL.AutoEscolha = Function(t) 0
+                mb.cmdPlist.PerformClick()
+                CRPLst80.PL.AutoEscolha = Nothing
+                mb.txeDataFimMandato.Text = "31122024"
+                mb.txeDataFimEstabil.Text = "31122025"
+                mb.opTipoRepr(0).Value = True
+                mb.opESTipoMembro(0).Value = True
+                mb.CRTBAR1.CR_ClicaBotao(6)
+                mb.CRTBAR1.CR_ClicaBotao(1)
+            End Sub)
+        f.cmdMembros.PerformClick()
+        Assert.Equal("1", Sessao.Valor("SELECT cipCodCargoCIPA FROM SAU_CIPA_MEMBRO WHERE cipCodCIPA='16A' AND cipCodPessoa=1"))
+
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim p = Saude.My.MyProject.Forms.f77CIPA_Imprime
+        p.optOpc(1).Value = True
+        p.CRTBAR1.CR_ClicaBotao(9)
+        Dim sRel = File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+        Assert.Contains("rocipa", sRel)
+        Assert.Contains("{SAU_CIPA.cipCodCipa} = '16A'", sRel)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown.Skip(1)))
+    End Sub
+End Class
+
+Partial Public Class GheCipaTests
+
+    <Fact>
+    Public Sub CipaGrupoDimensaoEGestaoDimensiona()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim m = Sessao.MDI()
+        ' CNAE of filial 1 (seed: 8610101) into group C16.
+        m.mnuCadOpcCipa(6).PerformClick()
+        Dim g = Saude.My.MyProject.Forms.f77CIPA_Grupo
+        g.CRTBAR1.CR_ClicaBotao(3)
+        g.TXTCNAE.Text = "8610101"
+        g.txtDesc.Text = "Hospitais"
+        g.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
+        g.txtGrupo.Text = "C16"
+        g.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("C16", Sessao.Valor("SELECT grpCodGrupo FROM SAU_CIPA_GRUPO WHERE grpCodCNAE='8610101'"))
+        VBLibrary.VB6Methods.Unload6(g)
+
+        ' Band 0-100 employees of C16: 2 titulares, 1 suplente.
+        m.mnuCadOpcCipa(7).PerformClick()
+        Dim d = Saude.My.MyProject.Forms.f77CIPA_Dimen
+        d.CRTBAR1.CR_ClicaBotao(3)
+        d.cboGrupo.ListIndex = 0
+        d.txtNroFaixa.Text = "1"
+        d.txtFaixaIni.Text = "100"
+        d.txtFaixaFim.Text = "50"
+        d.txtNroEfetivos.Text = "2"
+        d.txtNroSuplentes.Text = "1"
+        d.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("faixa final", CRStubs.DialogAnswers.Shown.Last())
+        d.txtFaixaIni.Text = "0"
+        d.txtFaixaFim.Text = "100"
+        d.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal(2, CInt(Sessao.Valor("SELECT dimNroEfetivo FROM SAU_CIPA_DIMEN WHERE dimCodGrupo='C16'")))
+        VBLibrary.VB6Methods.Unload6(d)
+        Assert.Equal(2, CRStubs.DialogAnswers.Shown.Count)
+
+        ' The mandate: no filial is refused; then saved, read back with its dimensioning.
+        m.mnuCadOpcCipa(0).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f77CIPA_CadastroNewAtual
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.txCodCIPA.Text = "16G"
+        f.txDescricao.Text = "CIPA Gestão 16"
+        f.txeDataInicio.Text = "01012024"
+        f.txeDataFim.Text = "31122024"
+        f.txtDataVotacao.Text = "15122023"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.EndsWith("Informe a Filial!", CRStubs.DialogAnswers.Shown.Last())
+        f.cbFilial.ListIndex = 0
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("CIPA Gestão 16", Sessao.Valor("SELECT cipDenominacao FROM SAU_CIPA WHERE cipCodCIPA='16G'"))
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.grCIPA.ClickCell(1, 0)
+        Assert.Equal("3", f.txtNroColaboradores.Text)
+        Assert.Equal("C16", f.TxtGrupoCipa.Text)
+        Assert.Equal("2", f.txtNroTitulares.Text)
+        Assert.Equal("1", f.txtNroSuplentes.Text)
+        ' The voting date has passed and no member is registered yet.
+        Assert.Contains("defasagem de 1 Suplente", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Contains("defasagem de 2 Titular", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+End Class
