@@ -1,4 +1,5 @@
 Imports System.IO
+Imports CR77LibLogin
 Imports Xunit
 
 Partial Public Class GheCipaTests
@@ -115,6 +116,78 @@ Partial Public Class GheCipaTests
         ' The voting date has passed and no member is registered yet.
         Assert.Contains("defasagem de 1 Suplente", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Contains("defasagem de 2 Titular", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+End Class
+
+Partial Public Class GheCipaTests
+
+    Private Shared Sub Executa(ByVal pSQL As String)
+        Sessao.Abre()
+        HSIS.BDConexao.Execute(pSQL)
+    End Sub
+
+    ' A mandate of CIPA pCod, filial 1, voting 15/12/2023, loaded on Gestão CIPA from its grid.
+    Private Shared Function AbreGestao(ByVal pCod As String) As Saude.f77CIPA_CadastroNewAtual
+        Executa("INSERT INTO SAU_CIPA (cipCodEmpresa, cipCodCIPA, cipDenominacao, cipNroFilial, cipCodLotacao, cipDataInicio, cipDataFim, cipDataVotacao, cipVotosBrancos, cipVotosNulos) " &
+                "VALUES ('001', '" & pCod & "', 'CIPA " & pCod & "', 1, '', '2024-01-01', '2024-12-31', '2023-12-15', 2, 1)")
+        Sessao.MDI().mnuCadOpcCipa(0).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f77CIPA_CadastroNewAtual
+        For i As Integer = 1 To f.grCIPA.Rows - 1
+            If f.grCIPA.TextMatrix(i, 0) = pCod Then f.grCIPA.ClickCell(i, 0) : Exit For
+        Next
+        Assert.Equal("CIPA " & pCod, f.txDescricao.Text)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub CipaGestaoImprimeEleicaoEGestao()
+        Dim f = AbreGestao("16E")
+        ' Person 2 is on leave on the voting day: not a voter.
+        Executa("INSERT INTO HIST_AFASTAMENTO (hafCodEmpresa, hafCodPessoa, hafDataInicioAfast, hafDataRetorno) VALUES ('001', 2, '2023-12-01', '2023-12-31')")
+        CRStubs.DialogAnswers.Shown.Clear()
+
+        ' A document whose date is missing is not printed.
+        CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo = ""
+        f.opProcEleitoral(1).Value = True
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Contains("edital de constituição", CRStubs.DialogAnswers.Shown.Last())
+        Assert.Equal("", CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
+
+        Dim vEleicao() As String = {"", "cipa_Edital_Comissao", "cipa_Edital_Candidatura", "cipa_Edital_Eleicao", "cipa_Ficha_candidato", "cipa_Lista_Eleitores",
+                                    "Cipa_Cedula_Eleicao", "cipa_Edital_Ata_Eleicao", "cipa_Edital_Divulgacao", "cipa_Ata_treinamento", "cipa_Ata_instalacao"}
+        For i As Integer = 1 To 10
+            f.opProcEleitoral(i).Value = True
+            f.txtDataEditalComissao.Text = "01112023"
+            f.txtDataConvocacao.Text = "01112023"
+            f.txtDataInsc.Text = "10112023"
+            f.txtLocalEleicao.Text = "Refeitório"
+            f.txtHrconvocacao.Text = "0800"
+            f.txtEleicao.Text = "Portaria"
+            f.txtdataFicha.Text = "01112023"
+            f.txtIniFicha.Text = "01112023"
+            f.txtFimFicha.Text = "10112023"
+            f.txtHrIni.Text = "0800"
+            f.txtHrFim.Text = "1700"
+            f.txtPresenca.Text = "2"
+            f.txtDataAta.Text = "20122023"
+            f.txtTreinamento.Text = "20 horas"
+            f.CRTBAR1.CR_ClicaBotao(9)
+            Dim sRel = Relatorio()
+            Assert.Contains(vEleicao(i), sRel)
+            Assert.Contains("{SAU_CIPA.cipCodCipa} = '16E'", sRel)
+        Next
+        Assert.Equal("1,3", String.Join(",", Enumerable.Range(1, 3).Where(Function(p) Sessao.Valor("SELECT cclCodPessoa FROM SAU_CIPA_COLABORADORES WHERE cclCodCIPA='16E' AND cclCodPessoa=" & p) IsNot Nothing)))
+
+        Dim vGestao() As String = {"cipa_Cronograma", "cipa_Reunioes", "cipa_Recibo_DRT", "cipa_Edital_Convocacao", "cipa_Ata_Ordinaria", "cipa_Ata_Extraordinaria", "cipa_Controle_Reuniao"}
+        For i As Integer = 0 To 6
+            f.opGestaoCipa(i).Value = True
+            f.txtDataReuOrd.Text = "10012024"
+            f.CRTBAR1.CR_ClicaBotao(9)
+            Assert.Contains(vGestao(i), Relatorio())
+        Next
+        Assert.Contains("Date(2024,01,10)", Relatorio())
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown.Skip(1)))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 End Class
