@@ -20,15 +20,15 @@ Partial Public Class GheCipaTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("GHE Teste 16", Sessao.Valor("SELECT Denominacao FROM GSE_LOTACAO WHERE CodGSE='16L1'"))
-        f.grArea.ClickCell(1, 0)
+        ClicaLinha(f.grArea, "16L1")
         Sessao.AoAbrir(Of Saude.f77GSELotacaoVinc)(
             Sub(v)
-                v.grCot.ClickCell(2, 0)
+                ClicaLinha(v.grCot, "02")
                 v.CRTBAR1.CR_ClicaBotao(1)
             End Sub)
         f.cmdVcLotac.PerformClick()
         Assert.Equal("02", Sessao.Valor("SELECT CodLotacao FROM GSE_LOTACAO_VINC WHERE CodGSE='16L1'"))
-        f.grArea.ClickCell(1, 0)
+        ClicaLinha(f.grArea, "16L1")
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Contains("em uso", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM GSE_LOTACAO WHERE CodGSE='16L1'")))
@@ -65,29 +65,29 @@ Partial Public Class GheCipaTests
         Assert.Equal("GHE Cargo 16", Sessao.Valor("SELECT Denominacao FROM GSE_CARGO WHERE CodGSE='16C1'"))
 
         ' Read back: Edita loads the row clicked.
-        f.grArea.ClickCell(1, 0)
+        ClicaLinha(f.grArea, "16C1")
         f.CRTBAR1.CR_ClicaBotao(4)
         Assert.Equal("GHE Cargo 16", f.txDenomArea.Text)
         f.CRTBAR1.CR_ClicaBotao(7)
 
         ' Link cargo 002, then unlink it.
-        f.grArea.ClickCell(1, 0)
+        ClicaLinha(f.grArea, "16C1")
         Sessao.AoAbrir(Of Saude.f77GSECargoVinc)(
             Sub(v)
-                v.grCot.ClickCell(2, 0)
+                ClicaLinha(v.grCot, "002")
                 v.CRTBAR1.CR_ClicaBotao(1)
             End Sub)
         f.cmdVcLotac.PerformClick()
         Assert.Equal("002", Sessao.Valor("SELECT CodCargo FROM GSE_CARGO_VINC WHERE CodGSE='16C1'"))
-        f.grArea.ClickCell(1, 0)
+        ClicaLinha(f.grArea, "16C1")
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Contains("em uso", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Sessao.AoAbrir(Of Saude.f77GSECargoVinc)(
             Sub(v)
-                v.grCot.ClickCell(2, 0)
+                ClicaLinha(v.grCot, "002")
                 v.CRTBAR1.CR_ClicaBotao(1)
             End Sub)
-        f.grArea.ClickCell(1, 0)
+        ClicaLinha(f.grArea, "16C1")
         f.cmdVcLotac.PerformClick()
         Assert.Null(Sessao.Valor("SELECT CodCargo FROM GSE_CARGO_VINC WHERE CodGSE='16C1'"))
 
@@ -101,7 +101,7 @@ Partial Public Class GheCipaTests
 
         ' Delete, confirmed.
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.grArea.ClickCell(1, 0)
+        ClicaLinha(f.grArea, "16C1")
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Null(Sessao.Valor("SELECT CodGSE FROM GSE_CARGO WHERE CodGSE='16C1'"))
         VBLibrary.VB6Methods.Unload6(f)

@@ -23,7 +23,7 @@ Partial Public Class GheCipaTests
         Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
         Assert.Equal("CIPA 16", Sessao.Valor("SELECT cipDenominacao FROM SAU_CIPA WHERE cipCodCIPA='16A'"))
 
-        f.grCIPA.ClickCell(1, 0)
+        ClicaLinha(f.grCIPA, "16A")
         Assert.Equal("CIPA 16", f.txDescricao.Text)
         Sessao.AoAbrir(Of Saude.f77CIPA_Membros)(
             Sub(mb)
@@ -108,7 +108,7 @@ Partial Public Class GheCipaTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("CIPA Gestão 16", Sessao.Valor("SELECT cipDenominacao FROM SAU_CIPA WHERE cipCodCIPA='16G'"))
         CRStubs.DialogAnswers.Shown.Clear()
-        f.grCIPA.ClickCell(1, 0)
+        ClicaLinha(f.grCIPA, "16G")
         Assert.Equal("3", f.txtNroColaboradores.Text)
         Assert.Equal("C16", f.TxtGrupoCipa.Text)
         Assert.Equal("2", f.txtNroTitulares.Text)
@@ -122,6 +122,14 @@ End Class
 
 Partial Public Class GheCipaTests
 
+    ' Clicks the grid row whose first column holds pCod.
+    Private Shared Sub ClicaLinha(ByVal pGrid As VBLibrary.VB6MSFlexGrid, ByVal pCod As String)
+        For i As Integer = 1 To pGrid.Rows - 1
+            If pGrid.TextMatrix(i, 0) = pCod Then pGrid.ClickCell(i, 0) : Return
+        Next
+        Assert.Fail(pCod & " is not in the grid")
+    End Sub
+
     Private Shared Sub Executa(ByVal pSQL As String)
         Sessao.Abre()
         HSIS.BDConexao.Execute(pSQL)
@@ -133,9 +141,7 @@ Partial Public Class GheCipaTests
                 "VALUES ('001', '" & pCod & "', 'CIPA " & pCod & "', 1, '', '2024-01-01', '2024-12-31', '2023-12-15', 2, 1)")
         Sessao.MDI().mnuCadOpcCipa(0).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f77CIPA_CadastroNewAtual
-        For i As Integer = 1 To f.grCIPA.Rows - 1
-            If f.grCIPA.TextMatrix(i, 0) = pCod Then f.grCIPA.ClickCell(i, 0) : Exit For
-        Next
+        ClicaLinha(f.grCIPA, pCod)
         Assert.Equal("CIPA " & pCod, f.txDescricao.Text)
         Return f
     End Function

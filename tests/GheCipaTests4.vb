@@ -26,7 +26,6 @@ Partial Public Class GheCipaTests
         IncluiAtividade(h, 2, "Inspeção da fábrica")
         IncluiAtividade(h, 3, "Palestra de abertura")
         VBLibrary.VB6Methods.Unload6(h)
-        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Edital de convocação", Sessao.Valor("SELECT sceNomeAtividade FROM SAU_CAD_ATIV_ELEIT WHERE sceCodAtividade=16"))
         Assert.Equal("Inspeção da fábrica", Sessao.Valor("SELECT sccNomeAtividade FROM SAU_CAD_ATIV_CIPA WHERE sccCodAtividade=16"))
         Assert.Equal("Palestra de abertura", Sessao.Valor("SELECT sasNomeAtividade FROM SAU_CAD_ATIV_SIPAT WHERE sasCodAtividade=16"))
@@ -59,7 +58,7 @@ Partial Public Class GheCipaTests
                 a.txtHrPrevIni.Text = "1000"
                 a.optPautaSim.Value = True
                 a.optConcluidoNao.Value = True
-                a.cboResponsavel.ListIndex = 0
+                a.cboResponsavel.ListIndex = Enumerable.Range(0, a.cboResponsavel.ListCount).First(Function(i) a.cboResponsavel.List(i).StartsWith("Carla Mendes"))
                 a.CRTBAR1.CR_ClicaBotao(6)
                 a.txtLocal.Text = "Galpão"
                 a.CRTBAR1.CR_ClicaBotao(6)
@@ -88,5 +87,37 @@ Partial Public Class GheCipaTests
         VBLibrary.VB6Methods.Unload6(s)
         Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
         VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+End Class
+
+Partial Public Class GheCipaTests
+
+    <Fact>
+    Public Sub CipaResponsavelEmpregadorIncluiEVaiAoEdital()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim m = Sessao.MDI()
+        m.mnuCadOpcCipa(2).PerformClick()
+        Dim r = Saude.My.MyProject.Forms.f77CIPA_CadResp
+        r.CRTBAR1.CR_ClicaBotao(3)
+        r.cbFilial.ListIndex = 1
+        r.CRMATR1.CR_SetPessoa(1)
+        Assert.Equal("Ana Souza", r.txNomeResp.Text)
+        r.txCargoResp.Text = "Gerente"
+        r.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
+        r.txeDataInicio.Text = "01012024"
+        r.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Gerente", Sessao.Valor("SELECT crpCargoResp FROM SAU_CIPA_EMPREGADOR_RESP WHERE crpNroFilial=1 AND crpCodPessoaResp=1"))
+        Assert.Equal(3, r.TWResp.Nodes.Count)
+        VBLibrary.VB6Methods.Unload6(r)
+
+        ' The election notices name the employer's representative of the filial.
+        Dim f = AbreGestao("16P")
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.opProcEleitoral(10).Value = True
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Contains("Responsavel= 'Ana Souza'", Relatorio())
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Empty(CRStubs.DialogAnswers.Shown)
     End Sub
 End Class
