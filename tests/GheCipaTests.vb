@@ -107,3 +107,52 @@ Partial Public Class GheCipaTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 End Class
+
+Partial Public Class GheCipaTests
+
+    ' Under GHE (TipoGHE 2, as some customers have it) a group is one lotação/cargo pair set, and a
+    ' pair belongs to one group only.
+    <Fact>
+    Public Sub GheLotacaoCargoParPertenceAUmSoGrupo()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim m = Sessao.MDI()
+        Saude.O_SAU.O_Opcoes.TipoGHE = 2
+        Try
+            m.mnuCadGSEOpc(0).PerformClick()
+            Dim f = Saude.My.MyProject.Forms.f77GSELotacao
+            For Each sCod As String In {"16H", "16I"}
+                f.CRTBAR1.CR_ClicaBotao(3)
+                f.txCodArea.Text = sCod
+                f.txDenomArea.Text = "GHE " & sCod
+                f.CRTBAR1.CR_ClicaBotao(6)
+            Next
+            Assert.Equal("GHE 16I", Sessao.Valor("SELECT Denominacao FROM GSE_CARGO WHERE CodGSE='16I'"))
+
+            For Each sCod As String In {"16H", "16I"}
+                ClicaLinha(f.grArea, sCod)
+                Sessao.AoAbrir(Of Saude.f77GSELotacaoVinc)(
+                    Sub(v)
+                        ClicaLinha(v.grCot, "01", 2)
+                        ClicaLinha(v.grCargo, "001")
+                        v.CRTBAR1.CR_ClicaBotao(1)
+                    End Sub)
+                f.cmdVcLotac.PerformClick()
+            Next
+            Assert.Equal("16H", Sessao.Valor("SELECT CodGHE FROM GHE_LOTACAO_CARGO WHERE CodLotacao='01' AND CodCargo='001'"))
+            Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM GHE_LOTACAO_CARGO WHERE CodGHE IN ('16H','16I')")))
+            Assert.Contains("outro GHE", CRStubs.DialogAnswers.Shown.Last())
+
+            ClicaLinha(f.grArea, "16H")
+            f.CRTBAR1.CR_ClicaBotao(5)
+            Assert.Contains("em uso", CRStubs.DialogAnswers.Shown.Last())
+            CRStubs.DialogAnswers.Queue.Enqueue(6)
+            ClicaLinha(f.grArea, "16I")
+            f.CRTBAR1.CR_ClicaBotao(5)
+            Assert.Null(Sessao.Valor("SELECT CodGSE FROM GSE_LOTACAO WHERE CodGSE='16I'"))
+            Assert.Null(Sessao.Valor("SELECT CodGSE FROM GSE_CARGO WHERE CodGSE='16I'"))
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Saude.O_SAU.O_Opcoes.TipoGHE = 1
+        End Try
+    End Sub
+End Class

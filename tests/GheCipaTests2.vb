@@ -122,10 +122,10 @@ End Class
 
 Partial Public Class GheCipaTests
 
-    ' Clicks the grid row whose first column holds pCod.
-    Private Shared Sub ClicaLinha(ByVal pGrid As VBLibrary.VB6MSFlexGrid, ByVal pCod As String)
+    ' Clicks column pCol of the grid row whose first column holds pCod.
+    Private Shared Sub ClicaLinha(ByVal pGrid As VBLibrary.VB6MSFlexGrid, ByVal pCod As String, Optional ByVal pCol As Integer = 0)
         For i As Integer = 1 To pGrid.Rows - 1
-            If pGrid.TextMatrix(i, 0) = pCod Then pGrid.ClickCell(i, 0) : Return
+            If pGrid.TextMatrix(i, 0) = pCod Then pGrid.ClickCell(i, pCol) : Return
         Next
         Assert.Fail(pCod & " is not in the grid")
     End Sub
