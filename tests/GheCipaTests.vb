@@ -1,12 +1,53 @@
 Imports System.IO
+Imports CR77LibLogin
 Imports Xunit
 
+' Jobs of GHE (Lotações, Cargos) and the helpers of the GHE and CIPA tests.
 Partial Public Class GheCipaTests
 
     ' The text of the report request written by the last IMPRIME.
     Private Shared Function Relatorio() As String
         Return File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
     End Function
+
+    ' Clicks column pCol of the grid row whose first column holds pCod.
+    Private Shared Sub ClicaLinha(ByVal pGrid As VBLibrary.VB6MSFlexGrid, ByVal pCod As String, Optional ByVal pCol As Integer = 0)
+        For i As Integer = 1 To pGrid.Rows - 1
+            If pGrid.TextMatrix(i, 0) = pCod Then pGrid.ClickCell(i, pCol) : Return
+        Next
+        Assert.Fail(pCod & " is not in the grid")
+    End Sub
+
+    Private Shared Sub Executa(ByVal pSQL As String)
+        Sessao.Abre()
+        HSIS.BDConexao.Execute(pSQL)
+    End Sub
+
+    ' A mandate of CIPA pCod, filial 1, voting 15/12/2023, loaded on Gestão CIPA from its grid.
+    Private Shared Function AbreGestao(ByVal pCod As String) As Saude.f77CIPA_CadastroNewAtual
+        Executa("INSERT INTO SAU_CIPA (cipCodEmpresa, cipCodCIPA, cipDenominacao, cipNroFilial, cipCodLotacao, cipDataInicio, cipDataFim, cipDataVotacao, cipVotosBrancos, cipVotosNulos) " &
+                "VALUES ('001', '" & pCod & "', 'CIPA " & pCod & "', 1, '', '2024-01-01', '2024-12-31', '2023-12-15', 2, 1)")
+        Sessao.MDI().mnuCadOpcCipa(0).PerformClick()
+        Dim f = Saude.My.MyProject.Forms.f77CIPA_CadastroNewAtual
+        ClicaLinha(f.grCIPA, pCod)
+        Assert.Equal("CIPA " & pCod, f.txDescricao.Text)
+        Return f
+    End Function
+
+    ' Adds activity 16 to catalogue pLinha of Cadastro de Atividades (1 election, 2 CIPA, 3 SIPAT).
+    ' The detail form shows itself in its Load, so it stays modeless (its modal Show fails, and the
+    ' header's error handler lets that pass, as VB6 did).
+    Private Shared Sub IncluiAtividade(ByVal pCab As Saude.f77CIPA_CadastroHeader, ByVal pLinha As Integer, ByVal pNome As String)
+        pCab.grCot.ClickCell(pLinha, 0)
+        pCab.cmdCaract.PerformClick()
+        Dim d = Saude.My.MyProject.Forms.f77CIPA_CadastroDetalhe
+        d.CRTBAR1.CR_ClicaBotao(3)
+        d.txCodigo.Text = "16"
+        d.txDenom.Text = pNome
+        d.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("16", Enumerable.Range(1, d.grCot.Rows - 1).Select(Function(i) d.grCot.TextMatrix(i, 0)))
+        VBLibrary.VB6Methods.Unload6(d)
+    End Sub
 
     <Fact>
     Public Sub GheLotacaoIncluiVinculaEExclusaoRecusada()
@@ -106,9 +147,6 @@ Partial Public Class GheCipaTests
         Assert.Null(Sessao.Valor("SELECT CodGSE FROM GSE_CARGO WHERE CodGSE='16C1'"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
-End Class
-
-Partial Public Class GheCipaTests
 
     ' Under GHE (TipoGHE 2, as some customers have it) a group is one lotação/cargo pair set, and a
     ' pair belongs to one group only.

@@ -1,7 +1,7 @@
 Imports System.IO
-Imports CR77LibLogin
 Imports Xunit
 
+' Jobs of CIPA: the older CIPA screen, Gestão CIPA and its screens, the catalogues.
 Partial Public Class GheCipaTests
 
     <Fact>
@@ -53,9 +53,6 @@ Partial Public Class GheCipaTests
         VBLibrary.VB6Methods.Unload6(f)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown.Skip(1)))
     End Sub
-End Class
-
-Partial Public Class GheCipaTests
 
     <Fact>
     Public Sub CipaGrupoDimensaoEGestaoDimensiona()
@@ -118,33 +115,6 @@ Partial Public Class GheCipaTests
         Assert.Contains("defasagem de 2 Titular", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
-End Class
-
-Partial Public Class GheCipaTests
-
-    ' Clicks column pCol of the grid row whose first column holds pCod.
-    Private Shared Sub ClicaLinha(ByVal pGrid As VBLibrary.VB6MSFlexGrid, ByVal pCod As String, Optional ByVal pCol As Integer = 0)
-        For i As Integer = 1 To pGrid.Rows - 1
-            If pGrid.TextMatrix(i, 0) = pCod Then pGrid.ClickCell(i, pCol) : Return
-        Next
-        Assert.Fail(pCod & " is not in the grid")
-    End Sub
-
-    Private Shared Sub Executa(ByVal pSQL As String)
-        Sessao.Abre()
-        HSIS.BDConexao.Execute(pSQL)
-    End Sub
-
-    ' A mandate of CIPA pCod, filial 1, voting 15/12/2023, loaded on Gestão CIPA from its grid.
-    Private Shared Function AbreGestao(ByVal pCod As String) As Saude.f77CIPA_CadastroNewAtual
-        Executa("INSERT INTO SAU_CIPA (cipCodEmpresa, cipCodCIPA, cipDenominacao, cipNroFilial, cipCodLotacao, cipDataInicio, cipDataFim, cipDataVotacao, cipVotosBrancos, cipVotosNulos) " &
-                "VALUES ('001', '" & pCod & "', 'CIPA " & pCod & "', 1, '', '2024-01-01', '2024-12-31', '2023-12-15', 2, 1)")
-        Sessao.MDI().mnuCadOpcCipa(0).PerformClick()
-        Dim f = Saude.My.MyProject.Forms.f77CIPA_CadastroNewAtual
-        ClicaLinha(f.grCIPA, pCod)
-        Assert.Equal("CIPA " & pCod, f.txDescricao.Text)
-        Return f
-    End Function
 
     <Fact>
     Public Sub CipaGestaoImprimeEleicaoEGestao()
@@ -195,5 +165,234 @@ Partial Public Class GheCipaTests
         Assert.Contains("Date(2024,01,10)", Relatorio())
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown.Skip(1)))
         VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub CipaGestaoComissaoCandidatosEMembros()
+        Dim f = AbreGestao("16M")
+        CRStubs.DialogAnswers.Shown.Clear()
+
+        ' Comissão Eleitoral: person 2 as Presidente.
+        Sessao.AoAbrir(Of Saude.f77CIPA_ComiEle)(
+            Sub(c)
+                c.CRTBAR1.CR_ClicaBotao(3)
+                c.CRMATR1.CR_SetPessoa(2)
+                c.CRTBAR1.CR_ClicaBotao(6)
+                c.cboCargoComiEle.ListIndex = 2
+                c.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdComiEle.PerformClick()
+        Assert.Equal(2, CInt(Sessao.Valor("SELECT cceCodCargoComissao FROM SAU_CIPA_COMIS_ELEIT WHERE cceCodCIPA='16M' AND cceCodPessoa=2")))
+        Assert.Equal("Bruno Lima", Sessao.Valor("SELECT cceNomeIntegrante FROM SAU_CIPA_COMIS_ELEIT WHERE cceCodCIPA='16M'"))
+
+        ' Candidatos: person 3 registered, with the receipt printed; an elected candidate needs votes.
+        f.cmdCandidatos.PerformClick()
+        Dim k = Saude.My.MyProject.Forms.f77CIPA_Candidatos
+        k.CRTBAR1.CR_ClicaBotao(3)
+        k.CRMATR1.CR_SetPessoa(3)
+        k.optEleito.Value = True
+        k.txtVotos.Text = "0"
+        k.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("votos inválido", CRStubs.DialogAnswers.Shown.Last())
+        k.optInscrito.Value = True
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        k.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal(1, CInt(Sessao.Valor("SELECT cipSituacao FROM SAU_CIPA_MEMBRO WHERE cipCodCIPA='16M' AND cipCodPessoa=3")))
+        Dim sRel = Relatorio()
+        Assert.Contains("cipa_Recibo_Candidato", sRel)
+        Assert.Contains("{SAU_CIPA_MEMBRO.cipNroSeq} = 1", sRel)
+        VBLibrary.VB6Methods.Unload6(k)
+
+        ' Membros: person 1, titular for the employees.
+        Sessao.AoAbrir(Of Saude.f77CIPA_Membros)(
+            Sub(mb)
+                mb.CRTBAR1.CR_ClicaBotao(3)
+                mb.CRMATR1.CR_SetPessoa(1)
+                mb.txCodCargoCIPA.Text = "1"
+                mb.txeDataFimMandato.Text = "31122024"
+                mb.txeDataFimEstabil.Text = "31122025"
+                mb.opTipoRepr(0).Value = True
+                mb.opESTipoMembro(0).Value = True
+                mb.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdMembros.PerformClick()
+        Assert.Equal(1, CInt(Sessao.Valor("SELECT cipESTipoMembro FROM SAU_CIPA_MEMBRO WHERE cipCodCIPA='16M' AND cipCodPessoa=1")))
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown.Skip(3)))
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub CipaGestaoReuniaoPresencaEAtas()
+        Dim f = AbreGestao("16R")
+        Executa("INSERT INTO SAU_CIPA_MEMBRO (cipCodEmpresa, cipCodCIPA, cipCodPessoa, cipCodCargoCIPA, cipDataFimMandato, cipESTipoMembro, cipNroSeq, cipSituacao) " &
+                "VALUES ('001', '16R', 1, '1', '2024-12-31', 1, 1, 0)")
+        CRStubs.DialogAnswers.Shown.Clear()
+
+        ' Calendário: a meeting held on 10/01/2024; the place is required.
+        Sessao.AoAbrir(Of Saude.f77CIPA_ReuOrd)(
+            Sub(r)
+                r.CRTBAR1.CR_ClicaBotao(3)
+                r.txtDescricao.Text = "Primeira reunião"
+                r.txtDtPrevReu.Text = "10012024"
+                r.txtHrPrevReu.Text = "0900"
+                r.CRTBAR1.CR_ClicaBotao(6)
+                r.txtLocal.Text = "Sala 1"
+                r.optRealizadaSim.Value = True
+                r.txtDtReuRealizada.Text = "10012024"
+                r.txtObserv.Text = "Pauta"
+                r.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdReuOrd.PerformClick()
+        Assert.Contains("Local", CRStubs.DialogAnswers.Shown.Last())
+        Assert.Equal("Sala 1", Sessao.Valor("SELECT croLocal FROM SAU_CIPA_REUNIAO_ORD WHERE croCodCIPA='16R'"))
+
+        ' Presença: member 1 present.
+        Sessao.AoAbrir(Of Saude.f77CIPA_Presenca)(
+            Sub(p)
+                p.grid.ClickCell(1, 0)
+                p.grdMembros.ClickCell(1, 0)
+                p.optPresenteSim.Value = True
+                p.optJustificaNao.Value = True
+                p.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdPresenca.PerformClick()
+        Assert.Equal(1, CInt(Sessao.Valor("SELECT crcPresenca FROM SAU_CIPA_REUNIAO_CONVOC WHERE crcCodCIPA='16R' AND crcCodPessoa=1")))
+
+        ' Ata ordinária of that meeting.
+        Sessao.AoAbrir(Of Saude.f77CIPA_AtaOrd)(
+            Sub(a)
+                a.grid.ClickCell(1, 0)
+                a.txObserv.Text = "Aberta a reunião."
+                a.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdAtaOrd.PerformClick()
+
+        ' Ata extraordinária: a bad date is refused.
+        Sessao.AoAbrir(Of Saude.f77CIPA_AtaExtraOrd)(
+            Sub(a)
+                a.CRTBAR1.CR_ClicaBotao(3)
+                a.txtDataReuniao.Text = "32012024"
+                a.txObserv.Text = "Acidente na linha 2."
+                a.CRTBAR1.CR_ClicaBotao(6)
+                a.txtDataReuniao.Text = "20012024"
+                a.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdAtaExtraOrd.PerformClick()
+        Assert.Contains("Extraordinária inválida", CRStubs.DialogAnswers.Shown.Last())
+
+        ' The minutes print with the attendance and texts.
+        f.opGestaoCipa(4).Value = True
+        f.txtDataReuOrd.Text = "10012024"
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Dim sRel = Relatorio()
+        Assert.Contains("Presenca= 'Ana Souza'", sRel)
+        Assert.Contains("TextoAux= 'Aberta a reunião.'", sRel)
+        f.opGestaoCipa(5).Value = True
+        f.txtDataReuOrd.Text = "20012024"
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Contains("TextoAux= 'Acidente na linha 2.'", Relatorio())
+        Assert.Equal(2, CRStubs.DialogAnswers.Shown.Count)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub CipaCatalogosAtividadesSipatECronograma()
+        Dim m = Sessao.MDI()
+        m.mnuCadOpcCipa(4).PerformClick()
+        Dim h = Saude.My.MyProject.Forms.f77CIPA_CadastroHeader
+        IncluiAtividade(h, 1, "Edital de convocação")
+        IncluiAtividade(h, 2, "Inspeção da fábrica")
+        IncluiAtividade(h, 3, "Palestra de abertura")
+        VBLibrary.VB6Methods.Unload6(h)
+        Assert.Equal("Edital de convocação", Sessao.Valor("SELECT sceNomeAtividade FROM SAU_CAD_ATIV_ELEIT WHERE sceCodAtividade=16"))
+        Assert.Equal("Inspeção da fábrica", Sessao.Valor("SELECT sccNomeAtividade FROM SAU_CAD_ATIV_CIPA WHERE sccCodAtividade=16"))
+        Assert.Equal("Palestra de abertura", Sessao.Valor("SELECT sasNomeAtividade FROM SAU_CAD_ATIV_SIPAT WHERE sasCodAtividade=16"))
+
+        Dim f = AbreGestao("16T")
+        Executa("INSERT INTO SAU_CIPA_MEMBRO (cipCodEmpresa, cipCodCIPA, cipCodPessoa, cipCodCargoCIPA, cipDataFimMandato, cipESTipoMembro, cipNroSeq, cipSituacao) " &
+                "VALUES ('001', '16T', 3, '1', '2024-12-31', 1, 1, 0)")
+        CRStubs.DialogAnswers.Shown.Clear()
+        CRPLst80.PL.AutoEscolha = Function(t) 0
+
+        ' Cronograma of the election.
+        Sessao.AoAbrir(Of Saude.f77CIPA_Cronograma)(
+            Sub(c)
+                c.CRTBAR1.CR_ClicaBotao(3)
+                c.cmdPlist.PerformClick()
+                c.txtDataInicio.Text = "01112023"
+                c.txtDataFim.Text = "10112023"
+                c.cboRealizado.ListIndex = 1
+                c.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdCronograma.PerformClick()
+        Assert.Equal(1, CInt(Sessao.Valor("SELECT caeAtivRealizada FROM SAU_CIPA_ATIV_PROC_ELEIT WHERE caeCodCIPA='16T' AND caeCodAtividade=16")))
+
+        ' Atividades: the place is required; the owner is a member.
+        Sessao.AoAbrir(Of Saude.f77CIPA_Atividades)(
+            Sub(a)
+                a.CRTBAR1.CR_ClicaBotao(3)
+                a.cmdPlist.PerformClick()
+                a.txtDtPrevIni.Text = "15022024"
+                a.txtHrPrevIni.Text = "1000"
+                a.optPautaSim.Value = True
+                a.optConcluidoNao.Value = True
+                a.cboResponsavel.ListIndex = Enumerable.Range(0, a.cboResponsavel.ListCount).First(Function(i) a.cboResponsavel.List(i).StartsWith("Carla Mendes"))
+                a.CRTBAR1.CR_ClicaBotao(6)
+                a.txtLocal.Text = "Galpão"
+                a.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdAtividades.PerformClick()
+        Assert.Contains("Local", CRStubs.DialogAnswers.Shown.Last())
+        Assert.Equal(3, CInt(Sessao.Valor("SELECT csaCodPessoa FROM SAU_CIPA_ATIVIDADES WHERE csaCodCIPA='16T' AND csaCodAtividade=16")))
+
+        ' SIPAT, and its print.
+        f.cmdSipat.PerformClick()
+        Dim s = Saude.My.MyProject.Forms.f77CIPA_Sipat
+        s.CRTBAR1.CR_ClicaBotao(3)
+        s.cmdPlist.PerformClick()
+        s.txtDtPrevIni.Text = "04032024"
+        s.txtHrPrevIni.Text = "0900"
+        s.txtLocal.Text = "Auditório"
+        s.txtCusto.Text = "150"
+        s.CRTBAR1.CR_ClicaBotao(6)
+        CRPLst80.PL.AutoEscolha = Nothing
+        Assert.Equal(150.0, CDbl(Sessao.Valor("SELECT csiCustoAtividade FROM SAU_CIPA_SIPAT WHERE csiCodCIPA='16T' AND csiCodAtividade=16")))
+        Assert.Contains("150,00", s.lblValor.Caption)
+        s.CRTBAR1.CR_ClicaBotao(9)
+        Dim sRel = Relatorio()
+        Assert.Contains("cipa_Sipat", sRel)
+        Assert.Contains("{SAU_CIPA.cipCodCipa} = '16T'", sRel)
+        VBLibrary.VB6Methods.Unload6(s)
+        Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
+    <Fact>
+    Public Sub CipaResponsavelEmpregadorIncluiEVaiAoEdital()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Dim m = Sessao.MDI()
+        m.mnuCadOpcCipa(2).PerformClick()
+        Dim r = Saude.My.MyProject.Forms.f77CIPA_CadResp
+        r.CRTBAR1.CR_ClicaBotao(3)
+        r.cbFilial.ListIndex = 1
+        r.CRMATR1.CR_SetPessoa(1)
+        Assert.Equal("Ana Souza", r.txNomeResp.Text)
+        r.txCargoResp.Text = "Gerente"
+        r.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
+        r.txeDataInicio.Text = "01012024"
+        r.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Gerente", Sessao.Valor("SELECT crpCargoResp FROM SAU_CIPA_EMPREGADOR_RESP WHERE crpNroFilial=1 AND crpCodPessoaResp=1"))
+        Assert.Equal(3, r.TWResp.Nodes.Count)
+        VBLibrary.VB6Methods.Unload6(r)
+
+        ' The election notices name the employer's representative of the filial.
+        Dim f = AbreGestao("16P")
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.opProcEleitoral(10).Value = True
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Contains("Responsavel= 'Ana Souza'", Relatorio())
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Empty(CRStubs.DialogAnswers.Shown)
     End Sub
 End Class
