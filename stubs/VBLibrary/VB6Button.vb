@@ -26,6 +26,11 @@ Namespace VBLibrary
             End Set
         End Property
 
+        ' A click on this button is a click on the designer's item, which raises the toolbar's ButtonClick.
+        Public Shadows Sub PerformClick()
+            If mItem Is Nothing Then MyBase.PerformClick() Else mItem.PerformClick()
+        End Sub
+
         ' The migration keeps VB6 settings in a Tag as lines "Name" CR "Value" LF.
         Friend Shared Function TagValue(tag As Object, name As String) As String
             Dim s As String = TryCast(tag, String)
