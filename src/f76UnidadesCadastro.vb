@@ -45,9 +45,15 @@ Friend Class f76UnidadesCadastro
         sConteudo = cbTpPess.Text
         iAchou = InStr(sConteudo, "-")
         ' Entries are read as "code-description". The code before the first hyphen becomes
-        ' sTipoPessoa, and its registration grouping filters the person picklist.
-        sTipoPessoa = Strings.Left(sConteudo, iAchou - 1)
-        iAchou = CR77Lib.oFAD.CR_fGetAgrupMatricula(sTipoPessoa, sCodAgrupMatr)
+        ' sTipoPessoa, and its registration grouping filters the person picklist. The list's
+        ' first entry, "TODOS", which sLimpaTela selects, has no code and no grouping.
+        If iAchou > 0 Then
+            sTipoPessoa = Strings.Left(sConteudo, iAchou - 1)
+            iAchou = CR77Lib.oFAD.CR_fGetAgrupMatricula(sTipoPessoa, sCodAgrupMatr)
+        Else
+            sTipoPessoa = ""
+            sCodAgrupMatr = ""
+        End If
 
         ' Registration number and name belong to the previous person type.
         txMatr.Text = ""
