@@ -7,6 +7,8 @@
 '   %number  whole number (sign allowed, "." decimals kept); nothing after % gives NULL.
 '   @date    dd/mm/yyyy [hh:mm[:ss]] in the current culture, or yyyy-mm-dd → 'yyyy-mm-dd[ hh:mm:ss]';
 '            a blank date (nothing, or a blank mask "  /  /    ") gives NULL.
+'            An @ right after a column name (Q.col@) marks the outer side of a join written as
+'            LEFT JOIN, which standard SQL needs no mark for: it is dropped.
 '   #decimal "12,5", "0,25", "1.234,56" or "12.5" → 12.5; nothing after # gives NULL.
 ' CR77Lib.oSQL also converts to CRSql80.CRSql, since callers assign it to variables of that type.
 Imports System.Globalization
@@ -121,6 +123,8 @@ Namespace CR77Lib
                         MsgErro = "Valor decimal inválido após # na posição " & (i + 1) & "."
                         Return False
                     End If
+                ElseIf c = "@"c AndAlso i > 0 AndAlso (Char.IsLetterOrDigit(SQL(i - 1)) OrElse SQL(i - 1) = "_"c) Then
+                    i += 1
                 ElseIf c = "@"c Then
                     Dim sResto As String = SQL.Substring(i + 1)
                     Dim m As Match = rxData.Match(sResto)
