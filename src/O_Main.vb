@@ -2,8 +2,11 @@ Module O_Main
 
     Public gsCommand As String
 
-    Public Declare Function ShellExecute _
-           Lib "shell32.dll" Alias "ShellExecuteA" ( _
+    ''' <summary>
+    ''' Opens lpFile with the program the system associates with it, as the shell's ShellExecute
+    ''' does. Above 32 means it started.
+    ''' </summary>
+    Public Function ShellExecute( _
                 ByVal hWnd As Integer, _
                 ByVal lpOperation As String, _
                 ByVal lpFile As String, _
@@ -11,6 +14,13 @@ Module O_Main
                 ByVal lpDirectory As String, _
                 ByVal nShowCmd As Integer) _
         As Integer
+        Try
+            System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(lpFile, lpParameters) With {.UseShellExecute = True, .Verb = lpOperation, .WorkingDirectory = lpDirectory})
+            Return 33
+        Catch
+            Return 2
+        End Try
+    End Function
 
     ''' <summary>
     ''' Each startup step must succeed in order, or the program exits without opening the main

@@ -188,11 +188,13 @@ L_Erro:
             .Action = 2
         End With
 
-        sArquivo = UCase(CR77LibConfig.oCmdDialog.FileName)
+        ' The chosen path is copied as it is (a file system that tells case apart finds it only so);
+        ' the extension is upper-cased for the stored name.
+        sArquivo = CR77LibConfig.oCmdDialog.FileName
         ' Takes everything after the first dot in the full path. For example, "C:\TMP\LAUDO.PDF"
         ' has 16 characters and its first dot is at position 13, so Right(…, 3) gives "PDF". A dot
         ' in a folder name would end up inside the extension.
-        sExtensao = VB.Right(sArquivo, VB6Methods.Len6(sArquivo) - InStr(sArquivo, "."))
+        sExtensao = UCase(VB.Right(sArquivo, VB6Methods.Len6(sArquivo) - InStr(sArquivo, ".")))
 
         ' The destination is the name prepared in lblLocalDoc plus the upper-cased extension of
         ' the source file.

@@ -48,6 +48,12 @@ Namespace VBLibrary
         End Sub
 
         Protected Overrides Function RunDialog(hwndOwner As IntPtr) As Boolean
+            ' A queued answer (tests): a file name is chosen, 2 cancels, another number keeps the offered name.
+            If mAction = 1 OrElse mAction = 2 Then
+                Dim oResp As Object = CRStubs.DialogAnswers.Pending(DialogTitle, FileName)
+                If TypeOf oResp Is String Then FileName = CStr(oResp) : Return True
+                If oResp IsNot Nothing Then Return CInt(oResp) <> 2
+            End If
             Dim d As FileDialog
             Select Case mAction
                 Case 1
