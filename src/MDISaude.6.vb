@@ -92,6 +92,7 @@ Partial Friend Class MDISaude
         mnuArqOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuArqOpc_000, mnuArqOpc_002, mnuArqOpc_003, mnuArqOpc_004, mnuArqOpc_006})
         mnuCadOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuCadOpc_000, mnuCadOpc_001, mnuCadOpc_002, mnuCadOpc_003, mnuCadOpc_004, mnuCadOpc_005, mnuCadOpc_006, mnuCadOpc_007, mnuCadOpc_009, mnuCadOpc_011, mnuCadOpc_012, mnuCadOpc_014, mnuCadOpc_016, mnuCadOpc_017, mnuCadOpc_019, mnuCadOpc_021, mnuCadOpc_023, mnuCadOpc_025, mnuCadOpc_026, mnuCadOpc_027})
         mnuCadOpcFA = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuCadOpcFA_000, mnuCadOpcFA_001, mnuCadOpcFA_002})
+        mnuCadOpcAtvPeInAp = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuCadOpcAtvPeInAp_000, mnuCadOpcAtvPeInAp_001})
         mnuCadGSEOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuCadGSEOpc_000, mnuCadGSEOpc_001})
         mnuCadOpcCipa = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuCadOpcCipa_000, mnuCadOpcCipa_002, mnuCadOpcCipa_004, mnuCadOpcCipa_006, mnuCadOpcCipa_007})
         mnuExmOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {mnuExmOpc_000, mnuExmOpc_002, mnuExmOpc_003, mnuExmOpc_004, mnuExmOpc_005, mnuExmOpc_006, mnuExmOpc_008, mnuExmOpc_009, mnuExmOpc_010, mnuExmOpc_012})

@@ -19,6 +19,7 @@ Partial Class MDISaude
     ''' </summary>
     Public WithEvents mnuCadOpcAtvPeInAp_000 As VBLibrary.VB6Menu
     Public WithEvents mnuCadOpcAtvPeInAp_001 As VBLibrary.VB6Menu
+    Public mnuCadOpcAtvPeInAp As VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)
     Public WithEvents mnuExmOpc_001 As System.Windows.Forms.ToolStripSeparator
     Public WithEvents mnuExmOpc_007 As System.Windows.Forms.ToolStripSeparator
     Public WithEvents mnuExmOpc_011 As System.Windows.Forms.ToolStripSeparator

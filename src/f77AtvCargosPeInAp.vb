@@ -609,8 +609,8 @@ TrataErro:
                 frFuncao.Enabled = True
                 For vCont = 0 To cbFilial.ListCount - 1
                     ' Matches the combo entry by its numeric value, the same value cbFilial_Click
-                    ' reads with Val.
-                    If CShort(cbFilial.List(vCont)) = iNroFilial Then
+                    ' reads with Val, so the "TODAS" entry (0) is passed over.
+                    If Val(cbFilial.List(vCont)) = iNroFilial Then
                         cbFilial.ListIndex = vCont
                         Exit For
                     End If

@@ -34,4 +34,33 @@ Public Class Cadastros2Tests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub AtividadesDoCargoVinculaRecusaDataInvalidaEImprime()
+        Dim m = Sessao.MDI()
+        m.mnuCadOpcAtvPeInAp(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f77AtvCargosPeInAp)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
+        Cad.Escolhe(f.cbFilial, "1")
+        Cad.EscolheNaLista("01", Sub() f.cmdPLst(0).PerformClick())
+        Cad.EscolheNaLista("001", Sub() f.cmdPLst(3).PerformClick())
+        Cad.EscolheNaLista("02", Sub() f.cmdPLst(2).PerformClick())
+        f.mskDtVinculacao.Text = "31/13/2024"
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", Cad.Vistos())
+        f.mskDtVinculacao.Text = "01/03/2024"
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
+        Assert.Equal("2024-03-01 0", Sessao.Valor("SELECT CONCAT_WS(' ', DATE(DtVinculacao), Habilitado) FROM CES_CARGO_ATV_PEINAP WHERE NroFilial = 1 AND CodLotacao = '01' AND CodCargo = '001' AND CodAtvPeInAp = '02'"))
+        Assert.Equal("02", f.grAtv.TextMatrix(1, 0))
+
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Dim p = Application.OpenForms.OfType(Of Saude.f77AtvCargosImprime)().First()
+        p.optOpc(3).Checked = True
+        Dim r = Cad.Relatorio(Sub() p.CRTBAR1.CR_ClicaBotao(IMPRIME))
+        Assert.Contains("SauVincAtvCargos", r)
+        Assert.Contains("{CES_CARGO_ATV_PEINAP.NroFilial} = 1 AND {CES_CARGO_ATV_PEINAP.CodLotacao} = '01' AND {CES_CARGO_ATV_PEINAP.CodCargo} = '001'", r)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
