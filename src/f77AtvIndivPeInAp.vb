@@ -504,7 +504,7 @@ Sair:
         VBLibrary.VB6Methods.Unload6(Me)
     End Sub
 
-    Private Sub CRMATR1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short)
+    Private Sub CRMATR1_Erro(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Onde As String, ByVal Tipo As Short) Handles CRMATR1.Erro
         Dim QTela As Short
 
         QTela = oErr.CR_ExibeErros(CodErro, Descricao, vbCritical + vbOKOnly, "Seleção de Matrícula", Tipo)

@@ -63,4 +63,35 @@ Public Class Cadastros2Tests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub AtividadesIndividuaisVinculaAoColaboradorEImprime()
+        Dim m = Sessao.MDI()
+        m.mnuCadOpcAtvPeInAp(1).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f77AtvIndivPeInAp)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
+        f.CRMATR1.CR_SetPessoa(2)
+        Cad.EscolheNaLista("01", Sub() f.cmdPLst(0).PerformClick())
+        Cad.EscolheNaLista("002", Sub() f.cmdPLst(1).PerformClick())
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", Cad.Vistos())
+        f.mskDtVinculacao.Text = "15/04/2024"
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
+        Assert.Equal("2024-04-15 0", Sessao.Valor("SELECT CONCAT_WS(' ', DATE(DtVinculacao), Habilitado) FROM RGL_ATV_PEINAP_INDIV WHERE CodPessoa = 2 AND CodCargo = '002' AND CodAtvPeInAp = '01'"))
+        f.TWAtvIndiv.ClickNode(f.TWAtvIndiv.Nodes("P2"))
+        Assert.Equal("01", f.grAtv.TextMatrix(1, 2))
+
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Dim p = Application.OpenForms.OfType(Of Saude.f77AtvIndivImprime)().First()
+        Cad.Escolhe(p.cbFilial, "1")
+        Cad.Escolhe(p.cbTpPess, "01-")
+        p.txNroMatric.Text = "102"
+        p.optOpc(3).Checked = True
+        Dim r = Cad.Relatorio(Sub() p.CRTBAR1.CR_ClicaBotao(IMPRIME))
+        Assert.Contains("SauVincAtvIndiv", r)
+        Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2", r)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class

@@ -137,6 +137,11 @@ Namespace CRPLst80
                     Titulos = {If(TituloCol1 <> "", TituloCol1, "Código"), If(TituloCol2 <> "", TituloCol2, "Descrição")}
                     Return
                 End If
+                ' So is an order left over from an earlier list, one that names a column of another table.
+                If Existentes.Count > 0 Then
+                    If Not OrdemDaTabela(OrdCod, Existentes) Then OrdCod = ""
+                    If Not OrdemDaTabela(OrdAlfa, Existentes) Then OrdAlfa = ""
+                End If
                 If Existentes.Count > 0 AndAlso Campos.Count > 0 Then
                     Dim Primeiro As String = Campos(0)
                     Campos = Campos.Skip(1).Where(Function(c) Existentes.Contains(NomeBase(c))).ToList()
@@ -156,6 +161,12 @@ Namespace CRPLst80
             Comando = Base & " " & OrdCod
             Alfa = If(OrdAlfa = "", Comando, Base & " " & OrdAlfa)
         End Sub
+
+        ' An order that names no plain column (none, or an expression) or one of the table's columns.
+        Private Shared Function OrdemDaTabela(Ordem As String, Existentes As HashSet(Of String)) As Boolean
+            Dim m As Match = Regex.Match(Ordem, "order\s+by\s+([\w.]+)\b(?!\s*\()", RegexOptions.IgnoreCase)
+            Return Not m.Success OrElse Existentes.Contains(NomeBase(m.Groups(1).Value))
+        End Function
 
         ' "DISTINCT X.Col AS Y" -> "col": the column a Campo names.
         Private Shared Function NomeBase(Campo As String) As String
