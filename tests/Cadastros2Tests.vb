@@ -94,4 +94,52 @@ Public Class Cadastros2Tests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    <Fact>
+    Public Sub InstrutoresExternoComDadosRecusaExcluirEmUsoEImprime()
+        Dim m = Sessao.MDI()
+        m.mnuCadOpc(23).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.fInstrutorGuia)().First()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Sessao.AoAbrir(Of Saude.fInstrutorEdita)(
+            Sub(d)
+                d.txCdInstr.Text = "15I"
+                d.optOrigInstr(1).Checked = True
+                d.CRTBAR1.CR_ClicaBotao(SALVA)
+                d.txNome.Text = "Prof. Quinze"
+                d.txValorHora.Text = "50"
+                d.CRTBAR1.CR_ClicaBotao(SALVA)
+                Sessao.AoAbrir(Of Saude.fInstrutorDados)(
+                    Sub(x)
+                        x.txMunic.Text = "Campinas"
+                        x.txUF.Text = "sp"
+                        x.CRTBAR1.CR_ClicaBotao(SALVA)
+                        ' The screen keeps Salvar on after saving and asks again on leaving: No.
+                        CRStubs.DialogAnswers.Queue.Enqueue(7)
+                        x.CRTBAR1.CR_ClicaBotao(SAI)
+                    End Sub)
+                d.cmdDadosInstr.PerformClick()
+                d.CRTBAR1.CR_ClicaBotao(SAI)
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
+        Assert.StartsWith("Crítica: Denominação não informada! | Aviso: Operação realizada com sucesso!", Cad.Vistos())
+        Assert.Equal("Prof. Quinze 1 50", Sessao.Valor("SELECT CONCAT_WS(' ', itrNome, itrOrigem, itrValorHoraAula) FROM TRN_INSTRUTOR WHERE itrCodInstrutor = '15I'"))
+        Assert.Equal("Campinas SP", Sessao.Valor("SELECT CONCAT_WS(' ', ddiEndMunicipio, ddiEndEstado) FROM TRN_DADO_INSTRUTOR WHERE ddiCodInstrutor = '15I'"))
+
+        Cad.Exec("INSERT INTO TRN_EVENTO_INSTRUTOR (ievCodEmpresa, ievCodInstrutor) VALUES ('" & CR77Lib.P_EmpCurso & "', '15I')")
+        f.TWInstr.ClickNode(f.TWInstr.Nodes("I15I"))
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
+        Assert.Contains("em uso em Instrutores do Evento", Cad.Vistos())
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM TRN_INSTRUTOR WHERE itrCodInstrutor = '15I'")))
+
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        Dim p = Application.OpenForms.OfType(Of Saude.f76InstrutorImprime)().First()
+        p.optOpc(1).Checked = True
+        Dim r = Cad.Relatorio(Sub() p.cmdImprime.PerformClick())
+        Assert.Contains("rtinst", r)
+        Assert.Contains("{TRN_INSTRUTOR.itrCodInstrutor} = '15I'", r)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+    End Sub
+
 End Class
