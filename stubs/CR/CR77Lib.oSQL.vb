@@ -7,9 +7,11 @@
 '   %number  whole number (sign allowed, "." decimals kept); nothing after % gives NULL.
 '   @date    dd/mm/yyyy [hh:mm[:ss]] in the current culture, or yyyy-mm-dd → 'yyyy-mm-dd[ hh:mm:ss]';
 '            a blank date (nothing, or a blank mask "  /  /    ") gives NULL.
-'            An @ right after a column name (Q.col@) marks the outer side of a join written as
-'            LEFT JOIN, which standard SQL needs no mark for: it is dropped.
 '   #decimal "12,5", "0,25", "1.234,56" or "12.5" → 12.5; nothing after # gives NULL.
+' A NULL right after a column ("ON A.x = B.y NULL)") marks the outer side of a join, which the
+' LEFT/RIGHT JOIN already says in MariaDB: it is dropped. "IN LIST (…)" is "IN (…)".
+'   col@     an "@" right after a column name and before a delimiter marks that side of a join
+'            as the outer one; MariaDB's LEFT/RIGHT JOIN already says so, so it is dropped.
 ' CR77Lib.oSQL also converts to CRSql80.CRSql, since callers assign it to variables of that type.
 Imports System.Globalization
 Imports System.Text
@@ -33,6 +35,8 @@ Namespace CR77Lib
         Private Shared ReadOnly rxDataVazia As New Regex("^[ _]{0,2}/[ _]{0,2}/[ _]{0,4}")
         Private Shared ReadOnly rxInteiro As New Regex("^[+-]?\d+(\.\d+)?")
         Private Shared ReadOnly rxDecimal As New Regex("^[+-]?\d+([.,]\d+)*([eE][+-]?\d+)?")
+        Private Shared ReadOnly rxColunaAntes As New Regex("(?<![\w.])([A-Za-z_][\w]*\.)?[A-Za-z_]\w*\s+$")
+        Private Shared ReadOnly PalavrasAntesDeNull As String() = {"IS", "NOT", "SELECT", "THEN", "ELSE", "DEFAULT", "WHEN", "AND", "OR", "BY", "VALUES", "SET", "AS", "RETURN", "IN", "LIKE"}
 
         Public ReadOnly Property CR_SQLGerado As String
             Get
@@ -123,8 +127,6 @@ Namespace CR77Lib
                         MsgErro = "Valor decimal inválido após # na posição " & (i + 1) & "."
                         Return False
                     End If
-                ElseIf c = "@"c AndAlso i > 0 AndAlso (Char.IsLetterOrDigit(SQL(i - 1)) OrElse SQL(i - 1) = "_"c) Then
-                    i += 1
                 ElseIf c = "@"c Then
                     Dim sResto As String = SQL.Substring(i + 1)
                     Dim m As Match = rxData.Match(sResto)
@@ -136,6 +138,8 @@ Namespace CR77Lib
                         End If
                         sb.Append(oLib.LiteralData(d.Value, 3))
                         i += 1 + m.Length
+                    ElseIf i > 0 AndAlso (Char.IsLetterOrDigit(SQL(i - 1)) OrElse SQL(i - 1) = "_"c) AndAlso FimDeValor(sResto) Then
+                        i += 1
                     Else
                         Dim mv As Match = rxDataVazia.Match(sResto)
                         If mv.Success Then
@@ -149,6 +153,11 @@ Namespace CR77Lib
                             Return False
                         End If
                     End If
+                ElseIf (c = "N"c OrElse c = "n"c) AndAlso MarcaJuncao(SQL, i, sb) Then
+                    i += 4
+                ElseIf (c = "L"c OrElse c = "l"c) AndAlso Palavra(SQL, i, "LIST") AndAlso
+                       Regex.IsMatch(sb.ToString(), "(?<![\w.])IN\s+$", RegexOptions.IgnoreCase) Then
+                    i += 4
                 Else
                     sb.Append(c)
                     i += 1
@@ -156,6 +165,22 @@ Namespace CR77Lib
             End While
             SQLGerado = sb.ToString()
             Return True
+        End Function
+
+        ' The word NULL at i follows a column name (not a keyword such as IS or NOT): an outer-join mark.
+        Private Shared Function MarcaJuncao(s As String, i As Integer, sb As StringBuilder) As Boolean
+            If Not Palavra(s, i, "NULL") Then Return False
+            Dim m As Match = rxColunaAntes.Match(sb.ToString())
+            If Not m.Success Then Return False
+            Return Not PalavrasAntesDeNull.Contains(m.Value.Trim().ToUpperInvariant())
+        End Function
+
+        ' The whole word pPalavra (any case) stands at i.
+        Private Shared Function Palavra(s As String, i As Integer, pPalavra As String) As Boolean
+            Dim n As Integer = pPalavra.Length
+            If i + n > s.Length OrElse String.Compare(s, i, pPalavra, 0, n, True) <> 0 Then Return False
+            If i > 0 AndAlso (Char.IsLetterOrDigit(s(i - 1)) OrElse s(i - 1) = "_"c OrElse s(i - 1) = "."c) Then Return False
+            Return i + n = s.Length OrElse Not (Char.IsLetterOrDigit(s(i + n)) OrElse s(i + n) = "_"c)
         End Function
 
         ' Index of the quote closing the literal opened at i ('' and "" inside are kept).

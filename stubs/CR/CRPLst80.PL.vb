@@ -145,7 +145,8 @@ Namespace CRPLst80
                 If Existentes.Count > 0 AndAlso Campos.Count > 0 Then
                     Dim Primeiro As String = Campos(0)
                     Campos = Campos.Skip(1).Where(Function(c) Existentes.Contains(NomeBase(c))).ToList()
-                    Campos.Insert(0, Primeiro)
+                    ' The first stays unless it is a plain column of another table (left over).
+                    If Not Regex.IsMatch(Primeiro, "^\w+$") OrElse Existentes.Contains(NomeBase(Primeiro)) Then Campos.Insert(0, Primeiro)
                 End If
             End If
             If Campos.Count = 0 Then
