@@ -13,14 +13,21 @@ if [ -z "${DISPLAY:-}" ]; then
   for i in $(seq 1 50); do [ -e /tmp/.X11-unix/X77 ] && break; sleep 0.2; done
 fi
 export MONO_IOMAP=all
-set +e
-dotnet test tests/Saude.Tests.vbproj --logger "console;verbosity=normal" "$@" 2>&1 | tee .db/test.log
-rc=${PIPESTATUS[0]}
-set -e
-# A crash of the test host under Mono can still end in "Test Run Successful".
-if grep -q "Unhandled Exception\|Test host process crashed\|Test Run Aborted" .db/test.log; then
-  echo "The test host crashed."
-  rc=1
-fi
+# A native crash of Mono's drawing library (seen rarely, in its font cache) kills or hangs the
+# test host: such a run is tried once more on a fresh database.
+for try in 1 2; do
+  set +e
+  timeout -k 10 600 dotnet test tests/Saude.Tests.vbproj --logger "console;verbosity=normal" "$@" 2>&1 | tee .db/test.log
+  rc=${PIPESTATUS[0]}
+  set -e
+  # A crash of the test host under Mono can still end in "Test Run Successful".
+  if [ "$rc" = 124 ] || grep -q "Unhandled Exception\|Test host process crashed\|Test Run Aborted\|Native Crash Reporting" .db/test.log; then
+    echo "The test host crashed (try $try)."
+    rc=1
+    pkill -f testhost || true
+    [ "$try" = 1 ] && bash scripts/db.sh reset && continue
+  fi
+  break
+done
 echo "$(grep -c '^  Passed ' .db/test.log) passed, $(grep -c '^  Failed ' .db/test.log) failed"
 exit $rc

@@ -1,11 +1,15 @@
+Imports Saude.Tests.AuxCadastros
 Imports Xunit
-Imports Saude.Tests.Cad
 
 ''' <summary>
 ''' Jobs of the Cadastros menu (issue 15), second part: CNES, activities of the cargos and
 ''' employees, instructors.
 ''' </summary>
 Public Class Cadastros2Tests
+    Public Sub New()
+        Sessao.BaseDaClasse(Me)
+    End Sub
+
 
     <Fact>
     Public Sub CNESIncluiEditaEExclui()

@@ -1,3 +1,4 @@
+Imports Saude.Tests.AuxExames
 Imports Xunit
 Imports Saude.Tests.ExA
 
@@ -739,6 +740,7 @@ End Class
 ''' <summary>
 ''' Small helpers of the tests of issue 19.
 ''' </summary>
+Namespace AuxExames
 Friend Module ExA
     ' The toolbar's buttons (CRTBAR.CR_ClicaBotao).
     Public Const SAI As Integer = 1, INCLUI As Integer = 3, EDITA As Integer = 4, EXCLUI As Integer = 5
@@ -844,3 +846,4 @@ Friend Module ExA
         Return -1
     End Function
 End Module
+End Namespace

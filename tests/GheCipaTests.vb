@@ -4,6 +4,10 @@ Imports Xunit
 
 ' Jobs of GHE (Lotações, Cargos) and the helpers of the GHE and CIPA tests.
 Partial Public Class GheCipaTests
+    Public Sub New()
+        Sessao.BaseDaClasse(Me)
+    End Sub
+
 
     ' The text of the report request written by the last IMPRIME.
     Private Shared Function Relatorio() As String
