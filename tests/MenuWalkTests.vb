@@ -6,9 +6,9 @@ Public Class MenuWalkTests
     End Sub
 
     ''' <summary>
-    ''' Opens the screen of each menu entry of the main window (the hidden ones included, all but
-    ''' Sair) and of each of its toolbar buttons that opens a screen, and closes it again; none may
-    ''' show an error or a criticism.
+    ''' Opens the screen of each menu entry of the main window (the hidden ones included; Arquivo's
+    ''' entries, Opções and Customização, which change the session, have their own tests) and of each of its toolbar buttons that
+    ''' opens a screen, and closes it again; none may show an error or a criticism.
     ''' </summary>
     <Fact>
     Public Sub EveryMenuEntryOpensAndClosesItsScreen()
@@ -16,7 +16,7 @@ Public Class MenuWalkTests
         Dim vItens As New List(Of VBLibrary.VB6Menu)
         For Each c As Reflection.FieldInfo In GetType(Saude.MDISaude).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
             Dim v As VBLibrary.VB6Menu = TryCast(c.GetValue(m), VBLibrary.VB6Menu)
-            If v IsNot Nothing AndAlso v.DropDownItems.Count = 0 AndAlso v.Name <> "mnuArqOpc_006" AndAlso Not vItens.Contains(v) Then vItens.Add(v)
+            If v IsNot Nothing AndAlso v.DropDownItems.Count = 0 AndAlso Not v.Name.StartsWith("mnuArqOpc") AndAlso Not v.Name.StartsWith("mnuCustomOpc") AndAlso v.Name <> "mnuOpcoes" AndAlso Not vItens.Contains(v) Then vItens.Add(v)
         Next
         Dim vErros As New List(Of String)
         Dim vTimer As New Timer With {.Interval = 100}

@@ -2,6 +2,19 @@ Imports CR77LibLogin
 Imports Xunit
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: TestCollectionOrderer("Saude.Tests.OrdemDasClasses", "Saude.Tests")>
+
+''' <summary>
+''' Runs the test classes in name order, the walk through every menu entry last (it opens every
+''' screen, and the classes after it saw their employee pickers find nobody).
+''' </summary>
+Public Class OrdemDasClasses
+    Implements ITestCollectionOrderer
+
+    Public Function OrderTestCollections(pColecoes As IEnumerable(Of Abstractions.ITestCollection)) As IEnumerable(Of Abstractions.ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
+        Return pColecoes.OrderBy(Function(c) c.DisplayName.Contains("MenuWalkTests")).ThenBy(Function(c) c.DisplayName)
+    End Function
+End Class
 
 ''' <summary>
 ''' Does O_Main.Main's steps before the licence check, once for all tests, with the seeded user
@@ -14,6 +27,8 @@ Friend Module Sessao
     Public Sub Abre()
         If mAberta Then Return
         CRStubs.DialogAnswers.AutoAnswer = 0
+        ' The employee selector's settings, which screens change, start as the program's do.
+        Saude.CRLibMatric.MATRIC = New Saude.TD_SelMatric()
         CRStubs.ReportViewer.Exibir = False
         Saude.VisualBasic6_Support.EnsureVB6LibraryInitialization()
         HSIS.NroModulo = 7
@@ -30,13 +45,21 @@ Friend Module Sessao
     Private mClasseAtual As String
 
     ''' <summary>
-    ''' Brings the database back to the seed when a test class other than the last one starts, so
-    ''' that each class sees the seed and its own rows only.
+    ''' Brings the database back to the seed when a test class other than the last one starts, and
+    ''' closes the screens that the tests before it left open, so that each class sees the seed, its
+    ''' own rows and the main window only.
     ''' </summary>
     Public Sub BaseDaClasse(ByVal pTeste As Object)
         Abre()
         If pTeste.GetType().Name = mClasseAtual Then Return
         mClasseAtual = pTeste.GetType().Name
+        ' A screen that asks before closing is answered No (don't save).
+        CRStubs.DialogAnswers.Queue.Clear()
+        CRStubs.DialogAnswers.AutoAnswer = 7
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Saude.MDISaude).ToList()
+            VBLibrary.VB6Methods.Unload6(f)
+        Next
+        CRStubs.DialogAnswers.AutoAnswer = 0
         Dim vComandos As New List(Of String)
         Dim vRds As ADODB.Recordset = HSIS.BDConexao.Execute("SELECT TABLE_NAME FROM information_schema.TABLES WHERE TABLE_SCHEMA = DATABASE()")
         Do While Not vRds.EOF
