@@ -36,6 +36,9 @@ Public Class MainWindowTests
             Assert.Equal("014", Principal.UltimaEmpresa())
             Assert.False(m.picSelEmp.Visible)
             Assert.True(m.mnuCadastros.Enabled)
+            ' The next start takes the company chosen last.
+            Assert.True(CR_f77BootUp())
+            Assert.Equal("014", HSIS.CodEmpresa)
         Finally
             m.Toolbar_Button2.PerformClick()
             m.cbEmpresa.ListIndex = Principal.Item(m, "001")

@@ -86,8 +86,8 @@ Namespace CR77LibLogin
             Return False
         End Function
 
-        ' Completes the session: the company (from the command line, else the first one the user
-        ' may use) and its shared-table codes.
+        ' Completes the session: the company (from the command line, else the one last chosen in the
+        ' main window, else the first one the user may use) and its shared-table codes.
         Public Function CR_f77BootUp() As Boolean
             Dim lEmpresas As List(Of String()) = EmpresasUsuario()
             If lEmpresas.Count = 0 Then
@@ -95,10 +95,25 @@ Namespace CR77LibLogin
                 Return False
             End If
             Dim e() As String = lEmpresas.FirstOrDefault(Function(x) x(0) = Trim(HConexLoginAtivo.CodEmpresa))
+            If e Is Nothing Then e = lEmpresas.FirstOrDefault(Function(x) x(0) = UltimaEmpresa())
             If e Is Nothing Then e = lEmpresas(0)
             HSIS.CodEmpresa = e(0)
             HSIS.NomeEmpresa = e(1)
             Return CR_f77IniciaEmpresa()
+        End Function
+
+        ' The company last chosen in the main window, which saves it as UltimaSelecao\Empresa under
+        ' SOFTWARE\<maker>\<HSIS.VERSAO> of the registry; "" when none was saved.
+        Private Function UltimaEmpresa() As String
+            Using k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE")
+                If k Is Nothing Then Return ""
+                For Each sFabricante As String In k.GetSubKeyNames()
+                    Using u As Microsoft.Win32.RegistryKey = k.OpenSubKey(sFabricante & "\" & HSIS.VERSAO & "\UltimaSelecao")
+                        If u IsNot Nothing Then Return Trim(CStr(If(u.GetValue("Empresa"), "")))
+                    End Using
+                Next
+            End Using
+            Return ""
         End Function
 
         ' Codes and names of the companies the user may use: all at level 0, else those of the
