@@ -2,19 +2,6 @@ Imports CR77LibLogin
 Imports Xunit
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-<Assembly: TestCollectionOrderer("Saude.Tests.OrdemDasClasses", "Saude.Tests")>
-
-''' <summary>
-''' Runs the test classes in name order, the walk through every menu entry last (it opens every
-''' screen, and the classes after it saw their employee pickers find nobody).
-''' </summary>
-Public Class OrdemDasClasses
-    Implements ITestCollectionOrderer
-
-    Public Function OrderTestCollections(pColecoes As IEnumerable(Of Abstractions.ITestCollection)) As IEnumerable(Of Abstractions.ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
-        Return pColecoes.OrderBy(Function(c) c.DisplayName.Contains("MenuWalkTests")).ThenBy(Function(c) c.DisplayName)
-    End Function
-End Class
 
 ''' <summary>
 ''' Does O_Main.Main's steps before the licence check, once for all tests, with the seeded user
@@ -27,8 +14,6 @@ Friend Module Sessao
     Public Sub Abre()
         If mAberta Then Return
         CRStubs.DialogAnswers.AutoAnswer = 0
-        ' The employee selector's settings, which screens change, start as the program's do.
-        Saude.CRLibMatric.MATRIC = New Saude.TD_SelMatric()
         CRStubs.ReportViewer.Exibir = False
         Saude.VisualBasic6_Support.EnsureVB6LibraryInitialization()
         HSIS.NroModulo = 7
@@ -60,6 +45,8 @@ Friend Module Sessao
             VBLibrary.VB6Methods.Unload6(f)
         Next
         CRStubs.DialogAnswers.AutoAnswer = 0
+        ' The employee selector's settings, which screens change, start as the program's do.
+        Saude.CRLibMatric.MATRIC = New Saude.TD_SelMatric()
         Dim vComandos As New List(Of String)
         Dim vRds As ADODB.Recordset = HSIS.BDConexao.Execute("SELECT TABLE_NAME FROM information_schema.TABLES WHERE TABLE_SCHEMA = DATABASE()")
         Do While Not vRds.EOF
