@@ -9,8 +9,8 @@ Partial Public Class BrigadaPiramideCupTests
     <Fact>
     Public Sub PiramideOcorrenciaWithPendingPlanMailsTheResponsibleAndOpensACupItem()
         Bpc.CodigosPiramide()
-        Bpc.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1702, '001', 1, 1702, 'Responsável 17', 'EMP', 0, '01')")
-        Bpc.Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa, pesEmail) VALUES (1702, '01', 'resp17@empresa.com')")
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1702, '001', 1, 1702, 'Responsável 17', 'EMP', 0, '01')")
+        Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa, pesEmail) VALUES (1702, '01', 'resp17@empresa.com')")
         Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
         f.CRTBAR1.CR_ClicaBotao(3)
         f.txCodPiram.Text = "17PA"
@@ -67,11 +67,11 @@ Partial Public Class BrigadaPiramideCupTests
         f.cmdAdicionarAux.PerformClick()
         Assert.Equal("Queda 17|0", Sessao.Valor("SELECT CONCAT(Descricao, '|', Habilitado) FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
         Assert.Contains("Queda 17", f.cbNatureza.Items.Cast(Of Object)().Select(Function(o) o.ToString()))
-        f.grdCadAux.ClickCell(Bpc.Linha(f.grdCadAux, sCod), 0)
+        f.grdCadAux.ClickCell(Linha(f.grdCadAux, 0, sCod), 0)
         f.chkHabilitado.Value = 1
         f.cmdAdicionarAux.PerformClick()
         Assert.Equal("Queda 17|1", Sessao.Valor("SELECT CONCAT(Descricao, '|', Habilitado) FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
-        f.grdCadAux.ClickCell(Bpc.Linha(f.grdCadAux, sCod), 0)
+        f.grdCadAux.ClickCell(Linha(f.grdCadAux, 0, sCod), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.cmdRemoverAux.PerformClick()
         Assert.Null(Sessao.Valor("SELECT Descricao FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
@@ -81,7 +81,7 @@ Partial Public Class BrigadaPiramideCupTests
     Public Sub PiramideImagemIsAttachedShownExportedAndRemoved()
         Bpc.Piramide("17PI", 1)
         Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
-        f.grdPiramide.ClickCell(Bpc.Linha(f.grdPiramide, "17PI"), 0)
+        f.grdPiramide.ClickCell(Linha(f.grdPiramide, 0, "17PI"), 0)
         f.grdPiramideSeq.ClickCell(1, 0)
         f.SSTab2.Tab = 2
         Dim sOrigem As String = Bpc.Imagem("local17.bmp")
@@ -124,14 +124,14 @@ Partial Public Class BrigadaPiramideCupTests
     <Fact>
     Public Sub PiramideExcluiRemovesItsOccurrencesActionsAndImages()
         Bpc.Piramide("17PX", 1)
-        Bpc.Executa("INSERT INTO SAU_PIRAM_ANEXO (ChavePrincipal, CodEmpresa, CodPiram, NroControle, Sequencial, NomeArquivo, ExtArquivo) VALUES ('001_17PX_1_1', '001', '17PX', 1, 1, 'a', 'bmp')")
-        Bpc.Executa("INSERT INTO SAU_PIRAM_ARQUIVO (ChavePrincipal, Arquivo) VALUES ('001_17PX_1_1', 'x')")
+        Executa("INSERT INTO SAU_PIRAM_ANEXO (ChavePrincipal, CodEmpresa, CodPiram, NroControle, Sequencial, NomeArquivo, ExtArquivo) VALUES ('001_17PX_1_1', '001', '17PX', 1, 1, 'a', 'bmp')")
+        Executa("INSERT INTO SAU_PIRAM_ARQUIVO (ChavePrincipal, Arquivo) VALUES ('001_17PX_1_1', 'x')")
         Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
-        f.grdPiramide.ClickCell(Bpc.Linha(f.grdPiramide, "17PX"), 0)
+        f.grdPiramide.ClickCell(Linha(f.grdPiramide, 0, "17PX"), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Equal("0|0|0|0|0", Sessao.Valor("SELECT CONCAT((SELECT COUNT(*) FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ACAO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ANEXO WHERE CodPiram = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ARQUIVO WHERE ChavePrincipal = '001_17PX_1_1'))"))
-        Assert.Throws(Of Xunit.Sdk.XunitException)(Function() Bpc.Linha(f.grdPiramide, "17PX"))
+        Assert.Throws(Of Xunit.Sdk.XunitException)(Function() Linha(f.grdPiramide, 0, "17PX"))
     End Sub
 
 End Class

@@ -69,7 +69,7 @@ Partial Public Class BrigadaPiramideCupTests
         f.txtDescAux.Text = "Transferência 17"
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("Motivo da Saída", Sessao.Valor("SELECT TipoCad FROM SAU_BRGDI_CADAUX WHERE DescCadAux = 'Transferência 17'"))
-        f.grdCadAux.ClickCell(Bpc.Linha(f.grdCadAux, sCod), 0)
+        f.grdCadAux.ClickCell(Linha(f.grdCadAux, 0, sCod), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Null(Sessao.Valor("SELECT TipoCad FROM SAU_BRGDI_CADAUX WHERE DescCadAux = 'Transferência 17'"))
@@ -77,9 +77,9 @@ Partial Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub MembroIsSavedAndAnAwayEmployeeIsRefused()
-        Bpc.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Função/Cargo do Brigadista', 'FCB1701', 1701, 'Líder 17')")
-        Bpc.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1701, '001', 1, 1701, 'Pessoa Afastada 17', 'EMP', 0, '02')")
-        Bpc.Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitDataFim, sitCodSituacao) VALUES (1701, '2020-01-01', NULL, '02')")
+        Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Função/Cargo do Brigadista', 'FCB1701', 1701, 'Líder 17')")
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1701, '001', 1, 1701, 'Pessoa Afastada 17', 'EMP', 0, '02')")
+        Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitDataFim, sitCodSituacao) VALUES (1701, '2020-01-01', NULL, '02')")
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17M")
         f.CRMATR1.CR_SetPessoa(2)
         Bpc.Escolhe("FCB1701")
@@ -97,7 +97,7 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Contains("afastamento de (Afastado)", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT CodFuncao FROM SAU_BRGDI_MEMBRO WHERE CodBrigada = '17M' AND CodPessoa = 1701"))
 
-        f.grdMembros.ClickCell(Bpc.Linha(f.grdMembros, "102"), 0)
+        f.grdMembros.ClickCell(Linha(f.grdMembros, 0, "102"), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Null(Sessao.Valor("SELECT CodFuncao FROM SAU_BRGDI_MEMBRO WHERE CodBrigada = '17M' AND CodPessoa = 2"))
@@ -105,7 +105,7 @@ Partial Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub AtividadeIsSavedWithItsResponsibleMember()
-        Bpc.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição da Atividade', 'DDA1701', 1701, 'Inspeção de extintores 17')")
+        Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição da Atividade', 'DDA1701', 1701, 'Inspeção de extintores 17')")
         Bpc.Membro("17T", 3)
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17T")
         f.SSTab2.Tab = 1
@@ -159,7 +159,7 @@ Partial Public Class BrigadaPiramideCupTests
     <Fact>
     Public Sub ReuniaoAnexoIsAddedShownExportedAndRemoved()
         Bpc.Calendario("17N", 1, "2024-03-10")
-        Bpc.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17N', '2024-03-10', 1, 0)")
+        Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17N', '2024-03-10', 1, 0)")
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17N")
         f.SSTab2.Tab = 3
         f.grdReunioes.ClickCell(1, 0)
@@ -185,7 +185,7 @@ Partial Public Class BrigadaPiramideCupTests
     <Fact>
     Public Sub AtaIsWrittenForTheChosenMeeting()
         Bpc.Calendario("17Q", 1, "2024-03-10")
-        Bpc.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17Q', '2024-03-10', 1, 0)")
+        Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17Q', '2024-03-10', 1, 0)")
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17Q")
         f.SSTab2.Tab = 3
         f.grdReunioes.ClickCell(1, 0)
@@ -206,7 +206,7 @@ Partial Public Class BrigadaPiramideCupTests
         Bpc.Membro("17P", 1)
         Bpc.Membro("17P", 2)
         Bpc.Calendario("17P", 1, "2024-03-10")
-        Bpc.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17P', '2024-03-10', 1, 0)")
+        Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17P', '2024-03-10', 1, 0)")
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17P")
         f.SSTab2.Tab = 4
         f.grdPresencaReu.ClickCell(1, 0)
@@ -217,7 +217,7 @@ Partial Public Class BrigadaPiramideCupTests
 
     <Fact>
     Public Sub SimuladoIsSavedWithParticipantsDescriptionAndAnexo()
-        Bpc.Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição do Simulado', 'DDS1701', 1701, 'Abandono 17')")
+        Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Descrição do Simulado', 'DDS1701', 1701, 'Abandono 17')")
         Bpc.Membro("17S", 1)
         Bpc.Membro("17S", 2)
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17S")
@@ -256,8 +256,8 @@ Partial Public Class BrigadaPiramideCupTests
     Public Sub RelatoriosAreRequestedForTheChosenMeetingOrDrill()
         Bpc.Membro("17L", 1)
         Bpc.Calendario("17L", 3, "2024-03-10")
-        Bpc.Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17L', '2024-03-10', 3, 0)")
-        Bpc.Executa("INSERT INTO SAU_BRGDI_SIMULADO (CodEmpresa, NroFilial, CodBrigada, SeqSimulado, CodSimulado, DataRealiz) VALUES ('001', 1, '17L', 3, 'DDS1799', '2024-04-15')")
+        Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17L', '2024-03-10', 3, 0)")
+        Executa("INSERT INTO SAU_BRGDI_SIMULADO (CodEmpresa, NroFilial, CodBrigada, SeqSimulado, CodSimulado, DataRealiz) VALUES ('001', 1, '17L', 3, 'DDS1799', '2024-04-15')")
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17L")
         f.SSTab1.Tab = 1
         Dim vRelatorios() As String = {"brgdi_conv", "brgdi_freq", "brgdi_ata", "brgdi_sim"}
@@ -280,21 +280,6 @@ End Class
 ''' </summary>
 Friend Module Bpc
 
-    Public Sub Executa(ByVal pSQL As String)
-        Sessao.Abre()
-        CR77LibLogin.HSIS.BDConexao.Execute(pSQL)
-    End Sub
-
-    ''' <summary>
-    ''' The row of pGrade whose first column holds pTexto.
-    ''' </summary>
-    Public Function Linha(ByVal pGrade As VBLibrary.VB6MSFlexGrid, ByVal pTexto As String) As Integer
-        For i As Integer = 1 To pGrade.Rows - 1
-            If pGrade.TextMatrix(i, 0) = pTexto Then Return i
-        Next
-        Throw New Xunit.Sdk.XunitException("no row " & pTexto)
-    End Function
-
     ''' <summary>
     ''' Answers the next pick lists with the row whose first column is pValor.
     ''' </summary>
@@ -309,7 +294,7 @@ Friend Module Bpc
     Public Function Abre(ByVal pCodBrigada As String) As Saude.f77BRGDI_Cadastro
         Executa("INSERT INTO SAU_BRGDI_CADASTRO (CodEmpresa, NroFilial, CodBrigada, DescBrigada, dtVigIni, dtVigFim, dtFormacao) VALUES ('001', 1, '" & pCodBrigada & "', 'Brigada " & pCodBrigada & "', '2024-01-01', '2024-12-31', '2023-12-15')")
         Dim f As Saude.f77BRGDI_Cadastro = AbreBrigada()
-        f.grdBrigada.ClickCell(Linha(f.grdBrigada, pCodBrigada), 0)
+        f.grdBrigada.ClickCell(Linha(f.grdBrigada, 0, pCodBrigada), 0)
         Return f
     End Function
 

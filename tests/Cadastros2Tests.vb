@@ -20,14 +20,14 @@ Public Class Cadastros2Tests
         f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txCodCNES.Text = "1515151"
         f.CRTBAR1.CR_ClicaBotao(SALVA)
-        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", Cad.Vistos())
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", Vistos())
         f.txNomeCNES.Text = "UBS 15"
         Cad.EscolheNaLista("AV", Sub() f.cmdPList(4).PerformClick())
         f.txEndRua.Text = "Paulista"
         f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("UBS 15 AV Avenida Paulista", Sessao.Valor("SELECT CONCAT_WS(' ', NomeUnidade, CodTipoLogradouro, TipoLogradouro, EndRua) FROM CAD_CNES WHERE codCNES = '1515151'"))
 
-        f.grCNES.ClickCell(Cad.Linha(f.grCNES, 0, "1515151"), 0, True)
+        f.grCNES.ClickCell(Linha(f.grCNES, 0, "1515151"), 0, True)
         f.txTelefone.Text = "1133334444"
         f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("1133334444", Sessao.Valor("SELECT Telefone FROM CAD_CNES WHERE codCNES = '1515151'"))
@@ -51,7 +51,7 @@ Public Class Cadastros2Tests
         Cad.EscolheNaLista("02", Sub() f.cmdPLst(2).PerformClick())
         f.mskDtVinculacao.Text = "31/13/2024"
         f.CRTBAR1.CR_ClicaBotao(SALVA)
-        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", Cad.Vistos())
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", Vistos())
         f.mskDtVinculacao.Text = "01/03/2024"
         f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("2024-03-01 0", Sessao.Valor("SELECT CONCAT_WS(' ', DATE(DtVinculacao), Habilitado) FROM CES_CARGO_ATV_PEINAP WHERE NroFilial = 1 AND CodLotacao = '01' AND CodCargo = '001' AND CodAtvPeInAp = '02'"))
@@ -78,7 +78,7 @@ Public Class Cadastros2Tests
         Cad.EscolheNaLista("01", Sub() f.cmdPLst(0).PerformClick())
         Cad.EscolheNaLista("002", Sub() f.cmdPLst(1).PerformClick())
         f.CRTBAR1.CR_ClicaBotao(SALVA)
-        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", Cad.Vistos())
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", Vistos())
         f.mskDtVinculacao.Text = "15/04/2024"
         f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("2024-04-15 0", Sessao.Valor("SELECT CONCAT_WS(' ', DATE(DtVinculacao), Habilitado) FROM RGL_ATV_PEINAP_INDIV WHERE CodPessoa = 2 AND CodCargo = '002' AND CodAtvPeInAp = '01'"))
@@ -125,15 +125,15 @@ Public Class Cadastros2Tests
                 d.CRTBAR1.CR_ClicaBotao(SAI)
             End Sub)
         f.CRTBAR1.CR_ClicaBotao(INCLUI)
-        Assert.StartsWith("Crítica: Denominação não informada! | Aviso: Operação realizada com sucesso!", Cad.Vistos())
+        Assert.StartsWith("Crítica: Denominação não informada! | Aviso: Operação realizada com sucesso!", Vistos())
         Assert.Equal("Prof. Quinze 1 50", Sessao.Valor("SELECT CONCAT_WS(' ', itrNome, itrOrigem, itrValorHoraAula) FROM TRN_INSTRUTOR WHERE itrCodInstrutor = '15I'"))
         Assert.Equal("Campinas SP", Sessao.Valor("SELECT CONCAT_WS(' ', ddiEndMunicipio, ddiEndEstado) FROM TRN_DADO_INSTRUTOR WHERE ddiCodInstrutor = '15I'"))
 
-        Cad.Exec("INSERT INTO TRN_EVENTO_INSTRUTOR (ievCodEmpresa, ievCodInstrutor) VALUES ('" & CR77Lib.P_EmpCurso & "', '15I')")
+        Executa("INSERT INTO TRN_EVENTO_INSTRUTOR (ievCodEmpresa, ievCodInstrutor) VALUES ('" & CR77Lib.P_EmpCurso & "', '15I')")
         f.TWInstr.ClickNode(f.TWInstr.Nodes("I15I"))
         CRStubs.DialogAnswers.Shown.Clear()
         f.CRTBAR1.CR_ClicaBotao(EXCLUI)
-        Assert.Contains("em uso em Instrutores do Evento", Cad.Vistos())
+        Assert.Contains("em uso em Instrutores do Evento", Vistos())
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM TRN_INSTRUTOR WHERE itrCodInstrutor = '15I'")))
 
         f.CRTBAR1.CR_ClicaBotao(IMPRIME)

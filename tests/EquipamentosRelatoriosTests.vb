@@ -58,7 +58,7 @@ Public Class EquipamentosRelatoriosTests
         Executa("INSERT INTO SAU_LOT_CARGO_EPI (lciCodEmpresa, lciNroFilial, lciCodLotacao, lciCodCargo, lciCodEquipamento) VALUES ('001', 1, '02', '002', 'E2111')")
         Dim f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
         f.CRMATR1.CR_SetPessoa(2)
-        Dim iLinha As Integer = Linha(f.grEquip, "E2111")
+        Dim iLinha As Integer = Linha(f.grEquip, 0, "E2111")
         Assert.Equal("Mapa|Ausente", f.grEquip.TextMatrix(iLinha, 4) & "|" & f.grEquip.TextMatrix(iLinha, 5))
 
         Dim sEntrega As String = Today.AddMonths(-2).ToString("dd/MM/yyyy")
@@ -74,7 +74,7 @@ Public Class EquipamentosRelatoriosTests
         f.cmdIncluiEquip.PerformClick()
         Assert.Equal({"Crítica: Campo obrigatório não informado ou com valor inválido!"}, CRStubs.DialogAnswers.Shown)
         Assert.Equal("2|" & sEntrega & "|2", Texto("SELECT CONCAT(eqpCodPessoa, '|', DATE_FORMAT(eqpDataEntrega, '%d/%m/%Y'), '|', eqpQuantidade) FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento = 'E2111'"))
-        Assert.Equal("OK", f.grEquip.TextMatrix(Linha(f.grEquip, "E2111"), 5))
+        Assert.Equal("OK", f.grEquip.TextMatrix(Linha(f.grEquip, 0, "E2111"), 5))
         Assert.Equal(sEntrega, f.grCot.TextMatrix(1, 1))
 
         Clica(f.grCot, 1)
@@ -94,7 +94,7 @@ Public Class EquipamentosRelatoriosTests
         Try
             Dim f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
             f.CRMATR1.CR_SetPessoa(1)
-            Dim iLinha As Integer = Linha(f.grEquip, "E2112")
+            Dim iLinha As Integer = Linha(f.grEquip, 0, "E2112")
             Assert.Equal("Mascara 21|Mapa|Ausente", f.grEquip.TextMatrix(iLinha, 1) & "|" & f.grEquip.TextMatrix(iLinha, 4) & "|" & f.grEquip.TextMatrix(iLinha, 5))
             VBLibrary.VB6Methods.Unload6(f)
         Finally
@@ -445,7 +445,7 @@ Public Class EquipamentosRelatoriosTests
         Assert.Equal("Gaze 21|02|CX", Texto("SELECT CONCAT(mdcDenomMedicamento, '|', mdcTipoMedicamento, '|', mdcTipoQuantidade) FROM SAU_MEDICAMENTO WHERE mdcCodMedicamento = 2121"))
 
         Executa("INSERT INTO SAU_MEDICAM_FARMACIA (smfCodEmpresa, smfNroFilial, smfCodLotacao, smfCodMedicamento, smfQuantidade) VALUES ('001', 1, '01', 2121, 1)")
-        f.grMedicam.Row = Linha(f.grMedicam, "2121")
+        f.grMedicam.Row = Linha(f.grMedicam, 0, "2121")
         CRStubs.DialogAnswers.Shown.Clear()
         f.CRTBAR1.CR_ClicaBotao(5)
         Assert.Equal({"Exclusão: Exclusão não permitida: o registro está em uso em Material(Primeiros Socorros)!"}, CRStubs.DialogAnswers.Shown)
@@ -679,10 +679,6 @@ Public Class EquipamentosRelatoriosTests
         Return Application.OpenForms.OfType(Of T)().First(Function(x) x.Visible)
     End Function
 
-    Private Shared Sub Executa(ByVal pSQL As String)
-        CR77LibLogin.HSIS.BDConexao.Execute(pSQL)
-    End Sub
-
     ''' <summary>Sessao.Valor as text: "" for no row or NULL.</summary>
     Private Shared Function Texto(ByVal pSQL As String) As String
         Dim v As Object = Sessao.Valor(pSQL)
@@ -693,11 +689,6 @@ Public Class EquipamentosRelatoriosTests
     Private Shared Function Relatorio() As String
         Dim s As String = CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo
         Return If(s <> "" AndAlso IO.File.Exists(s), IO.File.ReadAllText(s), "")
-    End Function
-
-    ''' <summary>The grid row whose first column holds pCodigo.</summary>
-    Private Shared Function Linha(ByVal pGrid As VBLibrary.VB6MSFlexGrid, ByVal pCodigo As String) As Integer
-        Return Enumerable.Range(1, pGrid.Rows - 1).First(Function(r) pGrid.TextMatrix(r, 0) = pCodigo)
     End Function
 
     ''' <summary>A user's click on a grid row.</summary>

@@ -16,7 +16,7 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ExamesPorColaboradorIncluiListaEExcluiComCusto()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19EX', 'Exame 19', 1, 3)")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19EX', 'Exame 19', 1, 3)")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
@@ -35,10 +35,10 @@ Public Class ExamesAfastamentosTests
         CRPLst80.PL.AutoEscolha = Nothing
         Assert.Equal("", Vistos())
         Assert.Equal(3, CInt(Sessao.Valor("SELECT expTipoExameOcup FROM EXAME_MEDICO_PESSOA WHERE expCodPessoa=1 AND expCodExameMedico='19EX'")))
-        Dim r = ExA.Linha(f.grExmPess, 0, "19EX")
+        Dim r = Linha(f.grExmPess, 0, "19EX")
         Assert.Equal("10/01/2024", f.grExmPess.TextMatrix(r, 3))
 
-        ExA.Exec("INSERT INTO SAU_EXAME_MEDICO_CUSTO_PESSOA (P_EmpExMed, CodExameMedico, CodPessoa, DataExame) VALUES ('001', '19EX', 1, '2024-01-10')")
+        Executa("INSERT INTO SAU_EXAME_MEDICO_CUSTO_PESSOA (P_EmpExMed, CodExameMedico, CodPessoa, DataExame) VALUES ('001', '19EX', 1, '2024-01-10')")
         f.grExmPess.ClickCell(r, 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(EXCLUI)
@@ -50,13 +50,13 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ExamePorColaboradorEditaComCustoDetalhado()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19CU', 'Exame 19 custo', 1, 3)")
-        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19CU', '2024-02-05', '001', 1, 1, '1')")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19CU', 'Exame 19 custo', 1, 3)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19CU', '2024-02-05', '001', 1, 1, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
         f.CRMATR1.CR_SetPessoa(2)
-        f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19CU"), 0)
+        f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19CU"), 0)
         Dim sCusto As String = Nothing
         Sessao.AoAbrir(Of Saude.f76ExamePorColabEditaNew)(
             Sub(d)
@@ -86,12 +86,12 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub FichaDeAvaliacaoMedicaSalvaDadosEResposta()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AV', 'Exame 19 aval', 1, 3)")
-        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19AV', '2024-03-04', '001', 1, 1, '1')")
-        ExA.Exec("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 19, 'Dra. Dezenove')")
-        ExA.Exec("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (19, 'Texto curto', 1, 1)")
-        ExA.Exec("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('01', '19Q', 'Fumante', 19)")
-        ExA.Exec("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha, sfaCodAvaliacao, sfaCodQuesito, sfaTipoQuestao, sfaPartExmAdm, sfaSexo) VALUES ('001', 'F19', 'Ficha 19', '01', '19Q', 19, 1, 3)")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AV', 'Exame 19 aval', 1, 3)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19AV', '2024-03-04', '001', 1, 1, '1')")
+        Executa("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 19, 'Dra. Dezenove')")
+        Executa("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (19, 'Texto curto', 1, 1)")
+        Executa("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('01', '19Q', 'Fumante', 19)")
+        Executa("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha, sfaCodAvaliacao, sfaCodQuesito, sfaTipoQuestao, sfaPartExmAdm, sfaSexo) VALUES ('001', 'F19', 'Ficha 19', '01', '19Q', 19, 1, 3)")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
@@ -99,7 +99,7 @@ Public Class ExamesAfastamentosTests
         Dim bMedico = Saude.O_SAU.O_UsuarioMedico
         Saude.O_SAU.O_UsuarioMedico = True
         Try
-            f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19AV"), 0)
+            f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AV"), 0)
             Assert.True(f.cmdParExmOcup.Enabled)
             Dim sNo As String = Nothing
             Sessao.AoAbrir(Of Saude.f76AvalClinica)(
@@ -134,13 +134,13 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub EmissaoDoASOGravaOsRegistrosEPedeORelatorio()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AS', 'Clínico 19', 1, 3), ('001', '19HM', 'Hemograma 19', 4, 3)")
-        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19AS', '2024-04-08', '001', 1, 3, '1'), (3, '19HM', '2024-04-01', '001', 1, 3, '1')")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AS', 'Clínico 19', 1, 3), ('001', '19HM', 'Hemograma 19', 4, 3)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19AS', '2024-04-08', '001', 1, 3, '1'), (3, '19HM', '2024-04-01', '001', 1, 3, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
         f.CRMATR1.CR_SetPessoa(3)
-        f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19AS"), 0)
+        f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AS"), 0)
         f.cmdEmissaoAso.PerformClick()
         Dim a = Application.OpenForms.OfType(Of Saude.f76ExColAtestSauOcupNew)().Single()
         Ctl(Of VBLibrary.VB6TextBox)(a, "txNroDias").Text = "30"
@@ -160,8 +160,8 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ExameAudiometricoSalvaGraficoEHistoricoImprimem()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AU', 'Audiometria 19', 5, 3)")
-        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19AU', '2024-05-06', '001', 1, 3, '1')")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AU', 'Audiometria 19', 5, 3)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (2, '19AU', '2024-05-06', '001', 1, 3, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
@@ -169,7 +169,7 @@ Public Class ExamesAfastamentosTests
         Dim bMedico = Saude.O_SAU.O_UsuarioMedico
         Saude.O_SAU.O_UsuarioMedico = True
         Try
-            f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19AU"), 0)
+            f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AU"), 0)
             f.cmdExmAudiometrico.PerformClick()
             Dim a = Application.OpenForms.OfType(Of Saude.f76ExameAudiometricoIndividual)().Single()
             CRStubs.DialogAnswers.Shown.Clear()
@@ -209,15 +209,15 @@ Public Class ExamesAfastamentosTests
         System.IO.Directory.CreateDirectory(sPasta)
         System.IO.File.WriteAllText(sPasta & "ASO_3_103_19DC_07052024_20240507_101010.PDF", "pdf")
         System.IO.File.WriteAllText(sPasta & "ASO_3_103_19XX_07052024_20240507_101010.PDF", "pdf")
-        ExA.Exec("INSERT INTO DOCUMENTO_GRUPO (CodGrupo, Denominacao) VALUES ('19G', 'Saúde 19')")
-        ExA.Exec("INSERT INTO DOCUMENTO_DETALHE (CodGrupo, CodDocumento, CodIdentificacao, Denominacao, Localizacao) VALUES ('19G', '19D', 'ASO_', 'aso assinado', '" & sPasta & "')")
-        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19DC', 'Clínico 19 doc', 1, 3)")
-        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19DC', '2024-05-07', '001', 1, 3, '1')")
+        Executa("INSERT INTO DOCUMENTO_GRUPO (CodGrupo, Denominacao) VALUES ('19G', 'Saúde 19')")
+        Executa("INSERT INTO DOCUMENTO_DETALHE (CodGrupo, CodDocumento, CodIdentificacao, Denominacao, Localizacao) VALUES ('19G', '19D', 'ASO_', 'aso assinado', '" & sPasta & "')")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19DC', 'Clínico 19 doc', 1, 3)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (3, '19DC', '2024-05-07', '001', 1, 3, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
         f.CRMATR1.CR_SetPessoa(3)
-        f.grExmPess.ClickCell(ExA.Linha(f.grExmPess, 0, "19DC"), 0)
+        f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19DC"), 0)
         Dim sItens As String = Nothing, sDoc As String = Nothing
         Sessao.AoAbrir(Of Saude.f77CadDocumentoNew)(
             Sub(d)
@@ -265,8 +265,8 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub EditorDeExameRecusaSemExameDataInvalidaEExameRepetido()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19RP', 'Exame 19 repetido', 1, 3)")
-        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19RP', '2024-06-03', '001', 1, 1, '1')")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19RP', 'Exame 19 repetido', 1, 3)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES (1, '19RP', '2024-06-03', '001', 1, 1, '1')")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
@@ -304,8 +304,8 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub AtestadoDeSaudeOcupacionalEmiteParaQuemFezOExame()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AO', 'Periódico 19', 1, 3)")
-        ExA.Exec("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES " &
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmSexo) VALUES ('001', '19AO', 'Periódico 19', 1, 3)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expTipoExameOcup, expParecer) VALUES " &
              "(1, '19AO', '2024-07-01', '001', 1, 3, '1'), (2, '19AO', '2024-07-01', '001', 1, 3, '1'), (3, '19AO', '2024-07-02', '001', 1, 3, '1')")
         m.Toolbar.Buttons("ASO").PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76AtestSauOcupNew)().Single()
@@ -351,8 +351,8 @@ Public Class ExamesAfastamentosTests
                 Assert.Equal("Dor lombar", Sessao.Valor("SELECT cslMotivo FROM SAU_CONSULTA WHERE cslCodPessoa=2 AND cslHoraConsulta='0915'"))
                 Assert.Equal(1, CInt(Sessao.Valor("SELECT cslTipoAtendimento FROM SAU_CONSULTA WHERE cslCodPessoa=2 AND cslHoraConsulta='0915'")))
 
-                f.grConslt.ClickCell(ExA.Linha(f.grConslt, 0, "05/08/2024"), 0)
-                Assert.Equal("09:15", f.grConslt.TextMatrix(ExA.Linha(f.grConslt, 0, "05/08/2024"), 1))
+                f.grConslt.ClickCell(Linha(f.grConslt, 0, "05/08/2024"), 0)
+                Assert.Equal("09:15", f.grConslt.TextMatrix(Linha(f.grConslt, 0, "05/08/2024"), 1))
                 f.cmdAtestado.PerformClick()
                 Assert.Contains("roates", Relatorio())
                 Assert.Contains("{SAU_CONSULTA.cslCodPessoa} = 2 AND {SAU_CONSULTA.cslDataConsulta} = Date(2024,8,5) AND {SAU_CONSULTA.cslHoraConsulta} = '0915'", Relatorio())
@@ -376,17 +376,17 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ConsultaProvidenciasEMedicamentosMovemOEstoque()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (3, '2024-08-06', '1030', 'Cefaleia')")
-        ExA.Exec("INSERT INTO SAU_LOCAL_MEDICAMENTO (slmCodEmpresa, slmNroFilial, slmCodLotacao, slmDenominacao) VALUES ('001', 1, '01', 'Ambulatório 19')")
-        ExA.Exec("INSERT INTO SAU_MEDICAMENTO (mdcCodEmpresa, mdcCodMedicamento, mdcDenomMedicamento, mdcTipoMedicamento, mdcTipoQuantidade) VALUES ('001', 1901, 'Dipirona 19', '01', 'CX')")
-        ExA.Exec("INSERT INTO SAU_MEDICAM_FARMACIA (smfCodEmpresa, smfNroFilial, smfCodLotacao, smfCodMedicamento, smfQuantidade) VALUES ('001', 1, '01', 1901, 10)")
+        Executa("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (3, '2024-08-06', '1030', 'Cefaleia')")
+        Executa("INSERT INTO SAU_LOCAL_MEDICAMENTO (slmCodEmpresa, slmNroFilial, slmCodLotacao, slmDenominacao) VALUES ('001', 1, '01', 'Ambulatório 19')")
+        Executa("INSERT INTO SAU_MEDICAMENTO (mdcCodEmpresa, mdcCodMedicamento, mdcDenomMedicamento, mdcTipoMedicamento, mdcTipoQuantidade) VALUES ('001', 1901, 'Dipirona 19', '01', 'CX')")
+        Executa("INSERT INTO SAU_MEDICAM_FARMACIA (smfCodEmpresa, smfNroFilial, smfCodLotacao, smfCodMedicamento, smfQuantidade) VALUES ('001', 1, '01', 1901, 10)")
         Dim sHoje = "'" & Today.ToString("yyyy-MM-dd") & "'"
         ComoMedico(
             Sub()
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(3)
-                f.grConslt.ClickCell(ExA.Linha(f.grConslt, 0, "06/08/2024"), 0)
+                f.grConslt.ClickCell(Linha(f.grConslt, 0, "06/08/2024"), 0)
                 CRStubs.DialogAnswers.Shown.Clear()
 
                 f.SSTab1.Tab = 2
@@ -404,7 +404,7 @@ Public Class ExamesAfastamentosTests
                     Sub(d)
                         ExA.Escolhe("1")
                         d.cmdPlst(0).PerformClick()
-                        d.grComposFarm.ClickCell(ExA.Linha(d.grComposFarm, 0, "1901"), 0)
+                        d.grComposFarm.ClickCell(Linha(d.grComposFarm, 0, "1901"), 0)
                         d.txQtde.Text = "3"
                         d.CRTBAR1.CR_ClicaBotao(SALVA)
                     End Sub)
@@ -416,7 +416,7 @@ Public Class ExamesAfastamentosTests
                 Sessao.AoAbrir(Of Saude.f77ConsultaAgendaMedicam)(
                     Sub(d)
                         d.cmdPlst(0).PerformClick()
-                        d.grComposFarm.ClickCell(ExA.Linha(d.grComposFarm, 0, "1901"), 0)
+                        d.grComposFarm.ClickCell(Linha(d.grComposFarm, 0, "1901"), 0)
                         d.txQtde.Text = "2"
                         d.CRTBAR1.CR_ClicaBotao(SALVA)
                     End Sub)
@@ -425,7 +425,7 @@ Public Class ExamesAfastamentosTests
                 Assert.Equal(7.0, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
                 CRStubs.DialogAnswers.Shown.Clear()
 
-                f.grComposFarm.ClickCell(ExA.Linha(f.grComposFarm, 0, "1901"), 0)
+                f.grComposFarm.ClickCell(Linha(f.grComposFarm, 0, "1901"), 0)
                 f.cmdExcMedic.PerformClick()
                 Assert.Contains("Informe a farmácia", Vistos())
                 f.cmdPlst(4).PerformClick()
@@ -444,21 +444,21 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ProntuarioDaConsultaIncluiEExcluiDiagnostico()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (1, '2024-08-07', '1400', 'Febre')")
-        ExA.Exec("INSERT INTO SAU_DOENCA (sdcCodEmpresa, sdcCodDoenca, sdcDenomDoenca, sdcCID) VALUES ('001', 1919, 'Gripe 19', 'J11')")
+        Executa("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (1, '2024-08-07', '1400', 'Febre')")
+        Executa("INSERT INTO SAU_DOENCA (sdcCodEmpresa, sdcCodDoenca, sdcDenomDoenca, sdcCID) VALUES ('001', 1919, 'Gripe 19', 'J11')")
         ComoMedico(
             Sub()
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(1)
-                f.grConslt.ClickCell(ExA.Linha(f.grConslt, 0, "07/08/2024"), 0)
+                f.grConslt.ClickCell(Linha(f.grConslt, 0, "07/08/2024"), 0)
                 Dim sLinha As String = Nothing
                 Sessao.AoAbrir(Of Saude.f76ConsultaProntuario)(
                     Sub(d)
                         ExA.Escolhe("1919")
                         d.CRTBAR1.CR_ClicaBotao(INCLUI)
                         CRPLst80.PL.AutoEscolha = Nothing
-                        Dim r = ExA.Linha(d.grDcPess, 2, "1919")
+                        Dim r = Linha(d.grDcPess, 2, "1919")
                         sLinha = String.Join("|", Enumerable.Range(0, 5).Select(Function(c) d.grDcPess.TextMatrix(r, c)))
                         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_DOENCA_PESSOA WHERE sdpCodPessoa=1 AND sdpCodDoenca=1919 AND sdpHoraConsulta='1400'")))
                         d.grDcPess.ClickCell(r, 0)
@@ -504,7 +504,7 @@ Public Class ExamesAfastamentosTests
         Assert.Equal(dIni.AddDays(2), CDate(Sessao.Valor("SELECT hafDataRetorno" & sChave)))
         Assert.Equal(2001, CInt(Sessao.Valor("SELECT hafNroMatrExterno" & sChave)))
         Assert.Equal("4|" & dIni.AddDays(2).ToString("yyyy-MM-dd") & " 00:00:00", Sessao.Valor("SELECT CONCAT(sitCodSituacao, '|', sitDataFim) FROM SITUACAO_PESSOA WHERE sitCodPessoa=1901 AND sitDataInicio='" & dIni.ToString("yyyy-MM-dd") & "'"))
-        Dim r = ExA.Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy"))
+        Dim r = Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy"))
         Assert.Equal("Doença", f.grCot.TextMatrix(r, 2))
 
         f.grCot.ClickCell(r, 0)
@@ -516,7 +516,7 @@ Public Class ExamesAfastamentosTests
         f.CRTBAR1.CR_ClicaBotao(EDITA)
         Assert.Equal(dIni.AddDays(4), CDate(Sessao.Valor("SELECT hafDataRetorno" & sChave)))
 
-        f.grCot.ClickCell(ExA.Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy")), 0)
+        f.grCot.ClickCell(Linha(f.grCot, 0, dIni.ToString("dd/MM/yyyy")), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*)" & sChave)))
@@ -526,11 +526,11 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub ComplementacaoDoAcidenteSalvaCustosEEmiteCAT()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (3, '2024-09-02', '02', '2024-09-10', '001', 1, 103)")
+        Executa("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (3, '2024-09-02', '02', '2024-09-10', '001', 1, 103)")
         m.mnuExmOpc(9).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
         f.CRMATR1.CR_SetPessoa(3)
-        Dim r = ExA.Linha(f.grCot, 0, "02/09/2024")
+        Dim r = Linha(f.grCot, 0, "02/09/2024")
         Assert.Equal("Sim", f.grCot.TextMatrix(r, 21))
         f.grCot.ClickCell(r, 0)
         ' The costs tab is CST0068's.
@@ -587,7 +587,7 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub AfastamentosImprimeHistoricoEProtocolo()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (1, '2024-10-01', '01', '2024-10-03', '001', 1, 101)")
+        Executa("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento, hafDataRetorno, hafCodEmpresa, hafNroFilial, hafNroMatrExterno) VALUES (1, '2024-10-01', '01', '2024-10-03', '001', 1, 101)")
         m.mnuExmOpc(9).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
         f.CRMATR1.CR_SetPessoa(1)
@@ -616,7 +616,7 @@ Public Class ExamesAfastamentosTests
                 m.mnuExmOpc(9).PerformClick()
                 f = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosNv)().Single()
                 f.CRMATR1.CR_SetPessoa(1)
-                f.grCot.ClickCell(ExA.Linha(f.grCot, 0, "01/10/2024"), 0)
+                f.grCot.ClickCell(Linha(f.grCot, 0, "01/10/2024"), 0)
                 f.cmdNroProtocolo.PerformClick()
                 Assert.Contains("pratme", Relatorio())
                 Assert.Contains("{MATRICULA_EXTERNA.mtecodPessoa}=1 AND {HIST_AFASTAMENTO.HAFDATAINICIOAFAST}=Date(2024,10,1) AND {HIST_AFASTAMENTO.HAFTIPOAFASTAMENTO}='01'", Relatorio())
@@ -644,13 +644,13 @@ Public Class ExamesAfastamentosTests
     Public Sub AfastamentosDaConsultaIncluiEImprime()
         Dim m = Sessao.MDI()
         Dim dIni = New Date(Today.Year, Today.Month, 1)
-        ExA.Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAfastamento, cslDataAfastamento, cslTipoAfastamento) VALUES (1902, '2024-08-08', '0800', 'Entorse', 1, '" & dIni.ToString("yyyy-MM-dd") & "', '01')")
+        Executa("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAfastamento, cslDataAfastamento, cslTipoAfastamento) VALUES (1902, '2024-08-08', '0800', 'Entorse', 1, '" & dIni.ToString("yyyy-MM-dd") & "', '01')")
         ComoMedico(
             Sub()
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(Pessoa(1902))
-                f.grConslt.ClickCell(ExA.Linha(f.grConslt, 0, "08/08/2024"), 0)
+                f.grConslt.ClickCell(Linha(f.grConslt, 0, "08/08/2024"), 0)
                 f.cmdAfastamentos.PerformClick()
                 Dim a = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastamentosConsNv)().Single()
                 Sessao.AoAbrir(Of Saude.f76HistoricoAfastEditaNv)(
@@ -662,7 +662,7 @@ Public Class ExamesAfastamentosTests
                 a.CRTBAR1.CR_ClicaBotao(INCLUI)
                 Assert.Equal("", Vistos())
                 Assert.Equal(1903, CInt(Sessao.Valor("SELECT hafNroRegistro FROM HIST_AFASTAMENTO WHERE hafCodPessoa=1902 AND hafTipoAfastamento='01' AND hafDataInicioAfast='" & dIni.ToString("yyyy-MM-dd") & "'")))
-                Assert.Equal("01", a.grCot.TextMatrix(ExA.Linha(a.grCot, 0, dIni.ToString("dd/MM/yyyy")), 1))
+                Assert.Equal("01", a.grCot.TextMatrix(Linha(a.grCot, 0, dIni.ToString("dd/MM/yyyy")), 1))
 
                 a.CRTBAR1.CR_ClicaBotao(IMPRIME)
                 Dim p = Application.OpenForms.OfType(Of Saude.f76HistoricoAfastImpConsNv)().Single()
@@ -680,7 +680,7 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub RegistroDeAtestadosEditaEImprime()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAtestado) VALUES (2, '2024-08-09', '1115', 'Atestado 19', 1), (2, '2024-08-10', '1115', 'Sem atestado', 0)")
+        Executa("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAtestado) VALUES (2, '2024-08-09', '1115', 'Atestado 19', 1), (2, '2024-08-10', '1115', 'Sem atestado', 0)")
         m.mnuExmOpc(10).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f77Atestado)().Single()
         f.CRMATR1.CR_SetPessoa(2)
@@ -709,11 +709,11 @@ Public Class ExamesAfastamentosTests
     <Fact>
     Public Sub HistoricoDeAvaliacaoClinicaMostraRespostasPorData()
         Dim m = Sessao.MDI()
-        ExA.Exec("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (91, 'Texto 19', 1, 1)")
-        ExA.Exec("INSERT INTO GRUPAVAL (cadCodDetAssunto, cadDenominacao) VALUES ('18', 'Grupo sem quesitos'), ('19', 'Hábitos')")
-        ExA.Exec("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('19', '19H', 'Pratica esporte', 91)")
-        ExA.Exec("INSERT INTO SAU_AVALIACAO (savCodPessoa, savCodExameMedico, savDataExame, savPeso, savAltura) VALUES (2, '19HA', '2023-03-01', 70.5, 1.8), (2, '19HA', '2024-03-01', 72, 1.8)")
-        ExA.Exec("INSERT INTO SAU_AVALIACAO_QUISITOS (saqCodPessoa, saqCodExameMedico, saqDataExame, saqCodGrupoAval, saqCodQuesito, saqRespTextoCurta, saqIdRespLongo) VALUES (2, '19HA', '2024-03-01', '19', '19H', 'Futebol', 0)")
+        Executa("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (91, 'Texto 19', 1, 1)")
+        Executa("INSERT INTO GRUPAVAL (cadCodDetAssunto, cadDenominacao) VALUES ('18', 'Grupo sem quesitos'), ('19', 'Hábitos')")
+        Executa("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('19', '19H', 'Pratica esporte', 91)")
+        Executa("INSERT INTO SAU_AVALIACAO (savCodPessoa, savCodExameMedico, savDataExame, savPeso, savAltura) VALUES (2, '19HA', '2023-03-01', 70.5, 1.8), (2, '19HA', '2024-03-01', 72, 1.8)")
+        Executa("INSERT INTO SAU_AVALIACAO_QUISITOS (saqCodPessoa, saqCodExameMedico, saqDataExame, saqCodGrupoAval, saqCodQuesito, saqRespTextoCurta, saqIdRespLongo) VALUES (2, '19HA', '2024-03-01', '19', '19H', 'Futebol', 0)")
         ComoMedico(
             Sub()
                 m.Toolbar.Buttons("HIST_AVAL").PerformClick()
@@ -743,22 +743,6 @@ End Class
 Namespace AuxExames
 Friend Module ExA
     ' The toolbar's buttons (CRTBAR.CR_ClicaBotao).
-    Public Const SAI As Integer = 1, INCLUI As Integer = 3, EDITA As Integer = 4, EXCLUI As Integer = 5
-    Public Const SALVA As Integer = 6, CANCELA As Integer = 7, IMPRIME As Integer = 9
-
-    ''' <summary>
-    ''' Every dialog text seen since Shown was last cleared.
-    ''' </summary>
-    Public Function Vistos() As String
-        Return String.Join(" | ", CRStubs.DialogAnswers.Shown)
-    End Function
-
-    ''' <summary>
-    ''' Runs a statement that returns no rows (test data).
-    ''' </summary>
-    Public Sub Exec(ByVal pSQL As String)
-        CR77LibLogin.HSIS.BDConexao.Execute(pSQL)
-    End Sub
 
     ''' <summary>
     ''' An employee of filial 1 (lotação 02) of this test file's own, whose absences no other test
@@ -766,11 +750,11 @@ Friend Module ExA
     ''' </summary>
     Public Function Pessoa(ByVal pCodigo As Integer) As Integer
         Dim sCod = CStr(pCodigo)
-        ExA.Exec("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & sCod & ", '001', 1, " & (pCodigo + 100) & ", 'Pessoa " & sCod & "', 'EMP', 0, '01')")
-        ExA.Exec("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & sCod & ", '01')")
-        ExA.Exec("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & sCod & ", '1980-01-01', 1)")
-        ExA.Exec("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & sCod & ", '02', '2019-01-02')")
-        ExA.Exec("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & sCod & ", '02', '2019-01-02', '001', 1, " & (pCodigo + 100) & ")")
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & sCod & ", '001', 1, " & (pCodigo + 100) & ", 'Pessoa " & sCod & "', 'EMP', 0, '01')")
+        Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & sCod & ", '01')")
+        Executa("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & sCod & ", '1980-01-01', 1)")
+        Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & sCod & ", '02', '2019-01-02')")
+        Executa("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & sCod & ", '02', '2019-01-02', '001', 1, " & (pCodigo + 100) & ")")
         Return pCodigo
     End Function
 
@@ -835,15 +819,5 @@ Friend Module ExA
         Return CType(pForm.Controls.Find(pNome, True).Single(), T)
     End Function
 
-    ''' <summary>
-    ''' The first row of pGrid whose column pCol holds pTexto (fails when there is none).
-    ''' </summary>
-    Public Function Linha(ByVal pGrid As VBLibrary.VB6MSFlexGrid, ByVal pCol As Integer, ByVal pTexto As String) As Integer
-        For r As Integer = 0 To pGrid.Rows - 1
-            If Trim(pGrid.TextMatrix(r, pCol)) = pTexto Then Return r
-        Next
-        Assert.Fail("'" & pTexto & "' is not in " & pGrid.Name)
-        Return -1
-    End Function
 End Module
 End Namespace

@@ -22,11 +22,6 @@ Partial Public Class GheCipaTests
         Assert.Fail(pCod & " is not in the grid")
     End Sub
 
-    Private Shared Sub Executa(ByVal pSQL As String)
-        Sessao.Abre()
-        HSIS.BDConexao.Execute(pSQL)
-    End Sub
-
     ' A mandate of CIPA pCod, filial 1, voting 15/12/2023, loaded on Gestão CIPA from its grid.
     Private Shared Function AbreGestao(ByVal pCod As String) As Saude.f77CIPA_CadastroNewAtual
         Executa("INSERT INTO SAU_CIPA (cipCodEmpresa, cipCodCIPA, cipDenominacao, cipNroFilial, cipCodLotacao, cipDataInicio, cipDataFim, cipDataVotacao, cipVotosBrancos, cipVotosNulos) " &

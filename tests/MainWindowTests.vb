@@ -14,7 +14,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub EmpresaChosenIsSavedAndLoadedAndNeedsTheScreensClosed()
-        Principal.Executa("INSERT INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES ('014', 'Empresa Quatorze')")
+        Executa("INSERT INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES ('014', 'Empresa Quatorze')")
         Dim m As Saude.MDISaude = Principal.Reabre()
         Try
             CRStubs.DialogAnswers.Shown.Clear()
@@ -62,7 +62,7 @@ Public Class MainWindowTests
             Assert.NotEqual(sSenha, CStr(Sessao.Valor("SELECT Senha FROM SIS_USUARIO WHERE CodUsuario = 'SAUDE'")))
             Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Troca de Senha'")))
         Finally
-            Principal.Executa("UPDATE SIS_USUARIO SET Senha = ? WHERE CodUsuario = 'SAUDE'", sSenha)
+            Executa("UPDATE SIS_USUARIO SET Senha = ? WHERE CodUsuario = 'SAUDE'", sSenha)
         End Try
     End Sub
 
@@ -151,7 +151,7 @@ Public Class MainWindowTests
             Assert.Equal(45, CInt(Saude.O_SAU.O_Opcoes.DiasVctoCA))
         Finally
             CRStubs.DialogAnswers.AutoAnswer = 0
-            Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 19")
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 19")
             Saude.O_SAU.O_sCarregaOpcoes()
         End Try
     End Sub
@@ -162,8 +162,8 @@ Public Class MainWindowTests
         Dim sScript As String = sMarca & ".sh"
         File.WriteAllText(sScript, "#!/bin/sh" & vbLf & "echo ok > '" & sMarca & "'" & vbLf)
         Process.Start("chmod", "+x " & sScript).WaitForExit()
-        Principal.Executa("INSERT INTO SIS_CUSTOMIZACAO (NroModulo, NroOrdem, CustomID, Descricao, Comando) VALUES (7, 14, '', 'Rotina Quatorze', ?)", sScript)
-        Principal.Executa("INSERT INTO SIS_MODULO_OPCAO (NroModulo, NroOpcao, Descricao, Valor) VALUES (9, 26, 'Portal', '1')")
+        Executa("INSERT INTO SIS_CUSTOMIZACAO (NroModulo, NroOrdem, CustomID, Descricao, Comando) VALUES (7, 14, '', 'Rotina Quatorze', ?)", sScript)
+        Executa("INSERT INTO SIS_MODULO_OPCAO (NroModulo, NroOpcao, Descricao, Valor) VALUES (9, 26, 'Portal', '1')")
         Try
             Dim m As Saude.MDISaude = Principal.Reabre()
             Assert.Equal("Rotina Quatorze", m.mnuCustomOpc(0).Text)
@@ -173,8 +173,8 @@ Public Class MainWindowTests
         Finally
             File.Delete(sScript)
             File.Delete(sMarca)
-            Principal.Executa("DELETE FROM SIS_CUSTOMIZACAO WHERE NroOrdem = 14")
-            Principal.Executa("DELETE FROM SIS_MODULO_OPCAO WHERE NroModulo = 9 AND NroOpcao = 26")
+            Executa("DELETE FROM SIS_CUSTOMIZACAO WHERE NroOrdem = 14")
+            Executa("DELETE FROM SIS_MODULO_OPCAO WHERE NroModulo = 9 AND NroOpcao = 26")
             Principal.Reabre()
         End Try
     End Sub
@@ -213,10 +213,10 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub IdleTimerLocksOutsideHoursAndOnIdleAndTheLoginUnlocksWithItsPrivileges()
-        Principal.Executa("INSERT INTO SIS_USUARIO (CodUsuario, Senha, NomeCompleto, Nivel, NomeNivel, PrivilegioNivel, Bloqueado, HoraInicio, HoraFim) " &
+        Executa("INSERT INTO SIS_USUARIO (CodUsuario, Senha, NomeCompleto, Nivel, NomeNivel, PrivilegioNivel, Bloqueado, HoraInicio, HoraFim) " &
                           "VALUES ('U14', SHA2('u14senha', 256), 'Usuário Quatorze', 1, 'Operador', '0000', 0, ?, ?)",
                           If(Now.Hour < 12, "13:00", "01:00"), If(Now.Hour < 12, "14:00", "02:00"))
-        Principal.Executa("INSERT INTO SIS_USUARIO_PRIVILEGIO (NroModulo, CodUsuario, CodRecurso, Privilegio) VALUES (7, 'U14', 'CADASTRO', '1111'), (7, 'U14', 'DOENCA', '1111')")
+        Executa("INSERT INTO SIS_USUARIO_PRIVILEGIO (NroModulo, CodUsuario, CodRecurso, Privilegio) VALUES (7, 'U14', 'CADASTRO', '1111'), (7, 'U14', 'DOENCA', '1111')")
         Dim m As Saude.MDISaude = Sessao.MDI()
         Try
             ' Idle beyond the options' minutes: locked; a cancelled login leaves it locked.
@@ -262,23 +262,23 @@ Public Class MainWindowTests
         Assert.False(m.mnuExmOpc(12).Enabled)
         Assert.False(m.Toolbar_Button18.Enabled)
         Assert.True(m.mnuExmOpc(6).Enabled)
-        Principal.Executa("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdCodigoUsr) VALUES ('001', 1401, 'SAUDE')")
+        Executa("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdCodigoUsr) VALUES ('001', 1401, 'SAUDE')")
         Try
             m = Principal.Reabre()
             Assert.True(m.mnuExmOpc(8).Enabled)
             Assert.True(m.mnuExmOpc(12).Enabled)
             Assert.True(m.Toolbar_Button18.Enabled)
         Finally
-            Principal.Executa("DELETE FROM SAU_MEDICO WHERE smdCodMedico = 1401")
+            Executa("DELETE FROM SAU_MEDICO WHERE smdCodMedico = 1401")
             Principal.Reabre()
         End Try
     End Sub
 
     <Fact>
     Public Sub LoadWarnsOfApprovalCertificatesDueWithinTheOptionsDays()
-        Principal.Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiValidadeCA) " &
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiValidadeCA) " &
                           "VALUES ('001', '14CA', 'Capacete 14', 'EPI', '14140', ?)", Today.AddDays(10))
-        Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 19")
+        Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 19")
         Try
             CRStubs.DialogAnswers.Shown.Clear()
             Principal.Reabre(6)
@@ -287,22 +287,22 @@ Public Class MainWindowTests
             Assert.Contains("14CA - Capacete 14  CA 14140", sVistos)
             Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Aviso - Vencimento de CA próximo'")))
         Finally
-            Principal.Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento = '14CA'")
-            Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 19")
+            Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento = '14CA'")
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 19")
             Saude.O_SAU.O_sCarregaOpcoes()
         End Try
     End Sub
 
     <Fact>
     Public Sub ShownChecksTheEpisDueSummarisesAndMailsOnceADay()
-        Principal.Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
                           "VALUES ('001', '14EPI', 'Luva 14', 'EPI', 1, 30)")
-        Principal.Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EPI', 1, ?, 1)", Today.AddDays(-25))
-        Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 21")
-        Principal.Executa("INSERT INTO SIS_MODULO_OPCAO (NroModulo, NroOpcao, Descricao, Valor) VALUES (9, 18, 'Usuário dos avisos', 'SAUDE')")
-        Principal.Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('20', 'Vencimento de EPI', 'C14', 1)")
-        Principal.Executa("INSERT INTO EML_SERVIDOR (CodServidor, Descricao, Habilitado, SMTP, Porta) VALUES ('S14', 'Servidor 14', 1, 'localhost', '25')")
-        Principal.Executa("INSERT INTO EML_EMAIL_CORPOR (CodEmailCorp, Sequencia, Email) VALUES ('C14', 1, 'corp14@localhost')")
+        Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EPI', 1, ?, 1)", Today.AddDays(-25))
+        Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 21")
+        Executa("INSERT INTO SIS_MODULO_OPCAO (NroModulo, NroOpcao, Descricao, Valor) VALUES (9, 18, 'Usuário dos avisos', 'SAUDE')")
+        Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('20', 'Vencimento de EPI', 'C14', 1)")
+        Executa("INSERT INTO EML_SERVIDOR (CodServidor, Descricao, Habilitado, SMTP, Porta) VALUES ('S14', 'Servidor 14', 1, 'localhost', '25')")
+        Executa("INSERT INTO EML_EMAIL_CORPOR (CodEmailCorp, Sequencia, Email) VALUES ('C14', 1, 'corp14@localhost')")
         Dim vAntes As List(Of String) = Principal.Arquivos()
         Try
             CRStubs.DialogAnswers.Shown.Clear()
@@ -324,25 +324,25 @@ Public Class MainWindowTests
             Assert.Contains("Há vencimento de EPIS Individuais nos próximos 30 dias!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
             Assert.Empty(Principal.Arquivos().Except(vAntes).Where(Function(a) a.EndsWith(".eml")))
         Finally
-            Principal.Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento = '14EPI'")
-            Principal.Executa("DELETE FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento = '14EPI'")
-            Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 21")
-            Principal.Executa("DELETE FROM SIS_MODULO_OPCAO WHERE NroModulo = 9 AND NroOpcao = 18")
-            Principal.Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '20'")
-            Principal.Executa("DELETE FROM EML_SERVIDOR WHERE CodServidor = 'S14'")
-            Principal.Executa("DELETE FROM EML_EMAIL_CORPOR WHERE CodEmailCorp = 'C14'")
+            Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento = '14EPI'")
+            Executa("DELETE FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento = '14EPI'")
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 21")
+            Executa("DELETE FROM SIS_MODULO_OPCAO WHERE NroModulo = 9 AND NroOpcao = 18")
+            Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '20'")
+            Executa("DELETE FROM EML_SERVIDOR WHERE CodServidor = 'S14'")
+            Executa("DELETE FROM EML_EMAIL_CORPOR WHERE CodEmailCorp = 'C14'")
             Saude.O_SAU.O_sCarregaOpcoes()
         End Try
     End Sub
 
     <Fact>
     Public Sub LoadMailsTheMissingExamsForTheCustomersThatHaveIt()
-        Principal.Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
-        Principal.Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '3000', '1')")
-        Principal.Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14EX', 'Audiometria 14', 1)")
-        Principal.Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa) VALUES ('14EX', 1)")
-        Principal.Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa = 1")
-        Principal.Executa("UPDATE PESSOA_PESS SET pesEmail = 'superv14@localhost' WHERE pesCodPessoa = 2")
+        Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
+        Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '3000', '1')")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14EX', 'Audiometria 14', 1)")
+        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa) VALUES ('14EX', 1)")
+        Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa = 1")
+        Executa("UPDATE PESSOA_PESS SET pesEmail = 'superv14@localhost' WHERE pesCodPessoa = 2")
         Try
             Principal.Cliente("DMS0000")
             ' No e-mail type 7 enabled: the user is told and nothing is sent.
@@ -352,7 +352,7 @@ Public Class MainWindowTests
             Assert.Contains("Nenhum tipo de e-mail habilitado para o tipo de Email (7 - Vencimento Exame)!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
             Assert.Empty(Principal.Arquivos().Except(vAntes))
 
-            Principal.Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('7', 'Vencimento de Exame', 'C14', 1)")
+            Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('7', 'Vencimento de Exame', 'C14', 1)")
             Principal.Reabre()
             Dim sEmail As String = Principal.Arquivos().Except(vAntes).Select(Function(a) File.ReadAllText(a)).Single()
             Assert.Contains("Para: superv14@localhost", sEmail)
@@ -361,27 +361,27 @@ Public Class MainWindowTests
             Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodExameMedico = '14EX' AND CodPessoa = 1 AND TipoVcto = 0")))
         Finally
             Principal.Cliente("0")
-            Principal.Executa("DELETE FROM SIS_PARAMETRO WHERE CodParametro = '3000'")
-            Principal.Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14EX'")
-            Principal.Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico = '14EX'")
-            Principal.Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
-            Principal.Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa = 1")
-            Principal.Executa("UPDATE PESSOA_PESS SET pesEmail = NULL WHERE pesCodPessoa = 2")
+            Executa("DELETE FROM SIS_PARAMETRO WHERE CodParametro = '3000'")
+            Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14EX'")
+            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico = '14EX'")
+            Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
+            Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa = 1")
+            Executa("UPDATE PESSOA_PESS SET pesEmail = NULL WHERE pesCodPessoa = 2")
             Principal.Reabre()
         End Try
     End Sub
 
     <Fact>
     Public Sub EpiCheckRunningMakesSairAskAndACompanyChangeRestartsIt()
-        Principal.Executa("INSERT INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES ('140', 'Empresa Cento e Quarenta')")
-        Principal.Executa("INSERT INTO EMPRESA_DESCRITOR (dcrCodEmpresa, dcrCodEmpEquip) VALUES ('140', '140')")
-        Principal.Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
+        Executa("INSERT INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES ('140', 'Empresa Cento e Quarenta')")
+        Executa("INSERT INTO EMPRESA_DESCRITOR (dcrCodEmpresa, dcrCodEmpEquip) VALUES ('140', '140')")
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
                           "VALUES ('140', '14EPJ', 'Bota 14', 'EPI', 1, 30)")
-        Principal.Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) " &
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) " &
                           "VALUES (1401, '140', 1, 1401, 'Davi Quatorze', 'EMP', 0, '01')")
-        Principal.Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (1401, '01', '2020-01-06')")
-        Principal.Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EPJ', 1401, ?, 1)", Today.AddDays(-25))
-        Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 21")
+        Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (1401, '01', '2020-01-06')")
+        Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EPJ', 1401, ?, 1)", Today.AddDays(-25))
+        Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 21")
         Saude.O_SAU.O_sCarregaOpcoes()
         Principal.Fecha()
         ' Another station holds the table the check starts with, so the check keeps running.
@@ -423,7 +423,7 @@ Public Class MainWindowTests
                 m.Toolbar_Button2.PerformClick()
                 m.cbEmpresa.ListIndex = Principal.Item(m, "001")
             End If
-            Principal.Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 21")
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 21")
             Saude.O_SAU.O_sCarregaOpcoes()
         End Try
         Assert.Equal("001", HSIS.CodEmpresa)
@@ -448,14 +448,6 @@ Friend Module Principal
         Loop While t.ElapsedMilliseconds < pMs
         Return False
     End Function
-
-    ''' <summary>
-    ''' Runs pSQL with its ? taking pValores.
-    ''' </summary>
-    Public Sub Executa(ByVal pSQL As String, ByVal ParamArray pValores() As Object)
-        Sessao.Abre()
-        Saude.O_SAU.O_fAbreConsulta(HSIS.BDConexao, pSQL, pValores)
-    End Sub
 
     ''' <summary>
     ''' Closes the main window, if open, as Arquivo › Sair does (answering Yes), and opens the

@@ -19,8 +19,8 @@ Partial Public Class MapasTests
         Dim m = Sessao.MDI()
         CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
-        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1801, 'Ruído 1801', 0)")
-        Mapas.Exec("UPDATE SAU_CAD_RISCO SET srsIdRuido = 1 WHERE srsCodRisco = 1801")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1801, 'Ruído 1801', 0)")
+        Executa("UPDATE SAU_CAD_RISCO SET srsIdRuido = 1 WHERE srsCodRisco = 1801")
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
         Dim sErro As String = ""
@@ -56,8 +56,8 @@ Partial Public Class MapasTests
         Dim m = Sessao.MDI()
         CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
-        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1807, 'Vapor 1807', 0)")
-        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 2, 1807, '2024-09-01', 0)")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1807, 'Vapor 1807', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 2, 1807, '2024-09-01', 0)")
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
         Dim vMsg As New List(Of String)
@@ -92,10 +92,10 @@ Partial Public Class MapasTests
         Dim m = Sessao.MDI()
         CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
-        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1803, 'Ruído 1803', 0)")
-        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 1, 1803, '2024-03-01', 0)")
-        Mapas.Exec("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1803', 'Protetor auricular', 'EPI', '18031', 0)")
-        Mapas.Exec("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1803', 'Audiometria 1803', 1, 0)")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1803, 'Ruído 1803', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 1, 1803, '2024-03-01', 0)")
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1803', 'Protetor auricular', 'EPI', '18031', 0)")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1803', 'Audiometria 1803', 1, 0)")
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
         f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@01"))
@@ -146,9 +146,9 @@ Partial Public Class MapasTests
         Dim m = Sessao.MDI()
         CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Unidades()
-        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 4, 1804, 'Postura 1804', 0)")
-        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 4, 1804, '2024-04-01', 0)")
-        Mapas.Exec("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1804', 'Cinta lombar', 'EPI', '18041', 0)")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 4, 1804, 'Postura 1804', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 4, 1804, '2024-04-01', 0)")
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1804', 'Cinta lombar', 'EPI', '18041', 0)")
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
         f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@02"))
@@ -198,8 +198,8 @@ Partial Public Class MapasTests
     Public Sub RiscoExcluiPeloMapa()
         Dim m = Sessao.MDI()
         CRStubs.DialogAnswers.Shown.Clear()
-        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1802, 'Ruído 1802', 0)")
-        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 1, 1802, '2024-02-01', 0)")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1802, 'Ruído 1802', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 1, 1802, '2024-02-01', 0)")
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
         f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@02"))
@@ -241,11 +241,11 @@ Partial Public Class MapasTests
     Public Sub RiscoVerificacaoListaQuemNaoTemMapa()
         Dim m = Sessao.MDI()
         CRStubs.DialogAnswers.Shown.Clear()
-        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '018', 'Soldador 18', 0), ('001', '019', 'Pintor 19', 0)")
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '018', 'Soldador 18', 0), ('001', '019', 'Pintor 19', 0)")
         Mapas.Colaborador(1818, "02", "018")
         Mapas.Colaborador(1819, "01", "019")
-        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1805, 'Tinta 1805', 0)")
-        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '019', 2, 1805, '2024-05-01', 0)")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1805, 'Tinta 1805', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '019', 2, 1805, '2024-05-01', 0)")
         Mapas.Cliente("CST0080")
         Try
             m.mnuExmOpc(0).PerformClick()
@@ -274,12 +274,12 @@ Partial Public Class MapasTests
     Public Sub RiscoInconsistenciasDoMes()
         Dim m = Sessao.MDI()
         CRStubs.DialogAnswers.Shown.Clear()
-        Mapas.Exec("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '020', 'Torneiro 20', 0), ('001', '021', 'Fresador 21', 0)")
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '020', 'Torneiro 20', 0), ('001', '021', 'Fresador 21', 0)")
         Mapas.Colaborador(1820, "02", "020")
         Mapas.Colaborador(1821, "01", "021")
-        Mapas.Exec("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1806, 'Torno 1806', 0, '05.01.001')")
-        Mapas.Exec("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '02', '020', 5, 1806, '2024-04-01', 0, 0)")
-        Mapas.Exec("UPDATE SIS_MODULO_OPCAO SET Valor = '2' WHERE NroModulo = 7 AND NroOpcao = 15")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1806, 'Torno 1806', 0, '05.01.001')")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '02', '020', 5, 1806, '2024-04-01', 0, 0)")
+        Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '2' WHERE NroModulo = 7 AND NroOpcao = 15")
         Try
             m.mnuExmOpc(0).PerformClick()
             Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
@@ -291,7 +291,7 @@ Partial Public Class MapasTests
             VBLibrary.VB6Methods.Unload6(p)
             VBLibrary.VB6Methods.Unload6(f)
         Finally
-            Mapas.Exec("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
         End Try
         Mapas.SemDialogos("")
         Assert.Contains("maprisc_o", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
@@ -314,14 +314,14 @@ Friend Module Mapas
     ''' since 2020.
     ''' </summary>
     Public Sub Colaborador(ByVal pCod As Integer, ByVal pLot As String, ByVal pCargo As String)
-        Exec("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & pCod & ", '001', 1, " & pCod & ", 'Colaborador " & pCod & "', 'EMP', 0, '01')")
-        Exec("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & pCod & ", '01')")
-        Exec("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & pCod & ", '1980-01-01', 1)")
-        Exec("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01')")
-        Exec("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo) VALUES (" & pCod & ", '" & pCargo & "')")
-        Exec("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01', '001', 1, " & pCod & ")")
-        Exec("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlteracao) VALUES (" & pCod & ", '001', '" & pCargo & "', '2020-01-01')")
-        Exec("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitCodSituacao) VALUES (" & pCod & ", '2020-01-01', '01')")
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & pCod & ", '001', 1, " & pCod & ", 'Colaborador " & pCod & "', 'EMP', 0, '01')")
+        Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & pCod & ", '01')")
+        Executa("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & pCod & ", '1980-01-01', 1)")
+        Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01')")
+        Executa("INSERT INTO PESSOA_FIS_FUNC (pffCodPessoa, pffCodCargo) VALUES (" & pCod & ", '" & pCargo & "')")
+        Executa("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01', '001', 1, " & pCod & ")")
+        Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlteracao) VALUES (" & pCod & ", '001', '" & pCargo & "', '2020-01-01')")
+        Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitCodSituacao) VALUES (" & pCod & ", '2020-01-01', '01')")
     End Sub
 
     ''' <summary>
@@ -331,15 +331,11 @@ Friend Module Mapas
         GetType(CR77LibLogin.HSIS).GetField("mCustomID", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, pId)
     End Sub
 
-    Public Sub Exec(ByVal pSQL As String)
-        CR77LibLogin.HSIS.BDConexao.Execute(pSQL)
-    End Sub
-
     ''' <summary>
     ''' Both lotações placed in filial 1's units (the seed's option 13 uses units), once.
     ''' </summary>
     Public Sub Unidades()
-        Exec("INSERT IGNORE INTO SAU_LOTACAO_LOCAL (sllCodEmpresa, sllNroFilial, sllCodLotacao) VALUES ('001', 1, '01'), ('001', 1, '02')")
+        Executa("INSERT IGNORE INTO SAU_LOTACAO_LOCAL (sllCodEmpresa, sllNroFilial, sllCodLotacao) VALUES ('001', 1, '01'), ('001', 1, '02')")
     End Sub
 
     ''' <summary>

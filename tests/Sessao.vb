@@ -88,6 +88,41 @@ Friend Module Sessao
     End Sub
 
     ''' <summary>
+    ''' The toolbar's button numbers, as CRTBAR1.CR_ClicaBotao takes them.
+    ''' </summary>
+    Public Const SAI As Integer = 1, INCLUI As Integer = 3, EDITA As Integer = 4, EXCLUI As Integer = 5
+    Public Const SALVA As Integer = 6, CANCELA As Integer = 7, IMPRIME As Integer = 9
+
+    ''' <summary>
+    ''' Runs a statement of a test's own data; pValores, when given, take its ? marks in order.
+    ''' </summary>
+    Public Sub Executa(ByVal pSQL As String, ByVal ParamArray pValores() As Object)
+        Abre()
+        If pValores.Length = 0 Then
+            HSIS.BDConexao.Execute(pSQL)
+        Else
+            Saude.O_SAU.O_fAbreConsulta(HSIS.BDConexao, pSQL, pValores)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Every dialog seen since Shown was last cleared, in one text.
+    ''' </summary>
+    Public Function Vistos() As String
+        Return String.Join(" | ", CRStubs.DialogAnswers.Shown)
+    End Function
+
+    ''' <summary>
+    ''' The row of pGrid whose column pCol holds pTexto.
+    ''' </summary>
+    Public Function Linha(ByVal pGrid As VBLibrary.VB6MSFlexGrid, ByVal pCol As Integer, ByVal pTexto As String) As Integer
+        For r As Integer = 0 To pGrid.Rows - 1
+            If Trim(pGrid.TextMatrix(r, pCol)) = pTexto Then Return r
+        Next
+        Throw New Xunit.Sdk.XunitException("'" & pTexto & "' is not in " & pGrid.Name)
+    End Function
+
+    ''' <summary>
     ''' The first column of the first row of pSQL, or Nothing when there is no row.
     ''' </summary>
     Public Function Valor(ByVal pSQL As String) As Object
