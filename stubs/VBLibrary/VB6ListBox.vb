@@ -67,11 +67,7 @@ Namespace VBLibrary
                 Return SelectedIndex
             End Get
             Set(value As Integer)
-                If value = SelectedIndex Then
-                    If value >= 0 AndAlso VB6Control.EventsOn(Me) Then RaiseEvent Click()
-                Else
-                    SelectedIndex = value
-                End If
+                If value <> SelectedIndex Then SelectedIndex = value
             End Set
         End Property
 
