@@ -1063,6 +1063,13 @@ TrataErro:
 		End If
 	End Sub
 	
+	Private Sub txDenominacao_Change() Handles txDenominacao.Change
+		If Not lfLoading Then
+			If lfModoEdicao <> 1 Then lfModoEdicao = 2
+			Call sSetBotoesEdit(True)
+		End If
+	End Sub
+	
 	Private Sub txGrandeza_Change() Handles txGrandeza.Change
 		If Not lfLoading Then
 			If lfModoEdicao <> 1 Then lfModoEdicao = 2
