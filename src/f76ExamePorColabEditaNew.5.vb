@@ -225,7 +225,7 @@ TrataErro:
 		Me.ObjectIsInitializing = True
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
-		cmdPLst = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)(New VBLibrary.VB6CommandButton() {Me.cmdPLst_007, Me.cmdPLst_006, Me.cmdPLst_005, Me.cmdPLst_002, Me.cmdPLst_001, Me.cmdPLst_000})
+		cmdPLst = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)(New VBLibrary.VB6CommandButton() {Me.cmdPLst_007, Me.cmdPLst_006, Me.cmdPLst_005, Me.cmdPLst_003, Me.cmdPLst_002, Me.cmdPLst_001, Me.cmdPLst_000})
 		opReTesteCompl = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)(New VBLibrary.VB6OptionButton() {Me.opReTesteCompl_000, Me.opReTesteCompl_001})
 		opOcup = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)(New VBLibrary.VB6OptionButton() {Me.opOcup_000, Me.opOcup_001})
 		opEst = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)(New VBLibrary.VB6OptionButton() {Me.opEst_001, Me.opEst_000})

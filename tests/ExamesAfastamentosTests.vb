@@ -25,6 +25,8 @@ Public Class ExamesAfastamentosTests
             Sub(d)
                 ExA.Escolhe("19EX")
                 d.cmdPLst(0).PerformClick()
+                ExA.Escolhe("0281")
+                d.cmdPLst(3).PerformClick()
                 Ctl(Of VBLibrary.VB6MaskEdBox)(d, "txeData").Text = "10/01/2024"
                 Ctl(Of VBLibrary.VB6ComboBox)(d, "cbTpExmOcup").ListIndex = 2
                 Ctl(Of VBLibrary.VB6TextBox)(d, "txParecer").Text = "1"
@@ -34,7 +36,7 @@ Public Class ExamesAfastamentosTests
         f.CRTBAR1.CR_ClicaBotao(INCLUI)
         CRPLst80.PL.AutoEscolha = Nothing
         Assert.Equal("", Vistos())
-        Assert.Equal(3, CInt(Sessao.Valor("SELECT expTipoExameOcup FROM EXAME_MEDICO_PESSOA WHERE expCodPessoa=1 AND expCodExameMedico='19EX'")))
+        Assert.Equal("3 0281", Sessao.Valor("SELECT CONCAT_WS(' ', expTipoExameOcup, expESProcRealizado) FROM EXAME_MEDICO_PESSOA WHERE expCodPessoa=1 AND expCodExameMedico='19EX'"))
         Dim r = Linha(f.grExmPess, 0, "19EX")
         Assert.Equal("10/01/2024", f.grExmPess.TextMatrix(r, 3))
 
