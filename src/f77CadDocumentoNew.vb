@@ -458,6 +458,9 @@ L_ERR:
                     ' Column 201 onward holds the folder that sProcuraArquivos appended. Header
                     ' and separator rows have nothing there.
                     sLocal = VB.Mid(lstDocsColab.List(Cont), 201, 100)
+                    ' The list shows the name in proper case; the file in the folder is taken by
+                    ' that name whatever its case.
+                    If System.IO.Directory.Exists(sLocal) Then sArquivo = If(System.IO.Directory.GetFiles(sLocal).Select(AddressOf System.IO.Path.GetFileName).FirstOrDefault(Function(s) String.Equals(s, sArquivo, StringComparison.OrdinalIgnoreCase)), sArquivo)
                     sExtensao = VB.Right(sArquivo, VB6Methods.Len6(sArquivo) - InStr(sArquivo, "."))
 
                     CR77Lib.oModObj.CR_f77GetGenerica("DOCUMENTO_PARAMETROS", "programaVisualizador", "", "", "TipoArquivo = '" & Replace(sExtensao, "'", "''") & "'", False, "programaVisualizador", lbldoc.Text)

@@ -231,7 +231,7 @@ Public Class ExamesAfastamentosTests
         f.cmdDocumentos.PerformClick()
         Assert.Equal("", Vistos())
         Assert.Equal("- Aso Assinado|Aso_3_103_19dc_07052024_20240507_101010.pdf|", sItens)
-        Assert.Equal(sPasta & "Aso_3_103_19dc_07052024_20240507_101010.pdf", Trim(sDoc))
+        Assert.Equal(sPasta & "ASO_3_103_19DC_07052024_20240507_101010.PDF", Trim(sDoc))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
