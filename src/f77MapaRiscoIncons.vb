@@ -21,6 +21,11 @@ Friend Class f77MapaRiscoIncons
 	Dim vtTpFol() As Short
 	Dim vtCodFolha() As String
 	Dim iArquivo As Short
+	''' <summary>
+	''' Option 15 as the last CR_sGeraMapaRiscos_eSocial_25Detalhado read it: True leaves the job out of
+	''' the environment code.
+	''' </summary>
+	Dim lRestFilial As Boolean
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
@@ -502,7 +507,6 @@ TrataErro:
         Dim o76SauMpRsIco As New o76SauMapaRiscoNew
 
         Dim lRestEpi As Boolean
-        Dim lRestFilial As Boolean
 
         Dim sParamEmp As String
         Dim oFilial As New o76Filial
@@ -740,7 +744,7 @@ TrataErro:
                         oEso.CodCargo = aCargo(iFilial, iCargo)
                         If lRestFilial = True Then
                             ' "000#" pads the branch to four digits, so 7 becomes "0007". sImprime
-                            ' looks environments up by the form that includes the job.
+                            ' looks environments up the same way.
                             oEso.CodAmbiente = Format6(oEso.NroFilial, "000#") & oEso.CodLotacao
                         Else
                             oEso.CodAmbiente = Format6(oEso.NroFilial, "000#") & oEso.CodLotacao & "_" & oEso.CodCargo
@@ -1406,10 +1410,10 @@ TrataErro:
                             End If
                         End If
 
-                        ' This key must match the CodAmbiente the generator writes when the job is
-                        ' part of the key: four-digit branch, then department, underscore and job.
+                        ' This key must match the CodAmbiente the generator writes: four-digit branch,
+                        ' then department, and underscore and job when option 15 puts the job in it.
                         ' Example: branch 7, department "0102" and job "45" give "00070102_45".
-                        lCodAmbiente = Format6(ultFilial, "0000") & ultLotac & "_" & ultCargo
+                        lCodAmbiente = Format6(ultFilial, "0000") & ultLotac & IIf(lRestFilial, "", "_" & ultCargo)
 
                         'Executa a Consistência do Cadastro entre as 2 tabelas
                         sTabelas = "SELECT * FROM ESO_SAU_LOT_CARGO_RISCO"

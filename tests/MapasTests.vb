@@ -266,9 +266,9 @@ Partial Public Class MapasTests
     End Sub
 
     ''' <summary>
-    ''' Mapa de Riscos › [Relatório de Inconsistências] for a month: with the cargo in the
-    ''' environment code (option 15), an employee whose lotação/cargo has no current risk is listed,
-    ''' one whose lotação/cargo has is not; the report maprisc_o is asked for.
+    ''' Mapa de Riscos › [Relatório de Inconsistências] for a month, with the cargo out of the
+    ''' environment code (the seed's option 15 = 1) and in it (2): an employee whose lotação/cargo
+    ''' has no current risk is listed, one whose lotação/cargo has is not; maprisc_o is asked for.
     ''' </summary>
     <Fact>
     Public Sub RiscoInconsistenciasDoMes()
@@ -279,24 +279,26 @@ Partial Public Class MapasTests
         Mapas.Colaborador(1821, "01", "021")
         Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1806, 'Torno 1806', 0, '05.01.001')")
         Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '02', '020', 5, 1806, '2024-04-01', 0, 0)")
-        Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '2' WHERE NroModulo = 7 AND NroOpcao = 15")
-        Try
-            m.mnuExmOpc(0).PerformClick()
-            Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
-            f.cmdInconsistencia.PerformClick()
-            Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
-            p.lstDados(0).Selected(0) = True
-            p.mskData.Text = "2024/05"
-            p.CRTBAR1.CR_ClicaBotao(9)
-            VBLibrary.VB6Methods.Unload6(p)
-            VBLibrary.VB6Methods.Unload6(f)
-        Finally
-            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
-        End Try
-        Mapas.SemDialogos("")
-        Assert.Contains("maprisc_o", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
-        Assert.Equal("021", Sessao.Valor("SELECT CodCargoMp FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1821"))
-        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1820"))
+        For Each sOpcao In {"1", "2"}
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '" & sOpcao & "' WHERE NroModulo = 7 AND NroOpcao = 15")
+            Try
+                m.mnuExmOpc(0).PerformClick()
+                Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+                f.cmdInconsistencia.PerformClick()
+                Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
+                p.lstDados(0).Selected(0) = True
+                p.mskData.Text = "2024/05"
+                p.CRTBAR1.CR_ClicaBotao(9)
+                VBLibrary.VB6Methods.Unload6(p)
+                VBLibrary.VB6Methods.Unload6(f)
+            Finally
+                Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
+            End Try
+            Mapas.SemDialogos("")
+            Assert.Contains("maprisc_o", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
+            Assert.Equal("021", Sessao.Valor("SELECT CodCargoMp FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1821"))
+            Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1820"))
+        Next
     End Sub
 End Class
 
