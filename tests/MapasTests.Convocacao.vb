@@ -232,7 +232,8 @@ Partial Public Class MapasTests
     ''' <summary>
     ''' Convocação › Via Email (CST0080) › [Processa]: an employee whose individual exam was never
     ''' done gets a "not done" notice to his supervisor in the outbox, and the notice is recorded
-    ''' (SAU_CTL_EML_EXAME) so it is not sent again the same day.
+    ''' (SAU_CTL_EML_EXAME) so it is not sent again the same day; one whose yearly exam fell due
+    ''' 20 days ago gets an overdue notice that gives the due date as such.
     ''' </summary>
     <Fact>
     Public Sub EmailAvisaSupervisorDoExameNaoRealizado()
@@ -240,10 +241,14 @@ Partial Public Class MapasTests
         CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Colaborador(1881, "01", "001")
         Mapas.Colaborador(1880, "01", "001")
+        Mapas.Colaborador(1882, "01", "001")
         Executa("UPDATE PESSOA_PESS SET pesEmail = 'chefe1881@empresa.test' WHERE pesCodPessoa = 1881")
-        Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 1881 WHERE pfuCodPessoa = 1880")
+        Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 1881 WHERE pfuCodPessoa IN (1880, 1882)")
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1880', 'Periódico 1880', 1, 0)")
         Executa("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiComplPartExPer) VALUES (1880, 'X1880', 1)")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1882', 'Audiometria 1882', 2, 0)")
+        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiComplPartExPer, seiPeriodExCompl) VALUES (1882, 'X1882', 1, 5)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (1882, 'X1882', ?, '001', 1, '1')", Today.AddDays(-20).AddYears(-1))
         Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, Habilitado) VALUES ('7', 'Vencimento de exame', 1)")
         Dim sPasta = CStr(GetType(CRRelMgr80.CRGerenciadorRelatorios).Assembly.GetType("CRStubs.StubSettings").GetProperty("PastaEmail", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
         Dim vAntes = IO.Directory.GetFiles(sPasta)
@@ -252,6 +257,7 @@ Partial Public Class MapasTests
             m.mnuExmOpcConv(3).PerformClick()
             Dim f = Application.OpenForms.OfType(Of Saude.f77CEMEmail)().First()
             f.cbFilial.ListIndex = 1
+            f.cmbTpExame.ListIndex = 0
             f.cmdEmail.PerformClick()
             VBLibrary.VB6Methods.Unload6(f)
         Finally
@@ -262,6 +268,9 @@ Partial Public Class MapasTests
         Assert.Single(sNovo)
         Assert.StartsWith("Para: chefe1881@empresa.test", sNovo(0))
         Assert.Contains("Exame médico não realizado", sNovo(0))
+        Dim sVencido = IO.Directory.GetFiles(sPasta).Except(vAntes).Select(Function(a) IO.File.ReadAllText(a)).Single(Function(t) t.Contains("Colaborador 1882"))
+        Assert.Contains("Exame médico vencido", sVencido)
+        Assert.Contains("Exame: X1882  vencimento em " & Today.AddDays(-20).ToString("dd/MM/yyyy"), sVencido)
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodPessoa = 1880 AND CodExameMedico = 'X1880'")))
     End Sub
 End Class

@@ -9,7 +9,8 @@ Imports BD = CRStubs.BD
 
 Namespace CR77Email
 
-    ' One notice of the exam-expiry run.
+    ' One notice of the exam-expiry run. DataExame is the due date of the exam (empty when the
+    ' exam is missing).
     Public Structure CtlEmailSaude
         Dim P_EmpExMed As String
         Dim CodExameMedico As String
@@ -78,7 +79,7 @@ Namespace CR77Email
                 sb.AppendLine("Empresa/Filial: " & e.Empresa & " / " & e.Filial)
                 sb.AppendLine("Lotação: " & e.CodLotacao & " - " & e.DenLotacao)
                 sb.AppendLine("Cargo: " & e.CodCargo & " - " & e.DenCargo)
-                sb.AppendLine("Exame: " & e.CodExameMedico & If(e.DataExame <> "", "  último em " & e.DataExame, ""))
+                sb.AppendLine("Exame: " & e.CodExameMedico & If(e.DataExame <> "", "  vencimento em " & e.DataExame, ""))
                 sb.AppendLine("Processado em: " & e.DataProcesso)
                 Grava({e.EmailSuperv, e.EmailSupervAlter, e.EmailMedico}, sAssunto & " - " & e.Nome, sb.ToString())
             Next
