@@ -199,8 +199,8 @@ Public Class EquipamentosRelatoriosTests
     End Sub
 
     ''' <summary>
-    ''' The customers' jobs of the screen, by their handlers: the delivery export line
-    ''' (CST0178, after each delivery) and the admission document (DMS0000/CST0152).
+    ''' The customers' jobs of the screen: the delivery export line that saving a delivery writes
+    ''' for CST0178, and the admission document of the delivery picked in the grid (CST0152).
     ''' </summary>
     <Fact>
     Public Sub ExportacaoDaEntregaEDocumentoAdmissionalDosClientes()
@@ -211,33 +211,38 @@ Public Class EquipamentosRelatoriosTests
         Executa("DELETE FROM SIS_PARAMETRO WHERE CodEmpresa = '001' AND NroFilial = 0 AND CodParametro = '2050'")
         Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '2050', '" & sPasta & "')")
         Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiEquipDescartavel, eqiValidadeEquipamento, eqiTpValidade) VALUES ('001', 'E2115', 'Abafador 21', 'EPI', 0, 0, 2)")
-        Dim f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
-        f.CRMATR1.CR_SetPessoa(2)
-        Sessao.AoAbrir(Of Saude.f76EquipSegPessoaEdita)(
-            Sub(e)
-                CRPLst80.PL.AutoEscolha = Escolhe("eqiCodEquipamento", "E2115")
-                e.cmdPlst(1).PerformClick()
-                CRPLst80.PL.AutoEscolha = Nothing
-                e.txeData.Text = "10/04/2024"
-                e.txQuantidade.Text = "3"
-                e.CRTBAR1.CR_ClicaBotao(6)
-            End Sub)
-        f.cmdInclui.PerformClick()
-        Assert.Equal("10/04/2024", Texto("SELECT DATE_FORMAT(eqpDataEntrega, '%d/%m/%Y') FROM EQUIPAMENTO_PESSOA WHERE eqpCodPessoa = 2 AND eqpCodEquipamento = 'E2115'"))
+        Try
+            Sessao.Cliente("CST0178")
+            Dim f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
+            f.CRMATR1.CR_SetPessoa(2)
+            Sessao.AoAbrir(Of Saude.f76EquipSegPessoaEdita)(
+                Sub(e)
+                    CRPLst80.PL.AutoEscolha = Escolhe("eqiCodEquipamento", "E2115")
+                    e.cmdPlst(1).PerformClick()
+                    CRPLst80.PL.AutoEscolha = Nothing
+                    e.txeData.Text = "10/04/2024"
+                    e.txQuantidade.Text = "3"
+                    e.CRTBAR1.CR_ClicaBotao(6)
+                End Sub)
+            f.cmdInclui.PerformClick()
+            Assert.Equal("10/04/2024", Texto("SELECT DATE_FORMAT(eqpDataEntrega, '%d/%m/%Y') FROM EQUIPAMENTO_PESSOA WHERE eqpCodPessoa = 2 AND eqpCodEquipamento = 'E2115'"))
+            Dim sArquivo As String = IO.Directory.GetFiles(sPasta, "EPI_MITADEX_" & Today.ToString("dd_MM_yyyy") & "_*.txt").Single()
+            Assert.Equal("102;Bruno Lima;02;E2115;Abafador 21;3;", IO.File.ReadAllText(sArquivo, Text.Encoding.GetEncoding(1252)).TrimEnd())
+            VBLibrary.VB6Methods.Unload6(f)
 
-        Dim oGera = GetType(Saude.f76EquipSegPessoaCadastro).GetMethod("GeraArqTxt", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        Assert.True(CBool(oGera.Invoke(f, Nothing)))
-        Dim sArquivo As String = IO.Directory.GetFiles(sPasta, "EPI_MITADEX_" & Today.ToString("dd_MM_yyyy") & "_*.txt").Single()
-        Assert.Equal("102;Bruno Lima;02;E2115;Abafador 21;3;", IO.File.ReadAllText(sArquivo, Text.Encoding.GetEncoding(1252)).TrimEnd())
-
-        Clica(f.grCot, 1)
-        f.cmdEPIAdmisssionais.Visible = True
-        f.cmdEPIAdmisssionais.Enabled = True
-        f.cmdEPIAdmisssionais.PerformClick()
-        Dim s As String = Relatorio()
-        Assert.Contains("roadeq.rpt", s)
-        Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2 And {EQUIPAMENTO_PESSOA.eqpCodEquipamento} = 'E2115' And {EQUIPAMENTO_PESSOA.eqpDataEntrega} = Date(2024,4,10)", s)
-        VBLibrary.VB6Methods.Unload6(f)
+            Sessao.Cliente("CST0152")
+            f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
+            f.CRMATR1.CR_SetPessoa(2)
+            Clica(f.grEquip, Linha(f.grEquip, 0, "E2115"))
+            Clica(f.grCot, 1)
+            f.cmdEPIAdmisssionais.PerformClick()
+            Dim s As String = Relatorio()
+            Assert.Contains("roadeq.rpt", s)
+            Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2 And {EQUIPAMENTO_PESSOA.eqpCodEquipamento} = 'E2115' And {EQUIPAMENTO_PESSOA.eqpDataEntrega} = Date(2024,4,10)", s)
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Sessao.Cliente("0")
+        End Try
     End Sub
 
     ' ---- Mapas de EPI e EPC ------------------------------------------------------------------
@@ -615,22 +620,33 @@ Public Class EquipamentosRelatoriosTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    ''' <summary>
+    ''' Relatórios › Auditoria PPCA, an entry of CST0152's main window: the company's tabs and the
+    ''' report request.
+    ''' </summary>
     <Fact>
     Public Sub AuditoriaPpcaAbasDaEmpresaEImpressao()
-        Dim m = Sessao.MDI()
-        Dim f = Tela(Of Saude.F77AuditoriaPPCA)(Sub() m.mnuRelOpc(8).PerformClick())
-        f.lstEmpresa.Selected(0) = True
-        f.SSTab1.Tab = 1
-        Assert.Equal("001 - 0001 - Matriz", f.lstFilial.List(0))
-        Assert.Equal(2, f.lstLotac.ListCount)
-        Assert.Equal(2, f.lstCargo.ListCount)
-        f.lstLotac.Selected(1) = True
-        f.lstTpEquipamento.Selected(Enumerable.Range(0, f.lstTpEquipamento.ListCount).First(Function(i) f.lstTpEquipamento.List(i).StartsWith("EPI "))) = True
-        f.CRTBAR1.CR_ClicaBotao(9)
-        Dim s As String = Relatorio()
-        Assert.Contains("roaadq.rpt", s)
-        Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} in ['001'] AND (({MATRICULA_EXTERNA.mteCodEmpresa} = '001' AND {PESSOA_FUNC.pfuCodLotacao} = '02')) AND {EQUIPAMENTO.eqiTipoEquipamento} in ['EPI']", s)
-        VBLibrary.VB6Methods.Unload6(f)
+        Try
+            Sessao.Cliente("CST0152")
+            Dim m = Principal.Reabre()
+            Assert.True(m.mnuRelOpc(8).Visible)
+            Dim f = Tela(Of Saude.F77AuditoriaPPCA)(Sub() m.mnuRelOpc(8).PerformClick())
+            f.lstEmpresa.Selected(0) = True
+            f.SSTab1.Tab = 1
+            Assert.Equal("001 - 0001 - Matriz", f.lstFilial.List(0))
+            Assert.Equal(2, f.lstLotac.ListCount)
+            Assert.Equal(2, f.lstCargo.ListCount)
+            f.lstLotac.Selected(1) = True
+            f.lstTpEquipamento.Selected(Enumerable.Range(0, f.lstTpEquipamento.ListCount).First(Function(i) f.lstTpEquipamento.List(i).StartsWith("EPI "))) = True
+            f.CRTBAR1.CR_ClicaBotao(9)
+            Dim s As String = Relatorio()
+            Assert.Contains("roaadq.rpt", s)
+            Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} in ['001'] AND (({MATRICULA_EXTERNA.mteCodEmpresa} = '001' AND {PESSOA_FUNC.pfuCodLotacao} = '02')) AND {EQUIPAMENTO.eqiTipoEquipamento} in ['EPI']", s)
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Sessao.Cliente("0")
+            Principal.Reabre()
+        End Try
     End Sub
 
     <Fact>

@@ -334,9 +334,8 @@ Public Class ExamesAfastamentosTests
 
     <Fact>
     Public Sub ConsultaIncluiListaImprimeEExclui()
-        Dim m = Sessao.MDI()
         ComoMedico(
-            Sub()
+            Sub(m)
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(2)
@@ -375,14 +374,13 @@ Public Class ExamesAfastamentosTests
 
     <Fact>
     Public Sub ConsultaProvidenciasEMedicamentosMovemOEstoque()
-        Dim m = Sessao.MDI()
         Executa("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (3, '2024-08-06', '1030', 'Cefaleia')")
         Executa("INSERT INTO SAU_LOCAL_MEDICAMENTO (slmCodEmpresa, slmNroFilial, slmCodLotacao, slmDenominacao) VALUES ('001', 1, '01', 'Ambulatório 19')")
         Executa("INSERT INTO SAU_MEDICAMENTO (mdcCodEmpresa, mdcCodMedicamento, mdcDenomMedicamento, mdcTipoMedicamento, mdcTipoQuantidade) VALUES ('001', 1901, 'Dipirona 19', '01', 'CX')")
         Executa("INSERT INTO SAU_MEDICAM_FARMACIA (smfCodEmpresa, smfNroFilial, smfCodLotacao, smfCodMedicamento, smfQuantidade) VALUES ('001', 1, '01', 1901, 10)")
         Dim sHoje = "'" & Today.ToString("yyyy-MM-dd") & "'"
         ComoMedico(
-            Sub()
+            Sub(m)
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(3)
@@ -443,11 +441,10 @@ Public Class ExamesAfastamentosTests
 
     <Fact>
     Public Sub ProntuarioDaConsultaIncluiEExcluiDiagnostico()
-        Dim m = Sessao.MDI()
         Executa("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (1, '2024-08-07', '1400', 'Febre')")
         Executa("INSERT INTO SAU_DOENCA (sdcCodEmpresa, sdcCodDoenca, sdcDenomDoenca, sdcCID) VALUES ('001', 1919, 'Gripe 19', 'J11')")
         ComoMedico(
-            Sub()
+            Sub(m)
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(1)
@@ -642,11 +639,10 @@ Public Class ExamesAfastamentosTests
 
     <Fact>
     Public Sub AfastamentosDaConsultaIncluiEImprime()
-        Dim m = Sessao.MDI()
         Dim dIni = New Date(Today.Year, Today.Month, 1)
         Executa("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo, cslAfastamento, cslDataAfastamento, cslTipoAfastamento) VALUES (1902, '2024-08-08', '0800', 'Entorse', 1, '" & dIni.ToString("yyyy-MM-dd") & "', '01')")
         ComoMedico(
-            Sub()
+            Sub(m)
                 m.mnuExmOpc(8).PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76ConsultaAgenda)().Single()
                 f.CRMATR1.CR_SetPessoa(Pessoa(1902))
@@ -708,14 +704,13 @@ Public Class ExamesAfastamentosTests
 
     <Fact>
     Public Sub HistoricoDeAvaliacaoClinicaMostraRespostasPorData()
-        Dim m = Sessao.MDI()
         Executa("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (91, 'Texto 19', 1, 1)")
         Executa("INSERT INTO GRUPAVAL (cadCodDetAssunto, cadDenominacao) VALUES ('18', 'Grupo sem quesitos'), ('19', 'Hábitos')")
         Executa("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('19', '19H', 'Pratica esporte', 91)")
         Executa("INSERT INTO SAU_AVALIACAO (savCodPessoa, savCodExameMedico, savDataExame, savPeso, savAltura) VALUES (2, '19HA', '2023-03-01', 70.5, 1.8), (2, '19HA', '2024-03-01', 72, 1.8)")
         Executa("INSERT INTO SAU_AVALIACAO_QUISITOS (saqCodPessoa, saqCodExameMedico, saqDataExame, saqCodGrupoAval, saqCodQuesito, saqRespTextoCurta, saqIdRespLongo) VALUES (2, '19HA', '2024-03-01', '19', '19H', 'Futebol', 0)")
         ComoMedico(
-            Sub()
+            Sub(m)
                 m.Toolbar.Buttons("HIST_AVAL").PerformClick()
                 Dim f = Application.OpenForms.OfType(Of Saude.f76HistAvalClinica)().Single()
                 Dim vItens = Enumerable.Range(0, f.lstQuesitos.ListCount).Select(Function(i) Trim(f.lstQuesitos.List(i))).ToList()
@@ -766,23 +761,17 @@ Friend Module ExA
     End Sub
 
     ''' <summary>
-    ''' Runs pAcao with the session's user taken as a doctor, as O_fVerificaAcesso leaves the
-    ''' doctors' menu entries and toolbar buttons (Consultas, Histórico de Avaliação Clínica).
+    ''' Runs pAcao on the main window started with the session's user a doctor of the company (a
+    ''' SAU_MEDICO row with his login), which opens the doctors' menu entries and toolbar buttons
+    ''' (Consultas, Histórico de Avaliação Clínica); then starts it again without the row.
     ''' </summary>
-    Public Sub ComoMedico(ByVal pAcao As Action)
-        Dim m = Sessao.MDI()
-        Dim bMedico = Saude.O_SAU.O_UsuarioMedico
-        Saude.O_SAU.O_UsuarioMedico = True
-        m.mnuExmOpc(8).Enabled = True
-        m.mnuExmOpc(12).Enabled = True
-        m.Toolbar.Buttons("HIST_AVAL").Enabled = True
+    Public Sub ComoMedico(ByVal pAcao As Action(Of Saude.MDISaude))
+        Executa("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdCodigoUsr) VALUES ('001', 1999, 'SAUDE')")
         Try
-            pAcao()
+            pAcao(Principal.Reabre())
         Finally
-            Saude.O_SAU.O_UsuarioMedico = bMedico
-            m.mnuExmOpc(8).Enabled = bMedico
-            m.mnuExmOpc(12).Enabled = bMedico
-            m.Toolbar.Buttons("HIST_AVAL").Enabled = bMedico
+            Executa("DELETE FROM SAU_MEDICO WHERE smdCodMedico = 1999")
+            Principal.Reabre()
         End Try
     End Sub
 
@@ -791,17 +780,11 @@ Friend Module ExA
     ''' behind one, then puts the file's own back.
     ''' </summary>
     Public Sub ComoCliente(ByVal pId As String, ByVal pAcao As Action)
-        Dim sArq As String = Environment.GetEnvironmentVariable("SAUDE_INI")
-        If String.IsNullOrEmpty(sArq) Then sArq = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Saude.ini")
-        Dim vLinhas = System.IO.File.ReadAllLines(sArq)
+        Sessao.Cliente(pId)
         Try
-            System.IO.File.WriteAllLines(sArq, vLinhas.Select(Function(l) If(l.StartsWith("CustomID="), "CustomID=" & pId, l)).ToArray())
-            Assert.True(CR77LibLogin.CR_f77BuscaConfiguracao())
-            Assert.Equal(pId, CR77LibLogin.HSIS.CustomID)
             pAcao()
         Finally
-            System.IO.File.WriteAllLines(sArq, vLinhas)
-            CR77LibLogin.CR_f77BuscaConfiguracao()
+            Sessao.Cliente("0")
         End Try
     End Sub
 

@@ -559,14 +559,10 @@ Friend Module Principal
     End Function
 
     ''' <summary>
-    ''' Makes pId the customer of the installation, as its settings file names it.
+    ''' Makes pId the customer of the installation (Sessao.Cliente).
     ''' </summary>
     Public Sub Cliente(ByVal pId As String)
-        Dim sArq As String = Environment.GetEnvironmentVariable("SAUDE_INI")
-        If String.IsNullOrEmpty(sArq) Then sArq = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Saude.ini")
-        File.WriteAllLines(sArq, File.ReadAllLines(sArq).Select(Function(l) If(l.StartsWith("CustomID="), "CustomID=" & pId, l)).ToArray())
-        Assert.True(CR_f77BuscaConfiguracao())
-        Assert.Equal(pId, HSIS.CustomID)
+        Sessao.Cliente(pId)
     End Sub
 
 End Module

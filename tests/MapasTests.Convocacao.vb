@@ -156,7 +156,7 @@ Partial Public Class MapasTests
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1862', 'Acuidade 1862', 2, 0)")
         Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodEmpresa, expCodPessoa, expCodExameMedico, expDataExame, expDataVecto, expParecer) VALUES ('001', 1862, 'X1862', '2024-01-10', '2024-07-10', '1')")
         Executa("INSERT IGNORE INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha) VALUES ('001', 'F18', 'Ficha 18')")
-        Mapas.Cliente("CST0080")
+        Sessao.Cliente("CST0080")
         Try
             m.mnuExmOpcConv(1).PerformClick()
             Dim f = Application.OpenForms.OfType(Of Saude.f76CEMControleVenctoNew)().First()
@@ -169,7 +169,7 @@ Partial Public Class MapasTests
             f.cmdContrlDiretoVcto.PerformClick()
             VBLibrary.VB6Methods.Unload6(f)
         Finally
-            Mapas.Cliente("0")
+            Sessao.Cliente("0")
         End Try
         Mapas.SemDialogos("")
         Assert.StartsWith("Últ.Exame: 10/01/2024  Vencto.: 10/07/2024", "" & Sessao.Valor("SELECT scnObservacao FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1862 AND scnCodExameMedico = 'X1862' AND scnDataExame = '2024-07-05'"))
@@ -252,7 +252,7 @@ Partial Public Class MapasTests
         Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, Habilitado) VALUES ('7', 'Vencimento de exame', 1)")
         Dim sPasta = CStr(GetType(CRRelMgr80.CRGerenciadorRelatorios).Assembly.GetType("CRStubs.StubSettings").GetProperty("PastaEmail", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
         Dim vAntes = IO.Directory.GetFiles(sPasta)
-        Mapas.Cliente("CST0080")
+        Sessao.Cliente("CST0080")
         Try
             m.mnuExmOpcConv(3).PerformClick()
             Dim f = Application.OpenForms.OfType(Of Saude.f77CEMEmail)().First()
@@ -261,7 +261,7 @@ Partial Public Class MapasTests
             f.cmdEmail.PerformClick()
             VBLibrary.VB6Methods.Unload6(f)
         Finally
-            Mapas.Cliente("0")
+            Sessao.Cliente("0")
         End Try
         Mapas.SemDialogos("")
         Dim sNovo = IO.Directory.GetFiles(sPasta).Except(vAntes).Select(Function(a) IO.File.ReadAllText(a)).Where(Function(t) t.Contains("Colaborador 1880")).ToList()

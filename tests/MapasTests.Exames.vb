@@ -174,7 +174,7 @@ Partial Public Class MapasTests
         Mapas.Colaborador(1829, "02", "029")
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1814', 'Clínico 1814', 1, 0)")
         Executa("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '02', '029', 'X1814')")
-        Mapas.Cliente("CST0080")
+        Sessao.Cliente("CST0080")
         Try
             m.mnuExmOpc(2).PerformClick()
             Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
@@ -185,7 +185,7 @@ Partial Public Class MapasTests
             VBLibrary.VB6Methods.Unload6(p)
             VBLibrary.VB6Methods.Unload6(f)
         Finally
-            Mapas.Cliente("0")
+            Sessao.Cliente("0")
         End Try
         Mapas.SemDialogos("")
         Assert.Contains("rovrme", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))

@@ -246,7 +246,7 @@ Partial Public Class MapasTests
         Mapas.Colaborador(1819, "01", "019")
         Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1805, 'Tinta 1805', 0)")
         Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '019', 2, 1805, '2024-05-01', 0)")
-        Mapas.Cliente("CST0080")
+        Sessao.Cliente("CST0080")
         Try
             m.mnuExmOpc(0).PerformClick()
             Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
@@ -257,7 +257,7 @@ Partial Public Class MapasTests
             VBLibrary.VB6Methods.Unload6(p)
             VBLibrary.VB6Methods.Unload6(f)
         Finally
-            Mapas.Cliente("0")
+            Sessao.Cliente("0")
         End Try
         Mapas.SemDialogos("")
         Assert.Contains("rovrmr", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
@@ -324,13 +324,6 @@ Friend Module Mapas
         Executa("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01', '001', 1, " & pCod & ")")
         Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlteracao) VALUES (" & pCod & ", '001', '" & pCargo & "', '2020-01-01')")
         Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitCodSituacao) VALUES (" & pCod & ", '2020-01-01', '01')")
-    End Sub
-
-    ''' <summary>
-    ''' The customer id of the session (the settings file's), for the jobs behind one.
-    ''' </summary>
-    Public Sub Cliente(ByVal pId As String)
-        GetType(CR77LibLogin.HSIS).GetField("mCustomID", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, pId)
     End Sub
 
     ''' <summary>

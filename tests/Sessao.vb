@@ -123,6 +123,18 @@ Friend Module Sessao
     End Function
 
     ''' <summary>
+    ''' Makes pId the customer of the installation, as its settings file names it, and has the
+    ''' program read the file again. A test that sets one puts the file's own ("0") back.
+    ''' </summary>
+    Public Sub Cliente(ByVal pId As String)
+        Dim sArq As String = Environment.GetEnvironmentVariable("SAUDE_INI")
+        If String.IsNullOrEmpty(sArq) Then sArq = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Saude.ini")
+        IO.File.WriteAllLines(sArq, IO.File.ReadAllLines(sArq).Select(Function(l) If(l.StartsWith("CustomID="), "CustomID=" & pId, l)).ToArray())
+        Assert.True(CR_f77BuscaConfiguracao())
+        Assert.Equal(pId, HSIS.CustomID)
+    End Sub
+
+    ''' <summary>
     ''' The first column of the first row of pSQL, or Nothing when there is no row.
     ''' </summary>
     Public Function Valor(ByVal pSQL As String) As Object
