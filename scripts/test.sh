@@ -17,14 +17,17 @@ export MONO_IOMAP=all
 # test host: such a run is tried once more on a fresh database.
 for try in 1 2; do
   set +e
-  timeout -k 10 600 dotnet test tests/Saude.Tests.vbproj --logger "console;verbosity=normal" "$@" 2>&1 | tee .db/test.log
+  # In a session of its own (process group id in .db/test.pgid), so that only what it started is
+  # ended after a crash.
+  setsid -w sh -c 'echo $$ > .db/test.pgid; exec timeout -k 10 600 "$@"' sh \
+    dotnet test tests/Saude.Tests.vbproj --logger "console;verbosity=normal" "$@" 2>&1 | tee .db/test.log
   rc=${PIPESTATUS[0]}
   set -e
   # A crash of the test host under Mono can still end in "Test Run Successful".
   if [ "$rc" = 124 ] || grep -q "Unhandled Exception\|Test host process crashed\|Test Run Aborted\|Native Crash Reporting" .db/test.log; then
     echo "The test host crashed (try $try)."
     rc=1
-    pkill -f testhost || true
+    kill -- -"$(cat .db/test.pgid)" 2>/dev/null || true
     [ "$try" = 1 ] && bash scripts/db.sh reset && continue
   fi
   break
