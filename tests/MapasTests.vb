@@ -246,7 +246,7 @@ Partial Public Class MapasTests
         Mapas.Colaborador(1819, "01", "019")
         Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 2, 1805, 'Tinta 1805', 0)")
         Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '019', 2, 1805, '2024-05-01', 0)")
-        Mapas.Cliente("CST0080")
+        Sessao.Cliente("CST0080")
         Try
             m.mnuExmOpc(0).PerformClick()
             Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
@@ -257,7 +257,7 @@ Partial Public Class MapasTests
             VBLibrary.VB6Methods.Unload6(p)
             VBLibrary.VB6Methods.Unload6(f)
         Finally
-            Mapas.Cliente("0")
+            Sessao.Cliente("0")
         End Try
         Mapas.SemDialogos("")
         Assert.Contains("rovrmr", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
@@ -266,9 +266,9 @@ Partial Public Class MapasTests
     End Sub
 
     ''' <summary>
-    ''' Mapa de Riscos › [Relatório de Inconsistências] for a month: with the cargo in the
-    ''' environment code (option 15), an employee whose lotação/cargo has no current risk is listed,
-    ''' one whose lotação/cargo has is not; the report maprisc_o is asked for.
+    ''' Mapa de Riscos › [Relatório de Inconsistências] for a month, with the cargo out of the
+    ''' environment code (the seed's option 15 = 1) and in it (2): an employee whose lotação/cargo
+    ''' has no current risk is listed, one whose lotação/cargo has is not; maprisc_o is asked for.
     ''' </summary>
     <Fact>
     Public Sub RiscoInconsistenciasDoMes()
@@ -279,24 +279,26 @@ Partial Public Class MapasTests
         Mapas.Colaborador(1821, "01", "021")
         Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1806, 'Torno 1806', 0, '05.01.001')")
         Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '02', '020', 5, 1806, '2024-04-01', 0, 0)")
-        Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '2' WHERE NroModulo = 7 AND NroOpcao = 15")
-        Try
-            m.mnuExmOpc(0).PerformClick()
-            Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
-            f.cmdInconsistencia.PerformClick()
-            Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
-            p.lstDados(0).Selected(0) = True
-            p.mskData.Text = "2024/05"
-            p.CRTBAR1.CR_ClicaBotao(9)
-            VBLibrary.VB6Methods.Unload6(p)
-            VBLibrary.VB6Methods.Unload6(f)
-        Finally
-            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
-        End Try
-        Mapas.SemDialogos("")
-        Assert.Contains("maprisc_o", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
-        Assert.Equal("021", Sessao.Valor("SELECT CodCargoMp FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1821"))
-        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1820"))
+        For Each sOpcao In {"1", "2"}
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '" & sOpcao & "' WHERE NroModulo = 7 AND NroOpcao = 15")
+            Try
+                m.mnuExmOpc(0).PerformClick()
+                Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+                f.cmdInconsistencia.PerformClick()
+                Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
+                p.lstDados(0).Selected(0) = True
+                p.mskData.Text = "2024/05"
+                p.CRTBAR1.CR_ClicaBotao(9)
+                VBLibrary.VB6Methods.Unload6(p)
+                VBLibrary.VB6Methods.Unload6(f)
+            Finally
+                Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
+            End Try
+            Mapas.SemDialogos("")
+            Assert.Contains("maprisc_o", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
+            Assert.Equal("021", Sessao.Valor("SELECT CodCargoMp FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1821"))
+            Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1820"))
+        Next
     End Sub
 End Class
 
@@ -322,13 +324,6 @@ Friend Module Mapas
         Executa("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (" & pCod & ", '" & pLot & "', '2020-01-01', '001', 1, " & pCod & ")")
         Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlteracao) VALUES (" & pCod & ", '001', '" & pCargo & "', '2020-01-01')")
         Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitCodSituacao) VALUES (" & pCod & ", '2020-01-01', '01')")
-    End Sub
-
-    ''' <summary>
-    ''' The customer id of the session (the settings file's), for the jobs behind one.
-    ''' </summary>
-    Public Sub Cliente(ByVal pId As String)
-        GetType(CR77LibLogin.HSIS).GetField("mCustomID", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, pId)
     End Sub
 
     ''' <summary>
