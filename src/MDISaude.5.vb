@@ -92,6 +92,12 @@ Partial Class MDISaude
 
             vicodpessoas = 0
 
+            vidigequicodpessoas = oModObj.CR_fNroQbrLot()
+            ReDim vCodPessoas(vidigequicodpessoas)
+            For viLoc = 1 To vidigequicodpessoas
+                vCodPessoas(viLoc) = oModObj.CR_fNroPosLot(vidigequicodpessoas - viLoc + 1)
+            Next
+
             vo76SauVerifExm = New oSauVerifExm
             With vo76SauVerifExm
                 .BD = HSIS.BDConexao

@@ -341,6 +341,9 @@ Public Class MainWindowTests
         Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '3000', '1')")
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14EX', 'Audiometria 14', 1)")
         Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa) VALUES ('14EX', 1)")
+        ' Required by Ana's lotação and cargo.
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14LC', 'Acuidade 14', 1)")
+        Executa("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '01', '001', '14LC')")
         Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa = 1")
         Executa("UPDATE PESSOA_PESS SET pesEmail = 'superv14@localhost' WHERE pesCodPessoa = 2")
         Try
@@ -354,16 +357,20 @@ Public Class MainWindowTests
 
             Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('7', 'Vencimento de Exame', 'C14', 1)")
             Principal.Reabre()
-            Dim sEmail As String = Principal.Arquivos().Except(vAntes).Select(Function(a) File.ReadAllText(a)).Single()
-            Assert.Contains("Para: superv14@localhost", sEmail)
-            Assert.Contains("Assunto: Exame médico não realizado - Ana Souza", sEmail)
-            Assert.Contains("Exame: 14EX", sEmail)
-            Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodExameMedico = '14EX' AND CodPessoa = 1 AND TipoVcto = 0")))
+            Dim vEmails As List(Of String) = Principal.Arquivos().Except(vAntes).Select(Function(a) File.ReadAllText(a)).ToList()
+            Assert.Equal(2, vEmails.Count)
+            For Each sExame As String In {"14EX", "14LC"}
+                Dim sEmail As String = vEmails.Single(Function(t) t.Contains(sExame))
+                Assert.Contains("Para: superv14@localhost", sEmail)
+                Assert.Contains("Assunto: Exame médico não realizado - Ana Souza", sEmail)
+                Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodExameMedico = '" & sExame & "' AND CodPessoa = 1 AND TipoVcto = 0")))
+            Next
         Finally
             Principal.Cliente("0")
             Executa("DELETE FROM SIS_PARAMETRO WHERE CodParametro = '3000'")
             Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14EX'")
-            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico = '14EX'")
+            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('14EX', '14LC')")
+            Executa("DELETE FROM SAU_LOT_CARGO_EXAME WHERE sleCodExameMedico = '14LC'")
             Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
             Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa = 1")
             Executa("UPDATE PESSOA_PESS SET pesEmail = NULL WHERE pesCodPessoa = 2")
