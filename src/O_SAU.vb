@@ -2035,7 +2035,7 @@ FTrataErro:
     ''' Returns 1 while the equipment is within its validity, or when the validity is 0 (no expiry).
     ''' Returns 0 once it has expired as of pDtVerif. pPeriodic 1 counts the validity in days; any
     ''' other value counts it in months. pDtVcto receives the last valid day, one day before the
-    ''' obligation date. When the validity is 0, pDtVcto is left as the caller passed it. Example:
+    ''' obligation date. When the validity is 0, pDtVcto is cleared (no due date). Example:
     ''' 30 days from a delivery on the 1st of a 31-day month gives an obligation date of the 31st
     ''' and pDtVcto on the 30th. From the 31st on, the result is 0.
     ''' </summary>
@@ -2044,6 +2044,7 @@ FTrataErro:
 
         'se validade igual ou menor a 0 então, não gera vencimento
         If pValidadeEquip = 0 Then
+            pDtVcto = Nothing
             fVerifVencEPI = 1 'não gera vencimento
             Exit Function
         End If
@@ -2323,6 +2324,9 @@ FTrataErro:
                             If dtVct = "" Then
                                 objEqpVenc.CodSituacao = 1
                                 objEqpVenc.DenomSituacao = "Ausente"
+                                objEqpVenc.DataEntrega = Nothing
+                                objEqpVenc.DataDevolucao = Nothing
+                                objEqpVenc.DataVcto = Nothing
                             Else
 
                                 ' The check is made as of today; a return of 0 from fVerifVencEPI
@@ -2417,6 +2421,7 @@ FTrataErro:
                 If dtVct = "" Then
                     objEqpVenc.CodSituacao = 4
                     objEqpVenc.DenomSituacao = "Ausente"
+                    objEqpVenc.DataVcto = Nothing
                 Else
 
                     nRetorno = fVerifVencEPI(dtVct, objPesEqpVec.TpValidade, objEqpVenc.DtInicioContrato, objPesEqpVec.ValidadeEquipamento, Today.ToString("dd/MM/yyyy"), sDtVcto)
@@ -2439,7 +2444,7 @@ FTrataErro:
                     itemLista.Matricula = objEqpVenc.NroMatrExterno
                     itemLista.NomePessoa = objEqpVenc.NomeExtenso
                     itemLista.Situacao = objEqpVenc.DenomSituacao
-                    itemLista.DataVcto = objEqpVenc.DataVcto
+                    itemLista.DataVcto = "" & objEqpVenc.DataVcto
                     itemLista.EPI = "Tipo: " & objPesEqpVec.TipoEquip & " / Equip.:" & objPesEqpVec.CodEquipamento & " - " & objPesEqpVec.DenomEquip
 
                     lstRet.Add(itemLista)

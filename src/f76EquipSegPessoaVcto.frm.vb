@@ -265,6 +265,7 @@ Partial Friend Class f76EquipSegPessoaVcto
 										' delivered outside the map.
 										.CodSituacao = 1 'Equipamento Ausente
 										.DenomSituacao = "Ausente"
+										.DataVcto = ""
 									Else
 										
 										'Alterar para o oEqpPess
@@ -345,6 +346,7 @@ Partial Friend Class f76EquipSegPessoaVcto
 						If sDtEntrega = "" Then 'Equipamento Ausente
 							.CodSituacao = 4 'Equipamento Ausente
 							.DenomSituacao = "Ausente"
+							.DataVcto = ""
 						Else
 							'Alterar para o oEqpPess
 							iDtVcto = fVerifVenc(sDtEntrega, oEqpPess.TpValidade, .DtInicioContrato, oEqpPess.ValidadeEquipamento, dtVcto)
@@ -605,6 +607,7 @@ Err_Impr:
 									If sDtEntrega = "" Then
 										.CodSituacao = 1 'Equipamento Ausente
 										.DenomSituacao = "Ausente"
+										.DataVcto = ""
 									Else
 										
 										'Alterar para o oEqpPess
@@ -675,6 +678,7 @@ Err_Impr:
 						If sDtEntrega = "" Then 'Equipamento Ausente
 							.CodSituacao = 4 'Equipamento Ausente
 							.DenomSituacao = "Ausente"
+							.DataVcto = ""
 						Else
 							'Alterar para o oEqpPess
 							iDtVcto = fVerifVenc(sDtEntrega, oEqpPess.TpValidade, .DtInicioContrato, oEqpPess.ValidadeEquipamento, dtVcto)

@@ -143,6 +143,8 @@ Public Class EquipamentosRelatoriosTests
         Assert.Equal("E2113|2|Vencido, E2114|1|Ausente",
                      Texto("SELECT GROUP_CONCAT(CONCAT(eqvCodEquipamento, '|', eqvCodSituacao, '|', eqvDenomSituacao) ORDER BY eqvCodEquipamento SEPARATOR ', ') FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento IN ('E2113', 'E2114')"))
         Assert.Equal(dEntrega.AddMonths(1).AddDays(-1).ToString("dd/MM/yyyy"), Texto("SELECT DATE_FORMAT(eqvDataVcto, '%d/%m/%Y') FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento = 'E2113'"))
+        ' The absent one has no due date (not the row before's).
+        Assert.Equal("", Texto("SELECT eqvDataVcto FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento = 'E2114'"))
         Dim s As String = Relatorio()
         Assert.Contains("roeqvc.rpt", s)
         Assert.Contains("And {MATRICULA_EXTERNA.mteCodPessoa} = 3", s)

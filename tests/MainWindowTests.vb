@@ -298,6 +298,14 @@ Public Class MainWindowTests
         Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
                           "VALUES ('001', '14EPI', 'Luva 14', 'EPI', 1, 30)")
         Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EPI', 1, ?, 1)", Today.AddDays(-25))
+        ' Ana also holds two EPIs without validity, one read before Luva 14 and one after it; the
+        ' risk map of lotação 02 / cargo 002 asks for Capuz 14, which Bruno holds and Carla doesn't.
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
+                          "VALUES ('001', '14EP0', 'Oculos 14', 'EPI', 1, 0), ('001', '14EPZ', 'Protetor 14', 'EPI', 1, 0), ('001', '14EPA', 'Capuz 14', 'EPI', 1, 30)")
+        Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EP0', 1, ?, 1), ('14EPZ', 1, ?, 1), ('14EPA', 2, ?, 1)",
+                Today.AddDays(-10), Today.AddDays(-40), Today.AddDays(-20))
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 1, 14, '2024-01-01', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO_EQUIP (sreCodEmpresa, sreNroFilial, sreCodLotacao, sreCodCargo, sreCodGrupoRisco, sreCodRisco, sreDataRegistro, sreCodEquipamento) VALUES ('001', 1, '02', '002', 1, 14, '2024-01-01', '14EPA')")
         Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 21")
         Executa("INSERT INTO SIS_MODULO_OPCAO (NroModulo, NroOpcao, Descricao, Valor) VALUES (9, 18, 'Usuário dos avisos', 'SAUDE')")
         Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('20', 'Vencimento de EPI', 'C14', 1)")
@@ -316,6 +324,12 @@ Public Class MainWindowTests
             Assert.Contains("To: saude@localhost", sEmail)
             Assert.Contains("Subject: <Mensagem Automática>: Aviso de vencimento de EPIs", sEmail)
             Assert.Contains("Matr.: 101 - Ana Souza - EPI Tipo: EPI / Equip.:14EPI - Luva 14 - Vencto: " & sVcto, sEmail)
+            ' No due date, nothing listed: neither the EPIs without validity nor Carla's absent one.
+            For Each sTexto As String In {sResumo, sEmail}
+                Assert.DoesNotContain("14EPZ", sTexto)
+                Assert.DoesNotContain("Carla Mendes", sTexto)
+            Next
+            Assert.Equal("Ausente||", CStr(Sessao.Valor("SELECT CONCAT(eqvDenomSituacao, '|', COALESCE(eqvDataEntrega, ''), '|', COALESCE(eqvDataVcto, '')) FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento = '14EPA'")))
             Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM EML_AVISO WHERE emlCodPessoa = 0 AND emlCodAviso = 20")))
             ' The next start of the day warns again but mails no more.
             vAntes = Principal.Arquivos()
@@ -324,8 +338,11 @@ Public Class MainWindowTests
             Assert.Contains("Há vencimento de EPIS Individuais nos próximos 30 dias!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
             Assert.Empty(Principal.Arquivos().Except(vAntes).Where(Function(a) a.EndsWith(".eml")))
         Finally
-            Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento = '14EPI'")
-            Executa("DELETE FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento = '14EPI'")
+            Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento IN ('14EPI', '14EP0', '14EPZ', '14EPA')")
+            Executa("DELETE FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento IN ('14EPI', '14EP0', '14EPZ', '14EPA')")
+            Executa("DELETE FROM EQUIP_VENC WHERE eqvCodEquipamento IN ('14EPI', '14EP0', '14EPZ', '14EPA')")
+            Executa("DELETE FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 14")
+            Executa("DELETE FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 14")
             Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 21")
             Executa("DELETE FROM SIS_MODULO_OPCAO WHERE NroModulo = 9 AND NroOpcao = 18")
             Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '20'")
