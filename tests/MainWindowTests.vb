@@ -36,6 +36,14 @@ Public Class MainWindowTests
             Assert.Equal("014", Principal.UltimaEmpresa())
             Assert.False(m.picSelEmp.Visible)
             Assert.True(m.mnuCadastros.Enabled)
+            ' Picking the current company again from the list gives the menus back.
+            m.Toolbar_Button2.PerformClick()
+            Assert.False(m.mnuCadastros.Enabled)
+            m.cbEmpresa.DroppedDown = True
+            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(m.cbEmpresa, {EventArgs.Empty})
+            m.cbEmpresa.DroppedDown = False
+            Assert.False(m.picSelEmp.Visible)
+            Assert.True(m.mnuCadastros.Enabled)
             ' The next start takes the company chosen last.
             Assert.True(CR_f77BootUp())
             Assert.Equal("014", HSIS.CodEmpresa)

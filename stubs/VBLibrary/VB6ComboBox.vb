@@ -1,4 +1,4 @@
-' Stand-in for VBLibrary.VB6ComboBox (VB6 migration runtime): a ComboBox with VB6's list members (AddItem, RemoveItem, Clear, ListIndex, ItemData, List, NewIndex, ListCount, Style, Locked) and the VB6 events; choosing an entry or setting ListIndex raises Click.
+' Stand-in for VBLibrary.VB6ComboBox (VB6 migration runtime): a ComboBox with VB6's list members (AddItem, RemoveItem, Clear, ListIndex, ItemData, List, NewIndex, ListCount, Style, Locked) and the VB6 events; choosing an entry (even the current one) or setting ListIndex to another entry raises Click.
 Namespace VBLibrary
 
     Public Class VB6ComboBox
@@ -10,6 +10,7 @@ Namespace VBLibrary
         Private mLastIndex As Integer = -1
         Private mByCode As Boolean
         Private mReverting As Boolean
+        Private mDropDownIndex As Integer = -1
 
         Public Shadows Event Click()
         Public Event Change()
@@ -133,9 +134,22 @@ Namespace VBLibrary
                 End Try
                 Return
             End If
+            Dim bMudou As Boolean = SelectedIndex <> mLastIndex
             mLastIndex = SelectedIndex
             MyBase.OnSelectedIndexChanged(e)
-            If SelectedIndex >= 0 AndAlso VB6Control.EventsOn(Me) Then RaiseEvent Click()
+            If bMudou AndAlso SelectedIndex >= 0 AndAlso VB6Control.EventsOn(Me) Then RaiseEvent Click()
+        End Sub
+
+        Protected Overrides Sub OnDropDown(e As EventArgs)
+            mDropDownIndex = SelectedIndex
+            MyBase.OnDropDown(e)
+        End Sub
+
+        ' A user's pick from the list raises Click even when it is the entry already chosen (a
+        ' change of entry raised it above).
+        Protected Overrides Sub OnSelectionChangeCommitted(e As EventArgs)
+            MyBase.OnSelectionChangeCommitted(e)
+            If SelectedIndex >= 0 AndAlso SelectedIndex = mDropDownIndex AndAlso VB6Control.EventsOn(Me) Then RaiseEvent Click()
         End Sub
 
         ' VB6 raises Change only for typing into an editable box, never in a drop-down list.
