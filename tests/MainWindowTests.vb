@@ -36,6 +36,14 @@ Public Class MainWindowTests
             Assert.Equal("014", Principal.UltimaEmpresa())
             Assert.False(m.picSelEmp.Visible)
             Assert.True(m.mnuCadastros.Enabled)
+            ' Picking the current company again from the list gives the menus back.
+            m.Toolbar_Button2.PerformClick()
+            Assert.False(m.mnuCadastros.Enabled)
+            m.cbEmpresa.DroppedDown = True
+            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(m.cbEmpresa, {EventArgs.Empty})
+            m.cbEmpresa.DroppedDown = False
+            Assert.False(m.picSelEmp.Visible)
+            Assert.True(m.mnuCadastros.Enabled)
             ' The next start takes the company chosen last.
             Assert.True(CR_f77BootUp())
             Assert.Equal("014", HSIS.CodEmpresa)
@@ -298,6 +306,14 @@ Public Class MainWindowTests
         Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
                           "VALUES ('001', '14EPI', 'Luva 14', 'EPI', 1, 30)")
         Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EPI', 1, ?, 1)", Today.AddDays(-25))
+        ' Ana also holds two EPIs without validity, one read before Luva 14 and one after it; the
+        ' risk map of lotação 02 / cargo 002 asks for Capuz 14, which Bruno holds and Carla doesn't.
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
+                          "VALUES ('001', '14EP0', 'Oculos 14', 'EPI', 1, 0), ('001', '14EPZ', 'Protetor 14', 'EPI', 1, 0), ('001', '14EPA', 'Capuz 14', 'EPI', 1, 30)")
+        Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EP0', 1, ?, 1), ('14EPZ', 1, ?, 1), ('14EPA', 2, ?, 1)",
+                Today.AddDays(-10), Today.AddDays(-40), Today.AddDays(-20))
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '02', '002', 1, 14, '2024-01-01', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO_EQUIP (sreCodEmpresa, sreNroFilial, sreCodLotacao, sreCodCargo, sreCodGrupoRisco, sreCodRisco, sreDataRegistro, sreCodEquipamento) VALUES ('001', 1, '02', '002', 1, 14, '2024-01-01', '14EPA')")
         Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 21")
         Executa("INSERT INTO SIS_MODULO_OPCAO (NroModulo, NroOpcao, Descricao, Valor) VALUES (9, 18, 'Usuário dos avisos', 'SAUDE')")
         Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('20', 'Vencimento de EPI', 'C14', 1)")
@@ -316,6 +332,12 @@ Public Class MainWindowTests
             Assert.Contains("To: saude@localhost", sEmail)
             Assert.Contains("Subject: <Mensagem Automática>: Aviso de vencimento de EPIs", sEmail)
             Assert.Contains("Matr.: 101 - Ana Souza - EPI Tipo: EPI / Equip.:14EPI - Luva 14 - Vencto: " & sVcto, sEmail)
+            ' No due date, nothing listed: neither the EPIs without validity nor Carla's absent one.
+            For Each sTexto As String In {sResumo, sEmail}
+                Assert.DoesNotContain("14EPZ", sTexto)
+                Assert.DoesNotContain("Carla Mendes", sTexto)
+            Next
+            Assert.Equal("Ausente||", CStr(Sessao.Valor("SELECT CONCAT(eqvDenomSituacao, '|', COALESCE(eqvDataEntrega, ''), '|', COALESCE(eqvDataVcto, '')) FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento = '14EPA'")))
             Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM EML_AVISO WHERE emlCodPessoa = 0 AND emlCodAviso = 20")))
             ' The next start of the day warns again but mails no more.
             vAntes = Principal.Arquivos()
@@ -324,8 +346,11 @@ Public Class MainWindowTests
             Assert.Contains("Há vencimento de EPIS Individuais nos próximos 30 dias!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
             Assert.Empty(Principal.Arquivos().Except(vAntes).Where(Function(a) a.EndsWith(".eml")))
         Finally
-            Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento = '14EPI'")
-            Executa("DELETE FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento = '14EPI'")
+            Executa("DELETE FROM EQUIPAMENTO WHERE eqiCodEquipamento IN ('14EPI', '14EP0', '14EPZ', '14EPA')")
+            Executa("DELETE FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento IN ('14EPI', '14EP0', '14EPZ', '14EPA')")
+            Executa("DELETE FROM EQUIP_VENC WHERE eqvCodEquipamento IN ('14EPI', '14EP0', '14EPZ', '14EPA')")
+            Executa("DELETE FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 14")
+            Executa("DELETE FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 14")
             Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '0' WHERE NroModulo = 7 AND NroOpcao = 21")
             Executa("DELETE FROM SIS_MODULO_OPCAO WHERE NroModulo = 9 AND NroOpcao = 18")
             Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '20'")
@@ -341,6 +366,9 @@ Public Class MainWindowTests
         Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '3000', '1')")
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14EX', 'Audiometria 14', 1)")
         Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa) VALUES ('14EX', 1)")
+        ' Required by Ana's lotação and cargo.
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14LC', 'Acuidade 14', 1)")
+        Executa("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '01', '001', '14LC')")
         Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa = 1")
         Executa("UPDATE PESSOA_PESS SET pesEmail = 'superv14@localhost' WHERE pesCodPessoa = 2")
         Try
@@ -354,16 +382,20 @@ Public Class MainWindowTests
 
             Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('7', 'Vencimento de Exame', 'C14', 1)")
             Principal.Reabre()
-            Dim sEmail As String = Principal.Arquivos().Except(vAntes).Select(Function(a) File.ReadAllText(a)).Single()
-            Assert.Contains("Para: superv14@localhost", sEmail)
-            Assert.Contains("Assunto: Exame médico não realizado - Ana Souza", sEmail)
-            Assert.Contains("Exame: 14EX", sEmail)
-            Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodExameMedico = '14EX' AND CodPessoa = 1 AND TipoVcto = 0")))
+            Dim vEmails As List(Of String) = Principal.Arquivos().Except(vAntes).Select(Function(a) File.ReadAllText(a)).ToList()
+            Assert.Equal(2, vEmails.Count)
+            For Each sExame As String In {"14EX", "14LC"}
+                Dim sEmail As String = vEmails.Single(Function(t) t.Contains(sExame))
+                Assert.Contains("Para: superv14@localhost", sEmail)
+                Assert.Contains("Assunto: Exame médico não realizado - Ana Souza", sEmail)
+                Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodExameMedico = '" & sExame & "' AND CodPessoa = 1 AND TipoVcto = 0")))
+            Next
         Finally
             Principal.Cliente("0")
             Executa("DELETE FROM SIS_PARAMETRO WHERE CodParametro = '3000'")
             Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14EX'")
-            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico = '14EX'")
+            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('14EX', '14LC')")
+            Executa("DELETE FROM SAU_LOT_CARGO_EXAME WHERE sleCodExameMedico = '14LC'")
             Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
             Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa = 1")
             Executa("UPDATE PESSOA_PESS SET pesEmail = NULL WHERE pesCodPessoa = 2")
