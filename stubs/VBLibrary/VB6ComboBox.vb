@@ -150,6 +150,7 @@ Namespace VBLibrary
         Protected Overrides Sub OnSelectionChangeCommitted(e As EventArgs)
             MyBase.OnSelectionChangeCommitted(e)
             If SelectedIndex >= 0 AndAlso SelectedIndex = mDropDownIndex AndAlso VB6Control.EventsOn(Me) Then RaiseEvent Click()
+            mDropDownIndex = -1
         End Sub
 
         ' VB6 raises Change only for typing into an editable box, never in a drop-down list.
