@@ -452,7 +452,7 @@ ErrPrc:
             '
             'Setando Combobox Filial
             For iAux = 0 To cbFilial.ListCount - 1
-                If CShort(cbFilial.List(iAux)) = iNroFilial Then
+                If Val(cbFilial.List(iAux)) = iNroFilial Then
                     cbFilial.ListIndex = iAux
                     Exit For
                 End If
@@ -469,7 +469,7 @@ ErrPrc:
             sTipoPessoa = oModObj.CR_fGetTipoPessoa(VBLibrary.VB6SpecialMethods.ByVal6(oSauLcMd.CodPessoaResp))
             For iAux = 0 To cbTpPess.ListCount - 1
                 iAux1 = InStr(cbTpPess.List(iAux), "-")
-                If Strings.Left(cbTpPess.List(iAux), iAux1 - 1) = sTipoPessoa Then
+                If Strings.Left(cbTpPess.List(iAux), iAux1) = sTipoPessoa & "-" Then
                     cbTpPess.ListIndex = iAux
                     Exit For
                 End If
@@ -479,7 +479,7 @@ ErrPrc:
             ' -1 means the person has no branch; the combo keeps its current choice.
             If iFilialPessResp <> -1 Then
                 For iAux = 0 To cbFilialResp.ListCount - 1
-                    If CShort(cbFilialResp.List(iAux)) = iFilialPessResp Then
+                    If Val(cbFilialResp.List(iAux)) = iFilialPessResp Then
                         cbFilialResp.ListIndex = iAux
                         Exit For
                     End If

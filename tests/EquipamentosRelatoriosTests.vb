@@ -371,7 +371,14 @@ Public Class EquipamentosRelatoriosTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("1|Kit da producao", Texto("SELECT CONCAT(slmCodPessoaResp, '|', slmDenominacao) FROM SAU_LOCAL_MEDICAMENTO WHERE slmNroFilial = 1 AND slmCodLotacao = '02'"))
 
+        ' The stored kit is clicked in a freshly opened screen, then edited.
+        VBLibrary.VB6Methods.Unload6(f)
+        f = Tela(Of Saude.f76PSLocalizacaoKits)(Sub() m.mnuPrimSocOpc(0).PerformClick())
         f.TWUnidade.ClickNode(f.TWUnidade.Nodes("F1@02"))
+        Assert.Equal("1|" & f.cbTpPess.List(1) & "|1", f.cbFilial.Text & "|" & f.cbTpPess.Text & "|" & f.cbFilialResp.Text)
+        f.txObserv.Text = "Revisado"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Revisado", Texto("SELECT slmObservacao FROM SAU_LOCAL_MEDICAMENTO WHERE slmNroFilial = 1 AND slmCodLotacao = '02'"))
         Sessao.AoAbrir(Of Saude.f76PSComposicao)(
             Sub(c)
                 Sessao.AoAbrir(Of Saude.f76PSComposicaoEdita)(
@@ -402,8 +409,8 @@ Public Class EquipamentosRelatoriosTests
                 c.CRTBAR1.CR_ClicaBotao(3)
             End Sub)
         f.cmdHistMov.PerformClick()
-        Assert.Equal("S|2|10/03/2024", Texto("SELECT CONCAT(mmvOperacao, '|', mmvQtdeMovimentada, '|', DATE_FORMAT(mmvDataRegistro, '%d/%m/%Y')) FROM SAU_MEDICAMENTO_MOVIM WHERE mmvCodMedicamento = 2101"))
-        Assert.Equal("3", Texto("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento = 2101"))
+        Assert.Equal("S|2|10/03/2024", Texto("SELECT CONCAT(mmvOperacao, '|', mmvQtdeMovimentada, '|', DATE_FORMAT(mmvDataRegistro, '%d/%m/%Y')) FROM SAU_MEDICAMENTO_MOVIM WHERE mmvNroFilial = 1 AND mmvCodMedicamento = 2101"))
+        Assert.Equal("3", Texto("SELECT GROUP_CONCAT(smfQuantidade) FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento = 2101"))
 
         f.CRTBAR1.CR_ClicaBotao(9)
         Dim p = Application.OpenForms.OfType(Of Saude.f76PSImprime)().First()
@@ -418,6 +425,9 @@ Public Class EquipamentosRelatoriosTests
         Assert.Contains("romvfr.rpt", s)
         Assert.Contains("{SAU_LOCAL_MEDICAMENTO.slmNroFilial} = 1 AND {SAU_LOCAL_MEDICAMENTO.slmCodLotacao} = '02' AND {SAU_MEDICAMENTO_MOVIM.mmvDataRegistro} In Date(2024,3,1) To Date(2024,3,31)", s)
         VBLibrary.VB6Methods.Unload6(p)
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(5)
+        Assert.Equal("", Texto("SELECT slmDenominacao FROM SAU_LOCAL_MEDICAMENTO WHERE slmCodLotacao = '02'"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
