@@ -537,7 +537,7 @@ TrataErro:
                 frResponsaveis.Enabled = True
 
                 For endx = 0 To CInt(Me.cbFilial.ListCount) - 1
-                    If CShort(Me.cbFilial.List(endx)) = iNroFilial Then
+                    If Val(Me.cbFilial.List(endx)) = iNroFilial Then
                         Me.cbFilial.ListIndex = endx
                         Exit For
                     End If

@@ -5,22 +5,27 @@ Imports Xunit
 Partial Public Class PcmsoPpraPppTests
 
     <Fact>
-    Public Sub PppResponsavelIsSavedShownWithItsNotesAndDeleted()
+    Public Sub PppResponsavelIsSavedEditedShownWithItsNotesAndDeleted()
         Dim m = Sessao.MDI()
+        Sessao.Executa("INSERT INTO FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) VALUES ('001', 2, 'Filial 2', 0)")
         m.mnuPPPOpc(0).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76PPPCadResp
         f.CRTBAR1.CR_ClicaBotao(3)
-        f.cbFilial.ListIndex = 1
+        f.cbFilial.ListIndex = 2
         f.txeDataInicio.Text = "01022020"
         CRStubs.DialogAnswers.Shown.Clear()
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Contains("Crítica: Campo obrigatório não informado ou com valor inválido!", CRStubs.DialogAnswers.Shown)
-        f.txNomeResp.Text = "Eng. Paulo Reis"
+        f.txNomeResp.Text = "Eng. Paulo"
         f.txCRMCREA.Text = "CREA 2020"
         f.txUFCRM.Text = "SP"
         f.opTpProfis(1).Value = True
         f.CRTBAR1.CR_ClicaBotao(6)
-        Assert.Equal("Eng. Paulo Reis CREA 2020 2 SP", CStr(Sessao.Valor("SELECT CONCAT(scrNomeResponsavel, ' ', scrCRMCREA, ' ', scrTpProfis, ' ', scrUfOC) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 1 AND scrTipoResponsavel = 1 AND scrDataInicio = '2020-02-01'")))
+        ' Edited right after it was saved: the row of branch 2 is updated.
+        f.txNomeResp.Text = "Eng. Paulo Reis"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Eng. Paulo Reis CREA 2020 2 SP", CStr(Sessao.Valor("SELECT CONCAT(scrNomeResponsavel, ' ', scrCRMCREA, ' ', scrTpProfis, ' ', scrUfOC) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 2 AND scrTipoResponsavel = 1 AND scrDataInicio = '2020-02-01'")))
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 0")))
         Dim n = f.TWResp.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(x) (CStr(x.Tag) & "").StartsWith("%"))
         f.TWResp.ClickNode(n)
         Assert.Equal("Eng. Paulo Reis", f.txNomeResp.Text)
@@ -30,11 +35,12 @@ Partial Public Class PcmsoPpraPppTests
                                                  o.CRTBAR1.CR_ClicaBotao(6)
                                              End Sub)
         f.cmdObsRegAmb.PerformClick()
-        Assert.Equal("Medições de ruído trimestrais", CStr(Sessao.Valor("SELECT sraObs1 FROM SAU_REG_AMB_OBS WHERE sraCodEmpresa = '001' AND sraNroFilial = 1 AND sraNroSeql = 0")))
+        Assert.Equal("Medições de ruído trimestrais", CStr(Sessao.Valor("SELECT sraObs1 FROM SAU_REG_AMB_OBS WHERE sraCodEmpresa = '001' AND sraNroFilial = 2 AND sraNroSeql = 0")))
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.CRTBAR1.CR_ClicaBotao(5)
-        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 1")))
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 2")))
         VBLibrary.VB6Methods.Unload6(f)
+        Sessao.Executa("DELETE FROM FILIAL WHERE filCodEmpresa = '001' AND filNroFilial = 2")
     End Sub
 
     <Fact>
