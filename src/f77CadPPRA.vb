@@ -139,7 +139,7 @@ Partial Friend Class f77CadPPRA
             Case "IMPRIME"
                 If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.PPRA, CRSegMgr80.crEnumPrivilegios.Priv_RelExecutar, 0) Then Exit Sub
                 Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
-                For iNo = 1 To TWPPRA.Nodes.Count - 1
+                For iNo = 1 To TWPPRA.Nodes.Count
                     If TWPPRA.Nodes(iNo).Selected Then
                         ' Node tags take three forms. A branch node is "F" followed by the padded
                         ' branch number. A year node is "branch#year". A section node is
@@ -419,7 +419,7 @@ Err_sMontaTreeView:
                 Next I
                 CRTBAR1.CR_SetBarra("222220100")
             Else    ' Foi uma exclusão de todos os trechos
-                For I = 1 To TWPPRA.Nodes.Count - 1
+                For I = 1 To TWPPRA.Nodes.Count
                     If TWPPRA.Nodes(I).Selected Then
                         aNode = VB6Methods.Split6(TWPPRA.Nodes(I).Tag, "#", -1, CompareMethod.Binary)
                         Select Case VB6ArrayMethods.UBound6(aNode, 1)

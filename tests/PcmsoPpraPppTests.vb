@@ -215,7 +215,9 @@ Partial Public Class PcmsoPpraPppTests
         f.txtAnoCompetencia.Text = "2021"
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Contains("Crítica: Registro já existente", CRStubs.DialogAnswers.Shown)
-        f.TWPPRA.ClickNode(f.TWPPRA.Nodes("F0001A2021"))
+        ' The tree's last node, the year's last section, is printed.
+        f.TWPPRA.ClickNode(f.TWPPRA.Nodes(f.TWPPRA.Nodes.Count))
+        Assert.Equal("10 - Relação dos Anexos", f.fraTipoDescricao.Caption)
         f.CRTBAR1.CR_ClicaBotao(9)
         Dim d = Saude.My.MyProject.Forms.f77RelPPRA
         d.CRTBAR1.CR_ClicaBotao(9)
