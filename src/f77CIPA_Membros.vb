@@ -257,10 +257,14 @@ L1:
                     .DataFimMandato = txeDataFimMandato.FormattedText
                     .DataFimEstabilidade = txeDataFimEstabil.FormattedText
                     .Observacao = txObserv.Text
-                    ' lfModoEdicao = 1 means a new member is being added: NroSeq is reset to 0
-                    ' and the audit entry says "Inclui". Any other value is saved as an edit.
+                    ' lfModoEdicao = 1 means a new member is being added: NroSeq, Votos,
+                    ' Situacao and ESDataIniEstabilidade are reset and the audit entry says
+                    ' "Inclui". Any other value is saved as an edit.
                     If lfModoEdicao = 1 Then
                         .NroSeq = 0
+                        .Votos = 0
+                        .Situacao = 0
+                        .ESDataIniEstabilidade = ""
                     End If
                     ' Both option pairs together give one code. Colaboradores are 1 or 2 and
                     ' Empregador are 3 or 4. Option 0 of opESTipoMembro gives the odd code and

@@ -25,22 +25,25 @@ Partial Public Class GheCipaTests
 
         ClicaLinha(f.grCIPA, "16A")
         Assert.Equal("CIPA 16", f.txDescricao.Text)
+        ' Carla, elected with 37 votes, is listed; Bruno, appointed by the employer, is added after her.
+        Executa("INSERT INTO SAU_CIPA_MEMBRO (cipCodEmpresa, cipCodCIPA, cipCodPessoa, cipCodCargoCIPA, cipDataFimMandato, cipESTipoMembro, cipNroSeq, cipSituacao, cipVotos, cipESDataIniEstabilidade) " &
+                "VALUES ('001', '16A', 3, '4', '2024-12-31', 1, 1, 0, 37, '2025-03-01')")
         Sessao.AoAbrir(Of Saude.f77CIPA_Membros)(
             Sub(mb)
+                mb.grid.ClickCell(1, 0)
                 mb.CRTBAR1.CR_ClicaBotao(3)
-                mb.CRMATR1.CR_SetPessoa(1)
+                mb.CRMATR1.CR_SetPessoa(2)
                 CRPLst80.PL.AutoEscolha = Function(t) 0
                 mb.cmdPlist.PerformClick()
                 CRPLst80.PL.AutoEscolha = Nothing
                 mb.txeDataFimMandato.Text = "31122024"
-                mb.txeDataFimEstabil.Text = "31122025"
-                mb.opTipoRepr(0).Value = True
+                mb.opTipoRepr(1).Value = True
                 mb.opESTipoMembro(0).Value = True
                 mb.CRTBAR1.CR_ClicaBotao(6)
                 mb.CRTBAR1.CR_ClicaBotao(1)
             End Sub)
         f.cmdMembros.PerformClick()
-        Assert.Equal("1", Sessao.Valor("SELECT cipCodCargoCIPA FROM SAU_CIPA_MEMBRO WHERE cipCodCIPA='16A' AND cipCodPessoa=1"))
+        Assert.Equal("1|3|0|0|", Sessao.Valor("SELECT CONCAT_WS('|', cipCodCargoCIPA, cipESTipoMembro, cipVotos, cipSituacao, COALESCE(cipESDataIniEstabilidade, '')) FROM SAU_CIPA_MEMBRO WHERE cipCodCIPA='16A' AND cipCodPessoa=2"))
 
         f.CRTBAR1.CR_ClicaBotao(9)
         Dim p = Saude.My.MyProject.Forms.f77CIPA_Imprime
