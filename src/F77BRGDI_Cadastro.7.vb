@@ -333,6 +333,7 @@ Trata_Erro:
 
                 frEdicao.Caption = "Edição"
                 frEdicao.Enabled = True
+                liModoEdicao = 2
                 ' For a loaded brigade the code and branch are locked, because they identify the
                 ' existing record.
                 txCodBrigada.Enabled = False

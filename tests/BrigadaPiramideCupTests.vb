@@ -41,6 +41,12 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Brigada 17|1|02|2024-12-31", Sessao.Valor("SELECT CONCAT(DescBrigada, '|', NroFilial, '|', CodLotacao, '|', DATE(dtVigFim)) FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17A'"))
+        ' Edited right after the add, in the same screen.
+        f.grdBrigada.ClickCell(Linha(f.grdBrigada, 0, "17A"), 0)
+        f.txDescricao.Text = "Brigada 17 editada"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("Brigada 17 editada", Sessao.Valor("SELECT DescBrigada FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17A'"))
     End Sub
 
     <Fact>
