@@ -105,9 +105,7 @@ Partial Friend Class F77CUP_Cadastro
         Dim f1 As New System.IO.FileStream(vNomeArquivo, IO.FileMode.Open, IO.FileAccess.Read)
 
         vTamArquivo = f1.Length
-        ' VB array bounds are inclusive. The buffer therefore holds one byte more than the file,
-        ' and that last byte stays zero.
-        Dim b(vTamArquivo) As Byte
+        Dim b(vTamArquivo - 1) As Byte
         lret = f1.Read(b, 0, vTamArquivo)
         f1.Close()
 

@@ -54,7 +54,7 @@ Partial Friend Class F77Piram_Cadastro
         Dim A As Long = objFile.Length
 
         ' Create a new byte array and inicializate it according to the file lenght
-        Dim byteArray(A) As Byte
+        Dim byteArray(A - 1) As Byte
 
         ' Call the Read method to get the content of the file 
         Ret = objFile.Read(byteArray, 0, A)

@@ -49,7 +49,7 @@ Partial Friend Class f77BRGDI_Cadastro
         Dim ff As New FileStream(vPath, FileMode.Open, FileAccess.Read)
         Dim lngFileLength As Long
         lngFileLength = ff.Length
-        Dim byteData(lngFileLength) As Byte
+        Dim byteData(lngFileLength - 1) As Byte
         vReturn = ff.Read(byteData, 0, lngFileLength)
         ff.Close()
 
@@ -205,7 +205,7 @@ TrataErro2:
         Dim ff As New FileStream(vPath, FileMode.Open, FileAccess.Read)
         Dim lngFileLength As Long
         lngFileLength = ff.Length
-        Dim byteData(lngFileLength) As Byte
+        Dim byteData(lngFileLength - 1) As Byte
         vReturn = ff.Read(byteData, 0, lngFileLength)
         ff.Close()
 

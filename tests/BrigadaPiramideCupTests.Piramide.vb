@@ -95,8 +95,7 @@ Partial Public Class BrigadaPiramideCupTests
         IO.File.Delete(sDestino)
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         f.Command1.PerformClick()
-        Dim vOrigem As Byte() = IO.File.ReadAllBytes(sOrigem)
-        Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
+        Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))
         f.cmdRemovAnexoReu.PerformClick()
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_PIRAM_ARQUIVO WHERE ChavePrincipal LIKE '001_17PI_%'"))
     End Sub

@@ -181,8 +181,7 @@ Partial Public Class BrigadaPiramideCupTests
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         Bpc.FechaCaixaDeMensagem()
         f.Command1.PerformClick()
-        Dim vOrigem As Byte() = IO.File.ReadAllBytes(sOrigem)
-        Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
+        Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))
         f.cmdRemovAnexoReu.PerformClick()
         Assert.Equal(0, f.lstReuAnexos(0).ListCount)
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ARQUIVO WHERE ChavePrincipal LIKE '001_1_17N_%'"))
@@ -244,7 +243,8 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Equal("Evacuação em 4 minutos.", Sessao.Valor("SELECT Descricao1 FROM SAU_BRGDI_SIMULADO WHERE CodBrigada = '17S' AND SeqSimulado = 1"))
 
         f.grdSimulado.ClickCell(1, 0)
-        CRStubs.DialogAnswers.Queue.Enqueue(Bpc.Imagem("foto17.jpg"))
+        Dim sOrigem As String = Bpc.Imagem("foto17.jpg")
+        CRStubs.DialogAnswers.Queue.Enqueue(sOrigem)
         f.cmdAdicAnexoSimu.PerformClick()
         Assert.Equal("01-foto17.jpg", f.lstSimuladoAnexos(0).List(0))
         f.lstSimuladoAnexos(0).ListIndex = 0
@@ -253,7 +253,7 @@ Partial Public Class BrigadaPiramideCupTests
         IO.File.Delete(sDestino)
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         f.cmdExportaAnexoSimu.PerformClick()
-        Assert.True(IO.File.Exists(sDestino))
+        Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))
         f.cmdRemovAnexoSimu.PerformClick()
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ANEXO WHERE CodBrigada = '17S'"))
     End Sub
