@@ -1,7 +1,7 @@
 -- Least rows the program needs to start and show its lists (load after schema.sql).
 -- One company (001) with one filial (1), two lotações, two cargos, three employees, the settings
 -- file's user (SAUDE) with its profile, and a few rows of each code table the screens pick from.
--- Habilitado-type flags: 0 = enabled. Situations: '01' active, '02' away, '03' dismissed.
+-- Habilitado-type flags: 0 = enabled. Situations: '1' active, '2' away, '3' dismissed.
 
 SET NAMES utf8mb4;
 
@@ -37,9 +37,9 @@ INSERT INTO TIPO_PESSOA (tppCodTipoPessoa, tppDenominacao, tppTipoFisJur, tppPes
 
 INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno,
   mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES
-  (1, '001', 1, 101, 'Ana Souza', 'EMP', 0, '01'),
-  (2, '001', 1, 102, 'Bruno Lima', 'EMP', 0, '01'),
-  (3, '001', 1, 103, 'Carla Mendes', 'EMP', 0, '01');
+  (1, '001', 1, 101, 'Ana Souza', 'EMP', 0, '1'),
+  (2, '001', 1, 102, 'Bruno Lima', 'EMP', 0, '1'),
+  (3, '001', 1, 103, 'Carla Mendes', 'EMP', 0, '1');
 
 INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (1, '01'), (2, '01'), (3, '01');
 
@@ -63,7 +63,7 @@ INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlterac
   (1, '001', '001', '2015-02-01'), (2, '001', '002', '2018-06-04'), (3, '001', '002', '2010-09-13');
 
 INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitDataFim, sitCodSituacao) VALUES
-  (1, '2015-02-01', NULL, '01'), (2, '2018-06-04', NULL, '01'), (3, '2010-09-13', NULL, '01');
+  (1, '2015-02-01', NULL, '1'), (2, '2018-06-04', NULL, '1'), (3, '2010-09-13', NULL, '1');
 
 -- The settings file's user and its profile (filiais and lotações it may see) --------------------
 INSERT INTO SIS_USUARIO_PERFIL (CodUsuario, CodPerfil) VALUES ('SAUDE', 'ADMIN');
@@ -80,7 +80,7 @@ INSERT INTO TIPO_DEPEND (tdpTipoDepend, tdpDescTpDepend, tdpTipoDepDIRFESocial, 
   ('1', 'Cônjuge', '01', 1, 0, 0, 0), ('3', 'Filho(a)', '03', 1, 21, 1, 14);
 
 INSERT INTO SITUACAO (cadCodDetAssunto, cadDenominacao) VALUES
-  ('01', 'Ativo'), ('02', 'Afastado'), ('03', 'Demitido');
+  ('1', 'Ativo'), ('2', 'Afastado'), ('3', 'Demitido');
 INSERT INTO TPEQUIP (cadCodDetAssunto, cadDenominacao, cadCodRAIS) VALUES
   ('EPI', 'Equipamento de Proteção Individual', '1'), ('EPC', 'Equipamento de Proteção Coletiva', '2'),
   ('EXT', 'Extintor de Incêndio', '9'), ('MANG', 'Mangueira de Incêndio', '9');
@@ -146,6 +146,12 @@ INSERT INTO TRCAEXSI (cadCodDetAssunto, cadDenominacao) VALUES
   ('1006', 'Capacitação NR-06'), ('3501', 'Capacitação NR-35');
 INSERT INTO TIPBENEF (cadCodDetAssunto, cadDenominacao) VALUES
   ('01', 'Assistência médica'), ('02', 'Assistência odontológica');
+
+-- Pending items: plan type, origin and responsible 1, which the pyramid's items take; origin 1
+-- is the pyramid's, locked on the pending-items screen.
+INSERT INTO SAU_CUP_TIPOPLANO (Codigo, Descricao, Habilitado) VALUES (1, 'Corretivo', 0);
+INSERT INTO SAU_CUP_ORIGEM (Codigo, Descricao, Habilitado) VALUES (1, 'Pirâmide de Segurança', 0);
+INSERT INTO SAU_CUP_RESP (Codigo, Descricao, Habilitado) VALUES (1, 'Segurança do Trabalho', 0);
 
 -- Rows of the library tables: the settings file's user, the module and its options, the
 -- database version (SP24: the current menus), parameters, masks, a CEP.

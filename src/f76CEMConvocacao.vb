@@ -248,9 +248,9 @@ Partial Friend Class f76CEMConvocacao
             If oSauConv.CodPessoa <> llCodPessIni Then
                 'Item R Matricula
                 lsSitPessoa = CR77Lib.oModObj.CR_fGetUltSitPessoa(oSauConv.CodPessoa)
-                ' Unless the last situation code is "03", the situation is looked up again as of
+                ' Unless the last situation code is "3", the situation is looked up again as of
                 ' today. Its description is shown next to the name.
-                If Trim(lsSitPessoa) <> "03" Then
+                If Trim(lsSitPessoa) <> "3" Then
                     lsSitPessoa = CR77Lib.oModObj.CR_f77GetSitPessoa(oSauConv.CodPessoa, VBLibrary.VB6Methods.Format6(Today, "dd/mm/yyyy"), VBLibrary.VB6Methods.Format6(Today, "dd/mm/yyyy"), lsMatrExt, vA, varrSitAfast)
                 End If
                 lsComplChv = "(" & CR77Lib.oModObj.CR_fGetDescrCarac("SITUACAO", lsSitPessoa) & ")"

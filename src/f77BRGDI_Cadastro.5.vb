@@ -419,18 +419,18 @@ Partial Friend Class f77BRGDI_Cadastro
 
                         vBuscaSit = oModObj.CR_fGetUltSitPessoa(P_CodPessoa)
 
-                        ' A last situation of "03" is kept as it is. Any other value is
+                        ' A last situation of "3" is kept as it is. Any other value is
                         ' recalculated for the database server's date, which is passed as both the
                         ' start and the end of the period.
-                        If Trim(vBuscaSit) <> "03" Then
+                        If Trim(vBuscaSit) <> "3" Then
                             vBuscaSit = oModObj.CR_f77GetSitPessoa(P_CodPessoa, VB6Methods.Format6(vBuscaData, "dd/mm/yyyy", 0, 0), VB6Methods.Format6(vBuscaData, "dd/mm/yyyy", 0, 0), "", "", "")
                         End If
 
                         vBuscaDescrSit = "(" & oModObj.CR_fGetDescrCarac("SITUACAO", vBuscaSit) & ")"
 
-                        ' Any situation other than "01" blocks the save and only shows its
+                        ' Any situation other than "1" blocks the save and only shows its
                         ' description. The member is not written.
-                        If Trim(vBuscaSit) <> "01" Then
+                        If Trim(vBuscaSit) <> "1" Then
 
                             VB6Methods.MsgBox6("O Colaborador " & oModObj.CR_fGetNomePessoa(P_CodPessoa) & " está com afastamento de " & vBuscaDescrSit, MsgBoxStyle.Information, "Brigada de Incêndio")
 

@@ -9,7 +9,7 @@ Partial Public Class BrigadaPiramideCupTests
     <Fact>
     Public Sub PiramideOcorrenciaWithPendingPlanMailsTheResponsibleAndOpensACupItem()
         Bpc.CodigosPiramide()
-        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1702, '001', 1, 1702, 'Responsável 17', 'EMP', 0, '01')")
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1702, '001', 1, 1702, 'Responsável 17', 'EMP', 0, '1')")
         Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa, pesEmail) VALUES (1702, '01', 'resp17@empresa.com')")
         Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
         f.CRTBAR1.CR_ClicaBotao(3)
@@ -37,7 +37,7 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Equal("0|1702|2024-03-30", Sessao.Valor("SELECT CONCAT(Status, '|', CodPesResp, '|', DATE(Prazo)) FROM SAU_PIRAM_ACAO WHERE CodPiramide = '17PA' AND NroControle = 1"))
         Dim sMensagem As String = Bpc.Mensagem("17PA", dAntes)
         Assert.Contains("Para: resp17@empresa.com", sMensagem)
-        Assert.Equal("Pirâmide 17|1|1|1702|Piso escorregadio no galpão|0", Sessao.Valor("SELECT CONCAT(C.Nome, '|', D.CodOrigem, '|', D.CodPesEmitente, '|', D.CodPesResponsavel, '|', D.AcaoRealizar1, '|', A.Status) FROM SAU_CUP_CADASTRO C JOIN SAU_CUP_DET D ON D.CodCUP = C.CodCUP JOIN SAU_CUP_ACAO A ON A.CodCUP = D.CodCUP AND A.NroControle = D.NroControle WHERE C.Nome = 'Pirâmide 17'"))
+        Assert.Equal("Pirâmide 17|Pirâmide de Segurança|Corretivo|Segurança do Trabalho|1|1702|Piso escorregadio no galpão|0", Sessao.Valor("SELECT CONCAT(C.Nome, '|', O.Descricao, '|', T.Descricao, '|', R.Descricao, '|', D.CodPesEmitente, '|', D.CodPesResponsavel, '|', D.AcaoRealizar1, '|', A.Status) FROM SAU_CUP_CADASTRO C JOIN SAU_CUP_DET D ON D.CodCUP = C.CodCUP JOIN SAU_CUP_ACAO A ON A.CodCUP = D.CodCUP AND A.NroControle = D.NroControle JOIN SAU_CUP_ORIGEM O ON O.Codigo = D.CodOrigem JOIN SAU_CUP_TIPOPLANO T ON T.Codigo = D.CodTipoPlano JOIN SAU_CUP_RESP R ON R.Codigo = D.CodResp WHERE C.Nome = 'Pirâmide 17'"))
     End Sub
 
     <Fact>

@@ -84,8 +84,8 @@ Partial Public Class BrigadaPiramideCupTests
     <Fact>
     Public Sub MembroIsSavedAndAnAwayEmployeeIsRefused()
         Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Função/Cargo do Brigadista', 'FCB1701', 1701, 'Líder 17')")
-        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1701, '001', 1, 1701, 'Pessoa Afastada 17', 'EMP', 0, '02')")
-        Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitDataFim, sitCodSituacao) VALUES (1701, '2020-01-01', NULL, '02')")
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1701, '001', 1, 1701, 'Pessoa Afastada 17', 'EMP', 0, '2')")
+        Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitDataFim, sitCodSituacao) VALUES (1701, '2020-01-01', NULL, '2')")
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17M")
         f.CRMATR1.CR_SetPessoa(2)
         Bpc.Escolhe("FCB1701")
@@ -421,14 +421,12 @@ Friend Module Bpc
     End Function
 
     ''' <summary>
-    ''' Plan type, origin and responsible type 1701 of the pending-items lists, and origin 1, the
-    ''' pyramid's (once a run).
+    ''' Plan type, origin and responsible type 1701 of the pending-items lists (once a run).
     ''' </summary>
     Public Sub CodigosCup()
         If Sessao.Valor("SELECT Codigo FROM SAU_CUP_TIPOPLANO WHERE Codigo = 1701") IsNot Nothing Then Return
         Executa("INSERT INTO SAU_CUP_TIPOPLANO (Codigo, Descricao, Habilitado) VALUES (1701, 'Corretivo 17', 0)")
         Executa("INSERT INTO SAU_CUP_ORIGEM (Codigo, Descricao, Habilitado) VALUES (1701, 'Inspeção 17', 0)")
-        Executa("INSERT IGNORE INTO SAU_CUP_ORIGEM (Codigo, Descricao, Habilitado) VALUES (1, 'Pirâmide de Segurança', 0)")
         Executa("INSERT INTO SAU_CUP_RESP (Codigo, Descricao, Habilitado) VALUES (1701, 'Manutenção 17', 0)")
     End Sub
 
