@@ -41,6 +41,12 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Brigada 17|1|02|2024-12-31", Sessao.Valor("SELECT CONCAT(DescBrigada, '|', NroFilial, '|', CodLotacao, '|', DATE(dtVigFim)) FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17A'"))
+        ' Edited right after the add, in the same screen.
+        f.grdBrigada.ClickCell(Linha(f.grdBrigada, 0, "17A"), 0)
+        f.txDescricao.Text = "Brigada 17 editada"
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("Brigada 17 editada", Sessao.Valor("SELECT DescBrigada FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17A'"))
     End Sub
 
     <Fact>
@@ -78,8 +84,8 @@ Partial Public Class BrigadaPiramideCupTests
     <Fact>
     Public Sub MembroIsSavedAndAnAwayEmployeeIsRefused()
         Executa("INSERT INTO SAU_BRGDI_CADAUX (TipoCad, CodDesc, Sequencial, DescCadAux) VALUES ('Função/Cargo do Brigadista', 'FCB1701', 1701, 'Líder 17')")
-        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1701, '001', 1, 1701, 'Pessoa Afastada 17', 'EMP', 0, '02')")
-        Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitDataFim, sitCodSituacao) VALUES (1701, '2020-01-01', NULL, '02')")
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1701, '001', 1, 1701, 'Pessoa Afastada 17', 'EMP', 0, '2')")
+        Executa("INSERT INTO SITUACAO_PESSOA (sitCodPessoa, sitDataInicio, sitDataFim, sitCodSituacao) VALUES (1701, '2020-01-01', NULL, '2')")
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17M")
         f.CRMATR1.CR_SetPessoa(2)
         Bpc.Escolhe("FCB1701")
@@ -175,8 +181,7 @@ Partial Public Class BrigadaPiramideCupTests
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         Bpc.FechaCaixaDeMensagem()
         f.Command1.PerformClick()
-        Dim vOrigem As Byte() = IO.File.ReadAllBytes(sOrigem)
-        Assert.Equal(vOrigem, IO.File.ReadAllBytes(sDestino).Take(vOrigem.Length).ToArray())
+        Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))
         f.cmdRemovAnexoReu.PerformClick()
         Assert.Equal(0, f.lstReuAnexos(0).ListCount)
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ARQUIVO WHERE ChavePrincipal LIKE '001_1_17N_%'"))
@@ -238,7 +243,8 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Equal("Evacuação em 4 minutos.", Sessao.Valor("SELECT Descricao1 FROM SAU_BRGDI_SIMULADO WHERE CodBrigada = '17S' AND SeqSimulado = 1"))
 
         f.grdSimulado.ClickCell(1, 0)
-        CRStubs.DialogAnswers.Queue.Enqueue(Bpc.Imagem("foto17.jpg"))
+        Dim sOrigem As String = Bpc.Imagem("foto17.jpg")
+        CRStubs.DialogAnswers.Queue.Enqueue(sOrigem)
         f.cmdAdicAnexoSimu.PerformClick()
         Assert.Equal("01-foto17.jpg", f.lstSimuladoAnexos(0).List(0))
         f.lstSimuladoAnexos(0).ListIndex = 0
@@ -247,7 +253,7 @@ Partial Public Class BrigadaPiramideCupTests
         IO.File.Delete(sDestino)
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         f.cmdExportaAnexoSimu.PerformClick()
-        Assert.True(IO.File.Exists(sDestino))
+        Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))
         f.cmdRemovAnexoSimu.PerformClick()
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ANEXO WHERE CodBrigada = '17S'"))
     End Sub
@@ -415,14 +421,12 @@ Friend Module Bpc
     End Function
 
     ''' <summary>
-    ''' Plan type, origin and responsible type 1701 of the pending-items lists, and origin 1, the
-    ''' pyramid's (once a run).
+    ''' Plan type, origin and responsible type 1701 of the pending-items lists (once a run).
     ''' </summary>
     Public Sub CodigosCup()
         If Sessao.Valor("SELECT Codigo FROM SAU_CUP_TIPOPLANO WHERE Codigo = 1701") IsNot Nothing Then Return
         Executa("INSERT INTO SAU_CUP_TIPOPLANO (Codigo, Descricao, Habilitado) VALUES (1701, 'Corretivo 17', 0)")
         Executa("INSERT INTO SAU_CUP_ORIGEM (Codigo, Descricao, Habilitado) VALUES (1701, 'Inspeção 17', 0)")
-        Executa("INSERT IGNORE INTO SAU_CUP_ORIGEM (Codigo, Descricao, Habilitado) VALUES (1, 'Pirâmide de Segurança', 0)")
         Executa("INSERT INTO SAU_CUP_RESP (Codigo, Descricao, Habilitado) VALUES (1701, 'Manutenção 17', 0)")
     End Sub
 
