@@ -77,20 +77,20 @@ Module VisualBasic6_Support
 
     End Class
 
-    ' VB6 Screen object (sizes in pixels, as the migrated forms measure).
+    ' VB6 Screen object (sizes in twips, 15 to the pixel, as the migrated forms measure).
     Public NotInheritable Class Screen6
 
         Private Shared _mousePointer As VBLibrary.VBRUN.MousePointerConstants
 
         Public Shared ReadOnly Property Width As Integer
             Get
-                Return Screen.PrimaryScreen.Bounds.Width
+                Return Screen.PrimaryScreen.Bounds.Width * 15
             End Get
         End Property
 
         Public Shared ReadOnly Property Height As Integer
             Get
-                Return Screen.PrimaryScreen.Bounds.Height
+                Return Screen.PrimaryScreen.Bounds.Height * 15
             End Get
         End Property
 

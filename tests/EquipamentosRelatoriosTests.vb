@@ -64,14 +64,18 @@ Public Class EquipamentosRelatoriosTests
         Dim sEntrega As String = Today.AddMonths(-2).ToString("dd/MM/yyyy")
         CRStubs.DialogAnswers.Shown.Clear()
         Clica(f.grEquip, iLinha)
+        Dim rEdita As System.Drawing.Rectangle
         Sessao.AoAbrir(Of Saude.f76EquipSegPessoaEdita)(
             Sub(e)
+                rEdita = DirectCast(e, Form).Bounds
                 e.txQuantidade.Text = "2"
                 e.CRTBAR1.CR_ClicaBotao(6)
                 e.txeData.Text = sEntrega
                 e.CRTBAR1.CR_ClicaBotao(6)
             End Sub)
         f.cmdIncluiEquip.PerformClick()
+        ' Form_Load centres it on the screen.
+        Assert.True(Screen.PrimaryScreen.Bounds.Contains(rEdita))
         Assert.Equal({"Crítica: Campo obrigatório não informado ou com valor inválido!"}, CRStubs.DialogAnswers.Shown)
         Assert.Equal("2|" & sEntrega & "|2", Texto("SELECT CONCAT(eqpCodPessoa, '|', DATE_FORMAT(eqpDataEntrega, '%d/%m/%Y'), '|', eqpQuantidade) FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento = 'E2111'"))
         Assert.Equal("OK", f.grEquip.TextMatrix(Linha(f.grEquip, 0, "E2111"), 5))

@@ -189,8 +189,10 @@ Public Class ExamesAfastamentosTests
             Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2", Relatorio())
             VBLibrary.VB6Methods.Unload6(g)
 
+            ' It opens at its 14685 x 7485 twips.
+            Dim h = Saude.My.MyProject.Forms.f76ExameAudiometricoHistorico
             a.cmdHistorico.PerformClick()
-            Dim h = Application.OpenForms.OfType(Of Saude.f76ExameAudiometricoHistorico)().Single()
+            Assert.Equal(New System.Drawing.Size(14685 \ 15, 7485 \ 15), DirectCast(h, Form).Size)
             h.CRTBAR1.CR_ClicaBotao(IMPRIME)
             Assert.Contains("rohsad", Relatorio())
             Assert.Equal("", Vistos())

@@ -129,6 +129,8 @@ Partial Public Class MapasTests
         Executa("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha) VALUES ('001', 'F18', 'Ficha 18')")
         m.mnuExmOpcConv(1).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMControleVenctoNew)().First()
+        ' It opens inside the main window's client area (Top = 200, Left = 2500 twips).
+        Assert.True(m.ClientRectangle.Contains(DirectCast(f, Form).Location))
         f.cbFilial.ListIndex = 1
         Mapas.Escolhe(f.cmdPLst(3), "060")
         Mapas.Escolhe(f.cmdPLst(4), "F18")

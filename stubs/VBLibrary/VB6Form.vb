@@ -15,6 +15,8 @@ Namespace VBLibrary
         Friend Const vbFormMDIForm As Short = 4
         Friend Const vbFormOwner As Short = 5
 
+        Private Const TwipsPerPixel As Integer = 15
+
         Private Shared ReadOnly _loadedForms As New List(Of VB6Form)
 
         Private _loadRaised As Boolean
@@ -166,14 +168,52 @@ Namespace VBLibrary
 
         Public ReadOnly Property ScaleWidth As Single
             Get
-                Return ClientSize.Width
+                Return ClientSize.Width * TwipsPerPixel
             End Get
         End Property
 
         Public ReadOnly Property ScaleHeight As Single
             Get
-                Return ClientSize.Height
+                Return ClientSize.Height * TwipsPerPixel
             End Get
+        End Property
+
+        ' The code sizes and places its forms in twips (Me.Width = 14685, Me.Left = 2500); the
+        ' designer code keeps pixels through Size, ClientSize and Location.
+        Public Shadows Property Width As Integer
+            Get
+                Return MyBase.Width * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Width = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Height As Integer
+            Get
+                Return MyBase.Height * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Height = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Left As Integer
+            Get
+                Return MyBase.Left * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Left = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Top As Integer
+            Get
+                Return MyBase.Top * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Top = value \ TwipsPerPixel
+            End Set
         End Property
 
         Public ReadOnly Property hWnd As Integer
