@@ -189,10 +189,13 @@ Public Class ExamesAfastamentosTests
             Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2", Relatorio())
             VBLibrary.VB6Methods.Unload6(g)
 
-            ' It opens at its 14685 x 7485 twips.
+            ' It opens at its 14685 x 7485 twips, and its Form_Resize doesn't resize it over and over.
             Dim h = Saude.My.MyProject.Forms.f76ExameAudiometricoHistorico
+            Dim nResize As Integer = 0
+            AddHandler h.Resize, Sub() nResize += 1
             a.cmdHistorico.PerformClick()
             Assert.Equal(New System.Drawing.Size(14685 \ 15, 7485 \ 15), DirectCast(h, Form).Size)
+            Assert.InRange(nResize, 0, 2)
             h.CRTBAR1.CR_ClicaBotao(IMPRIME)
             Assert.Contains("rohsad", Relatorio())
             Assert.Equal("", Vistos())

@@ -178,6 +178,16 @@ Namespace VBLibrary
             End Get
         End Property
 
+        ' A VB6 form keeps the size its designer and code give it: the designer's AutoSize would
+        ' shrink it to its controls and undo those sizes.
+        Public Overrides Property AutoSize As Boolean
+            Get
+                Return False
+            End Get
+            Set(value As Boolean)
+            End Set
+        End Property
+
         ' The code sizes and places its forms in twips (Me.Width = 14685, Me.Left = 2500); the
         ' designer code keeps pixels through Size, ClientSize and Location.
         Public Shadows Property Width As Integer
