@@ -487,6 +487,7 @@ ErrPrc:
             End If
 
             lblNomeCol.Caption = oModObj.CR_fGetNomePessoa(oSauLcMd.CodPessoaResp)
+            lCodPessoa = oSauLcMd.CodPessoaResp
 
             ' A zero person code shows an empty matrícula.
             If oSauLcMd.CodPessoaResp Then

@@ -389,7 +389,7 @@ Public Class EquipamentosRelatoriosTests
         Assert.Equal("1|" & f.cbTpPess.List(1) & "|1", f.cbFilial.Text & "|" & f.cbTpPess.Text & "|" & f.cbFilialResp.Text)
         f.txObserv.Text = "Revisado"
         f.CRTBAR1.CR_ClicaBotao(6)
-        Assert.Equal("Revisado", Texto("SELECT slmObservacao FROM SAU_LOCAL_MEDICAMENTO WHERE slmNroFilial = 1 AND slmCodLotacao = '02'"))
+        Assert.Equal("1|Revisado", Texto("SELECT CONCAT(slmCodPessoaResp, '|', slmObservacao) FROM SAU_LOCAL_MEDICAMENTO WHERE slmNroFilial = 1 AND slmCodLotacao = '02'"))
         Sessao.AoAbrir(Of Saude.f76PSComposicao)(
             Sub(c)
                 Sessao.AoAbrir(Of Saude.f76PSComposicaoEdita)(
