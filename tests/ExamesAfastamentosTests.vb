@@ -752,7 +752,7 @@ Friend Module ExA
     ''' </summary>
     Public Function Pessoa(ByVal pCodigo As Integer) As Integer
         Dim sCod = CStr(pCodigo)
-        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & sCod & ", '001', 1, " & (pCodigo + 100) & ", 'Pessoa " & sCod & "', 'EMP', 0, '01')")
+        Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (" & sCod & ", '001', 1, " & (pCodigo + 100) & ", 'Pessoa " & sCod & "', 'EMP', 0, '1')")
         Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa) VALUES (" & sCod & ", '01')")
         Executa("INSERT INTO PESSOA_FISICA (pfiCodPessoa, pfiDataNascim, pfiSexo) VALUES (" & sCod & ", '1980-01-01', 1)")
         Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (" & sCod & ", '02', '2019-01-02')")

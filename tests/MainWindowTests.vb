@@ -410,7 +410,7 @@ Public Class MainWindowTests
         Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiTpValidade, eqiValidadeEquipamento) " &
                           "VALUES ('140', '14EPJ', 'Bota 14', 'EPI', 1, 30)")
         Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) " &
-                          "VALUES (1401, '140', 1, 1401, 'Davi Quatorze', 'EMP', 0, '01')")
+                          "VALUES (1401, '140', 1, 1401, 'Davi Quatorze', 'EMP', 0, '1')")
         Executa("INSERT INTO PESSOA_FUNC (pfuCodPessoa, pfuCodLotacao, pfuDtInicioContrato) VALUES (1401, '01', '2020-01-06')")
         Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodEquipamento, eqpCodPessoa, eqpDataEntrega, eqpQuantidade) VALUES ('14EPJ', 1401, ?, 1)", Today.AddDays(-25))
         Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '30' WHERE NroModulo = 7 AND NroOpcao = 21")
