@@ -372,7 +372,7 @@ Public Class MainWindowTests
         Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa = 1")
         Executa("UPDATE PESSOA_PESS SET pesEmail = 'superv14@localhost' WHERE pesCodPessoa = 2")
         Try
-            Principal.Cliente("DMS0000")
+            Sessao.Cliente("DMS0000")
             ' No e-mail type 7 enabled: the user is told and nothing is sent.
             CRStubs.DialogAnswers.Shown.Clear()
             Dim vAntes As List(Of String) = Principal.Arquivos()
@@ -391,7 +391,7 @@ Public Class MainWindowTests
                 Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodExameMedico = '" & sExame & "' AND CodPessoa = 1 AND TipoVcto = 0")))
             Next
         Finally
-            Principal.Cliente("0")
+            Sessao.Cliente("0")
             Executa("DELETE FROM SIS_PARAMETRO WHERE CodParametro = '3000'")
             Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14EX'")
             Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('14EX', '14LC')")
@@ -589,12 +589,5 @@ Friend Module Principal
         Directory.CreateDirectory(sSaida)
         Return Directory.GetFiles(sSaida).Concat(Directory.GetFiles(HSIS.DiretorioTemp)).ToList()
     End Function
-
-    ''' <summary>
-    ''' Makes pId the customer of the installation (Sessao.Cliente).
-    ''' </summary>
-    Public Sub Cliente(ByVal pId As String)
-        Sessao.Cliente(pId)
-    End Sub
 
 End Module
