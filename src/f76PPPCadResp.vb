@@ -88,7 +88,7 @@ Partial Class f76PPPCadResp
             .TipoResponsavel = iTipoResp
             .TotalSet = True
             .MontaSet()
-            iFilialAnt = 0
+            iFilialAnt = -1
             Do While .Retorno = 0
                 ' A branch node is added only when the branch number differs from the previous
                 ' row's. The set must therefore come grouped by branch, or one branch key would be

@@ -603,7 +603,7 @@ L0:
                 'Tipo Pessoa
                 For i = 0 To cbTpPess.ListCount - 1
                     j = InStr(cbTpPess.List(i), "-")
-                    If Strings.Left(cbTpPess.List(i), j - 1) = (sTipoPessoa) Then
+                    If Strings.Left(cbTpPess.List(i), j) = sTipoPessoa & "-" Then
                         cbTpPess.ListIndex = i
                         Exit For
                     End If
@@ -614,7 +614,7 @@ L0:
                 ' left as it was.
                 If l <> -1 Then
                     For i = 0 To (cbFilialResp.ListCount - 1)
-                        If CShort(cbFilialResp.List(i)) = l Then
+                        If Val(cbFilialResp.List(i)) = l Then
                             cbFilialResp.ListIndex = i
                             Exit For
                         End If

@@ -8,8 +8,13 @@ Partial Public Class PcmsoPpraPppTests
     Public Sub PppResponsavelIsSavedEditedShownWithItsNotesAndDeleted()
         Dim m = Sessao.MDI()
         Sessao.Executa("INSERT INTO FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) VALUES ('001', 2, 'Filial 2', 0)")
+        Sessao.Executa("INSERT INTO SAU_PERFIL_PROF_RESP (scrCodEmpresa, scrNroFilial, scrTipoResponsavel, scrDataInicio, scrNomeResponsavel) VALUES ('001', 0, 1, '2019-01-01', 'Eng. Geral')")
         m.mnuPPPOpc(0).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76PPPCadResp
+        ' A company-wide responsible (branch 0) sits under the "Empresa  (Geral)" node.
+        Dim g = f.TWResp.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(x) (CStr(x.Tag) & "").StartsWith("%") AndAlso CStr(x.Tag).EndsWith("@0"))
+        Assert.Equal("Empresa  (Geral)", g.Parent?.Text)
+        Sessao.Executa("DELETE FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 0")
         f.CRTBAR1.CR_ClicaBotao(3)
         f.cbFilial.ListIndex = 2
         f.txeDataInicio.Text = "01022020"
