@@ -244,7 +244,7 @@ TrataErro:
 
         ' This is the report's record selection formula, with fields written as {TABLE.field}.
         sSql = "{MATRICULA_EXTERNA.mteCodEmpresa} = '" & CR77LibLogin.HSIS.CodEmpresa & "' and " & _
-               "{MATRICULA_EXTERNA.mteCodAgrupMatr} = '" & sCodAgrupMatr & "' and " & _
+               If(sCodAgrupMatr = "", "", "{MATRICULA_EXTERNA.mteCodAgrupMatr} = '" & sCodAgrupMatr & "' and ") & _
                "{MATRICULA_EXTERNA.mteCandidato} = 0"
 
         ' If none of options 1 to 3 is set, only the company, grouping and non-candidate

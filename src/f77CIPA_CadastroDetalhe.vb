@@ -64,6 +64,7 @@ Partial Friend Class f77CIPA_CadastroDetalhe
 				txDenom.Text = ""
 				chkDesabilitada.Value = 0
 				lfLoading = False
+				frEdicao.Visible = True
 				frEdicao.Enabled = True
 				txCodigo.Enabled = True
 				lfModoEdicao = 1
@@ -84,6 +85,7 @@ Partial Friend Class f77CIPA_CadastroDetalhe
 				' Habilitado 0 is an enabled activity, so the "Desabilitada" box shows the stored flag.
 				chkDesabilitada.Value = If(oTab.Habilitado = 0, 0, 1)
 				lfLoading = False
+				frEdicao.Visible = True
 				frEdicao.Enabled = True
 				txCodigo.Enabled = False
 				lfModoEdicao = 2
@@ -173,6 +175,7 @@ L4:
 		txDenom.Text = ""
 		chkDesabilitada.Value = 0
 		lfLoading = False
+		frEdicao.Visible = False
 		frEdicao.Enabled = False
 		lfModoEdicao = 0
 		CRTBAR1.CR_SetBarra("1222200")

@@ -41,10 +41,12 @@ Partial Public Class GheCipaTests
         pCab.cmdCaract.PerformClick()
         Dim d = Saude.My.MyProject.Forms.f77CIPA_CadastroDetalhe
         d.CRTBAR1.CR_ClicaBotao(3)
+        Assert.True(d.frEdicao.Visible)
         d.txCodigo.Text = "16"
         d.txDenom.Text = pNome
         d.CRTBAR1.CR_ClicaBotao(6)
         Assert.Contains("16", Enumerable.Range(1, d.grCot.Rows - 1).Select(Function(i) d.grCot.TextMatrix(i, 0)))
+        Assert.False(d.frEdicao.Visible)
         VBLibrary.VB6Methods.Unload6(d)
     End Sub
 

@@ -292,6 +292,9 @@ Partial Public Class MapasTests
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExameIndiv)().First()
         f.CRTBAR1.CR_ClicaBotao(9)
         Dim p = Application.OpenForms.OfType(Of Saude.f76MapaExameIndivImprime)().First()
+        ' Type TODOS, the default, selects every grouping.
+        p.CRTBAR1.CR_ClicaBotao(9)
+        Assert.DoesNotContain("mteCodAgrupMatr", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
         p.cbTpPess.ListIndex = 1
         p.optOpc(3).Value = True
         p.txNroMatric.Text = "102"
