@@ -104,13 +104,13 @@ L_ERRO:
 				vRetorno = vRetorno & "" & rdoTemp.Fields("Assunto7").Value
 				vRetorno = vRetorno & "" & rdoTemp.Fields("Assunto8").Value
 
-				' Each agenda item is expected to end with CRLF, so line breaks become "; "
+				' Agenda items are divided by CRLF (the last may have none), so line breaks become "; "
 				' separators.
 				vRetorno = Replace(vRetorno, Chr(13) & Chr(10), "; ")
-				' Drops the last two characters, the "; " left by the final line break. Example:
+				' Drops the "; " left by a final line break, if any. Example:
 				' "Item A" CRLF "Item B" CRLF becomes "Item A; Item B; ", then "Item A; Item B",
 				' and the caller appends ".".
-				vRetorno = Mid(vRetorno, 1, Len6(vRetorno) - 2)
+				If Strings.Right(vRetorno, 2) = "; " Then vRetorno = Mid(vRetorno, 1, Len6(vRetorno) - 2)
 				rdoTemp.MoveNext()
 			Loop
 

@@ -262,6 +262,7 @@ Partial Public Class BrigadaPiramideCupTests
     Public Sub RelatoriosAreRequestedForTheChosenMeetingOrDrill()
         Bpc.Membro("17L", 1)
         Bpc.Calendario("17L", 3, "2024-03-10")
+        Executa("UPDATE SAU_BRGDI_CALENDARIO SET Assunto2 = 'Rotas de fuga' WHERE CodBrigada = '17L'")
         Executa("INSERT INTO SAU_BRGDI_REUNIAO (CodEmpresa, NroFilial, CodBrigada, DataReuniao, NroReuniao, TipoReuniao) VALUES ('001', 1, '17L', '2024-03-10', 3, 0)")
         Executa("INSERT INTO SAU_BRGDI_SIMULADO (CodEmpresa, NroFilial, CodBrigada, SeqSimulado, CodSimulado, DataRealiz) VALUES ('001', 1, '17L', 3, 'DDS1799', '2024-04-15')")
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17L")
@@ -276,6 +277,7 @@ Partial Public Class BrigadaPiramideCupTests
             Assert.Contains(vRelatorios(i) & ".rpt", sPedido)
             Assert.Contains("{SAU_BRGDI_CADASTRO.CodBrigada} = '17L' AND {SAU_BRGDI_" & If(i = 0, "CALENDARIO.NroReuniao", If(i = 3, "SIMULADO.SeqSimulado", "REUNIAO.NroReuniao")) & "} = 3", sPedido)
             Assert.Contains("Vigencia= '2024/2024'", sPedido)
+            If i = 2 Then Assert.Contains("pauta= 'Pauta; Rotas de fuga.'", sPedido)
         Next
     End Sub
 
