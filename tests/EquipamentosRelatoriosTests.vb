@@ -186,6 +186,8 @@ Public Class EquipamentosRelatoriosTests
         Executa("INSERT INTO DOCUMENTO_DETALHE (CodGrupo, CodDocumento, Denominacao, Localizacao, CodIdentificacao) VALUES ('G21', 'D21', 'termo de entrega', '" & sPasta & "', 'EPI')")
         Dim f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
         f.CRMATR1.CR_SetPessoa(2)
+        ' The shown person places [Documentos] in twips (Top = 6480): it stays inside the form.
+        Assert.True(f.ClientRectangle.Contains(f.cmdDocumentos.Bounds))
         Dim sLista As String = Nothing
         Sessao.AoAbrir(Of Saude.f77CadDocumentoNew)(
             Sub(d)

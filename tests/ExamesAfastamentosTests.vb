@@ -104,6 +104,7 @@ Public Class ExamesAfastamentosTests
             f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AV"), 0)
             Assert.True(f.cmdParExmOcup.Enabled)
             Dim sNo As String = Nothing
+            Dim bNaAba As Boolean
             Sessao.AoAbrir(Of Saude.f76AvalClinica)(
                 Sub(a)
                     Ctl(Of VBLibrary.VB6TextBox)(a, "txCodFuncao").Text = "1"
@@ -116,6 +117,8 @@ Public Class ExamesAfastamentosTests
                     Dim tw = Ctl(Of VBLibrary.VB6TreeView)(a, "TWFuncao")
                     Dim no = tw.Nodes.Item(3)
                     tw.ClickNode(no)
+                    Dim b = Ctl(Of VBLibrary.VB6CommandButton)(a, "cmdSalvaAvl")
+                    bNaAba = b.Parent.ClientRectangle.Contains(b.Bounds)
                     Ctl(Of VBLibrary.VB6TextBox)(a, "txRespTextoCurta").Text = "Não"
                     Ctl(Of VBLibrary.VB6CommandButton)(a, "cmdSalvaAvl").PerformClick()
                     sNo = no.Text
@@ -124,6 +127,8 @@ Public Class ExamesAfastamentosTests
             f.cmdParExmOcup.PerformClick()
             Assert.Equal("", Vistos())
             Assert.StartsWith("Fumante", sNo)
+            ' The node places [Salvar] in twips (Left = 7020): it stays on its tab page.
+            Assert.True(bNaAba)
             Assert.Equal("001", Sessao.Valor("SELECT savCodCargo FROM SAU_AVALIACAO WHERE savCodPessoa=1 AND savCodExameMedico='19AV'"))
             Assert.Equal(19, CInt(Sessao.Valor("SELECT savCodMedico FROM SAU_AVALIACAO WHERE savCodExameMedico='19AV'")))
             Assert.Equal("Não", Sessao.Valor("SELECT saqRespTextoCurta FROM SAU_AVALIACAO_QUISITOS WHERE saqCodExameMedico='19AV' AND saqCodQuesito='19Q'"))

@@ -4,6 +4,8 @@ Namespace VBLibrary
     Public Class VB6CheckedListBox
         Inherits CheckedListBox
 
+        Private Const TwipsPerPixel As Integer = 15
+
         Private mNewIndex As Integer = -1
         Private mCheck As ItemCheckEventArgs
 
@@ -97,6 +99,44 @@ Namespace VBLibrary
                 For Each entry In VB6ListExtensions.ParseItemDataValues(value)
                     Items.Add(entry)
                 Next
+            End Set
+        End Property
+
+        ' The code places and sizes its controls in twips (LstTpPes.Height = 3660); the
+        ' designer code keeps pixels through Location and Size.
+        Public Shadows Property Left As Integer
+            Get
+                Return MyBase.Left * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Left = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Top As Integer
+            Get
+                Return MyBase.Top * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Top = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Width As Integer
+            Get
+                Return MyBase.Width * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Width = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Height As Integer
+            Get
+                Return MyBase.Height * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Height = value \ TwipsPerPixel
             End Set
         End Property
 

@@ -4,6 +4,8 @@ Namespace VBLibrary
     Public Class VB6CommandButton
         Inherits Button
 
+        Private Const TwipsPerPixel As Integer = 15
+
         Private mPicture As Image
         Private mDisabledPicture As Image
 
@@ -36,6 +38,44 @@ Namespace VBLibrary
             Set(value As Image)
                 mDisabledPicture = value
                 ShowPicture()
+            End Set
+        End Property
+
+        ' The code places and sizes its controls in twips (cmdDocumentos.Top = 6480); the
+        ' designer code keeps pixels through Location and Size.
+        Public Shadows Property Left As Integer
+            Get
+                Return MyBase.Left * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Left = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Top As Integer
+            Get
+                Return MyBase.Top * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Top = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Width As Integer
+            Get
+                Return MyBase.Width * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Width = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Height As Integer
+            Get
+                Return MyBase.Height * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Height = value \ TwipsPerPixel
             End Set
         End Property
 

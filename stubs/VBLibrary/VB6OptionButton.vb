@@ -4,6 +4,8 @@ Namespace VBLibrary
     Public Class VB6OptionButton
         Inherits RadioButton
 
+        Private Const TwipsPerPixel As Integer = 15
+
         Public Shadows Event Click()
         Public Event DblClick()
 
@@ -26,6 +28,44 @@ Namespace VBLibrary
             End Get
             Set(value As String)
                 Text = value
+            End Set
+        End Property
+
+        ' The code places and sizes its controls in twips (optRel(2).Top = 360); the
+        ' designer code keeps pixels through Location and Size.
+        Public Shadows Property Left As Integer
+            Get
+                Return MyBase.Left * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Left = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Top As Integer
+            Get
+                Return MyBase.Top * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Top = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Width As Integer
+            Get
+                Return MyBase.Width * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Width = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Height As Integer
+            Get
+                Return MyBase.Height * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Height = value \ TwipsPerPixel
             End Set
         End Property
 

@@ -4,6 +4,8 @@ Namespace VBLibrary
     Public Class VB6TextBox
         Inherits TextBox
 
+        Private Const TwipsPerPixel As Integer = 15
+
         Private Shared ReadOnly mTips As New ToolTip()
         Private mToolTipText As String = ""
 
@@ -57,6 +59,44 @@ Namespace VBLibrary
             Set(value As String)
                 mToolTipText = If(value, "")
                 mTips.SetToolTip(Me, mToolTipText)
+            End Set
+        End Property
+
+        ' The code places and sizes its controls in twips (txDescrEquip.Height = 915); the
+        ' designer code keeps pixels through Location and Size.
+        Public Shadows Property Left As Integer
+            Get
+                Return MyBase.Left * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Left = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Top As Integer
+            Get
+                Return MyBase.Top * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Top = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Width As Integer
+            Get
+                Return MyBase.Width * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Width = value \ TwipsPerPixel
+            End Set
+        End Property
+
+        Public Shadows Property Height As Integer
+            Get
+                Return MyBase.Height * TwipsPerPixel
+            End Get
+            Set(value As Integer)
+                MyBase.Height = value \ TwipsPerPixel
             End Set
         End Property
 
