@@ -38,10 +38,11 @@ Partial Friend Class f76EquipSegPessoaVcto
 		
 		' Returns 1 when the item is still valid on the check date, or when its validity is 0,
 		' which never expires. Returns 0 when it has expired. pDtVcto receives the last valid day,
-		' and is left untouched when validity is 0.
+		' and is cleared when validity is 0 (no due date).
 		Dim dtVencEqp As Object = Nothing
 		
 		If pValidadeEquip = 0 Then
+			pDtVcto = Nothing
 			fVerifVenc = 1
 		Else
 			' Periodicity 1 counts the validity in days; any other value counts it in months.
@@ -265,6 +266,8 @@ Partial Friend Class f76EquipSegPessoaVcto
 										' delivered outside the map.
 										.CodSituacao = 1 'Equipamento Ausente
 										.DenomSituacao = "Ausente"
+										.DataEntrega = ""
+										.DataDevolucao = ""
 										.DataVcto = ""
 									Else
 										
@@ -607,6 +610,8 @@ Err_Impr:
 									If sDtEntrega = "" Then
 										.CodSituacao = 1 'Equipamento Ausente
 										.DenomSituacao = "Ausente"
+										.DataEntrega = ""
+										.DataDevolucao = ""
 										.DataVcto = ""
 									Else
 										

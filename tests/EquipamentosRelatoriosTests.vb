@@ -139,6 +139,9 @@ Public Class EquipamentosRelatoriosTests
         Executa("INSERT INTO SAU_LOT_CARGO_EPI (lciCodEmpresa, lciNroFilial, lciCodLotacao, lciCodCargo, lciCodEquipamento) VALUES ('001', 1, '02', '002', 'E2113'), ('001', 1, '02', '002', 'E2114')")
         Dim dEntrega As Date = Today.AddMonths(-3)
         Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodPessoa, eqpCodEquipamento, eqpDataEntrega, eqpQuantidade) VALUES (3, 'E2113', '" & dEntrega.ToString("yyyy-MM-dd") & "', 1)")
+        ' An EPI without validity, delivered after E2113 and outside the map, comes after it.
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiEquipDescartavel, eqiValidadeEquipamento, eqiTpValidade) VALUES ('001', 'E2119', 'Capuz 21', 'EPI', 0, 0, 2)")
+        Executa("INSERT INTO EQUIPAMENTO_PESSOA (eqpCodPessoa, eqpCodEquipamento, eqpDataEntrega, eqpQuantidade) VALUES (3, 'E2119', '" & dEntrega.AddMonths(1).ToString("yyyy-MM-dd") & "', 1)")
         Dim f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
         f.CRMATR1.CR_SetPessoa(3)
         Dim v = Tela(Of Saude.f76EquipSegPessoaVcto)(Sub() f.cmdEqpVcdo.PerformClick())
@@ -149,6 +152,10 @@ Public Class EquipamentosRelatoriosTests
         Assert.Equal(dEntrega.AddMonths(1).AddDays(-1).ToString("dd/MM/yyyy"), Texto("SELECT DATE_FORMAT(eqvDataVcto, '%d/%m/%Y') FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento = 'E2113'"))
         ' The absent one has no due date (not the row before's).
         Assert.Equal("", Texto("SELECT eqvDataVcto FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento = 'E2114'"))
+        ' Nor E2113's delivery and return dates.
+        Assert.Equal("", Texto("SELECT CONCAT_WS('|', eqvDataEntrega, eqvDataDevolucao) FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento = 'E2114'"))
+        ' The EPI without validity is OK with no due date (not E2113's).
+        Assert.Equal("6|OK|", Texto("SELECT CONCAT_WS('|', eqvCodSituacao, eqvDenomSituacao, IFNULL(eqvDataVcto, '')) FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento = 'E2119'"))
         Dim s As String = Relatorio()
         Assert.Contains("roeqvc.rpt", s)
         Assert.Contains("And {MATRICULA_EXTERNA.mteCodPessoa} = 3", s)
