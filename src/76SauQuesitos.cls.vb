@@ -281,6 +281,7 @@ MontaSet_Error:
   ''' </summary>
   Public Function BuscaChave() As Boolean
     Dim lstrSQL As String
+    Dim lrsBusca As ADODB.Recordset
 
     On Error GoTo BuscaChave_Error
     lstrSQL = ""
@@ -296,13 +297,16 @@ MontaSet_Error:
     lstrSQL = lstrSQL & " WHERE sqsCodGrupoAval ='" & Replace(msqsCodGrupoAval, "'", "''") & "'"
     lstrSQL = lstrSQL & " AND sqsCodQuisito ='" & Replace(msqsCodQuisito, "'", "''") & "'"
 
-    If mvarCn.Execute(lstrSQL, , 0).EOF Then
+    lrsBusca = mvarCn.Execute(lstrSQL, , 0)
+    If lrsBusca.EOF Then
       mvarChaveExiste = False
       BuscaChave = False
     Else
       mvarChaveExiste = True
       BuscaChave = True
     End If
+    lrsBusca.Close()
+    lrsBusca = Nothing
 
     ' Salva trusts the flags left by the latest check. Changing CodGrupoAval or CodQuisito
     ' afterwards does not refresh them.
