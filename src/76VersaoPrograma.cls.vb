@@ -107,6 +107,9 @@ Friend Class o76VersaoPrograma
       Exit Sub
     End If
 
+    If Not IsNothing(mvarDset) Then
+      If mvarDset.State = 1 Then mvarDset.Close()
+    End If
     mvarDset = Nothing
     'UPGRADE_WARNING: o objeto mvarDset já foi liberado. Referenciá-lo pode provocar um comportamento inesperado. Clique aqui para obter mais informações: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
     mvarDset = New ADODB.Recordset
@@ -142,6 +145,8 @@ MontaSet_Error:
     Dim lDset As ADODB.Recordset
 
     On Error GoTo Salva_Error
+
+Salva_Busca:
 
     lstrSQL = "SELECT * FROM SIS_VERSAO_PROGRAMA"
 
@@ -205,8 +210,11 @@ Salva_Resume:
 
 Salva_Error:
 
-    ' A return of 4 retries the write. Any other value ends with Retorno 2.
+    ' A return of 4 retries the check if it had not completed, otherwise the write. Any other value ends with Retorno 2.
     If CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Método: Salva Programa: " & mvpgNomePrograma) = 4 Then
+      If IsNothing(lDset) Then
+        Resume Salva_Busca
+      End If
       Resume Salva_Grava
     End If
 
