@@ -256,6 +256,7 @@ L4:
             ' A nonzero Retorno from MontaSet shows message 45 and leaves the fields as they were.
             If .Retorno Then
                 i = oErr.CR_Msg(45, 16, "Exibição da Tela")
+                lfLoading = CShort(False)
 
                 MousePointer = VBRUN.MousePointerConstants.vbDefault
                 Exit Sub
@@ -289,6 +290,7 @@ L0:
         ' A return of 5 skips the failing statement and continues filling the form. Any other
         ' return stops the display.
         If i = 5 Then Resume Next
+        lfLoading = CShort(False)
 
         MousePointer = VBRUN.MousePointerConstants.vbDefault
     End Sub
