@@ -243,6 +243,7 @@ Friend Class f76ExameMedInfQII
 
             If .Retorno Then
                 iRetorno = oErr.CR_Msg(45, 16, "Exibição da Tela")
+                lfLoading = False
 
                 MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
                 Exit Sub
@@ -269,6 +270,7 @@ Friend Class f76ExameMedInfQII
         ' When the handler returns 5, loading goes on with the next statement; any other value
         ' abandons the display.
         If iRetorno = 5 Then Resume Next
+        lfLoading = False
         MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 
     End Sub
