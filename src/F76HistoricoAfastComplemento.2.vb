@@ -176,11 +176,11 @@ Partial Friend Class f76HistoricoAfastComplemento
             '29/10/2002
             If Not opAcidDoenca(1).Value Then
                 If Trim(.AgCauAcid) = "" Then
-                    .AgCauAcid = .CodAgCauAcid & "-" & oModObj.CR_fGetDescrCarac("AGCAUAC", VB6SpecialMethods.ByVal6(Of String)(.CodAgCauAcid)) & ","
+                    .AgCauAcid = .CodAgCauAcid & "-" & oModObj.CR_fGetDescrCarac("AGCAUAC", VB6SpecialMethods.ByVal6(Of String)(.CodAgCauAcid)) & "&"
                 End If
             Else
                 If Trim(.AgCauDoe) = "" Then
-                    .AgCauDoe = .CodAgCauDoe & "-" & oModObj.CR_fGetDescrCarac("AGCAUDC", VB6SpecialMethods.ByVal6(Of String)(.CodAgCauDoe)) & ","
+                    .AgCauDoe = .CodAgCauDoe & "-" & oModObj.CR_fGetDescrCarac("AGCAUDC", VB6SpecialMethods.ByVal6(Of String)(.CodAgCauDoe)) & "&"
                 End If
             End If
             txESCodSitGeradora.Text = .ESCodSitGeradora
@@ -340,9 +340,10 @@ Saida:
 ErrorHandler:
 
         ' If the error handler returns 5, execution continues with the next statement. Any other
-        ' result leaves through Saida, which restores the cursor.
+        ' result clears the loading flag and leaves through Saida, which restores the cursor.
         vMens = oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Exibição da Tela")
         If vMens = 5 Then Resume Next
+        lfLoading = False
         GoTo Saida
 
         Resume
@@ -555,7 +556,7 @@ ErrorHandler:
             PL1.DBClasse = HSIS.BDClasse
             PL1.DBConexao = HSIS.BDConexao
             PL1.Indice = 15
-            PL1.Tipo = 15
+            PL1.Tipo = crEnumTipoPickList.crPkTabela
             PL1.Titulo = "Partes Atingidas"
             PL1.Sql = "AGCAUDC"
             PL1.Ativa()
@@ -703,6 +704,7 @@ ErrorHandler:
                 PL1.Sql = vSqlFiltro
 
                 PL1.SqlOrdCod = "ORDER BY  NroFilial, tpInscAmbiente, nrInscAmbiente, CodAmbiente ASC"
+                PL1.SqlOrdAlfa = "ORDER BY NroFilial, CodAmbiente, tpInscAmbiente, nrInscAmbiente ASC"
 
         End Select
 
