@@ -719,7 +719,7 @@ registro:
         For vcont = 1 To UBound6(vEmpresa, 1)
             vFormulaExt = CR77Lib.CR_GetSqlRelRestricao(Trim(vEmpresa(vcont)), "{MATRICULA_EXTERNA.mteNroFilial}", "{PESSOA_FUNC.pfuCodLotacao}", CR77Lib.oSegMgr.CR_TipoRestricao(Trim(vEmpresa(vcont))))
             If Trim(vFormulaExt) <> "" Then
-                If vcont = 1 Then
+                If Not bRestr Then
                     vFormula = vFormula & " AND (({MATRICULA_EXTERNA.mteCodEmpresa} = '" & vEmpresa(vcont) & "'" & vFormulaExt & ")"
                 Else
                     vFormula = vFormula & " OR ({MATRICULA_EXTERNA.mteCodEmpresa} = '" & vEmpresa(vcont) & "'" & vFormulaExt & ")"
