@@ -15,6 +15,12 @@ Partial Friend Class f77BRGDI_Cadastro
         ' The row counter is a Short. A result set larger than its range overflows, and the error
         ' handler shows the message.
         Dim j As Short
+        Dim bGrdBrigadaEnabled As Boolean
+        Dim bCodBrigadaEnabled As Boolean
+        bGrdBrigadaEnabled = grdBrigada.Enabled
+        bCodBrigadaEnabled = txCodBrigada.Enabled
+        grdBrigada.Enabled = False
+        txCodBrigada.Enabled = False
         MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 
         ' Painting stays off during the fill. TrataFim turns it back on for both the normal and
@@ -90,6 +96,8 @@ Partial Friend Class f77BRGDI_Cadastro
 TrataFim:
         ' This runs after errors too, otherwise the grid would stay frozen.
         grdPresencaMembro.Redraw = True
+        grdBrigada.Enabled = bGrdBrigadaEnabled
+        txCodBrigada.Enabled = bCodBrigadaEnabled
         MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 
