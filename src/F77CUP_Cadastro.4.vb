@@ -16,7 +16,7 @@ Partial Friend Class F77CUP_Cadastro
         Dim cmd As New ADODB.Command
 
         With cmd
-            .ActiveConnection.ConnectionString = HSIS.BDConexao.ConnectionString
+            .ActiveConnection = HSIS.BDConexao
             .CommandType = ADODB.CommandTypeEnum.adCmdText
             .Prepared = True
         End With
@@ -55,6 +55,7 @@ Partial Friend Class F77CUP_Cadastro
 			pDataRet = "" & rs.Fields("DataBanco").Value
 			pHoraRet = "" & rs.Fields("HoraBanco").Value
 		End If
+		rs.Close()
 
 		BuscaDataHoraBanco = 0
 
@@ -404,7 +405,7 @@ TrataErro:
 		
         ' With no plan selected only the header row is drawn.
         If sCodCUP = 0 Then
-            Exit Sub
+            GoTo Saida
         End If
 
 
@@ -466,6 +467,7 @@ TrataErro:
 		End With
 		
 Saida: 
+		lfLoading = False
 		Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
 		Exit Sub
 		
@@ -760,7 +762,7 @@ TrataErro:
         rs = HSIS.BDConexao.Execute(sSql, , 1)
         ' No stored file leaves the picture box as it was.
         If rs.EOF Then
-            Exit Sub
+            GoTo Saida
         End If
 
         fld = rs.Fields(0).Value
@@ -768,6 +770,8 @@ TrataErro:
         picBoxReunioes.Image = (setaImagePictureBox(fld))
 
 Saida:
+        If Not rs Is Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+        rs = Nothing
 
         Exit Sub
 
