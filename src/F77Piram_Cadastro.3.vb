@@ -33,6 +33,7 @@ Partial Friend Class F77Piram_Cadastro
                 lfLoading = False
 
             Case "EXCLUI"
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PRIV_INCLUI, 0) Then Exit Sub
                 If txCodPiram.Text = "" Then
                     MsgBox6("Nenhuma pirâmide selecionada para exclusão", MsgBoxStyle.Information, "AVISO")
                     Exit Sub
@@ -135,6 +136,11 @@ Partial Friend Class F77Piram_Cadastro
 
                 If P_CodPessoaEmit = -1 Then
                     MsgBox6("Emitente não informado.", MsgBoxStyle.Information, "AVISO")
+                    Exit Sub
+                End If
+
+                If cbLocal.ListIndex = -1 Or cbClassificacao.ListIndex = -1 Or cbNatureza.ListIndex = -1 Then
+                    MsgBox6("Local, classificação ou natureza não informado.", MsgBoxStyle.Information, "AVISO")
                     Exit Sub
                 End If
 
@@ -369,6 +375,7 @@ Partial Friend Class F77Piram_Cadastro
 
 
 L7:
+        If Not oDbRs Is Nothing AndAlso (oDbRs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then oDbRs.Close()
         Me.MousePointer = 0
         Exit Sub
 L8:
