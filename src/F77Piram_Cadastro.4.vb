@@ -16,7 +16,7 @@ Partial Class F77Piram_Cadastro
         Dim Comando As New ADODB.Command
 
         With Comando
-            .ActiveConnection.ConnectionString = HSIS.BDConexao.ConnectionString
+            .ActiveConnection = HSIS.BDConexao
             .CommandType = ADODB.CommandTypeEnum.adCmdText
             .Prepared = True
         End With
@@ -34,7 +34,7 @@ Partial Class F77Piram_Cadastro
             Case 2
                 wretorno = "SELECT CONVERT (date, GETDATE()) as DataBanco, CONVERT(VARCHAR(11),GETDATE(),114) as HoraBanco"
             Case 1
-                wretorno = "SELECT to_char(sysdate, 'dd/mm/yyyy') as DataBanco,  to_char(sysdate, 'hh24:mm:ss') as HoraBanco FROM DUAL"
+                wretorno = "SELECT to_char(sysdate, 'dd/mm/yyyy') as DataBanco,  to_char(sysdate, 'hh24:mi:ss') as HoraBanco FROM DUAL"
             Case 3
                 wretorno = "SELECT CURRENT_DATE as DataBanco, CURRENT_TIME as HoraBanco"
             Case 4
@@ -60,6 +60,8 @@ Partial Class F77Piram_Cadastro
             pDataRet = "" & tRs("DataBanco").Value
             pHoraRet = "" & tRs("HoraBanco").Value
         End If
+
+        tRs.Close()
 
         BuscaDataHoraBanco = CR_OK
 
@@ -418,7 +420,7 @@ L2:
         grdPiramideSeq.Text = "Natureza"
 
         ' With no pyramid selected, only the header row is drawn.
-        If sCodPiramide = "" Then Exit Sub
+        If sCodPiramide = "" Then GoTo L0
 
         Dim Linha As Short
 
@@ -473,6 +475,8 @@ L2:
         End With
 
 L0:
+        lfLoading = False
+
         MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 
         Exit Sub
@@ -739,9 +743,11 @@ L1:
 
         ' When no file row matches, the picture box keeps whatever image it showed before.
         If lrReg.EOF Then
+            lrReg.Close()
             Exit Sub
         Else
             bAux = lrReg.Fields(0).Value
+            lrReg.Close()
 
             Dim imgaux As Byte() = VBLibrary.VB6Support.CloneArray6(bAux)
 
