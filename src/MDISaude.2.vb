@@ -216,9 +216,11 @@ Partial Friend Class MDISaude
         pFinalStr = InStr(pDBVersao, "SP", CompareMethod.Binary)
         ' Using the example above, "SP" is at position 16 and ")" at 29, so Mid takes 11
         ' characters, "22(8.0.5823". Val stops at "(" and gives pSP = 22.
-        pFinalVersao = InStr(CInt(pFinalStr), pDBVersao, ")", CompareMethod.Binary)
         Dim pSP As Short
-        pSP = Val(Mid(pDBVersao, pFinalStr + 2, pFinalVersao - (pFinalStr + 2)))
+        If pFinalStr > 0 Then
+            pFinalVersao = InStr(CInt(pFinalStr), pDBVersao, ")", CompareMethod.Binary)
+            pSP = Val(Mid(pDBVersao, pFinalStr + 2, pFinalVersao - (pFinalStr + 2)))
+        End If
 
         ' Menu items 17 and 11 are mutually exclusive; DMS0000 always gets 17, whatever the SP
         ' number.
