@@ -445,7 +445,7 @@ PROC_ERR:
 
       Dim i As VBLibrary.VB6Form
 
-      Dim iTEMPO As Short
+      Dim iTEMPO As Integer
       Dim lTempo As LASTINPUTINFO
       ' GetLastInputInfo requires cbSize to hold the structure size before the call, or the call
       ' fails and dwTime stays unset.
@@ -479,6 +479,8 @@ PROC_ERR:
                      'Verifica se o Tempo de Inatividade não atingiu o limite do sistema
                      Exit Sub
                   End If
+               Else
+                  Exit Sub
                End If
             Else
                'bloqueia e registra o evento no Audit
