@@ -55,7 +55,7 @@ Partial Class MDISaude
         Dim viLinhas As Integer
         Dim vfPercent As Single
         Dim viDiasAntecPadrao As Short
-        ' Holds the age in calendar years computed by DateDiff6 below.
+        ' Holds the age in completed years computed below.
         Dim viDiasVencimento As Short
         ' Days until the due date; negative once it has passed. Being a Short, it limits the gap
         ' that can be stored.
@@ -130,12 +130,18 @@ Partial Class MDISaude
                         Call oFAD.CR_fGetParametrosSistema(2, HSIS.CodEmpresa, .NroFilial, 41, vsEmailFilial)
                         viDiasAntecPadrao = Val(vsEmailFilial)
                         ' A zero value stops the whole run at the first such employee. Message 608
-                        ' is shown, and the jump to L7 skips CR_s77EnviaEmail, so nothing queued
-                        ' so far is sent by this call.
+                        ' is shown, and whatever was queued so far is sent before the jump to L7.
                         If viDiasAntecPadrao = 0 Then
                             viRetorno = oErr.CR_Msg(608, _
                             vbCritical, _
                             "Crítica")
+                            Call CR_s77EnviaEmail(Me, _
+                                0, _
+                                0, _
+                                7, _
+                                False, _
+                                "", _
+                                "")
                             GoTo L7
 
                         End If
@@ -314,9 +320,11 @@ Partial Class MDISaude
                                                                     ' DateDiff6 with "yyyy" counts the calendar-year
                                                                     ' boundaries crossed, not completed years. Someone
                                                                     ' born 31/12/2000 gives 18 on 01/01/2018, though
-                                                                    ' still 17. viDiasVencimento holds this age in
-                                                                    ' years.
+                                                                    ' still 17. The next line steps back one year when
+                                                                    ' the birthday has not yet come this year, so
+                                                                    ' viDiasVencimento holds the completed age in years.
                                                                     viDiasVencimento = VB6VariantMethods.DateDiff6("yyyy", vo76SauVerifExm.DataNascim, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                                                    If VB6VariantMethods.DateAdd6("yyyy", viDiasVencimento, vo76SauVerifExm.DataNascim) > Today Then viDiasVencimento = viDiasVencimento - 1
                                                                     ' Age bands: under 18 uses ExmMedPerMenor18, 18
                                                                     ' through 45 uses ExmMedPer18a45 (Case Is < 46), and
                                                                     ' 46 and over uses ExmMedPerMaior45. Someone aged 45
@@ -711,8 +719,9 @@ Partial Class MDISaude
                                                                             .MontaSet()
                                                                             If .Retorno = ROTINA_SUCESSO Then
                                                                                 ' Same age calculation as the individual pass:
-                                                                                ' calendar-year boundaries, not completed years.
+                                                                                ' completed years.
                                                                                 viDiasVencimento = VB6VariantMethods.DateDiff6("yyyy", vo76SauVerifExm.DataNascim, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                                                                If VB6VariantMethods.DateAdd6("yyyy", viDiasVencimento, vo76SauVerifExm.DataNascim) > Today Then viDiasVencimento = viDiasVencimento - 1
                                                                                 Select Case viDiasVencimento
                                                                                     Case Is < 18
                                                                                         vsDataExameVencido = VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, vsDataExame)
@@ -979,7 +988,7 @@ Partial Class MDISaude
             End With
 
             ' Sends the type 7 e-mails once, after every employee has been processed. It runs only
-            ' when the privilege test passed and no GoTo L7 cut the run short.
+            ' when the privilege test passed; a zero parameter 41 sends before its GoTo L7.
             Call CR_s77EnviaEmail(Me, _
                 0, _
                 0, _
