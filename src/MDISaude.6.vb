@@ -280,7 +280,11 @@ Partial Friend Class MDISaude
             ' matches and a mail goes out on every start.
             strSQL = strSQL & " AND emlDataEnvio = " & oLib.CR_fFormatData(VB.Today, HSIS.BDClasse)
 
-            If HSIS.BDConexao.Execute(strSQL, , 0).EOF Then
+            Dim rsAviso As Object = HSIS.BDConexao.Execute(strSQL, , 0)
+            Dim vSemAviso As Boolean = rsAviso.EOF
+            rsAviso.Close()
+
+            If vSemAviso Then
 
                 'Antes de incluir, elimine qualquer outro registro anterior com mesmo aviso
                 strSQL = "DELETE FROM EML_AVISO WHERE emlCodPessoa = 0 AND emlCodAviso = " & vCodAviso
@@ -338,9 +342,11 @@ Partial Friend Class MDISaude
         ByVal sender As Object, _
         ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
 
-        ' RunWorkerCompletedEventArgs.Result throws when Cancelled is set, so it is read only in
-        ' the non-cancelled branch.
+        ' RunWorkerCompletedEventArgs.Result throws when Cancelled or Error is set, so it is read
+        ' only in the remaining branch.
         If e.Cancelled Then
+            mlistaVctoEPIColab.Clear()
+        ElseIf e.Error IsNot Nothing Then
             mlistaVctoEPIColab.Clear()
         Else
             mlistaVctoEPIColab = e.Result
