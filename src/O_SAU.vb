@@ -1289,7 +1289,7 @@ Module O_SAU
                                 If lDesabMnuCadastro = False Then
                                     O_Priv.MapaEpi = O_Rec(nLimLoop).Privilegio
                                     If Not CR_f76ChecaUsrPriv(O_Priv.MapaEpi, crEnumPrivilegios.crUsualLeitura, 1) Then
-                                        CR77LibView.FMDI.mnuEquipOpc_000.Enabled = False
+                                        CR77LibView.FMDI.mnuEquipOpc_001.Enabled = False
                                     End If
                                 Else
 
@@ -1644,9 +1644,10 @@ FContinua:
                                 End If
                                 'Verificar a periodicidade
                                 nPeriodicidade = DateDiff(DateInterval.Year, CDate(dDtNasc), CDate(pData))
+                                If DateAdd(DateInterval.Year, nPeriodicidade, CDate(dDtNasc)) > CDate(pData) Then nPeriodicidade = nPeriodicidade - 1
                                 ' DateDiff by year counts calendar-year boundaries, not birthdays,
-                                ' so a person born in December counts as one year older from the
-                                ' following January. The bands are under 18, 18 to 45, and 46 and
+                                ' so one year is taken off while this year's birthday is still
+                                ' ahead of pData. The bands are under 18, 18 to 45, and 46 and
                                 ' over; each adds its number of months to the last accepted exam.
                                 ' The exam is overdue only when pData is after that due date. On
                                 ' the due date itself it is still valid.
@@ -1709,6 +1710,7 @@ FContinua:
                             Else
                                 'Exame multi período (Não é exame compl nem periódico)
                                 nPeriodicidade = DateDiff(DateInterval.Year, CDate(dDtNasc), CDate(pData))
+                                If DateAdd(DateInterval.Year, nPeriodicidade, CDate(dDtNasc)) > CDate(pData) Then nPeriodicidade = nPeriodicidade - 1
                                 If nPeriodicidade < 18 Then
                                     'Apesar da periodicidade corresponder a 360 dias para digitação no Pessoal, utilizaremos o método de CALCULAR.
                                     PD_sDtVecto = DateAdd(DateInterval.Month, exmPCO.ExmMedCplMenor18, CDate(PD_sUltimoExameMed))
@@ -1882,6 +1884,7 @@ FContinua2:
                                             End If
                                             'Verificar a periodicidade
                                             nPeriodicidade = DateDiff(DateInterval.Year, CDate(dDtNasc), CDate(pData))
+                                            If DateAdd(DateInterval.Year, nPeriodicidade, CDate(dDtNasc)) > CDate(pData) Then nPeriodicidade = nPeriodicidade - 1
                                             If nPeriodicidade < 18 Then
                                                 ' p_TelaOficial replaces the mapped months with 12
                                                 ' in every age band.
@@ -1959,6 +1962,7 @@ FContinua2:
                                         Else
                                             'Exame multi período (Não é exame compl nem periódico)
                                             nPeriodicidade = DateDiff(DateInterval.Year, CDate(dDtNasc), CDate(pData))
+                                            If DateAdd(DateInterval.Year, nPeriodicidade, CDate(dDtNasc)) > CDate(pData) Then nPeriodicidade = nPeriodicidade - 1
                                             If nPeriodicidade < 18 Then
                                                 'Apesar da periodicidade corresponder a 360 dias para digitação no Pessoal, utilizaremos o método de CALCULAR.
                                                 If p_TelaOficial Then
