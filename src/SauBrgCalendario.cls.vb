@@ -264,6 +264,7 @@ Friend Class o77SauBrgCalendario
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		
@@ -371,6 +372,7 @@ L0:
 		mBuscaChave = True
 		
 L1: 
+		If Not mDst Is Nothing AndAlso mDst.State = ADODB.ObjectStateEnum.adStateOpen Then mDst.Close()
 		mDst = Nothing
 		Exit Function
 		
@@ -516,6 +518,7 @@ L1:
 				mCnx.Execute(.CR_SQLGerado)
 			Else
 				mvarErrNum = CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2 '// Erro no componente
 				Exit Sub
 			End If
 		End With
@@ -742,6 +745,7 @@ L0:
         ' //fechar conexão ao banco de dados
         '---------------------------------
         On Error Resume Next
+        mDset.Close()
         mDset = Nothing
 
         mCnx = Nothing
