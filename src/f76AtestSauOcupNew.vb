@@ -584,9 +584,9 @@ Sai_Sub:
         Exit Sub
 Trata_Erro:
         iRet = oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Emissão Ficha Avaliação")
-        ' On retry, execution resumes at the statement after the one that failed.
+        ' On retry, execution resumes at the statement that failed.
         If iRet = CR_ACAO.CR_RETRY Then
-            Resume Next
+            Resume
         Else
             Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
             Exit Sub
