@@ -196,7 +196,11 @@ Partial Class f76AvalClinica
             .TotalSet = False
             .MontaSet()
 
-            If Not .Retorno = 0 Then Exit Sub
+            If Not .Retorno = 0 Then
+                lfLoading = 0
+                Me.MousePointer = vbDefault
+                Exit Sub
+            End If
 
             txCodLotacao.Text = .CodLotacao
             lblNomeLotacao.Caption = CR77Lib.oModObj.CR_fGetNomeLotacao(CR77Lib.P_EmpLotac, .CodLotacao)
@@ -237,6 +241,7 @@ err_Comando:
         ' abandons the screen fill.
         iResult = CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Exibição da Tela")
         If iResult = 5 Then Resume Next
+        lfLoading = 0
         Me.MousePointer = vbDefault
 
     End Sub
