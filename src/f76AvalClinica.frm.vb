@@ -12,9 +12,9 @@ Partial Friend Class f76AvalClinica
     Private Const CR_PRIV_REVISAR As Integer = CRSegMgr80.crEnumPrivilegios.Alterar
 
     Private Sub cmdSalvaAvl_Click() Handles cmdSalvaAvl.Click
-        ' With On Error Resume Next, a failing lookup or save does not stop this routine.
-        ' Execution continues to the audit, the button disabling and the optional reload.
-        On Error Resume Next
+        ' A failing lookup or save jumps to L4, which shows the error and skips the audit, the
+        ' button disabling and the optional reload.
+        On Error GoTo L4
 
         If CR_f76ChecaUsrPriv(O_Priv.ExMedIndiv, CR_PRIV_REVISAR, 0) = False Then
             Exit Sub
@@ -183,9 +183,8 @@ Partial Friend Class f76AvalClinica
             MousePointer = vbDefault
         End If
 
-        ' This audit entry is written after every call, whatever branch ran. Because of On Error
-        ' Resume Next, it is also written when the save failed or when iTipoResposta is outside 0
-        ' to 5.
+        ' This audit entry is written after every call that did not fail, whatever branch ran. It
+        ' is also written when iTipoResposta is outside 0 to 5.
         oAudit.CR_Registra("Ficha de Aval.Médica/Quesitos/Inclui/Edita/Matr./Data/Exame: " & P_expMatricula & "/" & P_expData & "/" & P_expCodStr1)
 
         ' After one save the button stays disabled until something else enables it again.
@@ -197,6 +196,12 @@ Partial Friend Class f76AvalClinica
             Call sCarregaFicha()
         End If
 
+L3:
+        MousePointer = vbDefault
+        Exit Sub
+L4:
+        Call oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume L3
     End Sub
 
     Private Sub CRTBAR1_Clicado(ByVal Button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado
