@@ -118,12 +118,12 @@ Partial Friend Class f76AvalClinica
 			' A patient sex value other than 0 or 1 hides every quesito.
 			Select Case iSexoPaciente
 				Case 0
-					If (oSauEFA.Sexo = 0) Or (oSauEFA.Sexo = 1) Then
+					If oSauEFA.Sexo = 1 Then
 						GoTo ProximoQuesito
 					End If
 
 				Case 1
-					If (oSauEFA.Sexo = 0) Or (oSauEFA.Sexo = 2) Then
+					If oSauEFA.Sexo = 2 Then
 						GoTo ProximoQuesito
 					End If
 
