@@ -725,9 +725,10 @@ cmdContrlVcto_Click_Erro:
                                     If .Retorno = 0 Then
 
                                         ' A "yyyy" DateDiff counts calendar-year boundaries
-                                        ' crossed, not birthdays. Someone born in late December is
-                                        ' 1 a few days later, in January.
+                                        ' crossed, not birthdays, so one year is taken off while
+                                        ' this year's birthday is still ahead.
                                         iIdade = CShort(DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
+                                        If DateDiff6("d", DateAdd6("yyyy", iIdade, oSauVrEx.DataNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade = CShort(iIdade - 1)
 
                                         ' A period of 0 for the person's age band means the exam
                                         ' does not apply at that age. The bands are under 18, 18
@@ -751,6 +752,7 @@ cmdContrlVcto_Click_Erro:
                                         Else
 
                                             iIdade = CShort(DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
+                                            If DateDiff6("d", DateAdd6("yyyy", iIdade, oSauVrEx.DataNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade = CShort(iIdade - 1)
 
                                             If iIdade < 18 Then
                                                 ' The due date is the reference exam plus the band's
@@ -904,6 +906,7 @@ AT_READ_EXM:
                                                 If .Retorno = 0 Then
 
                                                     iIdade = CShort(DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
+                                                    If DateDiff6("d", DateAdd6("yyyy", iIdade, oSauVrEx.DataNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade = CShort(iIdade - 1)
 
                                                     If iIdade < 18 And .ExmMedPerMenor18 = 0 Then
                                                         GoTo AT_READ_ExEmp
@@ -922,6 +925,7 @@ AT_READ_EXM:
                                                     Else
 
                                                         iIdade = CShort(DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
+                                                        If DateDiff6("d", DateAdd6("yyyy", iIdade, oSauVrEx.DataNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade = CShort(iIdade - 1)
 
                                                         If iIdade < 18 Then
                                                             dWDtVcto2 = DateAdd6("m", .ExmMedPerMenor18, dRefencExMed)
