@@ -831,9 +831,9 @@ lR76outupErr:
                             .MontaSet()
                             If .Retorno = 0 Then
                                 'determina ANOS completados pelo pessoa
-                                iAnos = DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText)
-                                ' Age bands are under 18, 18 to 45 and over 45, counted with
-                                ' DateDiff6 "yyyy" between birth and the exam date. A band with 0
+                                iAnos = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
+                                ' Age bands are under 18, 18 to 45 and over 45, counted in
+                                ' completed years between birth and the exam date. A band with 0
                                 ' months means the exam is not called up at that age.
                                 If iAnos < 18 And .ExmMedPerMenor18 = 0 Then GoTo lR76ControleMultiplosExames
                                 If iAnos > 17 And iAnos < 46 And .ExmMedPer18a45 = 0 Then GoTo lR76ControleMultiplosExames
@@ -845,7 +845,7 @@ lR76outupErr:
                                     Dim sTexto As String = "Exame Ausente"
                                     Call GravaReg2(oSauConv, oSauMpExInd.CodExameMedico, If(oSauMpExInd.TipoExame = 1, 1, 0), sTexto)
                                 Else
-                                    iAnos = DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText)
+                                    iAnos = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
                                     If iAnos < 18 Then
                                         ' Example: 24 months in the 18–45 band and a last exam on
                                         ' 10/03/2022 give a due date of 10/03/2024.
@@ -869,7 +869,7 @@ lR76outupErr:
                         'verifica se IDADE pode fazer exame
                         If .PeriodExCompl = 10 Then 'periodicidade variavel de acordo com idade
                             'determina ANOS completados pelo funcionário
-                            iAnos = DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText)
+                            iAnos = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
                             ' Periodicity code 10 varies with age and uses the complementary age
                             ' table. Any other code goes through fVerifVenc, with the contract
                             ' start date as admission.
@@ -890,7 +890,7 @@ lR76outupErr:
                                     Call GravaReg2(oSauConv, oSauMpExInd.CodExameMedico, If(oSauMpExInd.TipoExame = 1, 1, 0), sTexto)
                                 End If
                             Else
-                                iAnos = DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText)
+                                iAnos = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
                                 If iAnos < 18 Then
                                     dtAux = DateAdd6("m", oSauMpExInd.ExmMedCplMenor18, dtData)
                                 ElseIf iAnos < 46 Then
@@ -996,7 +996,7 @@ lR76ControleMultiplosExames:        .LeProximo()  'próximo exame da pessoa
                                         .MontaSet()
                                         If .Retorno = 0 Then
                                             'determina ANOS completados pelo funcionário
-                                            iAnos = DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText)
+                                            iAnos = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
                                             If iAnos < 18 And .ExmMedPerMenor18 = 0 Then GoTo lR76ControleMultiplosExames2
                                             If iAnos > 17 And iAnos < 46 And .ExmMedPer18a45 = 0 Then GoTo lR76ControleMultiplosExames2
                                             If iAnos > 45 And .ExmMedPerMaior45 = 0 Then GoTo lR76ControleMultiplosExames2
@@ -1005,7 +1005,7 @@ lR76ControleMultiplosExames:        .LeProximo()  'próximo exame da pessoa
                                                 Dim sTexto As String = "Exame Ausente"
                                                 Call GravaReg2(oSauConv, oSauMpExm.CodExameMedico, If(oSauMpExm.TipoExame = 1, 1, 0), sTexto)
                                             Else
-                                                iAnos = DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText)
+                                                iAnos = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
                                                 If iAnos < 18 Then
                                                     ' Exception persons get 12 months in every band, but
                                                     ' a band with 0 months has already excluded them
@@ -1042,7 +1042,7 @@ lR76ControleMultiplosExames:        .LeProximo()  'próximo exame da pessoa
                                     'verifica se IDADE pode fazer exame
                                     If .PeriodExCompl = 10 Then 'periodicidade variavel de acordo com idade
                                         'determina ANOS completados pelo funcionário
-                                        iAnos = DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText)
+                                        iAnos = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
                                         If iAnos < 18 And oSauMpExm.ExmMedCplMenor18 = 0 Then GoTo lR76ControleMultiplosExames2
                                         If iAnos > 17 And iAnos < 46 And oSauMpExm.ExmMedCpl18a45 = 0 Then GoTo lR76ControleMultiplosExames2
                                         If iAnos > 45 And oSauMpExm.ExmMedCplMaior45 = 0 Then GoTo lR76ControleMultiplosExames2
@@ -1065,7 +1065,7 @@ lR76ControleMultiplosExames:        .LeProximo()  'próximo exame da pessoa
                                                 Call GravaReg2(oSauConv, oSauMpExm.CodExameMedico, If(oSauMpExm.TipoExame = 1, 1, 0), sTexto)
                                             End If
                                         Else
-                                            iAnos = DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText)
+                                            iAnos = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
                                             If iAnos < 18 Then
                                                 If bExcecao Then
                                                     dtAux = DateAdd6("m", 12, dtData)
@@ -1145,6 +1145,12 @@ lR76outupErr:
             If Not .BuscaChave() Then .Salva(1)
         End With
     End Sub
+
+    Private Function fIdadeAnos(ByVal pDataNascim As Object, ByVal pData As Object) As Short
+        Dim iIdade As Short = DateDiff6("yyyy", pDataNascim, pData)
+        If CDate(DateAdd6("yyyy", iIdade, pDataNascim)) > CDate(pData) Then iIdade -= 1
+        Return iIdade
+    End Function
 
     Private Sub cmdSelTpAfTodos_Click() Handles cmdSelTpAfTodos.Click
         Dim X As Short
