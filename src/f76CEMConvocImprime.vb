@@ -23,8 +23,8 @@ Class f76CEMConvocImprime
                 PL1.Tipo = CRPLst80.crEnumTipoPickList.crLtc '* picklist nível hierarquico lotacao
                 PL1.Titulo = "Lotação"
                 PL1.CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
-                ' A numeric branch must be selected in cbFilial before the branch picklist opens.
-                PL1.NroFilial = CShort(cbFilial.Text)
+                ' The branch number is read from the leading digits of cbFilial before the branch picklist opens.
+                PL1.NroFilial = CShort(Val(cbFilial.Text))
                 PL1.Restricao = oModObj.CR_TipoRestricao
                 PL1.UserGrupo = CR77LibLogin.HSIS.UsrNivel
                 PL1.UserID = CR77LibLogin.HSIS.UsrNome
@@ -56,7 +56,7 @@ Class f76CEMConvocImprime
             ' computed.
             If Trim(txSubDvLot.Text) = "" Then
                 iRet = oErr.CR_Msg(449, 64, "Crítica")
-                cmdPLst(0).SetFocus()
+                cmdPLst(1).SetFocus()
                 Exit Sub
             End If
             ' This prefix length comes from the hierarchy level picked in picklist 1 (iNroPrm). It
@@ -121,7 +121,7 @@ Class f76CEMConvocImprime
             sFormula = sFormula & " To Date(" & Year(CDate(sDataFinal)) & "," & Month(CDate(sDataFinal)) & "," & VB.Day(CDate(sDataFinal)) & ")"
         End If
         Report1.SelectionFormula = sFormula
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         ' Formula slots 0–2 are shared by both reports. Only the "roexvc" report also receives
         ' CustomId in slot 3.
         If opRel(0).Value = True Then
