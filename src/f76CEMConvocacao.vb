@@ -583,9 +583,22 @@ L0:
             'Caso exista um EXAME Médico antes de incluir um 'novo',
             'deletar o anterior e incluir o novo
             If lfModoEdicao = 2 Then 'Mod alt
-                ' oSauConv still holds the key loaded by sMostraTela, including the old date. The
+                ' The key loaded by sMostraTela, including the old date, is set on oSauConv again. The
                 ' stored convocation is deleted first, and GravaReg2 then writes it again with the
                 ' edited values. This is how a changed date, which is part of the key, gets saved.
+                With oSauConv
+                    .CodPessoa = lCodPessoa
+                    .CodExameMedico = sCodExame
+                    .DataExame = txeData.FormattedText
+                End With
+                If VBLibrary.VB6VariantMethods.DateDiff6("d", vDataExame, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) <> 0 Then
+                    If oSauConv.BuscaChave() Then
+                        CR77Lib.oErr.CR_Msg(15, vbCritical, "Crítica") 'EXAME DE ORIGEM JA CADASTRADO ANTERIORMENTE
+                        Me.MousePointer = vbDefault
+                        Exit Sub
+                    End If
+                End If
+                oSauConv.DataExame = vDataExame
                 oSauConv.Exclui()
             End If
 
@@ -628,6 +641,11 @@ L0:
                     ' every complementary exam written below is stored with exam type 0 and no
                     ' evaluation form.
                     GravaReg2()
+                    If oSauConv.Retorno > 2 Then CR77Lib.oErr.CR_Msg(oSauConv.Retorno, vbCritical, "Inclusão")
+                    If oSauConv.Retorno <> 0 Then
+                        Me.MousePointer = vbDefault
+                        Exit Sub
+                    End If
                     'EXAME OCUPACIONAL PROGRAMADO
                     'LIMPA TIPO EXAME COM PERIODICIDADE E FICHA (CARGO ESPECIFICO)
                     iTipoExame = 0
