@@ -63,7 +63,7 @@ TrataErro:
 				PL1.Tipo = CRPLst80.crEnumTipoPickList.pLotac 'PickList de Lotação
 				PL1.Titulo = "Lotação" 'Titulo a ser mostrado na janela
 				PL1.CodEmpresa = HSIS.CodEmpresa 'Necessario informar para dados de lotacao e loc fisica
-				PL1.NroFilial = CShort(cbFilial.Text) 'Nro Filial, Necessario para pick de lotac.
+				PL1.NroFilial = If(cbFilial.Text = "TODAS", 0S, CShort(cbFilial.Text)) 'Nro Filial, Necessario para pick de lotac.
                 PL1.Restricao = oModObj.CR_TipoRestricao
 				PL1.UserGrupo = HSIS.UsrNivel 'Passar o UserGrupo por causa da permissao por nivel na lotacao '@49.05.2003a
                 PL1.UserID = HSIS.UsrNome 'Passar o UserID por causa da permissao por usuario na lotacao '@49.05.2003a
@@ -122,7 +122,7 @@ TrataErro:
 				PL1.PermiteSelecao = True
 				PL1.CodEmpresa = HSIS.CodEmpresa '21.02.2002 - Para trazer apenas matriculas referente a empresa conectada
                 PL1.CodAgrupMatriculas = sCodAgrupMatr
-				PL1.NroFilial = CShort(cbFilial.Text)
+				PL1.NroFilial = If(cbFilial.Text = "TODAS", 0S, CShort(cbFilial.Text))
                 PL1.Restricao = oModObj.CR_TipoRestricao
 				PL1.UserGrupo = HSIS.UsrNivel 'Passar o UserGrupo por causa da permissao por nivel na lotacao '@49.05.2003a
                 PL1.UserID = HSIS.UsrNome 'Passar o UserID por causa da permissao por usuario na lotacao '@49.05.2003a
