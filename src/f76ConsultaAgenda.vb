@@ -99,8 +99,11 @@ L1:
         ' quantity.
         .Quantidade = .Quantidade + QtdeMedicamento
         .Salva(2)
-        ' A failure here rolls back without showing a message.
-        If .Retorno Then GoTo L1
+        ' A failure here is reported and rolled back.
+        If .Retorno Then
+          CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+          GoTo L1
+        End If
       End If
     End With
 
@@ -114,6 +117,8 @@ L1:
       .Operacao = "E"
       .ValorAquisicao = 0
       If .BuscaChave() Then
+        .TotalSet = False
+        .MontaSet(CR77Lib.P_EmpExMed)
         lQtde = .QtdeMovimentada
       Else
         lQtde = 0
