@@ -123,7 +123,7 @@ Partial Class f76DoencasCadastro
         'CmdImporta
         '
         Me.CmdImporta.BackColor = System.Drawing.SystemColors.Control
-        Me.CmdImporta.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.CmdImporta.DialogResult = System.Windows.Forms.DialogResult.None
         Me.CmdImporta.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CmdImporta.ForeColor = System.Drawing.SystemColors.ControlText
         Me.CmdImporta.Location = New System.Drawing.Point(657, 33)
@@ -365,7 +365,7 @@ Partial Class f76DoencasCadastro
         Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
-        Me.CancelButton = Me.CmdImporta
+        Me.CancelButton = Nothing
         Me.ClientSize = New System.Drawing.Size(757, 376)
         Me.Controls.Add(Me.CRTBAR1)
         Me.Controls.Add(Me.Picture1)
