@@ -96,6 +96,7 @@ Partial Friend Class f76DoencasCadastro
         If VbMsgBoxResult = 5 Then
             Resume Next
         End If
+        List1.Visible = True
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 
     End Sub
@@ -273,6 +274,8 @@ Partial Friend Class f76DoencasCadastro
 
         Call oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Importação", 0)
 
+        If fPox <> 0 Then VB6FileMethods.FileClose6(fPox)
+
         Resume RotExit
 
     End Sub
@@ -428,7 +431,7 @@ Partial Friend Class f76DoencasCadastro
 
                 ' Limits the report to the current company.
                 Report1.SelectionFormula = "{SAU_DOENCA.sdcCodEmpresa} = '" & P_EmpExMed & "'"
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rocddo", False, 0)
 
                 ' A result of 0 is taken as failure, and the report's own error is shown.
