@@ -128,7 +128,7 @@ Friend Class f76EntregaEpiImprime
         Report1.SelectionFormula = sFilial
         ' Formula slots 0 to 3 carry the company name, the issue date and the period shown on the
         ' report.
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.SetFormula("DataEmissao= '" & txeData.FormattedText & "'", 1)
         Report1.SetFormula("PeriodoInic= '" & txeDataInicio.FormattedText & "'", 2)
         Report1.SetFormula("PeriodoFim= '" & txeDataFinal.FormattedText & "'", 3)
@@ -206,6 +206,9 @@ TrataErro:
             ' -1 marks that no person is selected. optOpc(2) is disabled so the per-person filter
             ' cannot be chosen.
             lCodPessoa = -1
+            If optOpc(2).Value = True Then
+                optOpc(0).Value = True
+            End If
             Me.optOpc(2).Enabled = False
         End If
     End Sub
@@ -290,7 +293,7 @@ TrataErro:
     Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
         On Error Resume Next ' desliga erros
         'Retira o objeto da memória
-        My.Forms.f76PPPImprime = Nothing
+        My.Forms.f76EntregaEpiImprime = Nothing
     End Sub
 
     Private Sub optOpc_Click(ByRef Index As Short)
