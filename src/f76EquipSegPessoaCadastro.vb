@@ -150,6 +150,7 @@ Friend Class f76EquipSegPessoaCadastro
         ' its headers.
         If NroColL = 0 Then
             w_li_Erro = oErr.CR_Msg(606, 16, "Crítica")
+            MousePointer = MousePointerConstants.vbDefault
             Exit Sub
         End If
 
@@ -648,6 +649,7 @@ Errorhandler:
         Dim openTXT As String
         Dim NomeArquivo As String
         Dim DataAtual As String
+        Dim ArqAberto As Boolean = False
 
 
         On Error GoTo TrataErro
@@ -670,6 +672,7 @@ Errorhandler:
         oFAD.CR_fGetParamGEF(1, HSIS.CodEmpresa, 0, 2050, aux)
 
         VB6FileMethods.FileOpen6(openTXT, aux & NomeArquivo, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
+        ArqAberto = True
 
         VB6FileMethods.FilePrintLine6(openTXT, CRMATR1.CR_oMatricula & ";" & _
                            CRMATR1.CR_oNomePessoa & ";" & _
@@ -686,6 +689,10 @@ Errorhandler:
 
 TrataErro:
         GeraArqTxt = False
+        If ArqAberto Then
+            ArqAberto = False
+            VB6FileMethods.FileClose6(openTXT)
+        End If
         VB6Methods.MsgBox6("ERRO AO TENTAR EXPORTAR COLABORADOR", MsgBoxStyle.OkOnly, Nothing)
 
     End Function
@@ -901,6 +908,9 @@ Errorhandler:
             grCot.Enabled = False
             grEquip.Enabled = False
             cmdInclui.Enabled = False
+            cmdIncluiEquip.Enabled = False
+            cmdExclui.Enabled = False
+            cmdCancel.Enabled = False
             CRTBAR1.CR_SetBotao(BTN_CLI, BTN_DISABLED)
         End If
 
@@ -1389,6 +1399,7 @@ Errorhandler:
         NroColL = oModObj.CR_fNroQbrLot()
         If NroColL = 0 Then
             w_li_Erro = oErr.CR_Msg(606, 16, "Crítica")
+            MousePointer = MousePointerConstants.vbDefault
             Exit Sub
         End If
 
