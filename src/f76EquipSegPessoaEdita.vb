@@ -133,6 +133,7 @@ Partial Friend Class f76EquipSegPessoaEdita
                 End If
 
 
+                lfCancela = 0
                 VB6Methods.Unload6(Me)
                 Exit Sub
 
@@ -230,7 +231,7 @@ Trata_Erro:
         End If
 
         ' Pega cancelamento
-        lfCancela = Nothing
+        lfCancela = True
 
     End Sub
 
