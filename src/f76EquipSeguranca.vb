@@ -406,6 +406,7 @@ TrataErro:
 
 				CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBImprime, CRToolBar80.crEnumTBBotaoStatus.crTBBotaoInabil)
 
+				grEquip.Redraw = True
 				Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
 				Exit Sub
 			Else
