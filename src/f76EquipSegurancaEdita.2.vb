@@ -92,7 +92,9 @@ Partial Friend Class f76EquipSegurancaEdita
                 txCodEquip.Text = ""
                 txDenominacao.Text = ""
                 txTipEquip.Text = ""
-
+                Me.opTpEquip(0).Value = False
+                Me.opTpEquip(1).Value = False
+                Me.opTpEquip(2).Value = False
                 chkDesabilitada.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked
                 txValidade.Text = ""
                 Me.opTpValidade(0).Value = False
@@ -113,19 +115,19 @@ Partial Friend Class f76EquipSegurancaEdita
                 txClasseUso.Text = ""
                 lblClasseUso.Caption = ""
                 txExtValidadeCil.Text = ""
-                Me.opExtTpValidadeCil(1).Value = False
+                Me.opExtTpValidadeCil(0).Value = False
                 Me.opExtTpValidadeCil(1).Value = False
                 txExtValidadeTH.Text = ""
-                Me.opExtTpValidadeTH(1).Value = False
+                Me.opExtTpValidadeTH(0).Value = False
                 Me.opExtTpValidadeTH(1).Value = False
                 txExtValidadeInspecao.Text = ""
-                Me.opExtTpValidadeInspecao(1).Value = False
+                Me.opExtTpValidadeInspecao(0).Value = False
                 Me.opExtTpValidadeInspecao(1).Value = False
                 txMangValidadeTH.Text = ""
-                Me.opMangTpValidadeTH(1).Value = False
+                Me.opMangTpValidadeTH(0).Value = False
                 Me.opMangTpValidadeTH(1).Value = False
                 txMangValidadeInspecao.Text = ""
-                Me.opMangTpValidadeInspecao(1).Value = False
+                Me.opMangTpValidadeInspecao(0).Value = False
                 Me.opMangTpValidadeInspecao(1).Value = False
                 txMangueira.Text = ""
                 txCodFabricante.Text = ""
@@ -255,6 +257,7 @@ Partial Friend Class f76EquipSegurancaEdita
                     Me.frExtintor.Visible = False
                     Me.frMangueira.Visible = False
                     txDescrEquip.Height = 3000
+                    lblValidade.Caption = "Validade"
                     lblUltAfericao.Visible = True
                     txeUltAfericao.Visible = True
                     SSTab1.TabEnabled(1) = True
@@ -397,6 +400,7 @@ Trata_Erro:
             Resume Next
         End If
 
+        lfLoading = False
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 
     End Sub
