@@ -278,6 +278,7 @@ Partial Class f76EquipSegurancaEdita
             Me.frExtintor.Visible = False
             Me.frMangueira.Visible = False
             Me.txDescrEquip.Height = 3000
+            Me.lblValidade.Caption = "Validade"
             ' Only AUDIOM shows the UltAfericao label and box; they were hidden above for every
             ' other type.
             Me.lblUltAfericao.Visible = True
