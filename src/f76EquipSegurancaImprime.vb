@@ -34,7 +34,7 @@ Partial Class f76EquipSegurancaImprime
 
 
         Report1.SelectionFormula = mSelForm
-        Call Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Call Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Call Report1.SetFormula("OrdemImp= " & CStr(O_SAU.P_eqiOrdemSet), 1)
         Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("roequi", False, 0)
 
