@@ -254,6 +254,8 @@ Retorno1:
         strSelecao = strSelecao & " savAltura, savPeso, savIdade, savTArtA, savTArtB, savPulso, savTemperatura, savCodLotacao,"
         strSelecao = strSelecao & " sqsDenomQuisito, mteCodPessoa, saqRespCodigo, saqRespTextoCurta, saqRespInteiro, saqRespDecimal,"
         strSelecao = strSelecao & " saqRespData, sttDenomColuna, stqTipoResposta, pesTipoPessoa, mteNroFilial, savDataExame"
+        rs.Close()
+        rs = Nothing
 
         With CR77Lib.oSQL
             If .CR_Traduz(strSelecao & Sqln & strSelecao3, False) Then
@@ -475,7 +477,7 @@ Retorno3:
 
                     For i = 1 To VB6ArrayMethods.UBound6(vtQuesSel, 1)
                         If (vtQuesSel(i).CodGrupoAval <> "") Then
-                            If vtQuesSel(i).DenomQuesito = rs.Fields("sqsDenomQuisito").Value And (iCond = 1) Then
+                            If vtQuesSel(i).DenomQuesito = "" & rs.Fields("sqsDenomQuisito").Value And (iCond = 1) Then
                                 Select Case rs.Fields("stqTipoResposta").Value
                                     Case 0 'Borboleta
                                         vtQuesPes(i) = rs.Fields("sttDenomColuna").Value
@@ -524,7 +526,7 @@ Fim:
         Exit Function
 
 Erro:
-        If Err.Number = 32755 Then Exit Function
+        If Err.Number = 32755 Then GoTo Fim
         CodMsg = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, DescrTitulo & " Linha: " & CStr(Erl), 0)
         If CodMsg = 5 Then
             Resume Next
@@ -681,12 +683,12 @@ Retorno12:
 
             'quebra por área -> Área(CL) > Lot(PL)
         ElseIf OptImp(2).Value = True Then
-            If iFilial <> rs.Fields("mteNroFilial").Value Or strFiltroLota <> rs.Fields("CodArea").Value Then
+            If iFilial <> rs.Fields("mteNroFilial").Value Or strFiltroLota <> "" & rs.Fields("CodArea").Value Then
                 CodMsg = fGravaNiveis(CR77LibLogin.HSIS.CodEmpresa, iFilial, strFiltroLota, "X")
                 If CodMsg = -1 Then
                     GoTo Fim
                 End If
-                strFiltroLota = rs.Fields("CodArea").Value
+                strFiltroLota = "" & rs.Fields("CodArea").Value
                 iFilial = rs.Fields("mteNroFilial").Value
                 iContStack.Push(13) : GoTo ZeraNiveis
 Retorno13:
@@ -696,12 +698,12 @@ Retorno14:
 
             'quebra por lotacao -> Lot(CL)
         ElseIf OptImp(3).Value = True Then
-            If iFilial <> rs.Fields("mteNroFilial").Value Or strFiltroLota <> rs.Fields("CodArea").Value Or strNiveis <> rs.Fields("pfuCodLotacao").Value Then
+            If iFilial <> rs.Fields("mteNroFilial").Value Or strFiltroLota <> "" & rs.Fields("CodArea").Value Or strNiveis <> rs.Fields("pfuCodLotacao").Value Then
                 CodMsg = fGravaNiveis(CR77LibLogin.HSIS.CodEmpresa, iFilial, strFiltroLota, strNiveis)
                 If CodMsg = -1 Then
                     GoTo Fim
                 End If
-                strFiltroLota = rs.Fields("CodArea").Value
+                strFiltroLota = "" & rs.Fields("CodArea").Value
                 iFilial = rs.Fields("mteNroFilial").Value
                 strNiveis = rs.Fields("pfuCodLotacao").Value
                 iContStack.Push(15) : GoTo ZeraNiveis
