@@ -35,8 +35,10 @@ Partial Friend Class f76EstatisMedic
           PL1.Campo2 = "sttDenomColuna"
           PL1.TituloCol3 = "Cód. Resposta"
           PL1.Campo3 = "sttNroOrdem"
+          PL1.Campo4 = ""
           vSQL = "SAU_TITCOL WHERE sttTipoQuestao=" & iTipoQuestao
           PL1.Sql = vSQL
+          PL1.SqlOrdAlfa = "ORDER BY sttDenomColuna ASC"
           PL1.SqlOrdCod = "ORDER BY sttNroOrdem ASC"
 
         End If
@@ -49,6 +51,8 @@ Partial Friend Class f76EstatisMedic
         ' each form would otherwise be listed many times.
         PL1.Campo1 = "Distinct sfaCodFicha"
         PL1.Campo2 = "sfaDenomFicha"
+        PL1.Campo3 = ""
+        PL1.Campo4 = ""
         PL1.Sql = "SAU_ESTRUT_FICHA_AVAL"
         PL1.SqlOrdAlfa = "ORDER BY sfaDenomFicha ASC"
         PL1.SqlOrdCod = "ORDER BY sfaCodFicha ASC"
@@ -59,6 +63,8 @@ Partial Friend Class f76EstatisMedic
         PL1.Titulo = "Cadastro de Áreas"
         PL1.Campo1 = "CodArea"
         PL1.Campo2 = "Denominacao"
+        PL1.Campo3 = ""
+        PL1.Campo4 = ""
         ' Single quotes are doubled so the company code can sit inside the SQL string literal.
         PL1.Sql = "CAD_AREA Where CodEmpresa='" & Replace(P_EmpLotac, "'", "''") & "'"
         PL1.SqlOrdAlfa = "ORDER BY Denominacao ASC"
@@ -70,6 +76,8 @@ Partial Friend Class f76EstatisMedic
         PL1.Titulo = "Lotações"
         PL1.Campo1 = "lotCodLotacao"
         PL1.Campo2 = "lotDenominacao"
+        PL1.Campo3 = ""
+        PL1.Campo4 = ""
         PL1.Sql = "LOTACAO Where lotCodEmpresa='" & Replace(P_EmpLotac, "'", "''") & "' AND lotHabilitado=0"
         PL1.SqlOrdAlfa = "ORDER BY lotDenominacao ASC"
         PL1.SqlOrdCod = "ORDER BY lotCodLotacao ASC"
@@ -466,7 +474,7 @@ Trata_Erro:
           ' expects.
           Report1.SetFormula("Periodo='" & mskDtInicio.Text & " a " & mskDtFim.Text & "'", 0)
           Report1.SetFormula("TipoPessoa='" & DescrTpPes & "'", 1)
-          Report1.SetFormula("NomEmpr='" & HSIS.NomeEmpresa & "'", 2)
+          Report1.SetFormula("NomEmpr='" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 2)
 
           If optRel(0).Value Then
             If OptImp(0).Value Then
