@@ -278,7 +278,8 @@ Saude_f76EstatisMedic_FormLoadErr:
 					' that no questions from an earlier form remain.
 					LstQuesitos.Clear()
 					cbCampo.Clear()
-					CRTBAR1.CR_SetBarra("0000001")
+					SSTab1.Enabled = False
+					CRTBAR1.CR_SetBarra("0000002")
 				Case 3
 					txArea.Text = ""
 					txNomeArea.Text = ""
