@@ -272,7 +272,7 @@ Partial Friend Class f76EstatisticaAcidDoencaNew
                 End If
 
                 'envia parametros do cabecalho
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.SetFormula("TpRes= " & intTpRes, 1)
                 If opRelat(0).Value = True Then
                     Report1.SetFormula("TpTitulo= 1", 2)
@@ -368,7 +368,7 @@ L3:
 
             'carrega data referencia
             sDiaFinal = oLib.CR_fUltimoDiaMes(CShort(Month(Today)), CShort(Year(Today)))
-            .txeDataFinal.Text = Format6(Format6(sDiaFinal, "0#", 0, 0) & Format6(Month(Today), "0#", 0, 0) & "/" & Year(Today), "dd/mm/yyyy", 0, 0)
+            .txeDataFinal.Text = Format6(Format6(sDiaFinal, "0#", 0, 0) & "/" & Format6(Month(Today), "0#", 0, 0) & "/" & Year(Today), "dd/mm/yyyy", 0, 0)
 
         End With
 
