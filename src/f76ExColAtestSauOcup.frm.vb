@@ -212,6 +212,7 @@ Partial Friend Class f76ExColAtestSauOcup
                 End If
 
                 iNroReg = 0
+                iTpReg = 0
 
                 '=================================================================================================
                 '07/04/2008 - Implementação utilizando a classe o76SauLotacCargo para
