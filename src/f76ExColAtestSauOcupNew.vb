@@ -165,6 +165,7 @@ Friend Class f76ExColAtestSauOcupNew
                 lCodCargoPessoa = oModObj.CR_f76GetCodCargoPessoa(Me.oSauASO.CodPessoa)
             End If
             iGrpRisco = 0
+            iNroIdentRisco = 0
             With oSauLtCrg
                 .CodEmpresa = HSIS.CodEmpresa
                 ' The first pass uses the person's own filial and the second uses filial 0, so
