@@ -273,6 +273,7 @@ trata_erro:
             If .Retorno Then
 
                 CR77Lib.oErr.CR_Msg(45, 16, "Exibição da Tela")
+                lfLoading = 0
                 Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
 
                 Exit Sub
@@ -303,6 +304,7 @@ trata_erro:
 
         End Select
 
+        lfLoading = 0
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
 
 
