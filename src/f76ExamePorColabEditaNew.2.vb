@@ -30,7 +30,7 @@ Partial Friend Class f76ExamePorColabEditaNew
 
         MousePointer = VBRUN.MousePointerConstants.vbHourglass
 
-        ' The result stays True unless a record rejects the date. It is also True when no lotação
+        ' The result stays True unless a record rejects the date or an error ends the check. It is also True when no lotação
         ' levels exist, after the critical message.
         fControleVencimento = True
 
@@ -79,9 +79,11 @@ Partial Friend Class f76ExamePorColabEditaNew
                             If .Retorno = 0 Then
                                 ' DateDiff with "yyyy" counts calendar-year boundaries, not
                                 ' completed years. Someone born in December and examined in
-                                ' January 18 calendar years later counts as 18. The bands are
-                                ' under 18, 18 to 45, and 46 or older.
+                                ' January 18 calendar years later counts as 18 there, so one
+                                ' year is taken off while the birthday is still to come. The
+                                ' bands are under 18, 18 to 45, and 46 or older.
                                 iIdade = VB6VariantMethods.DateDiff6("yyyy", dtNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iIdade, dtNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade -= 1S
                                 If iIdade < 18 Then
                                     dDataVecPeriodico = VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, dData)
                                 ElseIf iIdade < 46 Then
@@ -169,6 +171,7 @@ Partial Friend Class f76ExamePorColabEditaNew
                                         .MontaSet()
                                         If .Retorno = 0 Then
                                             iIdade = VB6VariantMethods.DateDiff6("yyyy", dtNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                            If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iIdade, dtNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade -= 1S
                                             If iIdade < 18 Then
                                                 dDataVecPeriodico = VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, dData)
                                             ElseIf iIdade < 46 Then
@@ -218,7 +221,7 @@ Saida:
 
 Controle_Erro:
         ' Retry re-runs the failing statement and Ignore continues after it. Any other answer
-        ' restores the cursor and returns the result as it stood.
+        ' restores the cursor and returns False.
         iRetorno = CR77Lib.oErr.CR_TrataErros(VB.Err.Number, VB.ErrorToString(), 0, "Controle de Vcto. Exames Ln.:" & VB.Erl)
         Select Case iRetorno
             Case vbRetry
@@ -230,6 +233,7 @@ Controle_Erro:
 
         End Select
 
+        fControleVencimento = False
         MousePointer = VBRUN.MousePointerConstants.vbDefault
 
     End Function
