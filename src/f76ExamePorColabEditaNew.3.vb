@@ -83,6 +83,7 @@ Partial Friend Class f76ExamePorColabEditaNew
 				Me.cmdPLst(0).Enabled = True
 				Me.txeData.Enabled = True
 				Me.cmdPLst(0).SetFocus()
+				lfLoading = False
 				MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 				Exit Sub
 				
@@ -330,6 +331,7 @@ hell:
 		If her = 5 Then
 			Resume Next
 		End If
+		lfLoading = False
 		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 	End Sub
 	
@@ -364,9 +366,9 @@ hell:
 					Me.txeData.SetFocus()
 					Exit Sub
 				Else
-					' Index 1 clears the due date.
+					' Index 1 makes the due date six months after the exam, minus one day.
 					If Me.cbTpRetorno.ListIndex = 1 Then
-						Me.txeDataVecto.Text = ""
+						Me.txeDataVecto.Text = VBLibrary.VB6VariantMethods.DateAdd6("d", -1, VBLibrary.VB6VariantMethods.DateAdd6("m", 6, Me.txeData.FormattedText))
 					Else
 						If Me.cbTpRetorno.ListIndex = 1 Then
 							Me.txeDataVecto.Text = VBLibrary.VB6VariantMethods.DateAdd6("d", -1, VBLibrary.VB6VariantMethods.DateAdd6("m", 6, Me.txeData.FormattedText))
