@@ -690,6 +690,7 @@ grExmPess_DblClickErr:
             ' a failed one.
             .MontaSet(CR77Lib.P_EmpExMed, sCodExameMedico, 0, 0)
             If .Retorno <> 0 Then
+                Me.grExmPess.Redraw = True
                 Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
                 Exit Sub
             End If
@@ -1009,11 +1010,11 @@ Erro:
                                         sTextoEx = "Ausente"
                                         Call IncrementaGrid(iNroVencAusen, sCodEx, sDenomEx, iTipoExame, sTextoEx)
                                     Else
-                                        ' DateDiff with "yyyy" counts calendar year boundaries
-                                        ' crossed, not completed years. A person born in December
-                                        ' counts one year older from the following January. The
+                                        ' Age in completed years: one year is taken off while this
+                                        ' year's birthday is still ahead of the check date. The
                                         ' age bands are under 18, 18 to 45, and 46 and over.
                                         iPeriodEx = VB6VariantMethods.DateDiff6("yyyy", CDate(sDtNascimento), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                        If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iPeriodEx, CDate(sDtNascimento)), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iPeriodEx -= 1
                                         If iPeriodEx < 18 Then
                                             sCodPescEx = VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, CDate(sDataUltExOcup))
                                         Else
@@ -1076,6 +1077,7 @@ Erro:
                                     End If
                                 Else
                                     iPeriodEx = VB6VariantMethods.DateDiff6("yyyy", CDate(sDtNascimento), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                    If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iPeriodEx, CDate(sDtNascimento)), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iPeriodEx -= 1
                                     ' A band interval of 0 months means the exam is not required
                                     ' at that age. No row is written, though the code is already
                                     ' recorded.
@@ -1236,6 +1238,7 @@ LeExmMpInd:
                                                     Call IncrementaGrid(iNroVencAusen, sCodEx, sDenomEx, iTipoExame, sTextoEx)
                                                 Else
                                                     iPeriodEx = VB6VariantMethods.DateDiff6("yyyy", CDate(sDtNascimento), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                                    If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iPeriodEx, CDate(sDtNascimento)), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iPeriodEx -= 1
                                                     If iPeriodEx < 18 Then
                                                         ' When bClienteEspecifico is set, every interval in
                                                         ' the unit and job mapping becomes 12 months. The
@@ -1313,6 +1316,7 @@ LeExmMpInd:
                                                 End If
                                             Else
                                                 iPeriodEx = VB6VariantMethods.DateDiff6("yyyy", CDate(sDtNascimento), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                                If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iPeriodEx, CDate(sDtNascimento)), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iPeriodEx -= 1
                                                 If iPeriodEx < 18 And oSauMpExm.ExmMedCplMenor18 = 0 Then
                                                     GoTo LeExmLotaCrg
                                                 End If
