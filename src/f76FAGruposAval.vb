@@ -111,15 +111,17 @@ Friend Class f76FAGruposAval
                         ' tree and the buttons unchanged.
                         Case Is > 2 : oErr.CR_Msg(.Retorno, 16, "Salva")
                         Case 0
-                            oAudit.CR_Registra("Grupos e Quesitos de Avaliação/Exclui/" & If(lfModoEdicao = 1, "Inclui", "Edita") & _
+                            oAudit.CR_Registra("Grupos e Quesitos de Avaliação/" & If(lfModoEdicao = 1, "Inclui", "Edita") & _
                                                                 "/Grupo/Quesito: " & Me.lblCodGrpAval.Caption & "/" & Me.txCodQuisito.Text)
                             sMostraTela(3)
                             sMostraGrupos()
                     End Select
-                    ' The boxes are locked after every save attempt, whether it succeeded or not.
-                    Me.txCodQuisito.Enabled = False
-                    Me.txDenomQuisito.Enabled = False
-                    Me.cmdPLst(3).Enabled = False
+                    ' The boxes are locked only after a successful save.
+                    If .Retorno = 0 Then
+                        Me.txCodQuisito.Enabled = False
+                        Me.txDenomQuisito.Enabled = False
+                        Me.cmdPLst(3).Enabled = False
+                    End If
                 End With
             Case "EXCLUI"
                 If Not CR_f76ChecaUsrPriv(O_Priv.CadFchAvl, CRSegMgr80.crEnumPrivilegios.crPrvExcluir, 0) Then Exit Sub
@@ -244,6 +246,7 @@ Trata_Erro:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 Trata_Erro:
+        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
     End Sub
 
