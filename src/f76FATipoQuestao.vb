@@ -347,7 +347,7 @@ Trata_Erro:
                     Else
                         .TipoResposta = 5
                     End If
-                    .NroColunas = 0
+                    .NroColunas = If(optResp(0).Value, List1.ListCount, 0)
 
                     .BuscaChave()
                     ' lfModoEdicao picks the operation: 1 after INCLUI, 2 after a tree node was
