@@ -97,6 +97,7 @@ Partial Class f76FabrEquipEdita
   End Sub
 
     Private Sub cmdIncEquip_Click() Handles cmdIncEquip.Click
+        If Not CR_f76ChecaUsrPriv(O_Priv.CadFornec, 2, 0) Then Exit Sub
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
         'Preparando pick list de estados
         PL1.DBClasse = HSIS.BDClasse
@@ -606,6 +607,8 @@ Trata_Erro:
       .TotalSet = False
       .MontaSet()
       If .Retorno <> 0 Then
+        lfLoading = 0
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
       End If
       txCodFabricante.Text = .CodFabricante
