@@ -34,6 +34,7 @@ Friend Class f76FabrEquipGuia
                 O_feqModoAbre = 1
                 f76FabrEquipEdita.Show(1)
                 VBLibrary.VB6Methods.DoEvents6()
+                sMostraFabricantes()
                 MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 
             Case "EXCLUI"
