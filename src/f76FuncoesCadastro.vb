@@ -413,6 +413,7 @@ TrataErro:
 							CR77Lib.oAudit.CR_Registra("Cadastro de Funções/" & If(lfModoEdicao = 1, "Inclui", "Edita") & "/Cargo:" & sCodCargo)
 							sCarregaFuncoes()
 							sMostraTela()
+							lfModoEdicao = 0
 						End If
 					End If
 					
@@ -428,6 +429,7 @@ TrataErro:
 				
 				' Confirma?
 				If CR77Lib.oErr.CR_Msg(12, 292, "Confirmação") <> MsgBoxResult.Yes Then
+					CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crtbExcluir, CRToolBar80.crEnumTBBotaoStatus.crtbHabilitado)
 					Exit Sub
 				End If
 				
