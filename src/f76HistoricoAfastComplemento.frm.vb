@@ -161,6 +161,8 @@ Trata_Erro:
         ' This stops the load without cancelling, so the remaining setup below, including loading
         ' the record, is skipped.
         If CR77Lib.oModObj.CR_fGetMascEdicao(TIPO_MASCARA.MSK_COD_MN_IBGE, "global", CodMnIBGEmask, CodMnIBGEformat) > 0 Then
+            Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+            lfLoading = False
             MsgBox6("Não há máscara de edição para o código do município (IBGE)!", vbCritical, "Crítica")
             Exit Sub
         End If
