@@ -170,6 +170,8 @@ Partial Friend Class f76HistoricoAfastEditaNv
                 ' - Atestado sem Controle de Ponto Pelo Empregador
                 If txTipoAfastamento.Text <> "07" And txTipoAfastamento.Text <> "08" Then
                     chkAtestSCtrPatr.Visible = False
+                Else
+                    chkAtestSCtrPatr.Visible = True
                 End If
 
                 ' The type code is compared as text, so this matches the numeric cut only for
