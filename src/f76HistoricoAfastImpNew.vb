@@ -71,7 +71,7 @@ L1:
 	End Sub
 	
 	Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
-		My.Forms.f76HistoricoAfastImp = Nothing
+		My.Forms.f76HistoricoAfastImpNew = Nothing
 	End Sub
 	
 	Private Sub sCarregaTpAfast(ByRef pLstTpPess As VBLibrary.VB6CheckedListBox)
@@ -241,7 +241,7 @@ L1:
 		sFmla = sFmla & sSqlRestricao
 		
 		Report1.SelectionFormula = sFmla
-		Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+		Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
 		Report1.SetFormula("CodCustom= '" & CR77LibLogin.HSIS.CustomID & "'", 2)
 		Report1.SetFormula("CustomID = '" & CR77LibLogin.HSIS.CustomID & "'", 3)
 		
