@@ -268,7 +268,7 @@ TrataErro:
 	Private Sub Form_Load() Handles MyBase.Load
 		
         setaHelpContextID(Me)
-        On Error Resume Next
+        On Error GoTo TrataErro
         Me.Icon = FMDI.Icon
         Me.Top = 3000
         Me.Left = 1500
@@ -302,7 +302,7 @@ TrataErro:
         End With
 		
         With grCot
-            .Cols = 27
+            .Cols = 28
             .Rows = CInt(grCot.Height / 230)
             .FixedAlignment(0) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
             .FixedAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
