@@ -629,9 +629,10 @@ Err_BarraCRTBAR1_Click:
             .Col = 27
             If (Trim(.Text) = "") Then
                 cmdNroProtocolo.Enabled = False
+            Else
+                cmdNroProtocolo.Enabled = True
             End If
             .Col = 0
-            cmdNroProtocolo.Enabled = True
 
             P_hafData = .Text
             .Col = 1
