@@ -385,7 +385,9 @@ L15:
 	Private Sub TWMpEpc_NodeClick(ByVal Node As VBLibrary.VB6Node) Handles TWMpEpc.NodeClick
         On Error Resume Next
 
+        lfLoading = True
         txObservacao.Text = ""
+        lfLoading = False
         lblEquipamento.Caption = ""
 
         frObservacao.Enabled = False
