@@ -354,11 +354,11 @@ Erro_grHsEpc_DblClick:
             .TotalSet = True
             .MontaSet(P_EmpEquip)
 
-            ' With an empty set the routine leaves before the status bar is written, so StatusBar1
-            ' keeps whatever text it had.
+            ' With an empty set the history is skipped and every status shown in StatusBar1 is
+            ' "Ausente".
             If .Retorno <> 0 Then
                 MousePointer = vbDefault
-                Exit Sub
+                GoTo Mostra_Situacao
             End If
 
             If S_lcpTipoEquipamento = "EXT" Then
@@ -515,6 +515,8 @@ Erro_grHsEpc_DblClick:
 
                 .LeProximo()
             Loop
+
+Mostra_Situacao:
 
             ' Only the slots matching the equipment type are shown. EXT uses slots 0 to 3, MANG
             ' uses 4 to 6, and any other type shows only slot 7.
