@@ -200,6 +200,7 @@ TrataErro:
         ' The branch filters both the picklist and the matrícula lookup, so a chosen person no
         ' longer applies.
         lblNomeCol.Caption = ""
+        lCodPessoa = 0
     End Sub
 
     Private Sub cbTpPess_Click() Handles cbTpPess.Click
@@ -216,6 +217,7 @@ TrataErro:
 
         txMatr.Text = ""
         lblNomeCol.Caption = ""
+        lCodPessoa = 0
 
     End Sub
 
@@ -583,6 +585,12 @@ TrataErro:
     Private Sub txMatr_KeyPress(ByRef KeyAscii As Short) Handles txMatr.KeyPress
         '------------------------------------------------------------------------------------
         If KeyAscii <> 13 Then
+            Exit Sub
+        End If
+
+        If Not IsNumeric(txMatr.Text) Then
+            oErr.CR_Msg(128, 16, "Matrícula")
+            txMatr.SetFocus()
             Exit Sub
         End If
 
