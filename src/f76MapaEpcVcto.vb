@@ -382,7 +382,7 @@ Friend Class f76MapaEpcVcto
                 End If
                 .SelectionFormula = fSelect
 
-                .SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                .SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 ' The report shows the date as typed, so it uses the same dd/mm/yyyy text
                 ' validated above.
                 .SetFormula("DataRefer= '" & txeDtVerif.FormattedText & "'", 1)
