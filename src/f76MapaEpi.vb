@@ -256,8 +256,8 @@ Partial Class f76MapaEpi
         End With
 
         ' Any row adds root, branch, lotação and cargo at once, so Count > 1 means at least four
-        ' nodes.
-        If TWMpEpi.Nodes.Count > 1 Then
+        ' nodes; the fifth node is selected only when it exists.
+        If TWMpEpi.Nodes.Count > 4 Then
             TWMpEpi.SelectedItem = TWMpEpi.Nodes(5)
         End If
         If Not Me.lfLoading Then
