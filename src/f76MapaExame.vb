@@ -458,6 +458,7 @@ Trata_Erro:
 		Dim iErr As Short
 		Dim iErrLin As Short
 		Dim iDelNodX As Short
+		Dim iPassos As Short
         Dim sMsg As String = ""
 
 		' The privilege check runs before On Error is set; without the privilege the routine just
@@ -715,12 +716,16 @@ Nova_Lotacao_MapEx:
 
         End With
 
-        iErr = 0
         ' iDelNodX marks the tree removal, so an error in Remove is not passed to CR_TrataErros.
         ' The handler sets iErrLin and resumes, and the map is rebuilt after the commit.
-        iDelNodX = 1
-        Me.TWMpExm.Nodes.Remove(lItemSel)
-        iDelNodX = 0
+        If iPassos = 0 Then
+            iDelNodX = 1
+            Me.TWMpExm.Nodes.Remove(lItemSel)
+            iDelNodX = 0
+        Else
+            iErrLin = 1
+        End If
+        iPassos = iPassos + 1
 
         If O_SAU.O_Opcoes.TipoGHE = 1 Then
             GoTo Proximo_Cargo
@@ -729,6 +734,7 @@ Nova_Lotacao_MapEx:
         End If
 
 FimTransOK:
+        iErr = 0
         If CR77LibLogin.HSIS.BDClasse <> 2 Then
             CR77LibLogin.HSIS.BDConexao.CommitTrans()
         End If
@@ -1005,6 +1011,9 @@ Trata_Erro:
         On Error Resume Next
 
         If VB.Left(Node.Tag, 1) = "@" Then
+
+            Me.CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBExclui, CRToolBar80.crEnumTBBotaoStatus.crTBStsDesabilitado)
+            Me.CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBEdita, CRToolBar80.crEnumTBBotaoStatus.crTBStsDesabilitado)
 
             iPosIni = 1
             ' Example: tag "@200#3" gives iPosEnd 5 and Mid(tag, 2, 3) = "200", then Mid(tag, 6) =
