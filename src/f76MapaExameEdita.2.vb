@@ -153,7 +153,7 @@ Partial Friend Class f76MapaExameEdita
 				' Entry 0 is the one chosen for branch 0, which cbFilial_Click maps to "TODAS", so
 				' the search starts at 1. If no entry matches, the current selection is kept.
 				For J = 1 To cbFilial.ListCount - 1
-					If CShort(cbFilial.List(J)) = O_SAU.S_sleNroFilial Then
+					If CShort(Val(cbFilial.List(J))) = O_SAU.S_sleNroFilial Then
 						cbFilial.ListIndex = J
 						Exit For
 					End If
@@ -366,6 +366,7 @@ L2:
 		If i = 5 Then
 			Resume Next
 		End If
+		lfLoading = 0
 		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		
 	End Sub
