@@ -107,6 +107,7 @@ Partial Friend Class f76MapaExameEdita
 				End If
 				
 				PL1.SqlOrdCod = "ORDER BY exmCodExameMedico ASC"
+				PL1.SqlOrdAlfa = "ORDER BY exmDenominacao ASC"
 			Case 2 ' Cargo Novo
                 PL1.Tipo = crEnumTipoPickList.crPckPesquisaSimples
                 PL1.Titulo = "Cargos"
