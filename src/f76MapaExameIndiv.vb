@@ -53,14 +53,16 @@ Partial Friend Class f76MapaExameIndiv
             .CodAgrupMatr = P_seiCodAgrupMatr
             .OrdemSet = If(opOrdem(0).Value, 1, 2)
 
+            ' The set is opened without a row limit (0); the loop below cuts the block after the
+            ' last person's exams.
             If iTipoBusca = 0 Then 'Por Matricula
 
                 .NroMatrExterno = txMatrInicial.Text
-                .MontaSetEsp(txQuantos.Text, liModoBusca, CR77Lib.P_EmpExMed)
+                .MontaSetEsp(0, liModoBusca, CR77Lib.P_EmpExMed)
 
             Else
 
-                .MontaSetAlfa(txQuantos.Text, txArgumento.Text, iModoNome, CR77Lib.P_EmpExMed)
+                .MontaSetAlfa(0, txArgumento.Text, iModoNome, CR77Lib.P_EmpExMed)
 
             End If
 
@@ -78,8 +80,8 @@ Partial Friend Class f76MapaExameIndiv
 
         liOrdem = 1
         ' Rows arrive one per person and exam, so liOrdem counts rows, not people. With a block of
-        ' 100, exactly 100 rows are read, and a person's exams can be split across two blocks. A
-        ' block of 0 or a blank box still shows the first row, because the test comes after it.
+        ' 100, at least 100 rows are read, and the last person's remaining exams are read too. A
+        ' block of 0 or a blank box still shows the first person, because the test comes after it.
         Do
             ' A person node is added only when CodPessoa differs from the previous row's, so rows
             ' for one person must arrive together. A repeated "P" key would raise an error.
@@ -113,8 +115,8 @@ Partial Friend Class f76MapaExameIndiv
             oSauExIn.LeProximo()
 
             liOrdem = liOrdem + 1
-            If liOrdem > VB.Val(txQuantos.Text) Then Exit Do 'Limita à qtde que pode ser mostrada por vez
             If oSauExIn.Retorno Then Exit Do
+            If liOrdem > VB.Val(txQuantos.Text) And oSauExIn.CodPessoa <> lCodMatr Then Exit Do 'Limita à qtde que pode ser mostrada por vez
 
         Loop
 
@@ -535,7 +537,7 @@ Trata_Erro:
             S_seiCodExame = Mid(Node.Tag, iIniPoint + 1, iFimPoint - 1 - iIniPoint)
             ' Codigo da Pessoa
             iIniPoint = iFimPoint
-            S_seiCodPessoa = CShort(Mid(Node.Tag, iIniPoint + 1))
+            S_seiCodPessoa = CInt(Mid(Node.Tag, iIniPoint + 1))
             Me.CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBExclui, CRToolBar80.crEnumTBBotaoStatus.crtbAtivo)
             Me.CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBEdita, CRToolBar80.crEnumTBBotaoStatus.crtbAtivo)
         End If
