@@ -64,6 +64,7 @@ Partial Friend Class f76MapaExameIndivEdita
 
                 cmdPLst.Enabled = True
 
+                lfLoading = False
                 Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
                 Exit Sub
 
@@ -99,8 +100,8 @@ Partial Friend Class f76MapaExameIndivEdita
 
                 cmdPLst.Enabled = False
 
-                CRTBAR1.CR_SetBotao(crEnumTBBotoes.crTBGravar, crEnumTBBotaoStatus.crTBAtivo)
-                CRTBAR1.CR_SetBotao(crEnumTBBotoes.crTBCancela, crEnumTBBotaoStatus.crTBAtivo)
+                CRTBAR1.CR_SetBotao(crEnumTBBotoes.crTBGravar, crEnumTBBotaoStatus.crTBDesab)
+                CRTBAR1.CR_SetBotao(crEnumTBBotoes.crTBCancela, crEnumTBBotaoStatus.crTBDesab)
 
                 ' Going through SaidaSub drops lfLoading back to False, so user edits enable
                 ' Save again.
@@ -239,6 +240,7 @@ ErrorHandler:
             Resume Next
         End If
 
+        lfLoading = False
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
     End Sub
 
