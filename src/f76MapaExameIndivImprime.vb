@@ -173,6 +173,14 @@ TrataErro:
         Dim sSql As String = ""
         On Error GoTo Erro_criSelectReport
 
+        ' Option 3 filters by one person, so it needs a registration to be typed.
+        If optOpc(3).Value And Trim(txNroMatric.Text) = "" Then
+            CR77Lib.oErr.CR_Msg(128, 16, "Matrícula")
+            lblExibeNome.Caption = ""
+            txNroMatric.SetFocus()
+            Exit Sub
+        End If
+
         ' This runs whenever a registration is typed, whatever option is chosen. An unresolved
         ' registration stops the print.
         If Trim(txNroMatric.Text) <> "" Then
@@ -263,7 +271,7 @@ TrataErro:
             sSql = sSql & " AND {MATRICULA_EXTERNA.mteCodPessoa} = " & lCodPessoa
         End If
         Report1.SelectionFormula = sSql
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rompin", False, 0)
         ' A False return shows the error code and message kept by the report manager.
         If Not Report1.Action(1) Then
