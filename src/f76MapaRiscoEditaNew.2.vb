@@ -188,10 +188,10 @@ Partial Friend Class f76MapaRiscoEditaNew
                             If .Retorno > 2 Then
                                 oErr.CR_Msg(.Retorno, 16, "Salva")
                                 MousePointer = VBRUN.MousePointerConstants.vbDefault
-                                Exit Sub
+                                GoTo L2
                             ElseIf .Retorno <> 0 Then
                                 MousePointer = VBRUN.MousePointerConstants.vbDefault
-                                Exit Sub
+                                GoTo L2
                             End If
                         End If
                     End If
@@ -200,6 +200,7 @@ Partial Friend Class f76MapaRiscoEditaNew
             Loop
         Loop
 
+L2:
         '**** Posiciona na Lotação original para exibição dos exames ****
         O_SAU.S_mapCodLotacao = S_CodLotacaoAtual
         O_SAU.S_mapCodCargo = S_CodCargoAtual
@@ -213,6 +214,8 @@ Partial Friend Class f76MapaRiscoEditaNew
 L1:
         ' Any runtime error, including a Short index passing 32767, ends the whole inclusion.
         oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Inclusão Exame")
+        O_SAU.S_mapCodLotacao = S_CodLotacaoAtual
+        O_SAU.S_mapCodCargo = S_CodCargoAtual
         MousePointer = VBRUN.MousePointerConstants.vbDefault
 
     End Sub
