@@ -955,7 +955,7 @@ TrataErro:
                 If oSauMpRsc.Retorno > 2 Then
                     iRetorno = oErr.CR_Msg(oSauMpRsc.Retorno, 16, "Salva-GrupoRisco/Risco/DataRegistro: " & oSauMpRsc.CodGrupoRisco & "/" & oSauMpRsc.CodRisco & "/" & oSauMpRsc.DataRegistro)
                 Else
-                    Call oAudit.CR_Registra("Mapa de Riscos/Inclui/Empresa/Filial/Lotação/Cargo/GrupoRisco/CodRisco/DataRegistro: " & HSIS.CodEmpresa & "/" & S_mapNroFilial & "/" & S_mapCodLotacao & "/" & S_mapCodCargo & "/" & oSauMpRsc.CodGrupoRisco & "/" & oSauMpRsc.CodRisco & "/" & oSauMpRsc.DataRegistro)
+                    Call oAudit.CR_Registra("Mapa de Riscos/Inclui/Empresa/Filial/Lotação/Cargo/GrupoRisco/CodRisco/DataRegistro: " & HSIS.CodEmpresa & "/" & S_mapNroFilial & "/" & S_mapCodLotacao & "/" & oSauMpRsc.CodCargo & "/" & oSauMpRsc.CodGrupoRisco & "/" & oSauMpRsc.CodRisco & "/" & oSauMpRsc.DataRegistro)
                 End If
 
                 'Tabela : MapaRiscoEquipamento
@@ -1083,6 +1083,7 @@ TrataErro:
                         sMens = "O Grupo Homogêneo de Exposição (GHE) - Lotação não possui lotações vinculadas ou as lotações"
                         sMens = sMens & " não estão vinculadas à unidades!"
                         MsgBox6(sMens, vbOKOnly + vbCritical, "Crítica")
+                        MousePointer = vbDefault
                         Exit Sub
                     End If
                 End With
@@ -1115,6 +1116,7 @@ TrataErro:
                     If iCargo = 0 Then
                         sMens = "O Grupo Homogêneo de Exposição (GHE) - Cargo não possui cargos vinculados!"
                         MsgBox6(sMens, vbOKOnly + vbCritical, "Crítica")
+                        MousePointer = vbDefault
                         Exit Sub
                     End If
                 End With
