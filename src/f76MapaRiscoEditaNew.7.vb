@@ -384,10 +384,10 @@ Partial Class f76MapaRiscoEditaNew
         'Primeiros Registros
         sSql = "SELECT * FROM SAU_LOT_CARGO_RISCO"
         sSql = sSql & " WHERE "
-        ' The group code is the part of the combo text before the first "-", so the combo text
-        ' must contain a dash. For example, "3 - Químico" gives 3. Val turns text with no leading
+        ' The group code is the part of the combo text before the first "-", or the whole text
+        ' when it has no dash. For example, "3 - Químico" gives 3. Val turns text with no leading
         ' number into 0.
-        sSql = sSql & " slrCodGrupoRisco = " & Val(Trim(Strings.Left(cbGrupoRisco.Text, InStr(cbGrupoRisco.Text, "-") - 1)))
+        sSql = sSql & " slrCodGrupoRisco = " & Val(Trim(Strings.Left(cbGrupoRisco.Text, InStr(cbGrupoRisco.Text & "-", "-") - 1)))
         sSql = sSql & " AND slrCodRisco = " & Val(Trim(txCodRisco.Text))
         sSql = sSql & " ORDER BY slrDataRegistro DESC"
 
@@ -463,7 +463,7 @@ TrataErro:
         sSql = sSql & " WHERE "
         ' The filter uses only the risk group and risk code. Every row with this pair gets the
         ' same description, whatever its company, branch, lotação or cargo.
-        sSql = sSql & " slrCodGrupoRisco = " & Val(Trim(Strings.Left(cbGrupoRisco.Text, InStr(cbGrupoRisco.Text, "-") - 1)))
+        sSql = sSql & " slrCodGrupoRisco = " & Val(Trim(Strings.Left(cbGrupoRisco.Text, InStr(cbGrupoRisco.Text & "-", "-") - 1)))
         sSql = sSql & " AND slrCodRisco = " & Val(Trim(txCodRisco.Text))
 
         HSIS.BDConexao.Execute(sSql)
