@@ -181,8 +181,8 @@ L4:
 			opESReqEPIHigienizacao(O_SAU.O_sreHigien).Value = True
 			opESReqEPIUsoIninterrupto(O_SAU.O_sreUsoInit).Value = True
 			' Type code "1" shows the requirements frame at height 365. Any other code hides it at
-			' height 263, and only "2" keeps the efficacy frame. Nothing in this form makes
-			' frEficEquip visible again once hidden.
+			' height 263, and only "2" keeps the efficacy frame. Picking a type or an equipment again
+			' makes frEficEquip visible before the same rules are applied.
 			If CR77Lib.oModObj.CR_fGetCodPteCarac("TPEQUIP", txTipEquip.Text, 0) = "1" Then
 				frESRequisitosEPI.Visible = True
 				Me.Size = New Drawing.Size(Me.Size.Width, 365)
@@ -321,6 +321,7 @@ L4:
 				txNroCA.SetFocus()
                 ' Here the frame is chosen from the picked equipment, not from its type lookup;
                 ' the height and visibility rules are the same as in Form_Load.
+                frEficEquip.Visible = True
                 If CR77Lib.oModObj.CR_f77GetEquipamentoEpiEpc(P_EmpEquip, txCodEquipamento.Text) = "1" Then
                     frESRequisitosEPI.Visible = True
                     Me.Size = New Drawing.Size(Me.Size.Width, 365)
@@ -335,6 +336,7 @@ L4:
 			Case 2 
 				txTipEquip.Text = PL1.Retorno1
                 lblTipoEquipamento.Caption = PL1.Retorno2
+                frEficEquip.Visible = True
                 If CR77Lib.oModObj.CR_fGetCodPteCarac("TPEQUIP", txTipEquip.Text, 0) = "1" Then
                     frESRequisitosEPI.Visible = True
                     Me.Size = New Drawing.Size(Me.Size.Width, 365)
