@@ -207,8 +207,8 @@ TrataErro:
                 frESRequisitosEPI.Visible = False 'Reviso o formulário
                 Me.Height = 3615
                 ' Type code "1" shows the requirements frame. Code "2" keeps the efficacy frame.
-                ' Any other code hides the efficacy frame, and no code in this class makes it
-                ' visible again.
+                ' Any other code hides the efficacy frame until PL1_Change makes it visible
+                ' again.
                 If oModObj.CR_fGetCodPteCarac("TPEQUIP", txTipEquip.Text, 0) <> "2" Then 'se não for equipamento de proteção coletiva
                     frEficEquip.Visible = False 'Oculto o quadro de eficácia do equipamento
                 End If
@@ -346,6 +346,7 @@ TrataErro:
                 txNroCA.SetFocus()
 
                 'Verifico se o equipamento da PL é equipamento de proteção individual
+                frEficEquip.Visible = True
                 If oModObj.CR_f77GetEquipamentoEpiEpc(P_EmpEquip, txCodEquipamento.Text) = "1" Then 'equipamento de proteção individual
                     frESRequisitosEPI.Visible = True 'Visualizo quadros de requisitos atendidos
                     Me.Height = 5100
@@ -363,6 +364,7 @@ TrataErro:
 
                 'Refaço o trecho do Load
                 'Verifico se o tipo de equipamento é equipamento de proteção individual
+                frEficEquip.Visible = True
                 If oModObj.CR_fGetCodPteCarac("TPEQUIP", txTipEquip.Text, 0) = "1" Then 'Se tipo de equipamento é equipamento de proteção individual
                     frESRequisitosEPI.Visible = True 'Visualizo quadros de requisitos atendidos
                     Me.Height = 5100
