@@ -564,6 +564,7 @@ TrataErro:
             nx.Expanded = True
 
         End With
+        lItemSel = 0
 
         With oSauMpRsc
             .CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
@@ -961,7 +962,12 @@ fim_busca:
                         ' nExclui marks the node removal so an error there is not reported as a
                         ' failure. The handler sets bXitProcess instead, and the tree is rebuilt
                         ' at fim_exclusao.
-                        TWMpRsc.Nodes.Remove(lItemSel)
+                        If lItemSel > 0 Then
+                            If InStr(TWMpRsc.Nodes(lItemSel).Tag, "$" & S_mapCodCargo & "@" & S_mapCodLotacao & "#") > 0 Then
+                                TWMpRsc.Nodes.Remove(lItemSel)
+                                lItemSel = 0
+                            End If
+                        End If
                         nExclui = 0
                     End If
                     ' Runs after every Exclui call, whether or not it succeeded.
