@@ -39,6 +39,7 @@ Friend Class f76MedicosCadastro
                 O_SAU.O_smdModoAbre = 1
                 f76MedicosEdita.Show(1, Nothing)
                 VBLibrary.VB6Methods.DoEvents6()
+                sMostraMedicos()
                 Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
             Case "EXCLUI"
                 If Not CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadMedico, CRSegMgr80.crEnumPrivilegios.CRPrivEXCLUIR, 0) Then Exit Sub
