@@ -157,6 +157,7 @@ Partial Friend Class f76MedicosEdita
                     If sSenha = "" Then
                         CR77Lib.oErr.CR_Msg(518, 16, "Crítica")
                         txSenha.SetFocus()
+                        Exit Sub
                     End If
                 End If
                 ' The hourglass is reset at CRLabelFim, which both the normal end and LocalErr
@@ -481,7 +482,7 @@ LocalErr:
             .MontaSet()
             ' A nonzero Retorno leaves the fields as they were and lfLoading True, so option
             ' clicks stay ignored.
-            If .Retorno Then Exit Sub
+            If .Retorno Then Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault : Exit Sub
 
             txCodMedico.Text = CStr(.CodMedico)
             txNome.Text = .NomeMedico
