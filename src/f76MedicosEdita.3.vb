@@ -283,9 +283,9 @@ Partial Friend Class f76MedicosEdita
 	'UPGRADE_WARNING: Event txeNIS.GotFocus has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="E1EFC83D-BA75-476A-94EF-49725B4659AE"'
 	Private Sub txeNIS_GotFocus() Handles txeNIS.GotFocus
 		lfloadingMsk(5) = 0
-		' NIS reuses CPFmask, not a mask of its own. Format is cleared so editing works on the
+		' NIS uses its own NroPismask. Format is cleared so editing works on the
 		' masked text only.
-		txeNIS.Mask = CPFmask
+		txeNIS.Mask = NroPismask
 		txeNIS.Format = ""
 	End Sub
 	
