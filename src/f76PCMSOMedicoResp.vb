@@ -447,7 +447,7 @@ TrataErro:
 
                         ' Entry 0 is "TODAS", kept for branch 0 below; the others are compared as
                         ' numbers.
-                        If CShort(cbFilial.List(iItem)) = iNroFilial Then
+                        If CShort(Val(cbFilial.List(iItem))) = iNroFilial Then
                             cbFilial.ListIndex = iItem
                             Exit For
                         End If
