@@ -48,7 +48,7 @@ Partial Friend Class f76PCMSOObjetivo
                     .BuscaChave()
                     Call .Salva(-1)
                     ' The audit entry is written only when the save reports success.
-                    If .Retorno Then oAudit.CR_Registra("Objetivos do PCMSO/Manutenção")
+                    If .Retorno = 0 Then oAudit.CR_Registra("Objetivos do PCMSO/Manutenção")
                 End With
                 ' Save is disabled even when saving failed, and the next edit enables it again.
                 Call CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBSalvar, CRToolBar80.crEnumTBBotaoStatus.crBotDisable)
@@ -60,7 +60,7 @@ Partial Friend Class f76PCMSOObjetivo
                 Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
                 Call Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
                 Report1.SelectionFormula = "{SAU_OBJETIVO.sbjCodEmpresa} = '" & HSIS.CodEmpresa & "'"
-                Call Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                Call Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("roobpc", False, 0)
                 If Not Report1.Action(1) Then Call oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
         End Select
