@@ -91,11 +91,13 @@ Partial Friend Class f76PPPEdicao
                 If Not (VB6Methods.IsDate6(txeDataInicioE.FormattedText)) Then
                     iVal = oErr.CR_Msg(22, vbInformation, "Crítica")
                     txeDataInicioE.SetFocus()
+                    MousePointer = vbDefault
                     Exit Sub
                 End If
                 If Not (VB6Methods.IsDate6(txeDataFinalE.FormattedText)) Then
                     iVal = oErr.CR_Msg(22, vbInformation, "Crítica")
                     txeDataFinalE.SetFocus()
+                    MousePointer = vbDefault
                     Exit Sub
                 End If
                 ' A start date later than the end date is rejected. Equal dates are allowed, and
@@ -103,6 +105,7 @@ Partial Friend Class f76PPPEdicao
                 If VB6VariantMethods.DateDiff6("d", txeDataInicioE.FormattedText, txeDataFinalE.FormattedText) < 0 Then
                     iVal = oErr.CR_Msg(238, vbCritical, "Crítica")
                     txeDataInicioE.SetFocus()
+                    MousePointer = vbDefault
                     Exit Sub
                 End If
                 With PL1
