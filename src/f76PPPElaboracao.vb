@@ -210,7 +210,7 @@ TrataErro:
             Case 3
                 lfTbVz = 0
                 CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.vbCRToolBarBtnSave, CRToolBar80.crEnumTBBotaoStatus.ToolBarButonDisabled)
-                CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.vbCRToolBarBtnSave, CRToolBar80.crEnumTBBotaoStatus.ToolBarButonDisabled)
+                CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.vbCRToolBarBtnLookUp, CRToolBar80.crEnumTBBotaoStatus.ToolBarButonDisabled)
 
                 lfModoEdicao = 0
             Case 4
@@ -236,6 +236,7 @@ TrataErro:
             .MontaSetIndiv()
             ' A nonzero return leaves the fields as they were.
             If (.Retorno <> 0) Then
+                lfLoading = 0
                 Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
                 Exit Sub
             End If
