@@ -143,7 +143,7 @@ Partial Friend Class f76PPPExposicao
 
                 If oErr.CR_Msg(12, 292, "Exclusão") <> vbYes Then Exit Select
 
-                MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+                MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 
                 grCot.Col = 0
                 O_SAU.O_speDataInicialExpos = grCot.Text
