@@ -123,10 +123,10 @@ Partial Friend Class f76PPPExposicaoEdita
 					Call txeDataInicialExpos.SetFocus()
 					Exit Sub
 				End If
-				If Not VB6.VB6Methods.IsDate6(Trim(txeDataInicialExpos.FormattedText)) Then
+				If Trim(txeDataFinalExpos.Text) <> "" And Not VB6.VB6Methods.IsDate6(Trim(txeDataFinalExpos.FormattedText)) Then
 					Call CR77Lib.oErr.CR_Msg(24, 16, "Crítica")
 					
-					Call txeDataInicialExpos.SetFocus()
+					Call txeDataFinalExpos.SetFocus()
 					Exit Sub
 				End If
 				'CODIGO DE RISCO
