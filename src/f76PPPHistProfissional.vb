@@ -130,7 +130,7 @@ On Error GoTo L6
 				
 				If oErr.CR_Msg(12, 292, "Exclusão") = CRErro80.crEnumRetMsg.crMsgRetSIM Then
 					
-					Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+					Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
 					
 					With grCot
 						.Col = 0
