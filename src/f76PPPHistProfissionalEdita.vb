@@ -122,9 +122,9 @@ Friend Class f76PPPHistProfissionalEdita
       Exit Sub
     End If
 
-    If Not VBLibrary.VB6Methods.IsDate6(Trim(txeDataInicialCargo.FormattedText)) Then
+    If Trim(txeDataFinalCargo.Text) <> "" And Not VBLibrary.VB6Methods.IsDate6(Trim(txeDataFinalCargo.FormattedText)) Then
       oErr.CR_Msg(24, 16, "Crítica")
-      txeDataInicialCargo.SetFocus()
+      txeDataFinalCargo.SetFocus()
       Exit Sub
     End If
 
