@@ -239,8 +239,14 @@ Partial Friend Class f76PPPImprime
 
                     ElseIf optOpc(2).Value Then
 
-                        ' lCodPessoa changes only on Enter in txMatrI or on a matrícula pick; the
-                        ' text in txMatrI is not read here.
+                        ' lCodPessoa is looked up again from the text in txMatrI before it is used.
+                        lCodPessoa = CR77Lib.oModObj.CR_fGetMatrOuPessoa(CR77LibLogin.HSIS.CodEmpresa, CShort(If(CR77Lib.P_InsNumMatr = 1, 0, Val(cbFilial.Text))), sCodAgrupMatr, 0, CLng(Me.txMatrI.Text), 1, 2)
+                        If lCodPessoa < 0 Then
+                            MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+                            CR77Lib.oErr.CR_Msg(128, 16, "Matrícula")
+                            txMatrI.SetFocus()
+                            Exit Sub
+                        End If
                         sFormula = sFormula & " AND {SAU_PERFIL_PROF.sppCodPessoa} =" & lCodPessoa
                     End If
 
@@ -263,7 +269,7 @@ Partial Friend Class f76PPPImprime
                     Report1.SelectionFormula = sFormula
 
                     'INCLUSÃO DAS FÓRMULAS
-                    Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+                    Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
                     Report1.SetFormula("maskImpFilial= '" & sFilial & "'", 1)
                     Report1.SetFormula("maskImpCEI= '" & sCEI & "'", 2)
                     Report1.SetFormula("maskImpPIS= '" & sPIS & "'", 3)
@@ -280,7 +286,9 @@ Partial Friend Class f76PPPImprime
                     Formulas = New Collection
                     pFormula = New CRRelMgr80.CRObjeto
                     pFormula.Nome = "maskImpCBO" : pFormula.Valor = "'" & sCBO & "'" : Formulas.Add(pFormula)
+                    pFormula = New CRRelMgr80.CRObjeto
                     pFormula.Nome = "maskImpFilial" : pFormula.Valor = "'" & sFilial & "'" : Formulas.Add(pFormula)
+                    pFormula = New CRRelMgr80.CRObjeto
                     pFormula.Nome = "maskImpCEI" : pFormula.Valor = "'" & sCEI & "'" : Formulas.Add(pFormula)
                     pSubRelatorio.Formulas = Formulas
                     Report1.AddSubRelatorio(pSubRelatorio)
@@ -548,6 +556,12 @@ Trata_Erro:
 	
     Private Sub txMatrI_KeyPress(ByRef KeyAscii As Short) Handles txMatrI.KeyPress
         If KeyAscii = 13 Then
+
+            If Not IsNumeric(Me.txMatrI.Text) Then
+                CR77Lib.oErr.CR_Msg(128, 16, "Matrícula")
+                txMatrI.SetFocus()
+                Exit Sub
+            End If
 
             lCodPessoa = CR77Lib.oModObj.CR_fGetMatrOuPessoa(CR77LibLogin.HSIS.CodEmpresa, CShort(If(CR77Lib.P_InsNumMatr = 1, 0, Val(cbFilial.Text))), sCodAgrupMatr, 0, CLng(Me.txMatrI.Text), 1, 2)
 
