@@ -199,7 +199,10 @@ Trata_Erro:
 			.MontaSet(P_EmpExMed)
 			' A Retorno of 1 is let through. Any other non-zero value aborts the save before the
 			' transaction starts.
-			If .Retorno <> 0 And Not (.Retorno = 1) Then GoTo Trata_Erro
+			If .Retorno <> 0 And Not (.Retorno = 1) Then
+				CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+				GoTo Trata_Erro
+			End If
 			lfExiste = .BuscaChave()
 		End With
 		
@@ -290,8 +293,10 @@ Trata_Erro:
 		
 		Call sMostraTela(3)
 		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+		Exit Sub
 		
 Trata_Erro: 
+		If Err.Number <> 0 Then Call CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 16, "Salva")
 		If lfTransacao <> 0 Then
 			lfTransacao = 0
 			If HSIS.BDClasse <> 2 Then HSIS.BDConexao.RollbackTrans()
