@@ -150,6 +150,7 @@ L1:
 		If lErro = 5 Then
 			Resume Next
 		End If
+		lfLoading = 0
 		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 	End Sub
 	
