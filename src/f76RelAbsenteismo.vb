@@ -325,6 +325,7 @@ L_sCarregaTpAfast_2:
 
 		' The count comes back as a single row with column C.
 		lQtdReg = CInt(oRsm.Fields("c").Value)
+		oRsm.Close()
 
 		' The output file is already opened for Output here, so a run with no matching rows leaves
 		' it empty.
@@ -518,6 +519,10 @@ L_cmdExporta_Click_2:
 		Call CR_sResetProgresso()
 		Me.Refresh()
 		Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+
+		If oRsm IsNot Nothing AndAlso oRsm.State = ADODB.ObjectStateEnum.adStateOpen Then
+			oRsm.Close()
+		End If
 
 		'Fecha Arquivo
 		If iArqAberto = 0 Then Exit Sub
@@ -734,7 +739,7 @@ L_sBuscaCID_1:
 		End If
 
 		Report1.SelectionFormula = sRsmSql
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'")
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'")
 		Report1.SetFormula("TpRes= " & CStr(intTpRes), 1)
 		Report1.SetFormula("DataInicio= Date(" & Year(txeDataInicial.FormattedText) & "," & Month(txeDataInicial.FormattedText) & "," & VB.Day(txeDataInicial.FormattedText) & ")", 2)
 		Report1.SetFormula("DataRefer= Date(" & Year(txeDataFinal.FormattedText) & "," & Month(txeDataFinal.FormattedText) & "," & VB.Day(txeDataFinal.FormattedText) & ")", 3)
@@ -883,7 +888,7 @@ L_sImprime_1:
 
 		Dim Dia As Short = oLib.CR_fUltimoDiaMes(Month(Today), Year(Today))
 
-		txeDataFinal.Text = Format6(Format6(Dia, "0#") & Format6(Month(Today), "0#") & "/" & CStr(Year(Today)), "dd/mm/yyyy")
+		txeDataFinal.Text = Format6(Format6(Dia, "0#") & "/" & Format6(Month(Today), "0#") & "/" & CStr(Year(Today)), "dd/mm/yyyy")
 		optOpc(0).Value = True
 
 		Call sCarregaTpPess(lstTpPes)
