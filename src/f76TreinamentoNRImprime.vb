@@ -59,14 +59,14 @@ Partial Friend Class f76TreinamentoNRImprime
 		
 		If OptRel.Item(0).Value = True Then
 			Report1.SelectionFormula = sSqlAux
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
 			Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rotrnr", False, 0)
 			If Report1.Action(1) = False Then
 				Call CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, MsgBoxStyle.Critical, "Impressão", 0)
 			End If
 		Else 
 			Report1.SelectionFormula = sSqlAux
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
 			Report1.SetFormula("Vencimento= " & txValidade.Text, 2)
 			' Text boxes convert to numbers here, so blank or non-numeric input raises an
 			' error handled at LbErro. Validity 12 and months-ahead 3 move the competence date
