@@ -156,7 +156,13 @@ Friend Class f76UnidadesCadastro
 
                 ' A cleared registration number removes the responsible person instead of keeping
                 ' the last one looked up.
-                If Trim(txMatr.Text) = "" Then lCodPessoa = 0
+                ' A number typed without pressing Enter has no name shown yet and is looked up here.
+                If Trim(txMatr.Text) = "" Then
+                    lCodPessoa = 0
+                ElseIf lblNomeCol.Caption = "" Then
+                    txMatr_KeyPress(13)
+                    If lCodPessoa < 0 Then Exit Sub
+                End If
 
                 MousePointer = VBRUN.MousePointerConstants.vbHourglass
 
@@ -217,6 +223,7 @@ Friend Class f76UnidadesCadastro
                                 sCarregaUnidades()
                                 sMostraTela()
                             End If
+                            lfModoEdicao = 0
                         End If
                     End If
                 End With
@@ -410,7 +417,7 @@ L7:
         If KeyAscii = 13 Then
             If Trim(txMatr.Text) = "" Then Exit Sub
             '3 - Contrato
-            lCodPessoa = CR77Lib.oModObj.CR_fGetMatrOuPessoa(HSIS.CodEmpresa, If(P_InsNumMatr = 1, 0, Val(cbFilialResp.Text)), sCodAgrupMatr, 0, CLng(txMatr.Text), 3, 2)
+            lCodPessoa = If(IsNumeric(txMatr.Text), CR77Lib.oModObj.CR_fGetMatrOuPessoa(HSIS.CodEmpresa, If(P_InsNumMatr = 1, 0, Val(cbFilialResp.Text)), sCodAgrupMatr, 0, CLng(txMatr.Text), 3, 2), -1)
 
             ' A negative result means the registration number was not found, and focus returns to
             ' the field.
@@ -636,6 +643,7 @@ L0:
                 'ALX4656
                 CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crBTNApaga, CRToolBar80.crEnumTBBotaoStatus.crBTNCarrega)
                 If txtDescricao.Item(1).Visible Then
+                    txtDescricao.Item(1).Text = ""
                     oTxt = New o77SauLotacaoLocalDesc()
                     With oTxt
                         .BDConexao = HSIS.BDConexao
