@@ -100,7 +100,7 @@ TrataErro:
         End If
 
         Report1.SelectionFormula = SelecionaFormula
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.SetFormula("CustomID= '" & HSIS.CustomID & "'", 1)
 
         Report1.ReportFileName = CR_f76MontaNomeExterno("rocdun", False, 0)
