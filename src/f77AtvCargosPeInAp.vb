@@ -495,6 +495,7 @@ TrataErro:
         session = CR77LibLogin.HSIS.BDConexao.Execute(vSQL, , 0)
         If Not session.EOF Then CR_f77GetNomeAtvPeInAp = Trim(session.Fields("cadDenominacao").Value) & ""
 Fim:
+        If Not session Is Nothing AndAlso session.State = ADODB.ObjectStateEnum.adStateOpen Then session.Close()
         session = Nothing
 
         Exit Function
@@ -521,6 +522,7 @@ DeuErro:
             .MontaSet(2)
             Do While .Retorno = 0
 
+                If iOrdGri >= grAtv.Rows Then grAtv.Rows = iOrdGri + 1
                 grAtv.Row = iOrdGri
 
                 grAtv.Col = 0
@@ -553,12 +555,13 @@ DeuErro:
         grAtv.Redraw = True
         Exit Sub
 TrataErro:
-        ' Only error 5 resumes. Any other error leaves the method with Redraw still False.
+        ' Only error 5 resumes. Any other error leaves the method with Redraw turned back on.
         Select Case oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Exibição da Tela")
             Case 5
                 Resume Next
         End Select
 
+        grAtv.Redraw = True
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
     End Sub
 
