@@ -129,13 +129,13 @@ Trata_Erro:
                 ' Numeric cargo codes are sorted as numbers in each database dialect, so "10"
                 ' comes after "9" rather than after "1".
                 If oModObj.CR_f76CodCargoNumerico() = True Then
-                    If HSIS.BDClasse = crSQLServer Then
+                    If HSIS.BDClasse = crAccess Then
                         PL1.SqlOrdCod = "ORDER BY Val(Codcargo) ASC"
 
                     ElseIf HSIS.BDClasse = crOracle Then
                         PL1.SqlOrdCod = "ORDER BY TO_NUMBER(Codcargo) ASC"
 
-                    ElseIf HSIS.BDClasse = crAccess Or HSIS.BDClasse = crInformix Or HSIS.BDClasse = crPostgres Then
+                    ElseIf HSIS.BDClasse = crSQLServer Or HSIS.BDClasse = crInformix Or HSIS.BDClasse = crPostgres Then
                         PL1.SqlOrdCod = "ORDER BY Cast(Codcargo as int) ASC"
 
                     Else
@@ -200,9 +200,9 @@ Trata_Erro:
 
         On Error GoTo Trata_Erro
 
-        ' The registration is checked only when one was typed. If the field is left empty, the
-        ' Colaborador filter uses whatever lCodPessoa already holds.
-        If Trim(txNroMatric.Text) <> "" Then
+        ' The registration is checked when one was typed or when a single registration is to be
+        ' printed. Otherwise the Colaborador filter does not use lCodPessoa.
+        If Trim(txNroMatric.Text) <> "" Or optOpc(3).Value = True Then
             If (P_InsNumMatr <> 1) And (cbFilial.Text = "TODAS") Then
                 oErr.CR_Msg(134, 64, "Crítica")
                 lblExibeNome.Caption = ""
@@ -271,7 +271,7 @@ Trata_Erro:
         End If
 
         Report1.SelectionFormula = sForSel
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.ReportFileName = CR_f76MontaNomeExterno("SauVincAtvIndiv", False, 0)
 
         ' A False result means the report did not run. Its error code and message come from the
