@@ -97,6 +97,7 @@ Erro:
             CR_f77GetNomeAtvPeInAp = Trim(rsCGeral.Fields("cadDenominacao").Value) & ""
         End If
 L0:
+        If Not rsCGeral Is Nothing AndAlso rsCGeral.State = ADODB.ObjectStateEnum.adStateOpen Then rsCGeral.Close()
         rsCGeral = Nothing
         Exit Function
 Erro:
@@ -161,6 +162,7 @@ Erro:
             .MontaSet(2)
             While .Retorno = 0
 
+                If RegGrid >= grAtv.Rows Then grAtv.Rows = RegGrid + 1
                 grAtv.Row = RegGrid
                 grAtv.Col = 0
                 grAtv.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
@@ -200,6 +202,7 @@ Erro:
 Erro:
         cont = oErr.CR_TrataErros(Err.Number, ErrorToString(), vbOKOnly, "Exibição da Tela")
         If cont = vbIgnore Then Resume Next
+        grAtv.Redraw = True
         MousePointer = vbDefault
     End Sub
     Private Sub sSetEdicao()
@@ -468,7 +471,7 @@ Erro:
         End With
         ' Cols must be 6 before sMontaCabec or sCarregaGrid run.
         grAtv.Cols = 6
-        ' The row count is fixed here and sCarregaGrid never adds rows. CInt rounds halves to
+        ' The initial row count is set here; sCarregaGrid adds rows when needed. CInt rounds halves to
         ' even, so a height of 1650 gives 7.5, which becomes 8 rows.
         grAtv.Rows = CInt(grAtv.Height / 220)
         grAtv.FixedAlignment(0) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
