@@ -278,6 +278,8 @@ L5:
                 End If
             End With
 
+            lfLoading = True
+
             'Pegando o texto da Ata
             With oBRGDIAta
                 .CodEmpresa = mCodEmpresa
