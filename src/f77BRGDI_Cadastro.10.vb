@@ -268,6 +268,9 @@ L1:
         Loop
 
 L0:
+        If vRs IsNot Nothing AndAlso vRs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            vRs.Close()
+        End If
         vRs = Nothing
         Exit Sub
 L1:
@@ -304,6 +307,9 @@ L1:
         Loop
 
 L0:
+        If vRs IsNot Nothing AndAlso vRs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            vRs.Close()
+        End If
         vRs = Nothing
         Exit Sub
 L1:
@@ -402,7 +408,10 @@ L1:
 
         ' Any failure of this query makes the function return False, not only a missing table.
         vSql = "SELECT * FROM " & pTabela
-        CR77LibLogin.HSIS.BDConexao.Execute(vSql)
+        Dim vRs As ADODB.Recordset = CR77LibLogin.HSIS.BDConexao.Execute(vSql)
+        If vRs IsNot Nothing AndAlso vRs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            vRs.Close()
+        End If
         fSeJaExisteTabela = True
 L0:   'SAIDA
         Exit Function
@@ -476,11 +485,14 @@ L1:   'ERRO
 
         vRs = CR77LibLogin.HSIS.BDConexao.Execute(vSql)
 
-        If vRs.EOF = True Then Exit Sub
+        If vRs.EOF = True Then GoTo L0
 
         txtNro.Text = If(IsDBNull(vRs.Fields("Seq").Value), 1, vRs.Fields("Seq").Value)
 
 L0:
+        If vRs IsNot Nothing AndAlso vRs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            vRs.Close()
+        End If
         Exit Sub
 L1:
         Resume L0
