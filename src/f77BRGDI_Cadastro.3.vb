@@ -48,13 +48,14 @@ Partial Class f77BRGDI_Cadastro
     Private Sub SalvaPresenca()
         Dim iLinha As Short
 
-        ' Row 0 is the header. The first row with a status in column 0 deletes the whole meeting's
-        ' attendance once, keyed by branch, brigade, date and meeting number. The loop exits right
-        ' after, so the rows below are written to an empty set.
+        ' Row 0 is the header. When attendance was changed on screen, the first row with a status
+        ' in column 0 deletes the whole meeting's attendance once, keyed by branch, brigade, date
+        ' and meeting number. The loop exits right after, so the rows below are written to an
+        ' empty set.
         For iLinha = 1 To grdPresencaMembro.Rows - 1
             grdPresencaMembro.Row = iLinha
             grdPresencaMembro.Col = 0
-            If grdPresencaMembro.Text <> "" Then
+            If vMudouPresenca AndAlso grdPresencaMembro.Text <> "" Then
                 With oPresenca
                     .CodEmpresa = HSIS.CodEmpresa
                     .NroFilial = iNroFilial
