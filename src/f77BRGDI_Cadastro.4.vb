@@ -22,6 +22,7 @@ Partial Friend Class f77BRGDI_Cadastro
                 ' Locations depend on the branch, so the list is refused while no branch is set.
                 If iNroFilial = 0 Then
                     Call oErr.CR_Msg(577, vbCritical, "Crítica")
+                    Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
                     Exit Sub
                 End If
 				PL1.Tipo = CRPLst80.crEnumTipoPickList.crLista
@@ -216,6 +217,7 @@ Partial Friend Class f77BRGDI_Cadastro
             sSQL = sSQL & " WHERE ChavePrincipal = '" & Rst.Fields("ChavePrincipal").Value & "'"
             HSIS.BDConexao.Execute(sSQL)
         End If
+        Rst.Close()
 
         ' The picture is cleared and the list reloaded even when no row matched.
         picBoxReunioes.Image = Nothing
@@ -259,6 +261,7 @@ Trata_Erro_cmdRemovAnexoReu:
             sSQL = sSQL & " WHERE ChavePrincipal = '" & Rst.Fields("ChavePrincipal").Value & "'"
             HSIS.BDConexao.Execute(sSQL)
         End If
+        Rst.Close()
 
         picBoxReunioes.Image = Nothing
         Call Me.pCarregaLstAnexoSimulado()
@@ -287,7 +290,7 @@ Trata_Erro_cmdRemovAnexoSimu:
                 ' handler and leaves without writing a file.
                 .CancelError = True
                 .DialogTitle = "Selecione o arquivo de origem"
-                .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)"
+                .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf"
                 ' The suggested name drops the first three characters of the entry, so "03
                 ' ata.pdf" suggests "ata.pdf".
                 .FileName = Mid(lstReuAnexos(0).Text, 4, 200)
@@ -295,7 +298,7 @@ Trata_Erro_cmdRemovAnexoSimu:
 
                 ' The chosen path is lowercased before the file is written.
                 cDiretorioLeitura = LCase(.FileName)
-                Call LCase(Strings.Left(.FileTitle, InStr(.FileTitle, ".") - 1))
+                Call LCase(Strings.Left(.FileTitle, InStr(.FileTitle & ".", ".") - 1))
                 Call LCase(Mid(cDiretorioLeitura, InStr(cDiretorioLeitura, ".") + 1))
             End With
         End If
@@ -321,11 +324,13 @@ Trata_Erro_cmdRemovAnexoSimu:
         RstArquivo = HSIS.BDConexao.Execute(ChPrinc)
 
         ' If there is no stored file, the handler exits without a message.
-        If RstArquivo.EOF Then Exit Sub
+        If RstArquivo.EOF Then RstArquivo.Close() : Exit Sub
 
         ' The first column is ARQ.arquivo. Its bytes are written unchanged in binary mode.
         ByData = RstArquivo.Fields(0).Value()
+        RstArquivo.Close()
 
+        System.IO.File.Delete(cDiretorioLeitura)
         FileOpen(iNroArq, cDiretorioLeitura, OpenMode.Binary)
         FilePut(iNroArq, ByData)
         FileClose(iNroArq)
