@@ -50,7 +50,7 @@ Partial Class f77BRGDI_Cadastro
         ' sSQL_ERR, which shows it and restores the cursor. Vigencia reads as "start year/end
         ' year".
         Report1.SetFormula("Vigencia= '" & Year(CDate(txeDataInicio.FormattedText)) & "/" & Year(CDate(txeDataFim.FormattedText)) & "'", 0)
-        Report1.SetFormula("Reuniao= '" & txtDescRel.Text & "'", 1)
+        Report1.SetFormula("Reuniao= '" & Replace(txtDescRel.Text, "'", "''") & "'", 1)
         Report1.SetFormula("Dia= '" & VB.Day(CDate(mskDataRel.FormattedText)) & "'", 2)
         Report1.SetFormula("Mes= '" & Month(CDate(mskDataRel.FormattedText)) & "'", 3)
         Report1.SetFormula("Ano= '" & Year(CDate(mskDataRel.FormattedText)) & "'", 4)
@@ -67,7 +67,7 @@ Partial Class f77BRGDI_Cadastro
             Relatorio = "brgdi_conv"
             ListaPresenca = CR_fGetDescMembros(Val(txtDescRel.Tag))
 
-            Report1.SetFormula("Presentes= '" & ListaPresenca & "'", 5)
+            Report1.SetFormula("Presentes= '" & Replace(ListaPresenca, "'", "''") & "'", 5)
 
         ElseIf optRelatorios(1).Value Then
             sFormula = sFormula & " AND {SAU_BRGDI_REUNIAO.NroReuniao} = " & Val(txtDescRel.Tag)
@@ -82,9 +82,9 @@ Partial Class f77BRGDI_Cadastro
             DescricaoPauta = CR_fGetDescReuniaoPauta(Val(txtDescRel.Tag))
             DescricaoAta = CR_fGetDescReuniaoAta(Val(txtDescRel.Tag))
 
-            Report1.SetFormula("Presentes= '" & ListaPresenca & "'", 5)
-            Report1.SetFormula("pauta= '" & DescricaoPauta & "'", 6)
-            Report1.SetFormula("TextoATA= '" & DescricaoAta & "'", 7)
+            Report1.SetFormula("Presentes= '" & Replace(ListaPresenca, "'", "''") & "'", 5)
+            Report1.SetFormula("pauta= '" & Replace(DescricaoPauta, "'", "''") & "'", 6)
+            Report1.SetFormula("TextoATA= '" & Replace(DescricaoAta, "'", "''") & "'", 7)
 
         ElseIf optRelatorios(3).Value Then
             sFormula = sFormula & " AND {SAU_BRGDI_SIMULADO.SeqSimulado} = " & Val(txtDescRel.Tag)
@@ -264,7 +264,7 @@ sSQL_ERR:
         Dim oCmd As New ADODB.Command
 
         With oCmd
-            .ActiveConnection.ConnectionString = HSIS.BDConexao.ConnectionString
+            .ActiveConnection = HSIS.BDConexao
             .CommandType = ADODB.CommandTypeEnum.adCmdText
             .Prepared = True
         End With
@@ -304,6 +304,7 @@ sSQL_ERR:
             pDataRet = "" & oRs.Fields("DataBanco").Value
             pHoraRet = "" & oRs.Fields("HoraBanco").Value
         End If
+        oRs.Close()
 
         BuscaDataHoraBanco = 0
 
