@@ -727,7 +727,11 @@ ErrorHandler:
         sSQL = sSQL & " SELECT * FROM MATRICULA_EXTERNA MATRICULA_EXTERNA"
         sSQL = sSQL & " INNER JOIN SAU_BRGDI_MEMBRO SAU_BRGDI_MEMBRO ON SAU_BRGDI_MEMBRO.CodPessoa = MATRICULA_EXTERNA.mteCodPessoa"
         sSQL = sSQL & " INNER JOIN SAU_BRGDI_CADAUX SAU_BRGDI_CADAUX ON SAU_BRGDI_CADAUX.CodDesc = SAU_BRGDI_MEMBRO.CodFuncao"
+        sSQL = sSQL & " AND SAU_BRGDI_CADAUX.TipoCad = 'Função/Cargo do Brigadista'"
         sSQL = sSQL & " INNER JOIN SAU_BRGDI_PRESENCA SAU_BRGDI_PRESENCA ON SAU_BRGDI_PRESENCA.CodPessoa = MATRICULA_EXTERNA.mteCodPessoa"
+        sSQL = sSQL & " AND SAU_BRGDI_PRESENCA.codEmpresa = SAU_BRGDI_MEMBRO.codEmpresa"
+        sSQL = sSQL & " AND SAU_BRGDI_PRESENCA.NroFilial = SAU_BRGDI_MEMBRO.NroFilial"
+        sSQL = sSQL & " AND SAU_BRGDI_PRESENCA.codBrigada = SAU_BRGDI_MEMBRO.codBrigada"
         sSQL = sSQL & " INNER JOIN PESSOA_FISICA PESSOA_FISICA ON PESSOA_FISICA.pfiCodPessoa = MATRICULA_EXTERNA.mteCodPessoa"
         sSQL = sSQL & " WHERE SAU_BRGDI_MEMBRO.codEmpresa = '" & Replace(HSIS.CodEmpresa, "'", "''") & "'"
         sSQL = sSQL & " AND SAU_BRGDI_MEMBRO.NroFilial = " & iNroFilial
