@@ -39,6 +39,7 @@ Private Sub pMontaSeqReuniao()
   oRs = HSIS.BDConexao.Execute(sSQL)
   If Not oRs.EOF Then
     iSeqCalendarioAtu = If(IsDBNull(oRs("Seq").Value), 1, oRs("Seq").Value)
+    oRs.Close()
     oRs = Nothing
     '-Pega lançto de reunião
     sSQL = ""
@@ -52,6 +53,8 @@ Private Sub pMontaSeqReuniao()
       iSeqReuniaoAtu = If(IsDBNull(oRs("Seq").Value), 1, oRs("Seq").Value)
     End If
   End If
+  oRs.Close()
+  oRs = Nothing
 
   ' Equal values give the same number either way.
   If iSeqCalendarioAtu > iSeqReuniaoAtu Then
