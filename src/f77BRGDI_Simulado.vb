@@ -98,6 +98,7 @@ Partial Friend Class f77BRGDI_Simulado
             Case "CANCELA"
                 sLimpaTela()
                 lfModoEdicao = False
+                lfCancela = True
         End Select
 sai_clicado:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
@@ -166,9 +167,11 @@ erro_clicado:
     End Sub
     Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
         ' The description is handed back whatever the box holds when the form closes, including
-        ' edits never saved and the empty text left by CANCELA. This runs before On Error Resume
+        ' edits never saved, unless CANCELA left it empty. This runs before On Error Resume
         ' Next, so a failure here is not suppressed.
-        My.Forms.f77BRGDI_Cadastro.P_DescricaoSimulado = txObserv.Text
+        If lfCancela = False Or txObserv.Text <> "" Then
+            My.Forms.f77BRGDI_Cadastro.P_DescricaoSimulado = txObserv.Text
+        End If
         '---
         On Error Resume Next
         oBrigada = Nothing
