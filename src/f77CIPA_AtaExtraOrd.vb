@@ -280,7 +280,7 @@ Trata_Erro:
 		
 		oCIPAAtaExtra = Nothing
 		
-		My.Forms.f77CIPA_ReuOrd = Nothing
+		My.Forms.f77CIPA_AtaExtraOrd = Nothing
 		
 		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		
