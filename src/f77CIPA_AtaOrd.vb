@@ -414,7 +414,7 @@ TrataErro:
         On Error Resume Next
 
         oCIPAReuOrd = Nothing
-        My.Forms.f77CIPA_ReuOrd = Nothing
+        My.Forms.f77CIPA_AtaOrd = Nothing
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
     End Sub
 
