@@ -314,9 +314,9 @@ L1:
 
 					.CustoAtividade = CDbl(txtCusto.Text)
 					' The responsible member's code is read from the combo text as five characters
-					' starting at position 99. CInt raises if they are not digits, and the error
+					' starting at position 100. CInt raises if they are not digits, and the error
 					' goes to L6.
-					.CodPessoa = CInt(Mid(cboResponsavel.Text, 99, 5))
+					.CodPessoa = CInt(Mid(cboResponsavel.Text, 100, 5))
 
 					' Notes are stored in four parts of 250 characters. With the 999-character
 					' limit, Obs1 holds 1-250, Obs2 251-500, Obs3 501-750 and Obs4 751-999.
