@@ -452,13 +452,14 @@ Private Sub sMostraTela()
             Me.frResponsaveis.Enabled = True
 
             For iInd = 0 To Me.cbFilial.ListCount - 1
-                If CShort(Me.cbFilial.List(iInd)) = Me.iNroFilial Then
+                If CShort(Val(Me.cbFilial.List(iInd))) = Me.iNroFilial Then
                     Me.cbFilial.ListIndex = iInd
                     Exit For
                 End If
             Next
 
             Me.txNomeResp.Text = .NomeResp
+            Me.lCodPessoa = .CodPessoaResp
             Me.txeDataInicio.Text = CStr(.DataInicio)
             Me.txCargoResp.Text = .CargoResp
 
