@@ -3,6 +3,7 @@ Imports VBLibrary
 Partial Friend Class f77CIPA_Cadastro
     Inherits VBLibrary.VB6Form
     Private lfLoading As Boolean
+    Private lfFillingGrid As Boolean
     Private TabLotac() As String
     Private lsUsrPrivInd As String = ""
     Private liModoEdicao As Short
@@ -100,7 +101,9 @@ Partial Friend Class f77CIPA_Cadastro
                         .Exclui()
                     End With
 
-                    oAudit.CR_Registra("CIPA/Exclui/Cód.: " & txCodCIPA.Text)
+                    If oCipa.Retorno = 0 Then
+                        oAudit.CR_Registra("CIPA/Exclui/Cód.: " & txCodCIPA.Text)
+                    End If
 
                 End If
 
@@ -264,6 +267,8 @@ TrataErro:
         grCIPA.Rows = 1
         grCIPA.Rows = grCIPA.Height / 230
 
+        lfFillingGrid = True
+
         With oCipa
             .CodEmpresa = HSIS.CodEmpresa
             .TotalSet = True
@@ -303,6 +308,7 @@ TrataErro:
 
 
 TrataFim:
+        lfFillingGrid = False
         MousePointer = VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 
@@ -344,6 +350,7 @@ TrataErro:
                 txeDataInicio.Text = .DataInicio
                 txeDataFim.Text = .DataFim
 
+                liModoEdicao = 0
                 frEdicao.Caption = "Edição"
                 frEdicao.Enabled = True
                 ' The code is the key of the loaded record, so it cannot be changed while editing.
@@ -389,6 +396,7 @@ TrataErro:
 
 
     Private Sub grCIPA_Click() Handles grCIPA.Click
+        If lfFillingGrid Then Exit Sub
         With grCIPA
             .Col = 0
 
