@@ -60,7 +60,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			If Not VBLibrary.VB6Methods.IsDate6(txtDataEditalComissao.FormattedText) Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a data de emissão do edital de constituição da comissão eleitoral!", MsgBoxStyle.Information, Nothing)
 				txtDataEditalComissao.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			sNomeTabelaAuxiliar = "cipa_Edital_Comissao"
@@ -69,7 +69,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			
 			' In each branch the second argument is the formula's slot position, counted from 0
 			' within that document.
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			' Day, month and year go out as separate text formulas. Day and Month give plain
 			' integers, so they print without leading zeros.
@@ -88,25 +88,25 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			If Not VBLibrary.VB6Methods.IsDate6(txtDataConvocacao.FormattedText) Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a data de emissão do edital de convocação para a eleição!", MsgBoxStyle.Information, Nothing)
 				txtDataConvocacao.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			If Not VBLibrary.VB6Methods.IsDate6(txtDataInsc.FormattedText) Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a data de inscrição dos candidados para a eleição!", MsgBoxStyle.Information, Nothing)
 				txtDataInsc.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			If txtLocalEleicao.Text = "" Then
 				VBLibrary.VB6Methods.MsgBox6("Informe o local onde será realizada a incrição dos candidatos!", MsgBoxStyle.Information, Nothing)
 				txtLocalEleicao.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			If txtHrconvocacao.Text = "" Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a hora que será realizada a inscrição dos candidatos!", MsgBoxStyle.Information, Nothing)
 				txtHrconvocacao.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			sNomeTabelaAuxiliar = "cipa_Edital_Candidatura"
@@ -114,7 +114,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
             sSelect = sSelect & ""
 			
 			
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			Report1.SetFormula("Dia= '" & VB.Day(txtDataConvocacao.FormattedText) & "'", 2)
 			Report1.SetFormula("Mes= '" & VB.Month(txtDataConvocacao.FormattedText) & "'", 3)
@@ -123,7 +123,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			
 			
 			Report1.SetFormula("Responsavel= '" & CR77Lib.oModObj.CR_fGetResponCipa(CR77LibLogin.HSIS.CodEmpresa, iNroFilial) & "'", 6)
-			Report1.SetFormula("LocalInscricao= '" & UCase(txtLocalEleicao.Text) & "'", 7)
+			Report1.SetFormula("LocalInscricao= '" & Replace(UCase(txtLocalEleicao.Text), "'", "''") & "'", 7)
 			
 			
 			' Unlike the dates above, the hour is checked only for being non-empty, and the
@@ -137,25 +137,25 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			If Not VBLibrary.VB6Methods.IsDate6(txtdataFicha.FormattedText) Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a data de emissão da ficha de inscrição do candidato!", MsgBoxStyle.Information, Nothing)
 				txtdataFicha.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			If Not VBLibrary.VB6Methods.IsDate6(txtIniFicha.FormattedText) Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a data inicial do periodo de inscrição!", MsgBoxStyle.Information, Nothing)
 				txtIniFicha.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			If Not VBLibrary.VB6Methods.IsDate6(txtFimFicha.FormattedText) Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a data final do periodo de inscrição!", MsgBoxStyle.Information, Nothing)
 				txtFimFicha.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			sNomeTabelaAuxiliar = "cipa_Ficha_candidato"
 
             sSelect = sSelect & ""
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			' The "long date" text follows the machine's regional settings.
 			Report1.SetFormula("DataFicha= '" & VBLibrary.VB6Methods.Format6(txtdataFicha.FormattedText, "long date", 0, 0) & "'", 2)
@@ -168,7 +168,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			If txtEleicao.Text = "" Then
 				VBLibrary.VB6Methods.MsgBox6("Informe o local onde será realizada a votação!", MsgBoxStyle.Information, Nothing)
 				txtEleicao.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			sNomeTabelaAuxiliar = "cipa_Edital_Eleicao"
@@ -177,11 +177,11 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			' the installation minutes select the opposite set (<> 1).
 			sSelect = sSelect & " AND {SAU_CIPA_MEMBRO.cipSituacao} = 1 "
 
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			' This notice carries the printing day's date, not a date typed on the form.
 			Report1.SetFormula("DataDia= '" & VBLibrary.VB6Methods.Format6(Today, "long date", 0, 0) & "'", 2)
-			Report1.SetFormula("Eleicao= '" & UCase(txtEleicao.Text) & "'", 3)
+			Report1.SetFormula("Eleicao= '" & Replace(UCase(txtEleicao.Text), "'", "''") & "'", 3)
 			Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 4)
 			
 			Report1.SetFormula("Responsavel= '" & CR77Lib.oModObj.CR_fGetResponCipa(CR77LibLogin.HSIS.CodEmpresa, iNroFilial) & "'", 5)
@@ -192,7 +192,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 
             sSelect = sSelect & ""
 			
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 3)
 			
@@ -213,7 +213,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 
             sSelect = sSelect & ""
 			
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			
 			Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 2)
@@ -223,13 +223,13 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			If txtHrIni.Text = "" Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a hora de inicio da eleição!", MsgBoxStyle.Information, Nothing)
 				txtHrIni.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			If txtHrFim.Text = "" Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a hora de fim da eleição!", MsgBoxStyle.Information, Nothing)
 				txtHrFim.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			' Only the turnout is checked as numeric. Blank and null votes below go to the report
@@ -237,28 +237,28 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			If Not VBLibrary.VB6Methods.IsNumeric6(txtPresenca.Text) Then
 				VBLibrary.VB6Methods.MsgBox6("Informe o número de colaboradores que comparecerm a eleição!", MsgBoxStyle.Information, Nothing)
 				txtPresenca.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			sNomeTabelaAuxiliar = "cipa_Edital_Ata_Eleicao"
 
             sSelect = sSelect & ""
 			
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			Report1.SetFormula("HrIni= '" & txtHrIni.FormattedText & "'", 2)
 			Report1.SetFormula("HrFim= '" & txtHrFim.FormattedText & "'", 3)
 			
-			Report1.SetFormula("Presenca= '" & txtPresenca.Text & "'", 4)
-			Report1.SetFormula("Ocorrencia= '" & UCase(txtOcorrencia.Text) & "'", 5)
+			Report1.SetFormula("Presenca= '" & Replace(txtPresenca.Text, "'", "''") & "'", 4)
+			Report1.SetFormula("Ocorrencia= '" & Replace(UCase(txtOcorrencia.Text), "'", "''") & "'", 5)
 			
 			' txtDataVotacao is not checked in this branch. A value that is not a date makes Day
 			' raise, and the run ends in TrataErro.
 			Report1.SetFormula("Dia= '" & VB.Day(txtDataVotacao.FormattedText) & "'", 6)
 			Report1.SetFormula("Mes= '" & VB.Month(txtDataVotacao.FormattedText) & "'", 7)
 			Report1.SetFormula("Ano= '" & VB.Year(txtDataVotacao.FormattedText) & "'", 8)
-			Report1.SetFormula("Brancos= '" & txVotosBrancos.Text & "'", 9)
-			Report1.SetFormula("Nulos= '" & txVotosNulos.Text & "'", 10)
+			Report1.SetFormula("Brancos= '" & Replace(txVotosBrancos.Text, "'", "''") & "'", 9)
+			Report1.SetFormula("Nulos= '" & Replace(txVotosNulos.Text, "'", "''") & "'", 10)
 			Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 11)
 			
 		ElseIf opProcEleitoral(8).Value = True Then 
@@ -268,7 +268,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			
 			sSelect = sSelect & " AND {SAU_CIPA_MEMBRO.cipSituacao} <> 1 "
 
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			Report1.SetFormula("Dia= '" & VB.Day(txtDataVotacao.FormattedText) & "'", 2)
 			Report1.SetFormula("Mes= '" & VB.Month(txtDataVotacao.FormattedText) & "'", 3)
@@ -284,25 +284,25 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			If Not VBLibrary.VB6Methods.IsDate6(txtDataAta.FormattedText) Then
 				VBLibrary.VB6Methods.MsgBox6("Informe a data da ata de treinamento da CIPA!", MsgBoxStyle.Information, Nothing)
 				txtDataAta.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			If txtTreinamento.Text = "" Then
 				VBLibrary.VB6Methods.MsgBox6("Informe o periodo do treinamento da CIPA!", MsgBoxStyle.Information, Nothing)
 				txtTreinamento.SetFocus()
-				Exit Sub
+				GoTo Fim
 			End If
 			
 			sNomeTabelaAuxiliar = "cipa_Ata_treinamento"
 
             sSelect = sSelect & ""
 			
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			Report1.SetFormula("Dia= '" & VB.Day(txtDataAta.FormattedText) & "'", 2)
 			Report1.SetFormula("Mes= '" & VB.Month(txtDataAta.FormattedText) & "'", 3)
 			Report1.SetFormula("Ano= '" & VB.Year(txtDataAta.FormattedText) & "'", 4)
-			Report1.SetFormula("Treinamento= '" & txtTreinamento.Text & "'", 5)
+			Report1.SetFormula("Treinamento= '" & Replace(txtTreinamento.Text, "'", "''") & "'", 5)
 			
 			Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 6)
 			
@@ -313,7 +313,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 			
 			sSelect = sSelect & " AND {SAU_CIPA_MEMBRO.cipSituacao} <> 1 "
 
-			Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+			Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 			Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 			Report1.SetFormula("Dia= '" & VB.Day(txeDataInicio.FormattedText) & "'", 2)
 			Report1.SetFormula("Mes= '" & VB.Month(txeDataInicio.FormattedText) & "'", 3)
@@ -334,7 +334,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
                 sSelect = sSelect & ""
 				
 				
-				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 				
 				Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 2)
@@ -346,7 +346,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
                 sSelect = sSelect & ""
 				
 				
-				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 				
 				Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 2)
@@ -357,7 +357,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 
                 sSelect = sSelect & ""
 				
-				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 				Report1.SetFormula("DataFicha= '" & VBLibrary.VB6Methods.Format6(txeDataInicio.FormattedText, "long date", 0, 0) & "'", 2)
 				Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 3)
@@ -368,7 +368,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 				If Not VBLibrary.VB6Methods.IsDate6(txtDataReuOrd.FormattedText) Then
 					VBLibrary.VB6Methods.MsgBox6("Informe a data de realização da reunião ordinária!", MsgBoxStyle.Information, Nothing)
 					txtDataReuOrd.SetFocus()
-					Exit Sub
+					GoTo Fim
 				End If
 				
 				sNomeTabelaAuxiliar = "cipa_Edital_Convocacao"
@@ -379,7 +379,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 				' the actual date (croDataReuniaoEfetiva).
 				sSelect = sSelect & " AND {SAU_CIPA_REUNIAO_ORD.croDataReuniao} = Date(" & VBLibrary.VB6Methods.Format6(txtDataReuOrd.FormattedText, "yyyy,mm,dd", 0, 0) & ")"
 				
-				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 				
 				Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 2)
@@ -389,14 +389,14 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 				If Not VBLibrary.VB6Methods.IsDate6(txtDataReuOrd.FormattedText) Then
 					VBLibrary.VB6Methods.MsgBox6("Informe a data de realização da reunião ordinária!", MsgBoxStyle.Information, Nothing)
 					txtDataReuOrd.SetFocus()
-					Exit Sub
+					GoTo Fim
 				End If
 				
 				sNomeTabelaAuxiliar = "cipa_Controle_Reuniao"
 
 				sSelect = sSelect & " AND {SAU_CIPA_REUNIAO_ORD.croDataReuniaoEfetiva} = Date(" & VBLibrary.VB6Methods.Format6(txtDataReuOrd.FormattedText, "yyyy,mm,dd", 0, 0) & ")"
 				
-				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 				
 				Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 2)
@@ -406,14 +406,14 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 				If Not VBLibrary.VB6Methods.IsDate6(txtDataReuOrd.FormattedText) Then
 					VBLibrary.VB6Methods.MsgBox6("Informe a data de realização da reunião ordinária!", MsgBoxStyle.Information, Nothing)
 					txtDataReuOrd.SetFocus()
-					Exit Sub
+					GoTo Fim
 				End If
 				
 				sNomeTabelaAuxiliar = "cipa_Ata_Ordinaria"
 
 				sSelect = sSelect & " AND {SAU_CIPA_REUNIAO_ORD.croDataReuniaoEfetiva} = Date(" & VBLibrary.VB6Methods.Format6(txtDataReuOrd.FormattedText, "yyyy,mm,dd", 0, 0) & ")"
 				
-				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 				Report1.SetFormula("Dia= '" & VB.Day(txtDataReuOrd.FormattedText) & "'", 2)
 				Report1.SetFormula("Mes= '" & VB.Month(txtDataReuOrd.FormattedText) & "'", 3)
@@ -435,14 +435,14 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 				If Not VBLibrary.VB6Methods.IsDate6(txtDataReuOrd.FormattedText) Then
 					VBLibrary.VB6Methods.MsgBox6("Informe a data de realização da reunião extraordinária!", MsgBoxStyle.Information, Nothing)
 					txtDataReuOrd.SetFocus()
-					Exit Sub
+					GoTo Fim
 				End If
 				
 				sNomeTabelaAuxiliar = "cipa_Ata_Extraordinaria"
 
 				sSelect = sSelect & " AND {SAU_CIPA_REUNIAO_EXTR_ATA.CREDATAREUNIAO} = Date(" & VBLibrary.VB6Methods.Format6(txtDataReuOrd.FormattedText, "yyyy,mm,dd", 0, 0) & ")"
 				
-				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 				Report1.SetFormula("Dia= '" & VB.Day(txtDataReuOrd.FormattedText) & "'", 2)
 				Report1.SetFormula("Mes= '" & VB.Month(txtDataReuOrd.FormattedText) & "'", 3)
@@ -465,7 +465,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
 				
                 sSelect = sSelect & ""
 				
-				Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.SetFormula("maskImpLot= '" & sLinha & "'", 1)
 				Report1.SetFormula("Vigencia= '" & VB.Year(txeDataInicio.FormattedText) & "/" & VB.Year(txeDataFim.FormattedText) & "'", 3)
 			End If
