@@ -11,7 +11,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
     Inherits VBLibrary.VB6Form
 
 #Region "Declaracoes do VB6"
-	
+	Private lfFillingGrid As Boolean
 #End Region
 
     Private Sub Form_Load() Handles MyBase.Load
@@ -89,6 +89,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         grCIPA.Rows = 1
         grCIPA.Rows = CDbl(grCIPA.Height / 230)
 
+        lfFillingGrid = True
         With oCipa
             .CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
 
@@ -125,6 +126,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         End With
 
 Trata_Sai:
+        lfFillingGrid = False
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 
@@ -212,6 +214,7 @@ Trata_Erro:
 
         End With
 
+        liModoEdicao = 0
         With frEdicao
             .Caption = "Edição"
             .Enabled = True
@@ -368,6 +371,7 @@ Trata_Erro:
             lsCmd = lsCmd & " AND hfgFimUsofruicao >= " & CR77Lib.oLib.CR_fFormatData(Me.txtDataVotacao.FormattedText, CR77LibLogin.HSIS.BDClasse)
             RecsetAux = CR77LibLogin.HSIS.BDConexao.Execute(lsCmd, , 0)
             If RecsetAux.EOF = False Then liBool = False
+            RecsetAux.Close()
             RecsetAux = Nothing
 
 
@@ -379,6 +383,7 @@ Trata_Erro:
             lsCmd = lsCmd & " AND hafDataRetorno >= " & CR77Lib.oLib.CR_fFormatData(Me.txtDataVotacao.FormattedText, CR77LibLogin.HSIS.BDClasse)
             RecsetAux = CR77LibLogin.HSIS.BDConexao.Execute(lsCmd, , 0)
             If RecsetAux.EOF = False Then liBool = False
+            RecsetAux.Close()
             RecsetAux = Nothing
 
 
@@ -399,6 +404,7 @@ Trata_Erro:
         RecsetAfast = Nothing
 
 Trata_Sai:
+        If Not RecsetAfast Is Nothing AndAlso RecsetAfast.State = ADODB.ObjectStateEnum.adStateOpen Then RecsetAfast.Close()
         lfLoading = False
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
@@ -455,7 +461,7 @@ Trata_Erro:
     End Sub
 
     Private Sub grCIPA_Click() Handles grCIPA.Click
-
+        If lfFillingGrid Then Exit Sub
         With grCIPA
             .Col = 0
             ' Clicking an empty row opens the search instead of loading a CIPA.
@@ -613,6 +619,7 @@ Trata_Erro:
                 plsCmd = plsCmd & " AND (cipESTipoMembro = 2 OR cipESTipoMembro = 4) "
             End If
 
+            If Not RecsetAux Is Nothing Then RecsetAux.Close()
             RecsetAux = CR77LibLogin.HSIS.BDConexao.Execute(plsCmd, , 0)
 
             If Not RecsetAux.EOF Then
