@@ -51,6 +51,7 @@ Partial Class f77CIPA_CadastroNewAtual
                 ' none is chosen.
                 If iNroFilial = 0 Then
                     oErr.CR_Msg(577, 16, "Crítica")
+                    MousePointer = 0
                     Exit Sub
                 End If
 
@@ -201,15 +202,17 @@ Partial Class f77CIPA_CadastroNewAtual
                 If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crDel, 0) Then
                     Exit Sub
                 End If
-                ' The audit entry is written only when the user confirms; Cancel is pressed either
-                ' way so the screen leaves edit mode.
+                ' The audit entry is written only when the user confirms and the deletion succeeds;
+                ' Cancel is pressed either way so the screen leaves edit mode.
                 If oErr.CR_Msg(12, 292, "Exclusão") = vbYes Then
                     With oCipa
                         .CodEmpresa = HSIS.CodEmpresa
                         .CodCIPA = txCodCIPA.Text
                         .Exclui()
                     End With
-                    oAudit.CR_Registra("CIPA/Exclui/Cód.: " & txCodCIPA.Text)
+                    If oCipa.Retorno = 0 Then
+                        oAudit.CR_Registra("CIPA/Exclui/Cód.: " & txCodCIPA.Text)
+                    End If
                 End If
                 CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBCancelar)
 
