@@ -306,7 +306,7 @@ L1:
                     iRet2 = CShort(.BuscaChave())
                     .Salva(lfModoEdicao)
 
-                    If optInscrito.Value Then
+                    If .Retorno = 0 AndAlso optInscrito.Value Then
                         If VB6Methods.MsgBox6("Deseja imprimir o comprovante de inscrição do candidato?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then
                             sImprime()
                         End If
@@ -408,7 +408,7 @@ L7:
                   " AND {SAU_CIPA.cipCodCipa} = '" & O_SAU.P_cipCodCIPA & "'" & _
                   " and {SAU_CIPA_MEMBRO.cipNroSeq} = " & Me.txtNumero.Text
 
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0S)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0S)
         Report1.SetFormula("DataFicha= '" & VB6Methods.Format6(Today, "long date") & "'", 1S)
 
 
@@ -547,7 +547,7 @@ L1:
 
         oMat = Nothing
         oCIPAM = Nothing
-        My.Forms.f77CIPA_Membros = Nothing
+        My.Forms.f77CIPA_Candidatos = Nothing
 
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
     End Sub
