@@ -337,7 +337,7 @@ trata_erro:
                         .CodPessoa = lCodPessoa
                         .Exclui()
                         If .Retorno = 0 Then
-                            CR77Lib.oAudit.CR_Registra("Membros da CIPA/Exclui/Matr.: " & lMatricula)
+                            CR77Lib.oAudit.CR_Registra("Comissão Eleitoral da CIPA/Exclui/Matr.: " & lMatricula)
                             Call sCarregaMatriculas()
                             CRTBAR1.CR_ClicaBotao(7)
                             lfModoEdicao = 0
@@ -425,7 +425,7 @@ Trata_Erro:
         On Error Resume Next
         oMat = Nothing
         oCIPAComiEle = Nothing
-        My.Forms.f77CIPA_Membros = Nothing
+        My.Forms.f77CIPA_ComiEle = Nothing
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
     End Sub
 End Class
