@@ -69,7 +69,9 @@ Partial Class f77CIPA_Cronograma
 
             ' Row 0 holds the headers set in Form_Load, so records start at row 1.
             iCont = 1
-            ' Retorno 0 means a record is positioned. An empty set leaves the grid as it was.
+            grid.Rows = 1
+            grid.Rows = 20
+            ' Retorno 0 means a record is positioned. An empty set leaves only empty rows.
             Do While .Retorno = 0
                 grid.Row = iCont
                 grid.Col = 0
@@ -91,6 +93,8 @@ Partial Class f77CIPA_Cronograma
                 grid.CellAlignment = MSFlexGridLib.AlignmentSettings.flexAlignCenterTop
                 If .AtivRealizada = 1 Then
                     grid.Text = "Sim"
+                    grid.CellForeColor = grid.ForeColor
+                    grid.CellFontBold = False
                 Else
                     grid.Text = "Não"
                     grid.CellForeColor = Color.Red
