@@ -93,6 +93,7 @@ Friend Class f77CIPA_Dimen
 		End If
 		
 L0: 
+		If Not rs Is Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
 		rs = Nothing
 		Exit Function
 		
@@ -106,9 +107,9 @@ L1:
 
         On Error GoTo L1
 
-        ' Shrinking to 7 rows first drops rows added for a longer earlier list before sizing to
+        ' Shrinking to the header row first drops every row of an earlier list before sizing to
         ' the grid height.
-        Me.grid.Rows = 7
+        Me.grid.Rows = 1
         Me.grid.Rows = Me.grid.Height / 230
 
         With oCIPADimen
@@ -466,7 +467,7 @@ L6:
 		'-> Trata do Destroy do Objeto Instaciado
 		oCIPADimen = Nothing
 		
-        My.Forms.f77CIPA_Cronograma = Nothing
+        My.Forms.f77CIPA_Dimen = Nothing
 
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
 
