@@ -42,11 +42,14 @@ Friend Class f77CIPA_Presenca
 	
 	''' <summary>
 	''' Lists every ordinary meeting of the current company and CIPA, reading records until Retorno
-	''' is no longer 0. Rows already in the grid are not cleared here.
+	''' is no longer 0. Rows already in the grid are cleared first.
 	''' </summary>
 	Private Sub sCarregaGrid()
 		On Error GoTo Trata_Erro
 		Dim iLinha As Short
+		
+		grid.Rows = 1
+		grid.Rows = 14
 		
 		
 		With oCIPAReuOrd
@@ -182,6 +185,10 @@ Trata_Erro:
 					x = .BuscaChave()
 					.Salva(lfModoEdicao)
 					If .Retorno = 0 Then
+						lMatricula = -1
+						oMat.CodPessoa = lCodPessoa
+						oMat.BuscaPessoa()
+						If oMat.Retorno = 0 Then lMatricula = oMat.NroMatrExterno
 						CR77Lib.oAudit.CR_Registra("Presença dos membros da CIPA nas Reuniões/" & If(lfModoEdicao = 1, "Inclui", "Edita") & "/Matr.: " & lMatricula)
 						' Reloads the member grid so the presence column shows the saved record.
 						Call sCarregaMatriculas()
@@ -199,6 +206,10 @@ Trata_Erro:
 				If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadCipas, CRSegMgr80.crEnumPrivilegios.crExclui, 0) Then
 					Exit Sub
 				End If
+				If lDataReuOrd Is Nothing Then
+					VBLibrary.VB6Methods.MsgBox6("Selecione uma reunião!", MsgBoxStyle.Information, Nothing)
+					Exit Sub
+				End If
 				MousePointer = 11
 				lResp = CR77Lib.oErr.CR_Msg(12, 292, "Exclusão")
 				' 6 is the standard Yes answer of a message box; any other answer leaves without
@@ -209,8 +220,8 @@ Trata_Erro:
 				With oCIPAReuOrd
 					.CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
 					.CodCIPA = O_SAU.P_cipCodCIPA
-					' DataReuniao is not set here. The meeting deleted is whichever date the
-					' object last held, normally the one loaded by sBuscaReuOrd.
+					' The meeting deleted is the one last picked in the grid.
+					.DataReuniao = lDataReuOrd
 					.Exclui()
 					If .Retorno = 0 Then
 						CR77Lib.oAudit.CR_Registra("Reuniões Ordinárias da CIPA/Exclui/Matr.: " & .DataReuniao)
@@ -340,7 +351,7 @@ Trata_Erro:
 	
 	''' <summary>
 	''' Besides filling matrícula and name, this overwrites lCodPessoa, the member that save and
-	''' double click act on. After a member grid reload it holds the last member read, or -1.
+	''' double click act on. sCarregaMatriculas restores the selected member after a reload.
 	''' </summary>
 	Private Sub sBuscaPessoa(ByVal pCodPessoa As Integer)
 		On Error Resume Next
@@ -365,6 +376,7 @@ Trata_Erro:
 	Private Sub sCarregaMatriculas()
 		On Error GoTo Trata_Erro
 		Dim iLinha As Short
+		Dim lCodSel As Integer = lCodPessoa
 		
 		grdMembros.Rows = 1
 		grdMembros.Rows = 14
@@ -408,6 +420,7 @@ Trata_Erro:
 		End With
 		
 Trata_Saida: 
+		lCodPessoa = lCodSel
 		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		
 		Exit Sub
@@ -420,7 +433,7 @@ Trata_Erro:
 		On Error Resume Next
 		'Class Módulo
 		oCIPAReuOrd = Nothing
-		f77CIPA_ReuOrd = Nothing
+		My.Forms.f77CIPA_Presenca = Nothing
 		oCIPAPres = Nothing
 		oMat = Nothing
 		
@@ -432,7 +445,9 @@ Trata_Erro:
 		txtMembro.Text = ""
 		txtMembro.Tag = ""
 		optJustificaSim.Value = False
+		optJustificaNao.Value = False
 		optPresenteSim.Value = False
+		optPresenteNao.Value = False
 		txtJustObs.Text = ""
 	End Sub
 	
@@ -547,6 +562,9 @@ Trata_Erro:
 		If lCodPessoa = 0 Then
 			GoTo Trata_Saida
 		End If
+		If Not CR77Lib.CR_f76ChecaUsrPriv(O_SAU.O_Priv.CadCipas, CRSegMgr80.crEnumPrivilegios.crInclui, 0) Then
+			GoTo Trata_Saida
+		End If
 		
 		With oCIPAPres
 			.CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
@@ -565,7 +583,12 @@ Trata_Erro:
 			End If
 			x = .BuscaChave
 			.Salva(lfModoEdicao)
-			Call sCarregaMatriculas()
+			If .Retorno = 0 Then
+				lfModoEdicao = 2
+				Call sCarregaMatriculas()
+			ElseIf .Retorno > 2 Then
+				CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+			End If
 		End With
 		
 Trata_Saida: 
@@ -635,9 +658,9 @@ Trata_Erro:
 		frmJustificativa.Enabled = True
 		optJustificaSim.Enabled = True
 		optJustificaNao.Enabled = True
-		' Marking absent defaults to a justified absence, which enables the note box. Save then
+		' Marking absent by hand defaults to a justified absence, which enables the note box. Save then
 		' refuses an empty note.
-		optJustificaSim.Value = True
+		If Not lfLoading Then optJustificaSim.Value = True
 		
 		If Not lfLoading Then
 			CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.cr_tb_SALVA, CRToolBar80.crEnumTBBotaoStatus.cr_tbb_HABILITADO)
