@@ -83,6 +83,9 @@ Partial Friend Class f77CIPA_ReuOrd
 
             Dim lnLin As Short
 
+            grid.Rows = 1
+            grid.Rows = 14
+
             lnLin = 1
             Do While .Retorno = 0
                 grid.Row = lnLin
