@@ -15,6 +15,7 @@ Friend Class f77CNES
 	
 	Private lfModoEdicao As Short
 	Private lfLoading As Boolean
+	Private lfBuscando As Boolean
 	
 	Private Sub sBuscaCNES()
 		On Error GoTo Trata_Erro
@@ -32,6 +33,7 @@ Friend Class f77CNES
 		End With 
 		
 		With oCadCNES
+			lfBuscando = True
 			.TotalSet = True
 			Call .MontaSet()
 			' Row 0 holds the column headings, so data starts at row 1.
@@ -65,6 +67,7 @@ Friend Class f77CNES
 		End With 
 		
 Sai:
+		lfBuscando = False
 		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		Exit Sub
 		
@@ -373,6 +376,7 @@ Trata_Erro:
 	End Sub
 	
 	Private Sub grCNES_Click() Handles grCNES.Click
+		If lfBuscando Then Exit Sub
 		
 		With grCNES
 			.Col = 0
@@ -403,6 +407,7 @@ Trata_Erro:
 	End Sub
 	
 	Private Sub grCNES_DblClick() Handles grCNES.DblClick
+		If lfBuscando Then Exit Sub
 		
 		With grCNES
 			.Col = 0
