@@ -22,11 +22,11 @@ Partial Friend Class F77CUP_Cadastro
             With CommonDialog1
                 .CancelError = True
                 .DialogTitle = "Selecione o arquivo de origem"
-                .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg)|*.bmp;*.gif;*.jpg;*.jpeg)"
+                .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg)|*.bmp;*.gif;*.jpg;*.jpeg"
                 .FileName = Mid(lstReuAnexos.Text, 4, 200)
                 .Action = 1
                 sArquivo = LCase(.FileName)
-                sNomeArquivo = LCase(Strings.Left(.FileTitle, InStr(.FileTitle, ".") - 1))
+                sNomeArquivo = LCase(Strings.Left(.FileTitle, InStr(.FileTitle & ".", ".") - 1))
                 sExtensao = LCase(Mid(sArquivo, InStr(sArquivo, ".") + 1))
             End With
         End If
@@ -45,6 +45,7 @@ Partial Friend Class F77CUP_Cadastro
         If Not rs.EOF Then
             bConteudo = VB6Support.CloneArray6(rs.Fields(0).Value)
 
+            System.IO.File.Delete(sArquivo)
             VB6FileMethods.FileOpen6(iArq, sArquivo, OpenMode.Binary, OpenAccess.Default, OpenShare.Default, -1)
             VB6FileMethods.FilePut6(iArq, bConteudo, -1, False, False)
             VB6FileMethods.FileClose6(iArq)
@@ -55,6 +56,7 @@ Partial Friend Class F77CUP_Cadastro
 Fim_command1_click:
         Exit Sub
 Err_command1_click:
+        VB6FileMethods.FileClose6(iArq)
         Resume Fim_command1_click
 
     End Sub
@@ -118,6 +120,7 @@ Err_command1_click:
                 lfLoading = False
 
             Case "EXCLUI"
+                If Not CR_f76ChecaUsrPriv((lsUsrPrivInd), CRSegMgr80.crEnumPrivilegios.crePrivInclui, 0) Then Exit Sub
                 If txCodCUP.Text = "" Then
                     VB6Methods.MsgBox6("Nenhum controle único de pendências selecionado para exclusão", MsgBoxStyle.Information, "AVISO")
                     Exit Sub
@@ -236,6 +239,11 @@ Err_command1_click:
                         Exit Sub
                     End If
                 End If
+
+                If cbTipoPlano.ListIndex = -1 Or cbOrigem.ListIndex = -1 Or cbResp.ListIndex = -1 Then
+                    VB6Methods.MsgBox6("Tipo de plano, origem ou responsável não informado.", MsgBoxStyle.Information, "AVISO")
+                    Exit Sub
+                End If
                 txCodCUP.Locked = False
 
                 If txCodCUP.Text = "" Then
@@ -263,7 +271,7 @@ Err_command1_click:
                         If liModoEdicao = 2 Then
                             If VB6Methods.MsgBox6("Deseja alterar o Cadastro Único de Pendências " & txCodCUP.Text & " já existente?", vbQuestion + vbYesNo, "AVISO") = vbNo Then
                                 CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crebNovaBusca)
-                                Exit Sub
+                                GoTo Fim_CRTBAR1_Clicado
                             End If
                         End If
                     Else
