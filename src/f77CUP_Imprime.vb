@@ -39,6 +39,7 @@ Partial Friend Class f77CUP_Imprime
             .MontaSet(crEnumLotSelectSet.cr0Lotacao)
 
             lstLotacao.Clear()
+            bLotacaoFilial = False
 
             Do Until oLot.Retorno <> 0
                 lstLotacao.AddItem(Strings.Left(.CodLotacao & Space(17), 17) & " - " & .Denominacao)
@@ -314,6 +315,7 @@ Partial Friend Class f77CUP_Imprime
             lstColab.AddItem(Strings.Left(rs.Fields("mteNroMatrExterno").Value & Space(10), 10) & " - " & Strings.Left(Trim("" & rs.Fields("mteNomeExtenso").Value) & Space(100), 100) & rs.Fields("mteCodPessoa").Value)
             rs.MoveNext()
         End While
+        rs.Close()
 
     End Sub
     Private Sub sListaLotacao()
@@ -323,6 +325,7 @@ Partial Friend Class f77CUP_Imprime
         Dim rs As Recordset
         sSql = "SELECT DISTINCT L.lotCodlotacao, L.lotDenominacao "
         lstLotacao.Clear()
+        bLotacaoFilial = (HSIS.UsrNivel > 0 And oModObj.CR_TipoRestricao = 3)
         ' Level above 0 with restriction type 3 limits the list to lotações tied to the user's
         ' profiles. Each item is then prefixed with its zero-padded branch number and ordered by
         ' branch.
@@ -499,7 +502,11 @@ L1:
         If lstLotacao.SelCount > 0 And lstLotacao.ListCount <> lstLotacao.SelCount Then
             For iCount = 0 To lstLotacao.ListCount - 1
                 If lstLotacao.Selected(iCount) Then
-                    sWhere = sWhere & "'" & Trim(Strings.Left(lstLotacao.List(iCount), 17)) & "',"
+                    If bLotacaoFilial Then
+                        sWhere = sWhere & "'" & Trim(Mid(lstLotacao.List(iCount), 8, 17)) & "',"
+                    Else
+                        sWhere = sWhere & "'" & Trim(Strings.Left(lstLotacao.List(iCount), 17)) & "',"
+                    End If
                 End If
             Next iCount
             sWhere = Strings.Left(sWhere, VBLibrary.VB6Methods.Len6(sWhere) - 1)
@@ -599,7 +606,14 @@ L1:
             oCmDialog.InitDir = ""
 
             oCmDialog.CancelError = True
+            On Error Resume Next
             oCmDialog.Action = 2 'Salvar
+            If Err.Number <> 0 Then
+                Err.Clear()
+                On Error GoTo L1
+                GoTo L0
+            End If
+            On Error GoTo L1
             If oCmDialog.FileName = "" Then Exit Sub
 
 
@@ -639,6 +653,7 @@ L1:
             LstTime.AddItem(Strings.Left(rs.Fields("CodTime").Value & Space(17), 17) & " - " & rs.Fields("Denominacao").Value)
             rs.MoveNext()
         Loop
+        rs.Close()
 
 
         ' One item per detail row, so a CUP with several control numbers appears once per number.
@@ -656,6 +671,7 @@ L1:
             lstCUP.AddItem(Strings.Left(rs.Fields("CodCUP").Value & Space(8), 8) & " - " & Strings.Left(rs.Fields("NroControle").Value & Space(5), 5) & " - " & rs.Fields("Nome").Value)
             rs.MoveNext()
         Loop
+        rs.Close()
     End Sub
 
     Public Sub sPreencheListas()
@@ -673,8 +689,8 @@ L1:
                     .LeProximo()
                 Loop
             Else
-                ' A failure here also skips the action plan and origin lists.
-                Exit Sub
+                ' With no rows the list is left empty; the other lists are still filled.
+                lstResp.Clear()
             End If
         End With
 
@@ -715,6 +731,7 @@ L1:
 
     Dim lCodPessoa As Integer
     Dim sUsrPrivInd As String = ""
+    Dim bLotacaoFilial As Boolean
 
     Dim oLot As New o76Lotacao
     Dim oCargo As New o76CadCargos
