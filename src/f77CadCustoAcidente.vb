@@ -201,8 +201,7 @@ TrataErro:
 			If .Text = "" Then
 				Me.CRTBAR1.CR_SetBarra("122222000")
 
-				Me.txeDataOcorrencia.Text = ""
-				Me.txCodigoCusto.Text = ""
+				sLimpaTela()
 
 			Else
 
@@ -226,8 +225,7 @@ TrataErro:
 
 			If .Text = "" Then
 				Me.CRTBAR1.CR_SetBarra("122222000")
-				Me.txeDataOcorrencia.Text = ""
-				Me.txCodigoCusto.Text = ""
+				sLimpaTela()
 			Else
 
 				Me.txeDataOcorrencia.Text = .Text
