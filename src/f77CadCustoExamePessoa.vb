@@ -269,7 +269,7 @@ ErrorHandler:
 220:        .Text = "Cód."
 
 230:        .Col = 1
-240:        .ColAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
+240:        .ColAlignment(1) = MSFlexGridLib.AlignmentSettings.flexAlignLeftCenter
 250:        .ColWidth(1) = 4000
 260:        .Text = "Denominação"
 
