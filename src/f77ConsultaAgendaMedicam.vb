@@ -146,14 +146,14 @@ SMOSTRAGRID_Erro:
             Call txQtde.SetFocus()
             Exit Sub
         End If
-        If Val(txQtde.Text) = 0 Then
+        If CDbl(txQtde.Text) = 0 Then
             oErr.CR_Msg(24, 64, "Crítica")
             Call txQtde.SetFocus()
             Exit Sub
         End If
         ' P_scmQuantidade is the stock shown in the grid row that was last clicked, not a fresh
         ' read.
-        If Val(txQtde.Text) > P_scmQuantidade Then
+        If CDbl(txQtde.Text) > P_scmQuantidade Then
             VBLibrary.VB6Methods.MsgBox6("Quantidade especificada não disponível no estoque!", MsgBoxStyle.Critical, "Crítica")
             Exit Sub
         End If
@@ -170,6 +170,7 @@ SMOSTRAGRID_Erro:
             ' A result of 0 or 1 lets the save go on. Anything else aborts before a transaction
             ' exists, so nothing is rolled back.
             If (.Retorno <> 0 And .Retorno <> 1) Then
+                oErr.CR_Msg(.Retorno, 16, "Salva")
                 GoTo SSALVA_Erro
             End If
         End With
@@ -210,11 +211,13 @@ SMOSTRAGRID_Erro:
             ' The first lookup keeps the quantity already moved today. The second lookup, after
             ' the quantity changes, decides between update and insert.
             If .BuscaChave() Then
+                .TotalSet = False
+                .MontaSet(P_EmpExMed)
                 QuantidadeAnterior = .QtdeMovimentada
             Else
                 QuantidadeAnterior = 0
             End If
-            .QtdeMovimentada = CDbl(Me.txQtde.Text)
+            .QtdeMovimentada = QuantidadeAnterior + CDbl(Me.txQtde.Text)
             If .BuscaChave Then
                 .Salva(2)
             Else
@@ -232,8 +235,8 @@ SMOSTRAGRID_Erro:
             .CodLotacao = P_scmCodLotacao
             .CodMedicamento = P_scmCodMedicamento
             ' Stock moves by the difference between today's earlier outgoing quantity and the new
-            ' one, because today's movement row is replaced rather than added to. For example, 3
-            ' already out and 5 entered gives 3 - 5 = -2. Quantidade still holds the stock read at
+            ' total, because today's movement row accumulates the quantities. For example, 3
+            ' already out and 5 entered gives 3 - 8 = -5. Quantidade still holds the stock read at
             ' the start of the save, so that read must come first.
             .Quantidade += (QuantidadeAnterior - oSauMdMv.QtdeMovimentada)
             .BuscaChave()
@@ -261,6 +264,9 @@ SMOSTRAGRID_Erro:
         Exit Sub
 
 SSALVA_Erro:
+        If Err.Number <> 0 Then
+            Call oErr.CR_TrataErros(Err.Number, Err.Description, 16, "Salva")
+        End If
         ' Rollback runs only once writes have started and, as with the begin and commit, only when
         ' BDClasse is not 2.
         If bLocalTrans Then
