@@ -44,6 +44,8 @@ Partial Friend Class f77DlgRelatEspecial
         Dim lsPerfis As String = ""
 
         pRelDocUsu.Clear()
+        lsCodRelat = ""
+        CRTBAR1.CR_SetBarra("0000002")
 
         oPerfil = oUsr
         oPerfil.Codigo = CR77LibLogin.HSIS.UsrNome
@@ -142,7 +144,7 @@ Imprime:
         ' Company formulas are passed only on the first attempt. A retry after error 20510 prints
         ' with these slots left empty.
         If iReprint = 0 Then
-            Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+            Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
             Report1.SetFormula("I_sCodEmp= '" & CR77LibLogin.HSIS.CodEmpresa & "'", 1)
             Report1.SetFormula("P_EmpLotac= '" & P_EmpLotac & "'", 2)
             Report1.SetFormula("P_EmpCCusto= '" & P_EmpCCusto & "'", 3)
