@@ -30,20 +30,22 @@ Friend Class f77GSECargoImprime
 		Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
 		If optOpc.Item(1).Value Then
 			' Keeps rows whose company code is null or empty, plus rows for P_EmpCargo.
-			sSelect = "IsNull({CES_CARGO.CodEmpresa}) OR {CES_CARGO.CodEmpresa} in ['" & P_EmpCargo & "','']"
+			sSelect = "(IsNull({CES_CARGO.CodEmpresa}) OR {CES_CARGO.CodEmpresa} in ['" & P_EmpCargo & "',''])"
 			
 			' Under TipoGHE 2 the listing is also narrowed by placement company codes.
 			If O_SAU.O_Opcoes.TipoGHE = 2 Then
-				sSelect = sSelect & " and IsNull({LOTACAO.lotCodEmpresa}) OR {LOTACAO.lotCodEmpresa} in ['" & P_EmpLotac & "','']"
+				sSelect = sSelect & " and (IsNull({LOTACAO.lotCodEmpresa}) OR {LOTACAO.lotCodEmpresa} in ['" & P_EmpLotac & "',''])"
 			End If
 			
 			Report1.SelectionFormula = sSelect
 		Else
 			If optOpc.Item(2).Value Then
 				Report1.SelectionFormula = "IsNull({CES_CARGO.CodEmpresa}) OR {CES_CARGO.CodEmpresa} in ['']"
+			Else
+				Report1.SelectionFormula = ""
 			End If
 		End If
-		Call Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Call Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		Call Report1.SetFormula("P_EmpCargo= '" & P_EmpCargo & "'", 1)
 		If optOpc.Item(0).Value Then
 			Report1.ReportFileName = CR_f76MontaNomeExterno("rogsec", False, 0)
