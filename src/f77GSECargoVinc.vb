@@ -47,7 +47,7 @@ Friend Class f77GSECargoVinc
 
 	''' <summary>
 	''' Lists the company's cargos and marks with X those already linked to the GHE through
-	''' oGSECrgVinc. Used when TipoGHE = 1 and when re-sorting.
+	''' oGSECrgVinc. Used when TipoGHE = 1, including when re-sorting.
 	''' </summary>
 	Private Sub sMostraGrid()
 		On Error GoTo Trata_Erro
@@ -292,7 +292,6 @@ Trata_Erro:
             Case 5
                 Resume Next
         End Select
-        Resume
         MousePointer = VBRUN.MousePointerConstants.vbDefault
 	End Sub
 
@@ -334,6 +333,7 @@ Trata_Erro:
 
                 ' The first pass ran the recordset to EOF, so the query is run again to fill the
                 ' grid.
+                oRr.Close()
                 oRr = HSIS.BDConexao.Execute(sSQL)
 
                 VB6ArrayMethods.Erase6(vtCodCargo)
@@ -353,18 +353,33 @@ Trata_Erro:
 
                     grCot.Col = 2
 
-                    With oGHELotCargo
-                        .CodEmpLotacao = P_EmpLotac
-                        .CodEmpCargo = P_EmpCargo
-                        .CodCargo = vtCodCargo(grCot.Row).CodCargo
-                        .CodGHE = O_SAU.P_crgCodGSE
-                        .MontaSet(2)
-                        If .Retorno <> 1 Then
-                            grCot.CellFontBold = True
-                            grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
-                            grCot.Text = "X"
-                        End If
-                    End With
+                    If O_SAU.O_Opcoes.TipoGHE = 1 Then
+                        With oGSECrgVinc
+                            .CodEmpresa = P_EmpCargo
+                            .CodCargo = vtCodCargo(grCot.Row).CodCargo
+                            .CodGSE = O_SAU.P_crgCodGSE
+                            .TotalSet = False
+                            .MontaSet()
+                            If .Retorno <> 1 Then
+                                grCot.CellFontBold = True
+                                grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
+                                grCot.Text = "X"
+                            End If
+                        End With
+                    Else
+                        With oGHELotCargo
+                            .CodEmpLotacao = P_EmpLotac
+                            .CodEmpCargo = P_EmpCargo
+                            .CodCargo = vtCodCargo(grCot.Row).CodCargo
+                            .CodGHE = O_SAU.P_crgCodGSE
+                            .MontaSet(2)
+                            If .Retorno <> 1 Then
+                                grCot.CellFontBold = True
+                                grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
+                                grCot.Text = "X"
+                            End If
+                        End With
+                    End If
 
                     Item = Item + 1
                     If Item > grCot.Rows - 1 Then
@@ -375,6 +390,7 @@ Trata_Erro:
                     oRr.MoveNext()
                 Loop
 			End If
+			oRr.Close()
 		Else
 
 			'pela Lotacao
@@ -402,6 +418,7 @@ Trata_Erro:
                 Loop
 
                 ' Count from the first pass sizes vtCodLotac before filling.
+                oRr.Close()
                 oRr = HSIS.BDConexao.Execute(sSQL)
 
                 VB6ArrayMethods.Erase6(vtCodLotac)
@@ -431,6 +448,7 @@ Trata_Erro:
                     oRr.MoveNext()
                 Loop
             End If
+            oRr.Close()
         End If
 
 		' The panel closes after every search, even when nothing matched.
@@ -476,6 +494,7 @@ Trata_Erro:
 
                 Loop
 
+                oRr.Close()
                 oRr = HSIS.BDConexao.Execute(sSQL)
 
                 VB6ArrayMethods.Erase6(vtCodCargo)
@@ -496,18 +515,33 @@ Trata_Erro:
 
                     grCot.Col = 2
 
-                    With oGHELotCargo
-                        .CodEmpLotacao = P_EmpLotac
-                        .CodEmpCargo = P_EmpCargo
-                        .CodCargo = vtCodCargo(grCot.Row).CodCargo
-                        .CodGHE = O_SAU.P_crgCodGSE
-                        .MontaSet(2)
-                        If .Retorno <> 1 Then
-                            grCot.CellFontBold = True
-                            grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
-                            grCot.Text = "X"
-                        End If
-                    End With
+                    If O_SAU.O_Opcoes.TipoGHE = 1 Then
+                        With oGSECrgVinc
+                            .CodEmpresa = P_EmpCargo
+                            .CodCargo = vtCodCargo(grCot.Row).CodCargo
+                            .CodGSE = O_SAU.P_crgCodGSE
+                            .TotalSet = False
+                            .MontaSet()
+                            If .Retorno <> 1 Then
+                                grCot.CellFontBold = True
+                                grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
+                                grCot.Text = "X"
+                            End If
+                        End With
+                    Else
+                        With oGHELotCargo
+                            .CodEmpLotacao = P_EmpLotac
+                            .CodEmpCargo = P_EmpCargo
+                            .CodCargo = vtCodCargo(grCot.Row).CodCargo
+                            .CodGHE = O_SAU.P_crgCodGSE
+                            .MontaSet(2)
+                            If .Retorno <> 1 Then
+                                grCot.CellFontBold = True
+                                grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
+                                grCot.Text = "X"
+                            End If
+                        End With
+                    End If
 
                     Item = Item + 1
                     If Item > grCot.Rows - 1 Then
@@ -517,6 +551,7 @@ Trata_Erro:
                     oRr.MoveNext()
                 Loop
             End If
+            oRr.Close()
         Else
 
             'pela Lotacao
@@ -562,6 +597,7 @@ Trata_Erro:
                     oRr.MoveNext()
                 Loop
             End If
+            oRr.Close()
         End If
 
         FrmFiltros.Visible = False
@@ -577,7 +613,7 @@ Trata_Erro:
 	End Sub
 
     ''' <summary>
-    ''' Sorting by code or by name reloads the list through sMostraGrid.
+    ''' Sorting by code or by name reloads the list through sMostraGrid, or sMostraGridGHE when TipoGHE is not 1.
     ''' </summary>
     Private Sub CRTBAR1_Clicado(ByVal Button As VB6Button) Handles CRTBAR1.Clicado
         On Error GoTo Trata_Erro
@@ -618,10 +654,18 @@ Trata_Erro:
 
             Case "ORDCOD"
                 iOrdem = 0
-                sMostraGrid()
+                If O_SAU.O_Opcoes.TipoGHE = 1 Then
+                    sMostraGrid()
+                Else
+                    sMostraGridGHE()
+                End If
             Case "ORDNOME"
                 iOrdem = 1
-                sMostraGrid()
+                If O_SAU.O_Opcoes.TipoGHE = 1 Then
+                    sMostraGrid()
+                Else
+                    sMostraGridGHE()
+                End If
 
 
         End Select
@@ -789,7 +833,7 @@ Trata_Erro:
         ' Errors are ignored so closing the form cannot be blocked.
         On Error Resume Next
         MousePointer = VBRUN.MousePointerConstants.vbHourglass
-        My.Forms.f77GSELotacaoVinc = Nothing
+        My.Forms.f77GSECargoVinc = Nothing
 
         MousePointer = VBRUN.MousePointerConstants.vbDefault
 
