@@ -137,6 +137,8 @@ Friend Class f77GSELotacao
 						.Salva(lfModoEdicao)
 						If .Retorno = 0 Then
 							oAudit.CR_Registra("Cad. GSE/Cargo/" & If(lfModoEdicao = 1, "Inclui/", "Edita/") & "Código: " & O_SAU.P_lotCodGSE)
+						Else
+							GoTo Err_Exit
 						End If
 					End With
 				End If
@@ -235,7 +237,11 @@ Err_Renamed:
 							.CodEmpresa = P_EmpCargo
 							.CodGSE = sCodGSE
 							.Exclui()
-							oAudit.CR_Registra("Cad. GSE/Cargo/Exclui/Código: " & sCodGSE)
+							If .Retorno = 0 Then
+								oAudit.CR_Registra("Cad. GSE/Cargo/Exclui/Código: " & sCodGSE)
+							Else
+								GoTo Err_Exit
+							End If
 						End With
 					End If
 				Else
@@ -282,6 +288,8 @@ Err_Renamed:
 			.MontaSet()
 			
 			If .Retorno <> 0 Then
+				grArea.Visible = True
+				grAreaAux.Visible = False
 				GoTo Err_Exit
 			End If
 			
