@@ -73,13 +73,15 @@ Friend Class f77GSELotacaoImprime
             sFormula = "IsNull({LOTACAO.lotCodEmpresa}) OR {LOTACAO.lotCodEmpresa} in ['" & CR77Lib.P_EmpLotac & "','']"
             If O_SAU.O_Opcoes.TipoGHE = 2 Then
                 ' Only when TipoGHE is 2 are the cargo's company codes filtered as well.
-                sFormula = sFormula & " and IsNull({CES_CARGO.CodEmpresa}) OR {CES_CARGO.CodEmpresa} in ['" & CR77Lib.P_EmpCargo & "','']"
+                sFormula = "(" & sFormula & ") and (IsNull({CES_CARGO.CodEmpresa}) OR {CES_CARGO.CodEmpresa} in ['" & CR77Lib.P_EmpCargo & "',''])"
             End If
             Report1.SelectionFormula = sFormula
         ElseIf Me.optOpc(2).Value = True Then
             Report1.SelectionFormula = "IsNull({LOTACAO.lotCodEmpresa}) OR {LOTACAO.lotCodEmpresa} in ['']"
+        Else
+            Report1.SelectionFormula = ""
         End If
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.SetFormula("P_EmpLotac= '" & CR77Lib.P_EmpLotac & "'", 1)
         If Me.optOpc(0).Value = True Then
             Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rogsel", False, 0)
