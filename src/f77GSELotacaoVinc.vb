@@ -283,6 +283,7 @@ eTrata:
 				
 				' The counting pass leaves rRec at EOF, so the query runs again for the fill
 				' pass. The count sizes vtCodLotac for rows 1 to count.
+				rRec.Close()
 				rRec = HSIS.BDConexao.Execute(sSQL)
 				
 				VBLibrary.VB6ArrayMethods.Erase6(vtCodLotac)
@@ -307,15 +308,25 @@ eTrata:
 					Me.grCot.Text = rRec.Fields("lotDenominacao").Value
 					
 					Me.grCot.Col = 2
-					With oGHELotCargo
-						.CodEmpLotacao = P_EmpLotac
-						.CodEmpCargo = P_EmpCargo
-						.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
-						.CodGHE = O_SAU.P_lotCodGSE
-						.CodCargo = ""
-						.MontaSet(1)
-					End With
-					If oGHELotCargo.Retorno <> 1 Then
+					If O_SAU.O_Opcoes.TipoGHE = 1 Then
+						With oGSELotVinc
+							.CodEmpresa = P_EmpLotac
+							.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
+							.CodGSE = O_SAU.P_lotCodGSE
+							.TotalSet = False
+							.MontaSet()
+						End With
+					Else
+						With oGHELotCargo
+							.CodEmpLotacao = P_EmpLotac
+							.CodEmpCargo = P_EmpCargo
+							.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
+							.CodGHE = O_SAU.P_lotCodGSE
+							.CodCargo = ""
+							.MontaSet(1)
+						End With
+					End If
+					If (O_SAU.O_Opcoes.TipoGHE = 1 AndAlso oGSELotVinc.Retorno <> 1) OrElse (O_SAU.O_Opcoes.TipoGHE <> 1 AndAlso oGHELotCargo.Retorno <> 1) Then
 						Me.grCot.CellFontBold = True 
 						Me.grCot.CellForeColor = VBLibrary.VB6Support.FromOleColor6(QBColor(12))
 						Me.grCot.Text = "X"
@@ -327,6 +338,7 @@ eTrata:
 					rRec.MoveNext()
 				Loop 
 			End If
+			rRec.Close()
 		Else
 			' Position codes live only in grid column 0, unformatted, and are read back as
 			' keys through TextMatrix.
@@ -361,6 +373,7 @@ eTrata:
 					rRec.MoveNext()
 				Loop 
 			End If
+			rRec.Close()
 		End If
 		FrmFiltros.Visible = False
 	End Sub
@@ -402,6 +415,7 @@ eTrata:
 					rRec.MoveNext()
 				End While
 				
+				rRec.Close()
 				rRec = HSIS.BDConexao.Execute(sSQL)
 				
 				VBLibrary.VB6ArrayMethods.Erase6(vtCodLotac)
@@ -426,15 +440,25 @@ eTrata:
 					Me.grCot.Text = rRec.Fields("lotDenominacao").Value
 					
 					Me.grCot.Col = 2
-					With oGHELotCargo
-						.CodEmpLotacao = P_EmpLotac
-						.CodEmpCargo = P_EmpCargo
-						.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
-						.CodGHE = O_SAU.P_lotCodGSE
-						.CodCargo = ""
-						.MontaSet(1)
-					End With
-					If oGHELotCargo.Retorno <> 1 Then
+					If O_SAU.O_Opcoes.TipoGHE = 1 Then
+						With oGSELotVinc
+							.CodEmpresa = P_EmpLotac
+							.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
+							.CodGSE = O_SAU.P_lotCodGSE
+							.TotalSet = False
+							.MontaSet()
+						End With
+					Else
+						With oGHELotCargo
+							.CodEmpLotacao = P_EmpLotac
+							.CodEmpCargo = P_EmpCargo
+							.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
+							.CodGHE = O_SAU.P_lotCodGSE
+							.CodCargo = ""
+							.MontaSet(1)
+						End With
+					End If
+					If (O_SAU.O_Opcoes.TipoGHE = 1 AndAlso oGSELotVinc.Retorno <> 1) OrElse (O_SAU.O_Opcoes.TipoGHE <> 1 AndAlso oGHELotCargo.Retorno <> 1) Then
 						Me.grCot.CellFontBold = True 
 						Me.grCot.CellForeColor = VBLibrary.VB6Support.FromOleColor6(QBColor(12))
 						Me.grCot.Text = "X"
@@ -447,6 +471,7 @@ eTrata:
 					rRec.MoveNext()
 				Loop 
 			End If
+			rRec.Close()
 			
 		Else
 			sSQL = "Select CodCargo, Denominacao from ces_cargo"
@@ -484,6 +509,7 @@ eTrata:
 					rRec.MoveNext()
 				Loop 
 			End If
+			rRec.Close()
 		End If
 		FrmFiltros.Visible = False
 	End Sub
@@ -529,10 +555,18 @@ eTrata:
 				iOrdem = 0
 				' The grid is rebuilt from stored links, so marks not yet saved by exit do not
 				' survive a reorder.
-				Call sMostraGrid()
+				If O_SAU.O_Opcoes.TipoGHE = 1 Then
+					Call sMostraGrid()
+				Else
+					Call sMostraGridGHE()
+				End If
 			Case "ORDNOME"
 				iOrdem = 1 'Seleciona por resumido
-				Call sMostraGrid()
+				If O_SAU.O_Opcoes.TipoGHE = 1 Then
+					Call sMostraGrid()
+				Else
+					Call sMostraGridGHE()
+				End If
 		End Select
 		
 ' The normal path falls through here too, so every case except SAI restores the pointer.
