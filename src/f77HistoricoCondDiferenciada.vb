@@ -177,7 +177,8 @@ Friend Class f77HistoricoCondDiferenciada
                         grCot.Enabled = False
                         txeDataInicio.Enabled = False
                         ' Codes map to ListIndex in the order items are added in Form_Load (1→0,
-                        ' 2→1, 4→2 … 9→7). A code with no combo entry leaves ListIndex as it was.
+                        ' 2→1, 4→2 … 9→7). A code with no combo entry leaves ListIndex at -1.
+                        cbTpCondicao.ListIndex = -1
                         If iTpCondicao = 1 Then
                             cbTpCondicao.ListIndex = 0
                         ElseIf iTpCondicao = 2 Then
