@@ -186,6 +186,10 @@ L1:
             optOpc(3).Enabled = True
         Else
             optOpc(3).Enabled = False
+            If optOpc(3).Value Then
+                optOpc(0).Value = True
+                optOpc(3).Value = False
+            End If
         End If
 
     End Sub
