@@ -216,6 +216,8 @@ Partial Friend Class f77MapaExameIncons
         sSql = "SELECT mteCodEmpresa,mteNroFilial,pfuCodLotacao,pesTipoPessoa,mteCodPessoa,mteNomeExtenso,pffCodcargo,"
         sSql = sSql & " pfuDtInicioContrato,pffDtRescisao"
 
+        rs.Close()
+        rs = Nothing
         rs = HSIS.BDConexao.Execute(sSql & sFrom & " ORDER BY mteCodPessoa ASC")
         Do While Not (rs.EOF)
 
@@ -227,6 +229,8 @@ Partial Friend Class f77MapaExameIncons
             sSql = sSql & " AND sleCodLotacao='" & rs.Fields("pfuCodLotacao").Value & "'"
             sSql = sSql & " AND sleCodCargo='" & rs.Fields("pffCodCargo").Value & "'"
             sSql = sSql & " ORDER BY sleCodEmpresa ASC"
+            If Not (rs2 Is Nothing) Then rs2.Close()
+            rs2 = Nothing
             rs2 = HSIS.BDConexao.Execute(sSql)
             If rs2.EOF Then
                 ' Fallback lookup. A row for the same company, branch and lotação with
@@ -237,6 +241,8 @@ Partial Friend Class f77MapaExameIncons
                 sSql = sSql & " AND sleCodLotacao='" & rs.Fields("pfuCodLotacao").Value & "'"
                 sSql = sSql & " AND sleCodCargo='0'"
                 sSql = sSql & " ORDER BY sleCodEmpresa ASC"
+                rs2.Close()
+                rs2 = Nothing
                 rs2 = HSIS.BDConexao.Execute(sSql)
                 ' The person is recorded only when both lookups find nothing.
                 If rs2.EOF Then
