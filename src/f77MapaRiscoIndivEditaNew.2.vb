@@ -294,6 +294,7 @@ L1:
         If wi = 5 Then
             Resume Next
         End If
+        lfLoading = 0
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
         Exit Sub
         Resume
