@@ -183,6 +183,7 @@ Rotina_Erro:
             .TotalSet = False
             .MontaSet()
             If .Retorno <> 0 Then
+                lfLoading = False
                 Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
                 Exit Sub
             End If
@@ -191,6 +192,7 @@ Rotina_Erro:
         End With
         lfLoading = False
 Rotina_Sai:
+        lfLoading = False
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 Rotina_Erro:
