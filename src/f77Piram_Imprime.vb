@@ -309,6 +309,7 @@ Friend Class f77Piram_Imprime
                                    RSListaPessoa.Fields("mteCodPessoa").Value)
             RSListaPessoa.MoveNext()
         Loop
+        RSListaPessoa.Close()
     End Sub
 
     Private Sub sListaLotacao()
@@ -507,7 +508,13 @@ Trata_Erro:
         If Me.lstLotacao.SelCount > 0 And Not Me.lstLotacao.ListCount = Me.lstLotacao.SelCount Then
             For iInd = 0 To Me.lstLotacao.ListCount - 1
                 If Me.lstLotacao.Selected(iInd) Then
-                    sSelItens &= "'" & Trim(Strings.Left(Me.lstLotacao.List(iInd), 17)) & "',"
+                    ' Restricted rows start with the 4-digit filial and " - ", so the code begins at
+                    ' character 8.
+                    If HSIS.UsrNivel > 0 And oModObj.CR_TipoRestricao = 3 And Mid(Me.lstLotacao.List(iInd), 5, 3) = " - " Then
+                        sSelItens &= "'" & Trim(Mid(Me.lstLotacao.List(iInd), 8, 17)) & "',"
+                    Else
+                        sSelItens &= "'" & Trim(Strings.Left(Me.lstLotacao.List(iInd), 17)) & "',"
+                    End If
                 End If
             Next
             sSelItens = Strings.Left(sSelItens, VBLibrary.VB6Methods.Len6(sSelItens) - 1)
@@ -654,6 +661,7 @@ Trata_erro:
                                RSTime.Fields("Denominacao").Value)
             RSTime.MoveNext()
         Loop
+        RSTime.Close()
 
         ' The join gives one row per detail record, so a pyramid appears once for each
         ' NroControle.
@@ -673,6 +681,7 @@ Trata_erro:
                                    " - " & RSPiramide.Fields("Nome").Value)
             RSPiramide.MoveNext()
         Loop
+        RSPiramide.Close()
 
     End Sub
 
