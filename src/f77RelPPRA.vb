@@ -54,6 +54,7 @@ Fim:
 
 Erro_Impressao:
     F = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "CRTBAR1_Clicado - Botão: " & Button.Key & " - Linha: " & Erl, 0)
+    Resume Fim
   End Sub
 
   ' ================================================================================
