@@ -334,6 +334,7 @@ Partial Friend Class f77RelRequisaoExame
 TrataErro: 
 		' Erl reports the last numeric label passed, so the numbered labels in this routine show
 		' which step failed.
+		MousePointer = VBRUN.MousePointerConstants.vbDefault
 		iRet = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "CRTBAR1_Clicado - Botão: " & Button.Key & " - Linha: " & Erl(), 0)
 		
 	End Sub
