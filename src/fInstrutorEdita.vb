@@ -411,7 +411,11 @@ L0:
             .TotalSet = False
             .MontaSet()
 
-            If .Retorno <> 0 Then Exit Sub
+            If .Retorno <> 0 Then
+                lfLoading = 0
+                MousePointer = VBRUN.MousePointerConstants.vbDefault
+                Exit Sub
+            End If
 
             frColab.Enabled = False
 
