@@ -46,6 +46,7 @@ Partial Friend Class fInstrutorGuia
         T_itrModoAbre = 1
         fInstrutorEdita.Show(1, Nothing)
         VBLibrary.VB6Methods.DoEvents6()
+        sMostraInstrutores()
         CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.bt_tbCancela)
 
       Case "EXCLUI"
