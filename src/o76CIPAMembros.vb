@@ -204,6 +204,7 @@ Class o76CIPAMembros
 
         ' Dropped before the query so that, if Execute fails, LeProximo finds no set and
         ' returns 1 instead of reading an old one.
+        sFechaSet()
         mvarDset = Nothing
         sSQL = "SELECT * FROM SAU_CIPA_MEMBRO"
 
@@ -273,6 +274,7 @@ MontaSet_Err:
             mvarChaveExiste = True
             BuscaChave = True
         End If
+        rd.Close()
 
         mvarBuscaChave = True
 
@@ -602,6 +604,14 @@ Exclui_Err:
         System.GC.SuppressFinalize(Me)
     End Sub
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then sFechaSet()
         Class_Terminate_VB6()
+    End Sub
+
+    Private Sub sFechaSet()
+        On Error Resume Next
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State <> 0 Then mvarDset.Close()
+        End If
     End Sub
 End Class
