@@ -401,6 +401,7 @@ Erro_Rotina:
                 Mode = 0
             End If
         End If
+        RS.Close()
         If Mode = 1 Then
             mSQL = "INSERT INTO FILIAL("
             mSQL = mSQL & " filCodEmpresa,"
@@ -495,6 +496,9 @@ Erro_Rotina:
         mvarRetorno = 0
 
 Libera:
+        If Not RS Is Nothing Then
+            If RS.State <> ADODB.ObjectStateEnum.adStateClosed Then RS.Close()
+        End If
         RS = Nothing
 
         Exit Sub
