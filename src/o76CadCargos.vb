@@ -28,7 +28,7 @@ Friend Class o76CadCargos
 	Private mCodCBO2002 As String = ""
 	Private mMenorAprendiz As Short
 	Private mIdSecretaria As Short
-    Private mNomeJobId As Short
+    Private mNomeJobId As String = ""
     Public Property NomeJobId() As String
         Get
             NomeJobId = mNomeJobId
@@ -318,7 +318,7 @@ Friend Class o76CadCargos
 			mvarRetorno = 2
 			Exit Sub
 		End If
-		mvarDset = Nothing
+		Class_Terminate_VB6()
 		mvarDset = New ADODB.Recordset
 		Sql = "SELECT * FROM CES_CARGO"
 		Sql = Sql & " WHERE CodEmpresa ='" & fTextoSql(mCodEmpresa) & "'"
@@ -391,7 +391,7 @@ TrataErro:
             mvarRetorno = 2
             Exit Sub
         End If
-        mvarDset = Nothing
+        Class_Terminate_VB6()
         mvarDset = New ADODB.Recordset
         Sql = "SELECT * FROM CES_CARGO"
         Sql = Sql & " WHERE CodEmpresa ='" & fTextoSql(mCodEmpresa) & "'"
@@ -459,13 +459,16 @@ TrataErro:
 		Sql = Sql & " WHERE "
 		Sql = Sql & " CodEmpresa ='" & fTextoSql(mCodEmpresa) & "'"
 		Sql = Sql & " AND CodCargo ='" & fTextoSql(mCodCargo) & "'"
-		If mvarCn.Execute(Sql, , 0).EOF Then
+		Dim rsChave As ADODB.Recordset
+		rsChave = mvarCn.Execute(Sql, , 0)
+		If rsChave.EOF Then
 			mvarChaveExiste = False
 			BuscaChave = False
 		Else
 			mvarChaveExiste = True
 			BuscaChave = True
 		End If
+		rsChave.Close()
 		mvarBuscaChave = True
 TrataFim: 
 		Exit Function
@@ -881,6 +884,7 @@ TrataErro:
     End Sub
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
+		mvarDset.Close()
 		mvarDset = Nothing
 	End Sub
 	Public Sub New()
@@ -891,7 +895,7 @@ TrataErro:
 
     ' IDisposable
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
-        ' Releases the recordset reference only; the connection is not closed here.
+        ' Closes and releases the recordset only; the connection is not closed here.
         Class_Terminate_VB6()
     End Sub
 
