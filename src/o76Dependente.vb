@@ -629,11 +629,6 @@ Friend Class o76Dependente
 		vComm = vComm & " AND vacNroDepend=" & mdepNroDepend
 		mvarCn.Execute(vComm)
 
-		vComm = "DELETE FROM BNF_OPCAO_PESSOA "
-		vComm = vComm & " WHERE bopCodPessoa=" & mdepCodPessoa
-		vComm = vComm & " AND bopNroDependente=" & mdepNroDepend
-		mvarCn.Execute(vComm)
-
 		vComm = "DELETE FROM BNF_HIST_INDIV"
 		vComm = vComm & " WHERE "
 		vComm = vComm & " bhiCodPessoa = " & mdepCodPessoa
@@ -663,6 +658,11 @@ Friend Class o76Dependente
 				vRs.MoveNext()
 			Loop
 		End If
+
+		vComm = "DELETE FROM BNF_OPCAO_PESSOA "
+		vComm = vComm & " WHERE bopCodPessoa=" & mdepCodPessoa
+		vComm = vComm & " AND bopNroDependente=" & mdepNroDepend
+		mvarCn.Execute(vComm)
 
 		mvarRetorno = 0
 
