@@ -1428,11 +1428,12 @@ Friend Class o76ExameAudiometrico
     Public Sub SalvaAudioImp()
         On Error GoTo Erro_Renamed
         Dim mSQL As String = ""
-' Reexecuta sits above the loop, so a retry from the handler builds and executes all 20 INSERTs
-' again from indice 1, whatever rows were already executed before the failure.
+        Dim indice As Short = 1
+' Reexecuta sits above the loop, and the loop starts from the current indice, so a retry from the
+' handler builds and executes the INSERTs again from the row that failed, keeping the rows already
+' executed before the failure.
 Reexecuta:
-        Dim indice As Short
-        For indice = 1 To 20
+        For indice = indice To 20
             mSQL = "INSERT INTO SAU_EXAME_AUDIO_IMPRESSAO("
             mSQL = mSQL & "CodPessoa,"
             mSQL = mSQL & "CodExameMedico,"
@@ -1565,6 +1566,7 @@ Reexecuta:
                     mCnx.Execute(.CR_SQLGerado)
                 Else
                     CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: SalvaAudioImp", 0)
+                    mRetorno = 2
                     Exit Sub
 
                 End If
@@ -1580,8 +1582,8 @@ Ignora:
 Erro_Renamed:
         Select Case CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: SalvaAudioImp", 0)
 
-            ' A CR_ExibeErros result of 4 re-runs the whole loop. Any other result ends with
-            ' mRetorno = 2.
+            ' A CR_ExibeErros result of 4 resumes the loop at the row that failed. Any other result
+            ' ends with mRetorno = 2.
             Case 4
                 Resume Reexecuta
 
@@ -1748,8 +1750,9 @@ Erro_Renamed:
         BuscaChave = True
 
 Fim:
-        ' The handler resumes at Fim, so the recordset reference is dropped on every path, errors
-        ' included.
+        ' The handler resumes at Fim, so the recordset is closed and its reference dropped on every
+        ' path, errors included.
+        If Not mRSet Is Nothing AndAlso mRSet.State = ObjectStateEnum.adStateOpen Then mRSet.Close()
         mRSet = Nothing
         Exit Function
 
@@ -2288,6 +2291,7 @@ Reexecuta:
                     mCnx.Execute(.CR_SQLGerado)
                 Else
                     CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                    mRetorno = 2
                     Exit Sub
 
                 End If
@@ -2541,6 +2545,7 @@ Reexecuta:
                     mCnx.Execute(.CR_SQLGerado)
                 Else
                     CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                    mRetorno = 2
                     Exit Sub
 
                 End If
@@ -2648,6 +2653,7 @@ Reexecuta:
                     mCnx.Execute(.CR_SQLGerado)
                 Else
                     CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                    mRetorno = 2
                     Exit Sub
 
                 End If
