@@ -459,12 +459,12 @@ BuscaChaveAfast_Err:
 
             vSP = CR_f76GetDBVersao()
             nPosSP = InStr(vSP, "SP")
-            nPosSPFim = InStr(nPosSP, vSP, ")")
+            If nPosSP > 0 Then nPosSPFim = InStr(nPosSP, vSP, ")")
             ' Takes the digits between "SP" and the next ")" in the version text. For example, a
             ' version text ending in "SP24)" gives nPosSP pointing at "S", so Mid starts two
             ' characters later and reads "24", and mvarNrSP becomes 24. Every cslAtestado branch
             ' in this class depends on this number.
-            mvarNrSP = Val(Mid(vSP, nPosSP + 2, nPosSPFim - (nPosSP + 2)))
+            If nPosSP > 0 Then mvarNrSP = Val(Mid(vSP, nPosSP + 2, nPosSPFim - (nPosSP + 2)))
         End Set
     End Property
     ''' <summary>
