@@ -323,12 +323,12 @@ L4:     '***** Erro
 
         psVersao = CR77Lib.oModObj.CR_f76GetDBVersao()
         piPosIni = InStr(psVersao, "SP", CompareMethod.Binary)
-        piPosFim = InStr(piPosIni, psVersao, ")", CompareMethod.Binary)
+        If piPosIni > 0 Then piPosFim = InStr(piPosIni, psVersao, ")", CompareMethod.Binary)
 
         ' The database version text is read as the number between "SP" and the next ")". For
         ' example "SP24)" gives 24, so the name takes 100 characters and the disabled flag is
         ' shown; anything below 24 keeps 30 characters and hides it.
-        If CShort(Val(Mid(psVersao, piPosIni + 2, piPosFim - (piPosIni + 2)))) >= 24 Then
+        If piPosIni > 0 AndAlso CShort(Val(Mid(psVersao, piPosIni + 2, piPosFim - (piPosIni + 2)))) >= 24 Then
             txDenominacao.MaxLength = 100
             chkHabilitado.Visible = True
         Else
