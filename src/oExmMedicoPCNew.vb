@@ -296,8 +296,10 @@ Friend Class oExmMedicoPCNew
             ' and iNrSP becomes 24.
             sVersao = CR77Lib.oModObj.CR_f76GetDBVersao()
             sSP = InStr(sVersao, "SP")
-            iFim = InStr(sSP, sVersao, ")")
-            iNrSP = Val(Mid(sVersao, sSP + 2, iFim - (sSP + 2)))
+            If sSP > 0 Then
+                iFim = InStr(sSP, sVersao, ")")
+                iNrSP = Val(Mid(sVersao, sSP + 2, iFim - (sSP + 2)))
+            End If
         End Set
     End Property
 
