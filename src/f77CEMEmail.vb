@@ -509,6 +509,7 @@ Err_Clicado:
 
                             If nNroPrmExMed = 0 Then
                                 nRetorno = CR77Lib.oErr.CR_Msg(608, 16, "Crítica")
+                                Call CR77Email.CR_s77EnviaEmail(My.Forms.MDISaude, 0, 0, 7, False, "", "")
                                 GoTo L1
                             End If
 
@@ -688,9 +689,10 @@ Err_Clicado:
                                                                     ' loop is still left after this first valid row.
                                                                     If .Retorno = 0 Then
                                                                         ' DateDiff with "yyyy" counts calendar-year
-                                                                        ' boundaries, not birthdays: someone born 31/12/2007
-                                                                        ' counts as 18 on 01/01/2025.
+                                                                        ' boundaries, not birthdays, so one year is taken off
+                                                                        ' while this year's birthday is still ahead.
                                                                         nIdade = VBLibrary.VB6VariantMethods.DateDiff6("yyyy", oVerificacaoExame.DataNascim, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                                                        If VBLibrary.VB6VariantMethods.DateAdd6("yyyy", nIdade, oVerificacaoExame.DataNascim) > Today Then nIdade = nIdade - 1
                                                                         ' Under 18, 18 to 45, and 46 or over each have their
                                                                         ' own interval in months.
                                                                         Select Case nIdade
@@ -1039,6 +1041,7 @@ Err_Clicado:
                                                                                 .MontaSet()
                                                                                 If .Retorno = 0 Then
                                                                                     nIdade = VBLibrary.VB6VariantMethods.DateDiff6("yyyy", oVerificacaoExame.DataNascim, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                                                                                    If VBLibrary.VB6VariantMethods.DateAdd6("yyyy", nIdade, oVerificacaoExame.DataNascim) > Today Then nIdade = nIdade - 1
                                                                                     Select Case nIdade
                                                                                         Case Is < 18
                                                                                             dtAux6M = VBLibrary.VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, dtAux3M)
@@ -1272,10 +1275,9 @@ Err_Clicado:
 
                 End With
 
-                ' Sends everything gathered in the three CR77Email arrays as type 7. Any jump to
-                ' L1 skips this call. Examples are a zero parameter 41, a lotação without a
-                ' hierarchy level, or no lotação breaks. Control rows already stored with Inclui
-                ' earlier in the run remain in place.
+                ' Sends everything gathered in the three CR77Email arrays as type 7. A jump to L1
+                ' skips this call: a lotação without a hierarchy level or no lotação breaks, before
+                ' anything is gathered; a zero parameter 41 sends what was gathered before it jumps.
                 Call CR77Email.CR_s77EnviaEmail(My.Forms.MDISaude, 0, 0, 7, False, "", "")
             End If
         End With
