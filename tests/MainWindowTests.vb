@@ -224,7 +224,7 @@ Public Class MainWindowTests
         Executa("INSERT INTO SIS_USUARIO (CodUsuario, Senha, NomeCompleto, Nivel, NomeNivel, PrivilegioNivel, Bloqueado, HoraInicio, HoraFim) " &
                           "VALUES ('U14', SHA2('u14senha', 256), 'Usuário Quatorze', 1, 'Operador', '0000', 0, ?, ?)",
                           If(Now.Hour < 12, "13:00", "01:00"), If(Now.Hour < 12, "14:00", "02:00"))
-        Executa("INSERT INTO SIS_USUARIO_PRIVILEGIO (NroModulo, CodUsuario, CodRecurso, Privilegio) VALUES (7, 'U14', 'CADASTRO', '1111'), (7, 'U14', 'DOENCA', '1111')")
+        Executa("INSERT INTO SIS_USUARIO_PRIVILEGIO (NroModulo, CodUsuario, CodRecurso, Privilegio) VALUES (7, 'U14', 'CADASTRO', '1111'), (7, 'U14', 'DOENCA', '1111'), (7, 'U14', 'OPCEQUIP', '1111'), (7, 'U14', 'EQPCOLAB', '1111')")
         Dim m As Saude.MDISaude = Sessao.MDI()
         Try
             ' Idle beyond the options' minutes: locked; a cancelled login leaves it locked.
@@ -245,6 +245,8 @@ Public Class MainWindowTests
             Assert.False(m.mnuCadOpc(0).Enabled)
             Assert.False(m.Toolbar_Button8.Enabled)
             Assert.False(m.mnuRelat.Enabled)
+            Assert.True(m.mnuEquipOpc(0).Enabled)
+            Assert.False(m.mnuEquipOpc(1).Enabled)
             ' Outside the user's hours it locks at once.
             I_RestricaoHorario = 1
             CRStubs.DialogAnswers.Queue.Enqueue(2)
@@ -278,6 +280,20 @@ Public Class MainWindowTests
             Assert.True(m.Toolbar_Button18.Enabled)
         Finally
             Executa("DELETE FROM SAU_MEDICO WHERE smdCodMedico = 1401")
+            Principal.Reabre()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoadTakesADatabaseVersionWithoutServicePackAsNone()
+        Executa("UPDATE SIS_VERSAO_BD SET Versao = 'SAUDE77'")
+        Try
+            Dim m As Saude.MDISaude = Principal.Reabre()
+            Assert.False(m.IsDisposed)
+            Assert.True(m.mnuCadOpc(11).Visible)
+            Assert.False(m.mnuCadOpc(17).Visible)
+        Finally
+            Executa("UPDATE SIS_VERSAO_BD SET Versao = 'SAUDE77SP24(8.0.6000)'")
             Principal.Reabre()
         End Try
     End Sub
