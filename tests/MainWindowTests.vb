@@ -387,6 +387,14 @@ Public Class MainWindowTests
         Executa("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '01', '001', '14LC')")
         Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa = 1")
         Executa("UPDATE PESSOA_PESS SET pesEmail = 'superv14@localhost' WHERE pesCodPessoa = 2")
+        ' Bruno turns 18 tomorrow: his periodic exam, done 11 months and 10 days ago, fell due
+        ' after the 6 months of the under-18 band.
+        Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa = 2")
+        Executa("UPDATE PESSOA_FISICA SET pfiDataNascim = ? WHERE pfiCodPessoa = 2", Today.AddYears(-18).AddDays(1))
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14PI', 'Periódico 14', 1)")
+        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa) VALUES ('14PI', 2)")
+        Executa("INSERT INTO SAU_EXAME_PER_INDIV (sepCodPessoa, sepCodExameMedico, sepExmMedPerMenor18, sepExmMedPer18a45, sepExmMedPerMaior45) VALUES (2, '14PI', 6, 12, 12)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (2, '14PI', ?, '001', 1, '1')", Today.AddMonths(-12).AddDays(20))
         Try
             Sessao.Cliente("DMS0000")
             ' No e-mail type 7 enabled: the user is told and nothing is sent.
@@ -399,7 +407,8 @@ Public Class MainWindowTests
             Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('7', 'Vencimento de Exame', 'C14', 1)")
             Principal.Reabre()
             Dim vEmails As List(Of String) = Principal.Arquivos().Except(vAntes).Select(Function(a) File.ReadAllText(a)).ToList()
-            Assert.Equal(2, vEmails.Count)
+            Assert.Equal(3, vEmails.Count)
+            Assert.Contains("Assunto: Exame médico vencido - Bruno Lima", vEmails.Single(Function(t) t.Contains("14PI")))
             For Each sExame As String In {"14EX", "14LC"}
                 Dim sEmail As String = vEmails.Single(Function(t) t.Contains(sExame))
                 Assert.Contains("Para: superv14@localhost", sEmail)
@@ -410,10 +419,15 @@ Public Class MainWindowTests
             Sessao.Cliente("0")
             Executa("DELETE FROM SIS_PARAMETRO WHERE CodParametro = '3000'")
             Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14EX'")
-            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('14EX', '14LC')")
+            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('14EX', '14LC', '14PI')")
+            Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14PI'")
+            Executa("DELETE FROM SAU_EXAME_PER_INDIV WHERE sepCodExameMedico = '14PI'")
+            Executa("DELETE FROM EXAME_MEDICO_PESSOA WHERE expCodExameMedico = '14PI'")
+            Executa("DELETE FROM SAU_CTL_EML_EXAME WHERE CodExameMedico = '14PI'")
+            Executa("UPDATE PESSOA_FISICA SET pfiDataNascim = '1990-07-22' WHERE pfiCodPessoa = 2")
             Executa("DELETE FROM SAU_LOT_CARGO_EXAME WHERE sleCodExameMedico = '14LC'")
             Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
-            Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa = 1")
+            Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa IN (1, 2)")
             Executa("UPDATE PESSOA_PESS SET pesEmail = NULL WHERE pesCodPessoa = 2")
             Principal.Reabre()
         End Try
