@@ -94,6 +94,9 @@ Public Class ExamesAfastamentosTests
         Executa("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (19, 'Texto curto', 1, 1)")
         Executa("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('01', '19Q', 'Fumante', 19)")
         Executa("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha, sfaCodAvaliacao, sfaCodQuesito, sfaTipoQuestao, sfaPartExmAdm, sfaSexo) VALUES ('001', 'F19', 'Ficha 19', '01', '19Q', 19, 1, 3)")
+        ' Quesitos for both sexes (0), male only (1) and female only (2): Ana (sex 0 = F) sees the first and the last.
+        Executa("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('01', '19R', 'Alergias', 19), ('01', '19S', 'Prostata', 19), ('01', '19T', 'Gestante', 19)")
+        Executa("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha, sfaCodAvaliacao, sfaCodQuesito, sfaTipoQuestao, sfaPartExmAdm, sfaSexo) VALUES ('001', 'F19', 'Ficha 19', '01', '19R', 19, 1, 0), ('001', 'F19', 'Ficha 19', '01', '19S', 19, 1, 1), ('001', 'F19', 'Ficha 19', '01', '19T', 19, 1, 2)")
         m.Toolbar.Buttons("EXAM_INDIV").PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76ExamePorColaboradorNew
         f.opCand(0).Value = True
@@ -104,6 +107,7 @@ Public Class ExamesAfastamentosTests
             f.grExmPess.ClickCell(Linha(f.grExmPess, 0, "19AV"), 0)
             Assert.True(f.cmdParExmOcup.Enabled)
             Dim sNo As String = Nothing
+            Dim sQuesitos As String = Nothing
             Dim bNaAba As Boolean
             Sessao.AoAbrir(Of Saude.f76AvalClinica)(
                 Sub(a)
@@ -116,6 +120,7 @@ Public Class ExamesAfastamentosTests
                     Ctl(Of VBLibrary.VB6SSTab)(a, "SSTab1").Tab = 1
                     Dim tw = Ctl(Of VBLibrary.VB6TreeView)(a, "TWFuncao")
                     Dim no = tw.Nodes.Item(3)
+                    sQuesitos = String.Join("|", tw.Nodes.Cast(Of VBLibrary.VB6Node)().Select(Function(n) n.Text.Split("."c, ":"c)(0).Trim()))
                     tw.ClickNode(no)
                     Dim b = Ctl(Of VBLibrary.VB6CommandButton)(a, "cmdSalvaAvl")
                     bNaAba = b.Parent.ClientRectangle.Contains(b.Bounds)
@@ -127,6 +132,9 @@ Public Class ExamesAfastamentosTests
             f.cmdParExmOcup.PerformClick()
             Assert.Equal("", Vistos())
             Assert.StartsWith("Fumante", sNo)
+            Assert.Contains("|Alergias|", sQuesitos & "|")
+            Assert.Contains("|Gestante|", sQuesitos & "|")
+            Assert.DoesNotContain("Prostata", sQuesitos)
             ' The node places [Salvar] in twips (Left = 7020): it stays on its tab page.
             Assert.True(bNaAba)
             Assert.Equal("001", Sessao.Valor("SELECT savCodCargo FROM SAU_AVALIACAO WHERE savCodPessoa=1 AND savCodExameMedico='19AV'"))
@@ -386,7 +394,7 @@ Public Class ExamesAfastamentosTests
 
     <Fact>
     Public Sub ConsultaProvidenciasEMedicamentosMovemOEstoque()
-        Executa("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (3, '2024-08-06', '1030', 'Cefaleia')")
+        Executa("INSERT INTO SAU_CONSULTA (cslCodPessoa, cslDataConsulta, cslHoraConsulta, cslMotivo) VALUES (3, '2024-08-06', '1030', 'Cefaleia'), (3, '2024-08-07', '0900', 'Retorno')")
         Executa("INSERT INTO SAU_LOCAL_MEDICAMENTO (slmCodEmpresa, slmNroFilial, slmCodLotacao, slmDenominacao) VALUES ('001', 1, '01', 'Ambulatório 19')")
         Executa("INSERT INTO SAU_MEDICAMENTO (mdcCodEmpresa, mdcCodMedicamento, mdcDenomMedicamento, mdcTipoMedicamento, mdcTipoQuantidade) VALUES ('001', 1901, 'Dipirona 19', '01', 'CX')")
         Executa("INSERT INTO SAU_MEDICAM_FARMACIA (smfCodEmpresa, smfNroFilial, smfCodLotacao, smfCodMedicamento, smfQuantidade) VALUES ('001', 1, '01', 1901, 10)")
@@ -447,6 +455,22 @@ Public Class ExamesAfastamentosTests
                 Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CONSULTA_MEDICAMENTO WHERE scmCodMedicamento=1901")))
                 Assert.Equal(10.0, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
                 Assert.Equal(3.0, CDbl(Sessao.Valor("SELECT mmvQtdeMovimentada FROM SAU_MEDICAMENTO_MOVIM WHERE mmvCodMedicamento=1901 AND mmvOperacao='E' AND mmvDataRegistro=" & sHoje)))
+
+                ' Another consultation's dispense on the same day adds to today's outgoing movement.
+                f.grConslt.ClickCell(Linha(f.grConslt, 0, "07/08/2024"), 0)
+                f.SSTab1.Tab = 3
+                Sessao.AoAbrir(Of Saude.f77ConsultaAgendaMedicam)(
+                    Sub(d)
+                        ExA.Escolhe("1")
+                        d.cmdPlst(0).PerformClick()
+                        d.grComposFarm.ClickCell(Linha(d.grComposFarm, 0, "1901"), 0)
+                        d.txQtde.Text = "2"
+                        d.CRTBAR1.CR_ClicaBotao(SALVA)
+                    End Sub)
+                f.cmdInclMedic.PerformClick()
+                CRPLst80.PL.AutoEscolha = Nothing
+                Assert.Equal(8.0, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
+                Assert.Equal(5.0, CDbl(Sessao.Valor("SELECT mmvQtdeMovimentada FROM SAU_MEDICAMENTO_MOVIM WHERE mmvCodMedicamento=1901 AND mmvOperacao='S' AND mmvDataRegistro=" & sHoje)))
                 VBLibrary.VB6Methods.Unload6(f)
             End Sub)
     End Sub
