@@ -126,6 +126,13 @@ Partial Public Class MapasTests
         Executa("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico, slePeriodExCompl, sleComplPartExPer) VALUES ('001', 1, '02', '060', 'X1860', 5, 1)")
         Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodEmpresa, expCodPessoa, expCodExameMedico, expDataExame, expParecer) VALUES ('001', 1860, 'X1860', '2023-06-15', '1'), ('001', 1861, 'X1860', '2023-06-15', '1')")
         Executa("INSERT INTO HIST_AFASTAMENTO (hafCodPessoa, hafDataInicioAfast, hafTipoAfastamento) VALUES (1861, '2024-05-01', '01')")
+        ' An exam whose interval varies with age (12 months up to 45, 6 after): 1863 turns 46 only
+        ' on 31/12/2024, so on 20/06/2024 he is 45 and his exam of 15/06/2023 falls due on 15/06/2024.
+        Mapas.Colaborador(1863, "02", "060")
+        Executa("UPDATE PESSOA_FISICA SET pfiDataNascim = '1978-12-31' WHERE pfiCodPessoa = 1863")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado, exmSexo) VALUES ('001', 'X1863', 'Audiometria 1863', 2, 0, 3)")
+        Executa("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico, slePeriodExCompl, sleComplPartExPer, sleExmMedCplMenor18, sleExmMedCpl18a45, sleExmMedCplMaior45) VALUES ('001', 1, '02', '060', 'X1863', 10, 1, 12, 12, 6)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodEmpresa, expCodPessoa, expCodExameMedico, expDataExame, expParecer) VALUES ('001', 1863, 'X1863', '2023-06-15', '1')")
         Executa("INSERT INTO SAU_ESTRUT_FICHA_AVAL (sfaCodEmpresa, sfaCodFicha, sfaDenomFicha) VALUES ('001', 'F18', 'Ficha 18')")
         m.mnuExmOpcConv(1).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMControleVenctoNew)().First()
@@ -143,6 +150,7 @@ Partial Public Class MapasTests
         Mapas.SemDialogos("")
         Assert.StartsWith("Últ.Exame: 15/06/2023  Vencto.: 15/06/2024", "" & Sessao.Valor("SELECT scnObservacao FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1860 AND scnCodExameMedico = 'X1860' AND scnDataExame = '2024-06-20'"))
         Assert.Null(Sessao.Valor("SELECT scnCodPessoa FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1861"))
+        Assert.StartsWith("Últ.Exame: 15/06/2023  Vencto.: 15/06/2024", "" & Sessao.Valor("SELECT scnObservacao FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1863 AND scnCodExameMedico = 'X1863'"))
     End Sub
 
     ''' <summary>
