@@ -231,8 +231,13 @@ Partial Public Class MapasTests
         CRStubs.DialogAnswers.Shown.Clear()
         Mapas.Colaborador(1840, "01", "001")
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1840', 'Espirometria 1840', 2, 0)")
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1840A', 'Audiometria 1840', 2, 0)")
+        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiPeriodExCompl) VALUES (1840, 'X1840A', 5)")
         m.mnuExmOpc(3).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExameIndiv)().First()
+        ' A block of one row still lists every exam of the last person in it.
+        Dim sQuantos As String = f.txQuantos.Text
+        f.txQuantos.Text = "1"
         f.SSTab1.Tab = 2
         f.txArgumento.Text = "Colaborador 1840"
         f.cmdBuscaNome.PerformClick()
@@ -249,7 +254,8 @@ Partial Public Class MapasTests
                 End Try
             End Sub)
         f.CRTBAR1.CR_ClicaBotao(3)
-        Dim bNo As Boolean = f.LWMatr.Nodes.Cast(Of VBLibrary.VB6Node)().Any(Function(n) n.Key = "P1840@X1840")
+        Dim bNo As Boolean = f.LWMatr.Nodes.Cast(Of VBLibrary.VB6Node)().Any(Function(n) n.Key = "P1840@X1840") AndAlso f.LWMatr.Nodes.Cast(Of VBLibrary.VB6Node)().Any(Function(n) n.Key = "P1840@X1840A")
+        f.txQuantos.Text = sQuantos
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos(sErro)
         Assert.Equal(5, CInt(Sessao.Valor("SELECT seiPeriodExCompl FROM SAU_EXAME_INDIV WHERE seiCodPessoa = 1840 AND seiCodExameMedico = 'X1840'")))
