@@ -322,6 +322,11 @@ Public Class EquipamentosRelatoriosTests
         f.txObservacao.Text = "Sala de maquinas 2"
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("Sala de maquinas 2", Texto("SELECT lcpObservacao1 FROM SAU_LOT_EPC WHERE lcpCodEquipamento = 'C2101' AND lcpNroFilial = 1 AND lcpCodLotacao = '01'"))
+        ' The location clicked next leaves Save off, so the equipment's notes are not blanked.
+        f.TWMpEpc.ClickNode(f.TWMpEpc.Nodes("F1@01"))
+        If f.CRTBAR1.CR_BotaoAtivo(6) Then f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Sala de maquinas 2", Texto("SELECT lcpObservacao1 FROM SAU_LOT_EPC WHERE lcpCodEquipamento = 'C2101' AND lcpNroFilial = 1 AND lcpCodLotacao = '01'"))
+        f.TWMpEpc.ClickNode(f.TWMpEpc.Nodes("F1@01+C2101"))
 
         Dim dOperacao As Date = Today.AddMonths(-1)
         Dim sAvisos As String = Nothing, sStatus As String = Nothing
