@@ -311,7 +311,7 @@ TrataErro:
         'Fecha Pesquisa
         oCIPAGrupo = Nothing
 
-        My.Forms.f77CIPA_Cronograma = Nothing
+        My.Forms.f77CIPA_Grupo = Nothing
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 
     End Sub
