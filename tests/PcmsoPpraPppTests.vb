@@ -25,6 +25,8 @@ Partial Public Class PcmsoPpraPppTests
         f.txPrograma.Text = sTexto
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal(sTexto, CStr(Sessao.Valor("SELECT CONCAT(sbjObjetivo1, sbjObjetivo2, sbjObjetivo3) FROM SAU_OBJETIVO WHERE sbjCodEmpresa = '001' AND sbjNroFilial = 0")))
+        ' The successful save is audited.
+        Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Objetivos do PCMSO/Manutenção'")))
         f.CRTBAR1.CR_ClicaBotao(9)
         Assert.Contains("roobpc", Relatorio())
         Assert.Contains("{SAU_OBJETIVO.sbjCodEmpresa} = '001'", Relatorio())
