@@ -62,8 +62,16 @@ Public Class EquipamentosRelatoriosTests
         Assert.Equal("Mapa|Ausente", f.grEquip.TextMatrix(iLinha, 4) & "|" & f.grEquip.TextMatrix(iLinha, 5))
 
         Dim sEntrega As String = Today.AddMonths(-2).ToString("dd/MM/yyyy")
-        CRStubs.DialogAnswers.Shown.Clear()
         Clica(f.grEquip, iLinha)
+        ' Closing the editor by its window, not by Save, records nothing.
+        Sessao.AoAbrir(Of Saude.f76EquipSegPessoaEdita)(
+            Sub(e)
+                e.txQuantidade.Text = "2"
+                e.txeData.Text = sEntrega
+            End Sub)
+        f.cmdIncluiEquip.PerformClick()
+        Assert.Equal("", Texto("SELECT eqpCodPessoa FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento = 'E2111'"))
+        CRStubs.DialogAnswers.Shown.Clear()
         Dim rEdita As System.Drawing.Rectangle
         Sessao.AoAbrir(Of Saude.f76EquipSegPessoaEdita)(
             Sub(e)
