@@ -129,6 +129,7 @@ Partial Public Class PcmsoPpraPppTests
     Public Sub PppHistoricoProfissionalRecordsALotacaoPeriod()
         Dim f = AbrePPP()
         Dim sLinha As String = ""
+        Dim sMsgs As String = ""
         Sessao.AoAbrir(Of Saude.f76PPPHistProfissional)(Sub(h)
                                                            Sessao.AoAbrir(Of Saude.f76PPPHistProfissionalEdita)(Sub(e)
                                                                                                                    e.txeDataInicialCargo.Text = "04062018"
@@ -140,12 +141,19 @@ Partial Public Class PcmsoPpraPppTests
                                                                                                                    CRPLst80.PL.AutoEscolha = Escolhe("002")
                                                                                                                    e.cmdPLst(0).PerformClick()
                                                                                                                    CRPLst80.PL.AutoEscolha = Nothing
+                                                                                                                   ' An incomplete end date is refused.
+                                                                                                                   e.txeDataFinalCargo.Text = "3112"
+                                                                                                                   CRStubs.DialogAnswers.Shown.Clear()
+                                                                                                                   e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                                   sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
+                                                                                                                   e.txeDataFinalCargo.Text = "31122019"
                                                                                                                    e.CRTBAR1.CR_ClicaBotao(6)
                                                                                                                End Sub)
                                                            h.CRTBAR1.CR_ClicaBotao(3)
                                                            sLinha = String.Join(" ", Enumerable.Range(0, 12).Select(Function(i) h.grCot.TextMatrix(1, i)))
                                                        End Sub)
         f.cmdHistFunc.PerformClick()
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", sMsgs)
         Assert.Equal("04/06/2018 31/12/2019", sLinha.Substring(0, 21))
         Assert.Contains("02 Produção 1 002 Operador de Máquinas", sLinha)
         Assert.Equal("784205", CStr(Sessao.Valor("SELECT spgCBO FROM SAU_PERFIL_PROF_LOTAC WHERE spgCodEmpresa = '001' AND spgCodPessoa = 2 AND spgDataInicialCargo = '2018-06-04'")))
@@ -159,6 +167,7 @@ Partial Public Class PcmsoPpraPppTests
         HSIS.BDConexao.Execute("DELETE FROM SAU_CAD_RISCO WHERE srsCodEmpresa = '001' AND srsCodGrupoRisco = 1")
         HSIS.BDConexao.Execute("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 2001, 'Ruído contínuo', 0)")
         Dim sLinha As String = ""
+        Dim sMsgs As String = ""
         Sessao.AoAbrir(Of Saude.f76PPPExposicao)(Sub(x)
                                                     Sessao.AoAbrir(Of Saude.f76PPPExposicaoEdita)(Sub(e)
                                                                                                      e.txeDataInicialExpos.Text = "04062018"
@@ -170,12 +179,19 @@ Partial Public Class PcmsoPpraPppTests
                                                                                                      e.txIntensConcentracao.Text = "85 dB"
                                                                                                      e.chkProtEficazEPI.Value = 1
                                                                                                      e.txNroCA.Text = "12345"
+                                                                                                     ' An incomplete final date is refused; a blank one is not.
+                                                                                                     e.txeDataFinalExpos.Text = "3112"
+                                                                                                     CRStubs.DialogAnswers.Shown.Clear()
+                                                                                                     e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                     sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
+                                                                                                     e.txeDataFinalExpos.Text = ""
                                                                                                      e.CRTBAR1.CR_ClicaBotao(6)
                                                                                                  End Sub)
                                                     x.CRTBAR1.CR_ClicaBotao(3)
                                                     sLinha = String.Join("|", Enumerable.Range(0, 12).Select(Function(i) x.grCot.TextMatrix(1, i)))
                                                 End Sub)
         f.cmdExpAgNoc.PerformClick()
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", sMsgs)
         Assert.Equal("04/06/2018||1|2001|1|Ruído contínuo||85 dB|Dosimetria|Não|Sim|12345", sLinha)
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_EXPOS WHERE speCodEmpresa = '001' AND speCodPessoa = 2 AND speCodRisco = 2001")))
         VBLibrary.VB6Methods.Unload6(f)
