@@ -136,6 +136,10 @@ Public Class EquipamentosRelatoriosTests
         Assert.Contains("roeneq.rpt", s)
         Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2 AND {EQUIPAMENTO_PESSOA.eqpDataEntrega} in Date(2024,3,1) to  Date(2024,3,31)", s)
         Assert.Contains("DataEmissao= '02/04/2024'", s)
+        ' A later matrícula search that finds no one drops the per-person filter.
+        r.CRMATR1.CR_SetPessoa(99)
+        r.CRTBAR1.CR_ClicaBotao(9)
+        Assert.DoesNotContain("mteCodPessoa", Relatorio())
         VBLibrary.VB6Methods.Unload6(r)
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
