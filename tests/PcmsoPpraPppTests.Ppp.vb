@@ -287,6 +287,11 @@ Partial Public Class PcmsoPpraPppTests
             CRPLst80.PL.AutoEscolha = Nothing
         End Try
         Assert.True(d.optOpc(2).Value)
+        ' A matrícula typed over the picked one, without Enter, is the one printed.
+        d.txMatrI.Text = "103"
+        d.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Contains("{SAU_PERFIL_PROF.sppCodPessoa} =3 AND", Relatorio())
+        d.txMatrI.Text = "102"
         d.CRTBAR1.CR_ClicaBotao(9)
         VBLibrary.VB6Methods.Unload6(d)
         Assert.Contains("roprpp.rpt", Relatorio())
