@@ -473,7 +473,7 @@ TrataErro:
         oGSECrg = Nothing
         oGSELot = Nothing
         oGHELotCargo = Nothing
-        f77GSELotacao = Nothing
+        My.Forms.f77GSECargo = Nothing
         MousePointer = VBRUN.MousePointerConstants.vbDefault
 	End Sub
 	
