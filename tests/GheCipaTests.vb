@@ -89,6 +89,10 @@ Partial Public Class GheCipaTests
         Assert.Contains("{LOTACAO.lotCodEmpresa} in ['001','']", sRels(1))
         Assert.Contains("rovcgl", sRels(2))
         Assert.Contains("{LOTACAO.lotCodEmpresa} in ['']", sRels(2))
+        ' The groups printed again after a filtered print are not filtered.
+        p.optOpc(0).Value = True
+        p.CRTBAR1.CR_ClicaBotao(9)
+        Assert.DoesNotContain("lotCodEmpresa", Relatorio())
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
@@ -139,6 +143,9 @@ Partial Public Class GheCipaTests
         p.optOpc(1).Value = True
         p.CRTBAR1.CR_ClicaBotao(9)
         Assert.Contains("rovcgc", Relatorio())
+        p.optOpc(0).Value = True
+        p.CRTBAR1.CR_ClicaBotao(9)
+        Assert.DoesNotContain("CES_CARGO.CodEmpresa", Relatorio())
         VBLibrary.VB6Methods.Unload6(p)
 
         ' Delete, confirmed.

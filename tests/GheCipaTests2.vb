@@ -227,8 +227,8 @@ Partial Public Class GheCipaTests
     <Fact>
     Public Sub CipaGestaoReuniaoPresencaEAtas()
         Dim f = AbreGestao("16R")
-        Executa("INSERT INTO SAU_CIPA_MEMBRO (cipCodEmpresa, cipCodCIPA, cipCodPessoa, cipCodCargoCIPA, cipDataFimMandato, cipESTipoMembro, cipNroSeq, cipSituacao) " &
-                "VALUES ('001', '16R', 1, '1', '2024-12-31', 1, 1, 0)")
+        Executa("INSERT INTO SAU_CIPA_MEMBRO (cipCodEmpresa, cipCodCIPA, cipCodPessoa, cipCodCargoCIPA, cipDataFimMandato, cipESTipoMembro, cipNroSeq, cipSituacao, cipVotos) " &
+                "VALUES ('001', '16R', 1, '1', '2024-12-31', 1, 1, 0, 0), ('001', '16R', 3, '1', '2024-12-31', 1, 2, 0, 9)")
         CRStubs.DialogAnswers.Shown.Clear()
 
         ' Calendário: a meeting held on 10/01/2024; the place is required.
@@ -249,17 +249,23 @@ Partial Public Class GheCipaTests
         Assert.Contains("Local", CRStubs.DialogAnswers.Shown.Last())
         Assert.Equal("Sala 1", Sessao.Valor("SELECT croLocal FROM SAU_CIPA_REUNIAO_ORD WHERE croCodCIPA='16R'"))
 
-        ' Presença: member 1 present.
+        ' Presença: member 3, listed first, marked present by a double click and then saved as
+        ' absent; member 1 present.
         Sessao.AoAbrir(Of Saude.f77CIPA_Presenca)(
             Sub(p)
                 p.grid.ClickCell(1, 0)
-                p.grdMembros.ClickCell(1, 0)
+                p.grdMembros.ClickCell(1, 0, True)
+                p.optPresenteNao.Value = True
+                p.optJustificaNao.Value = True
+                p.CRTBAR1.CR_ClicaBotao(6)
+                p.grdMembros.ClickCell(2, 0)
                 p.optPresenteSim.Value = True
                 p.optJustificaNao.Value = True
                 p.CRTBAR1.CR_ClicaBotao(6)
             End Sub)
         f.cmdPresenca.PerformClick()
         Assert.Equal(1, CInt(Sessao.Valor("SELECT crcPresenca FROM SAU_CIPA_REUNIAO_CONVOC WHERE crcCodCIPA='16R' AND crcCodPessoa=1")))
+        Assert.Equal(0, CInt(Sessao.Valor("SELECT crcPresenca FROM SAU_CIPA_REUNIAO_CONVOC WHERE crcCodCIPA='16R' AND crcCodPessoa=3")))
 
         ' Ata ordinária of that meeting.
         Sessao.AoAbrir(Of Saude.f77CIPA_AtaOrd)(
@@ -387,6 +393,12 @@ Partial Public Class GheCipaTests
         r.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("Gerente", Sessao.Valor("SELECT crpCargoResp FROM SAU_CIPA_EMPREGADOR_RESP WHERE crpNroFilial=1 AND crpCodPessoaResp=1"))
         Assert.Equal(3, r.TWResp.Nodes.Count)
+        ' Opened again from the tree, only the role is changed: filial and person stay.
+        r.TWResp.ClickNode(Enumerable.Range(1, r.TWResp.Nodes.Count).Select(Function(i) r.TWResp.Nodes(i)).First(Function(n) Convert.ToString(n.Tag).StartsWith("%")))
+        Assert.Equal("1", r.cbFilial.Text)
+        r.txCargoResp.Text = "Diretor"
+        r.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Diretor|1", Sessao.Valor("SELECT CONCAT_WS('|', crpCargoResp, crpCodPessoaResp) FROM SAU_CIPA_EMPREGADOR_RESP WHERE crpNroFilial=1"))
         VBLibrary.VB6Methods.Unload6(r)
 
         ' The election notices name the employer's representative of the filial.
