@@ -124,6 +124,7 @@ Partial Friend Class f77GSECargo
                             .CodGSE = O_SAU.P_crgCodGSE
                             .Denominacao = txDenomArea.Text
                             .Salva(lfModoEdicao)
+                            If .Retorno <> 0 Then GoTo LeavePoint
                         End With
                         CR77Lib.oAudit.CR_Registra("Cad. GSE/Lotação/" & If(lfModoEdicao = 1, "Inclui/", "Edita/") & "Código: " & O_SAU.P_crgCodGSE)
                     End If
@@ -227,6 +228,7 @@ TrataErro:
 							.CodEmpresa = CR77Lib.P_EmpLotac
 							.CodGSE = sCodGSE
 							.Exclui()
+							If .Retorno <> 0 Then GoTo LeavePoint
 
 							CR77Lib.oAudit.CR_Registra("Cad. GSE/Lotação/Exclui/Código: " & sCodGSE)
                         End With
@@ -260,7 +262,6 @@ trataferro:
 		
 		sMontaCabecgrGSE()
         ' grAreaAux, which holds only the header, is shown while grArea is cleared and refilled.
-        ' If MontaSet fails, grArea stays hidden.
         grArea.Visible = False
 		grAreaAux.Visible = True
 		
@@ -271,7 +272,8 @@ trataferro:
 			.MontaSet()
 
 			If .Retorno Then
-
+				grArea.Visible = True
+				grAreaAux.Visible = False
 				GoTo LeavePoint
 
 			Else
