@@ -24,7 +24,7 @@ Partial Friend Class f77BRGDI_Cadastro
         With CR77LibConfig.oCmdDialog
             .CancelError = True
             .DialogTitle = "Selecione o arquivo de origem"
-            .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)"
+            .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf"
             .InitDir = CR77LibLogin.HSIS.DiretorioTemp
             .Action = 1 'Open
             vPath = LCase(.FileName)
@@ -184,7 +184,7 @@ TrataErro2:
         With CR77LibConfig.oCmdDialog
             .CancelError = True
             .DialogTitle = "Selecione o arquivo de origem"
-            .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)"
+            .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf"
             .InitDir = CR77LibLogin.HSIS.DiretorioTemp
             .Action = 1 'Open
             vPath = LCase(.FileName)
@@ -402,14 +402,14 @@ TrataErro2:
             With CR77LibConfig.oCmdDialog
                 .CancelError = True
                 .DialogTitle = "Selecione o arquivo de origem"
-                .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)"
+                .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf"
                 ' List items start with a two-character sequence, and the file name starts at
                 ' position 4. For example, "03 foto.jpg" gives sequence 3 and suggested name
                 ' "foto.jpg".
                 .FileName = Mid(lstSimuladoAnexos(0).Text, 4, 200)
                 .Action = 1 'Open
                 vPath = LCase(.FileName)
-                vArquivo = LCase(VB.Left(.FileTitle, InStr(.FileTitle, ".") - 1))
+                vArquivo = LCase(VB.Left(.FileTitle, InStr(.FileTitle & ".", ".") - 1))
                 vExt = LCase(Mid(vPath, InStr(vPath, ".") + 1))
             End With
         End If
@@ -447,11 +447,12 @@ TrataErro2:
         End With
 
         ' When no row matches, the handler exits without writing a file or showing a message.
-        If rsBusca.EOF Then Exit Sub
+        If rsBusca.EOF Then rsBusca.Close() : Exit Sub
 
 
         ' A copy of the field's bytes is what gets written to disk.
         vArquivoArr = VB6Support.CloneArray6(rsBusca.Fields(0).Value)
+        rsBusca.Close()
 
         FileOpen6(vFile, (vPath), OpenMode.Binary, OpenAccess.Default, OpenShare.Default, -1)
 
