@@ -454,6 +454,7 @@ TrataErro2:
         vArquivoArr = VB6Support.CloneArray6(rsBusca.Fields(0).Value)
         rsBusca.Close()
 
+        System.IO.File.Delete(vPath)
         FileOpen6(vFile, (vPath), OpenMode.Binary, OpenAccess.Default, OpenShare.Default, -1)
 
         FilePut6(vFile, vArquivoArr, -1, False, False)
@@ -470,6 +471,7 @@ SaidaSub:
 
 TrataErro:
         ' Every error, including a cancelled dialog, ends here silently.
+        FileClose6(vFile)
         Resume SaidaSub
 
     End Sub
