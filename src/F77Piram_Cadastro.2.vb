@@ -432,7 +432,7 @@ TrataErro:
                 .Action = 1
 
                 ArquivoOrigem = LCase(.FileName)
-                Dim NomeArquivo As String = LCase(VB.Left(.FileTitle, InStr(.FileTitle, ".") - 1))
+                Dim NomeArquivo As String = LCase(VB.Left(.FileTitle, InStr(.FileTitle & ".", ".") - 1))
                 Dim TipoArquivo As String = LCase(Mid(ArquivoOrigem, InStr(ArquivoOrigem, ".") + 1))
             End With
         End If
