@@ -457,6 +457,7 @@ TrataErro:
             ByteArray = VB6Support.CloneArray6(rs.Fields(0).Value)
 
             ' The file is opened in binary mode and the stored bytes are written as they are.
+            System.IO.File.Delete(ArquivoOrigem)
             VB6FileMethods.FileOpen6(numArquivoBin, ArquivoOrigem, OpenMode.Binary, OpenAccess.Default, OpenShare.Default, -1)
 
             VB6FileMethods.FilePut6(numArquivoBin, ByteArray, -1, False, False)
@@ -470,6 +471,7 @@ Saida:
         Exit Sub
 
 TrataErro:
+        VB6FileMethods.FileClose6(numArquivoBin)
         Resume Saida
 
     End Sub
