@@ -81,7 +81,7 @@ Partial Friend Class F77CUP_Cadastro
             ' silent exit.
             .CancelError = True
             .DialogTitle = "Selecione o arquivo de origem"
-            .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)"
+            .Filter = "(*.bmp;*.gif;*.jpg;*.jpeg;*.pdf)|*.bmp;*.gif;*.jpg;*.jpeg;*.pdf"
             .InitDir = HSIS.DiretorioTemp
             .Action = 1
             vNomeArquivo = LCase$(.FileName)
