@@ -21,6 +21,7 @@ Partial Friend Class f77BRGDI_Cadastro
 		' SAU_BRGDI_CADAUX or a person record.
 		sSQL = sSQL & " INNER JOIN SAU_BRGDI_MEMBRO SAU_BRGDI_MEMBRO ON SAU_BRGDI_MEMBRO.CodPessoa = MATRICULA_EXTERNA.mteCodPessoa"
 		sSQL = sSQL & " INNER JOIN SAU_BRGDI_CADAUX SAU_BRGDI_CADAUX ON SAU_BRGDI_CADAUX.CodDesc = SAU_BRGDI_MEMBRO.CodFuncao"
+		sSQL = sSQL & " AND SAU_BRGDI_CADAUX.TipoCad = 'Função/Cargo do Brigadista'"
 		sSQL = sSQL & " INNER JOIN PESSOA_FISICA PESSOA_FISICA ON PESSOA_FISICA.pfiCodPessoa = MATRICULA_EXTERNA.mteCodPessoa"
 		sSQL = sSQL & " WHERE SAU_BRGDI_MEMBRO.codEmpresa = '" & HSIS.CodEmpresa & "'"
 		sSQL = sSQL & " AND SAU_BRGDI_MEMBRO.NroFilial = " & iNroFilial
