@@ -51,6 +51,19 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Contains("justificativa para o cancelamento", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_CADASTRO WHERE Nome = 'Pendência 17 cancelada'"))
+        ' Typed into a screen just opened, with no plan type, origin or responsible chosen, nothing
+        ' is saved.
+        f = Bpc.AbreCup()
+        f.txNomeCUP.Text = "Pendência 17 cancelada"
+        f.mskData.Text = "04/03/2024"
+        f.mskPrazo.Text = "29/03/2024"
+        f.CRMATR1.CR_SetPessoa(1)
+        f.CRMATR2.CR_SetPessoa(3)
+        f.txAcao.Text = "Cancelar a compra"
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("não informado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Null(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_CADASTRO WHERE Nome = 'Pendência 17 cancelada'"))
     End Sub
 
     <Fact>
@@ -90,7 +103,8 @@ Partial Public Class BrigadaPiramideCupTests
         f.lstReuAnexos.ListIndex = 0
         Assert.NotNull(f.picBoxReunioes.Image)
         Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "cup17exportado.bmp")
-        IO.File.Delete(sDestino)
+        ' Exported over a larger file of that name.
+        IO.File.WriteAllBytes(sDestino, New Byte(9999) {})
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         f.Command1.PerformClick()
         Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))

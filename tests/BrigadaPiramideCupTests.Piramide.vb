@@ -55,6 +55,18 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Contains("Responsável pelo cadastro não informado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT Nome FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PB'"))
+        ' Typed into a screen just opened, with no local, classification or nature chosen, nothing
+        ' is saved.
+        f = Bpc.AbrePiramide()
+        f.txCodPiram.Text = "17PB"
+        f.mskData.Text = "05/03/2024"
+        f.txDescricao.Text = "Sem local"
+        f.CRMATR1.CR_SetPessoa(1)
+        f.CRMATR2.CR_SetPessoa(2)
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Contains("não informado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Null(Sessao.Valor("SELECT Nome FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PB'"))
     End Sub
 
     <Fact>

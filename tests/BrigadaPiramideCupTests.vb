@@ -218,6 +218,9 @@ Partial Public Class BrigadaPiramideCupTests
         f.chkMarcaTodos.Value = 1
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("1:1,2:1", Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa, ':', Presenca ORDER BY CodPessoa) FROM SAU_BRGDI_PRESENCA WHERE CodBrigada = '17P' AND NroReuniao = 1"))
+        ' Saved again with the attendance untouched, the stored attendance stays.
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("1:1,2:1", Convert.ToString(Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa, ':', Presenca ORDER BY CodPessoa) FROM SAU_BRGDI_PRESENCA WHERE CodBrigada = '17P' AND NroReuniao = 1")))
     End Sub
 
     <Fact>
@@ -240,6 +243,13 @@ Partial Public Class BrigadaPiramideCupTests
         Sessao.AoAbrir(Of Saude.f77BRGDI_Simulado)(Sub(d) d.txObserv.Text = "Evacuação em 4 minutos.")
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         f.cmdDescAtaSimulado.PerformClick()
+        Assert.Equal("Evacuação em 4 minutos.", Sessao.Valor("SELECT Descricao1 FROM SAU_BRGDI_SIMULADO WHERE CodBrigada = '17S' AND SeqSimulado = 1"))
+        ' Cancel in the description window, then closing it, leaves the stored text alone.
+        f.grdSimulado.ClickCell(1, 0)
+        CRStubs.DialogAnswers.Shown.Clear()
+        Sessao.AoAbrir(Of Saude.f77BRGDI_Simulado)(Sub(d) d.CRTBAR1.CR_ClicaBotao(7))
+        f.cmdDescAtaSimulado.PerformClick()
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Evacuação em 4 minutos.", Sessao.Valor("SELECT Descricao1 FROM SAU_BRGDI_SIMULADO WHERE CodBrigada = '17S' AND SeqSimulado = 1"))
 
         f.grdSimulado.ClickCell(1, 0)
