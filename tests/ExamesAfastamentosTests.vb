@@ -644,6 +644,7 @@ Public Class ExamesAfastamentosTests
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
 
+        Executa("UPDATE HIST_AFASTAMENTO SET hafNroProtocolo = '2024-101' WHERE hafCodPessoa = 1 AND hafDataInicioAfast = '2024-10-01'")
         ComoCliente("CST0132",
             Sub()
                 m.mnuExmOpc(9).PerformClick()
