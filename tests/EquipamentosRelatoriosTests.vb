@@ -607,6 +607,16 @@ Public Class EquipamentosRelatoriosTests
         Dim s As String = Relatorio()
         Assert.Contains("ropfgr.rpt", s)
         Assert.Contains("{SAU_PERFIL_ESTATISTICO.TipoCampo} In [1,3]", s)
+        Executa("UPDATE PESSOA_FUNC SET pfuCodLotacao = '01' WHERE pfuCodPessoa = 2")
+        f.SSTab1.Tab = 0
+        CRPLst80.PL.AutoEscolha = Escolhe("lotCodLotacao", "01")
+        f.cmdPList(4).PerformClick()
+        CRPLst80.PL.AutoEscolha = Nothing
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Executa("UPDATE PESSOA_FUNC SET pfuCodLotacao = '02' WHERE pfuCodPessoa = 2")
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("1//01", Texto("SELECT GROUP_CONCAT(DISTINCT CONCAT(NroFilial, '/', CodArea, '/', CodLotacao)) FROM SAU_PERFIL_ESTATISTICO"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
