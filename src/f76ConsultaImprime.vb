@@ -47,7 +47,7 @@ Partial Friend Class f76ConsultaImprime
       End If
       Report1.SelectionFormula = sFormula
 
-      Call Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+      Call Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
       Report1.ReportFileName = CR_f76MontaNomeExterno("rocons", False, 0)
 
       ' Each subreport needs its own logon, which goes to whichever report SubreportToChange
