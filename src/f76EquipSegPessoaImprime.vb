@@ -96,7 +96,7 @@ Partial Friend Class f76EquipSegPessoaImprime
         End If
 
         Report1.SelectionFormula = sFormula
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
         Report1.SetFormula("QbrLot= " & chkQbrLot.Value, 2)
 
         Report1.ReportFileName = CR_f76MontaNomeExterno("roeqcl", False, 0)
