@@ -422,7 +422,7 @@ Proximo:
 		Report1.SelectionFormula = sRelFilter
 		
 		' Imprime
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		Report1.SetFormula("DataRefer= '" & txeDtVerif.FormattedText & "'", 1)
 		Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("roeqvc", False, 0)
 		' When Action(1) returns False, the report's own error code and message are shown.
@@ -748,7 +748,7 @@ Proximo:
 		End If
 		
 		Report1.SelectionFormula = sRelFilter
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		Report1.SetFormula("DataRefer= '" & txeDtVerif.FormattedText & "'", 1)
 		' Only this routine passes the break-by-lotação checkbox to the report.
 		Report1.SetFormula("QbrLot= " & chkQbrLot.Value, 2)
