@@ -26,7 +26,7 @@ Partial 	Friend Class f76ExameMedImprime
 		If optOpc(1).Value = True Then wh = wh & " AND {EXAME_MEDICO.exmCodExameMedico} = '" & O_SAU.P_exmCodExMed & "'"
 		
 		Report1.SelectionFormula = wh
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		
 		Report1.ReportFileName = CR_f76MontaNomeExterno("roexmb", False, 0)
 		
