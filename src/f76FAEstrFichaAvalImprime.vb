@@ -46,7 +46,7 @@ Friend Class f76FAEstrFichaAvalImprime
             End If
 
             .SelectionFormula = FormulaSelecao
-            .SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+            .SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 
             .ReportFileName = CR77Lib.CR_f76MontaNomeExterno("roestf", False, 0)
 
