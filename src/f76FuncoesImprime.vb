@@ -62,7 +62,7 @@ Friend Class f76FuncoesImprime
 
         Report1.SelectionFormula = cFilt
 
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.SetFormula("Sintetico= " & CInt(chkSintetico.Value), 1)
 
         Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rocdfn", False, 0)
