@@ -238,7 +238,7 @@ L1:
         oObjetoRestricaoSql = CR_GetSqlRelRestricao(CR77LibLogin.HSIS.CodEmpresa, "{MATRICULA_EXTERNA.mteNroFilial}", "{PESSOA_FUNC.pfuCodLotacao}", CType(oModObj.CR_TipoRestricao, crEnumTipoRestricao))
         sSelecao = sSelecao & oObjetoRestricaoSql
         Report1.SelectionFormula = sSelecao
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
         Report1.SetFormula("CodCustom= '" & CR77LibLogin.HSIS.CustomID & "'", 2)
         Report1.SetFormula("CustomID = '" & CR77LibLogin.HSIS.CustomID & "'", 3)
 
