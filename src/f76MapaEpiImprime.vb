@@ -53,7 +53,7 @@ Inherits VB6Form
 
 
         Report1.SelectionFormula = sSelect
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.SetFormula("OrdemImp= " & S_lciOrdemSet, 1)
 
         Report1.ReportFileName = CR_f76MontaNomeExterno("rorepi", False, 0)
