@@ -36,7 +36,7 @@ Friend Class f76MapaExameImprime
         
         Report1.SelectionFormula = SELECAO
 
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         
 
         Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rompex", False, 0)
