@@ -72,7 +72,7 @@ Partial Friend Class f76MedicosImprime
 		End If
 		Report1.SelectionFormula = s_Sql
 		
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		Report1.SetFormula("maskImpIdentidade= '" & sDocIdentFormat & "'", 1)
 		Report1.SetFormula("maskImpCPF= '" & sCPFFormat & "'", 2)
 		' The sort order follows the register screen, giving 1 for its first ordering and 2
