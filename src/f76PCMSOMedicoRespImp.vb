@@ -45,7 +45,7 @@ Partial Friend Class f76PCMSOMedicoRespImp
          End If
       End If
       Report1.SelectionFormula = sSelectionFormula
-      Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+      Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 
       Report1.ReportFileName = CR_f76MontaNomeExterno("romdrp", False, 0)
       '
