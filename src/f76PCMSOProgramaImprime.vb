@@ -35,7 +35,7 @@ Friend Class f76PCMSOProgramaImprime
             sWhere = sWhere & " AND {SAU_CRONOGR_ATIVID.scaCodPrograma} = " & P_scaCodPrograma
         End If
         Report1.SelectionFormula = sWhere
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("roprpc", False, 0)
         If Not Report1.Action(1) Then
             Dim argErro_Cod_9 As Short = CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
