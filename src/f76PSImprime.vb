@@ -110,7 +110,7 @@ Partial Class f76PSImprime
 
         '* Fórmula para informar o intervalo de atendimento
         Report1.SelectionFormula = sSelect
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 
         ' The report file follows the chosen option. Anything other than options 0 and 1 prints
         ' the movement report.
