@@ -138,7 +138,7 @@ Friend Class f76PSMateriais
                 ' The report lists only the current company's items, and the company code is
                 ' compared as text.
                 Report1.SelectionFormula = "{SAU_MEDICAMENTO.mdcCodEmpresa} = '" & CR77Lib.P_EmpExMed & "'"
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("romtfa", False, 0)
                 ' A False result means the print failed, and the report's own code and message are
                 ' shown.
