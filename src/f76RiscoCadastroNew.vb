@@ -584,7 +584,7 @@ TrataErro:
 				If Me.iNrSP >= 24 Then
 					Report1.SelectionFormula = Report1.SelectionFormula & " AND (IsNull({SAU_CAD_RISCO.srsHabilitado}) or {SAU_CAD_RISCO.srsHabilitado}=0)"
 				End If
-				Call Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+				Call Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rocdri", False, 0)
 				If Not Report1.Action(1) Then
 					Call CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
