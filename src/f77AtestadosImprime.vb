@@ -51,7 +51,7 @@ Partial Friend Class f77AtestadosImprime
         End If
 
         Report1.SelectionFormula = sFilter
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rocoat", False, 0)
 
         ' Each sub-report needs its own logon. The loop does nothing when there are none.
