@@ -65,7 +65,7 @@ Friend Class f77CIPA_Imprime
 		Report1.SelectionFormula = sSelFormula
 		
 		'codigo nome da empresa
-		Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		
 		'mascara classe tipo localização usada
 		Report1.SetFormula("maskImpLot= '" & sCampoForLot & "'", 1)
