@@ -55,7 +55,7 @@ Friend Class f77CIPA_ImprimeNew
 		Filtro = "{SAU_CIPA.cipCodEmpresa} = '" & CR77LibLogin.HSIS.CodEmpresa & "'" 
 	
 		Report1.SelectionFormula = Filtro
-		Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		Report1.SetFormula("maskImpLot= '" & NewPict & "'", 1)
 		
 		Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rocipa", False, 0)
