@@ -526,7 +526,7 @@ L7:
         sFormula = "{SAU_CIPA.cipCodEmpresa} = '" & CR77LibLogin.HSIS.CodEmpresa & "'"
         sFormula = sFormula & " AND {SAU_CIPA.cipCodCipa} = '" & O_SAU.P_cipCodCIPA & "'"
 
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         ' Prints today's date in long date format as the report date.
         Report1.SetFormula("DataFicha= '" & VB6Methods.Format6(VB.Today(), "long date", 0, 0) & "'", 1)
 
