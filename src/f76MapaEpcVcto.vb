@@ -56,9 +56,9 @@ Friend Class f76MapaEpcVcto
         ' Both dates are formatted as zero-padded yyyy/mm/dd, so this string comparison follows
         ' calendar order.
         If VB6Methods.Format6((vDtVencimento), "yyyy/mm/dd", 0, 0) > VB6Methods.Format6(txeDtVerif.FormattedText, "yyyy/mm/dd", 0, 0) Then
-            vbSituacao = 1 'Vencido equipamento.
+            vbSituacao = 1 'Em perfeito estado
         Else
-            vbSituacao = 0 'Em perfeito estado
+            vbSituacao = 0 'Vencido equipamento.
         End If
 
         pDtVcto = vDtVencimento
