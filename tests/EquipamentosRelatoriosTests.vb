@@ -62,8 +62,16 @@ Public Class EquipamentosRelatoriosTests
         Assert.Equal("Mapa|Ausente", f.grEquip.TextMatrix(iLinha, 4) & "|" & f.grEquip.TextMatrix(iLinha, 5))
 
         Dim sEntrega As String = Today.AddMonths(-2).ToString("dd/MM/yyyy")
-        CRStubs.DialogAnswers.Shown.Clear()
         Clica(f.grEquip, iLinha)
+        ' Closing the editor by its window, not by Save, records nothing.
+        Sessao.AoAbrir(Of Saude.f76EquipSegPessoaEdita)(
+            Sub(e)
+                e.txQuantidade.Text = "2"
+                e.txeData.Text = sEntrega
+            End Sub)
+        f.cmdIncluiEquip.PerformClick()
+        Assert.Equal("", Texto("SELECT eqpCodPessoa FROM EQUIPAMENTO_PESSOA WHERE eqpCodEquipamento = 'E2111'"))
+        CRStubs.DialogAnswers.Shown.Clear()
         Dim rEdita As System.Drawing.Rectangle
         Sessao.AoAbrir(Of Saude.f76EquipSegPessoaEdita)(
             Sub(e)
@@ -128,6 +136,10 @@ Public Class EquipamentosRelatoriosTests
         Assert.Contains("roeneq.rpt", s)
         Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2 AND {EQUIPAMENTO_PESSOA.eqpDataEntrega} in Date(2024,3,1) to  Date(2024,3,31)", s)
         Assert.Contains("DataEmissao= '02/04/2024'", s)
+        ' A later matrícula search that finds no one drops the per-person filter.
+        r.CRMATR1.CR_SetPessoa(99)
+        r.CRTBAR1.CR_ClicaBotao(9)
+        Assert.DoesNotContain("mteCodPessoa", Relatorio())
         VBLibrary.VB6Methods.Unload6(r)
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
@@ -322,6 +334,11 @@ Public Class EquipamentosRelatoriosTests
         f.txObservacao.Text = "Sala de maquinas 2"
         f.CRTBAR1.CR_ClicaBotao(6)
         Assert.Equal("Sala de maquinas 2", Texto("SELECT lcpObservacao1 FROM SAU_LOT_EPC WHERE lcpCodEquipamento = 'C2101' AND lcpNroFilial = 1 AND lcpCodLotacao = '01'"))
+        ' The location clicked next leaves Save off, so the equipment's notes are not blanked.
+        f.TWMpEpc.ClickNode(f.TWMpEpc.Nodes("F1@01"))
+        If f.CRTBAR1.CR_BotaoAtivo(6) Then f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("Sala de maquinas 2", Texto("SELECT lcpObservacao1 FROM SAU_LOT_EPC WHERE lcpCodEquipamento = 'C2101' AND lcpNroFilial = 1 AND lcpCodLotacao = '01'"))
+        f.TWMpEpc.ClickNode(f.TWMpEpc.Nodes("F1@01+C2101"))
 
         Dim dOperacao As Date = Today.AddMonths(-1)
         Dim sAvisos As String = Nothing, sStatus As String = Nothing
@@ -590,6 +607,16 @@ Public Class EquipamentosRelatoriosTests
         Dim s As String = Relatorio()
         Assert.Contains("ropfgr.rpt", s)
         Assert.Contains("{SAU_PERFIL_ESTATISTICO.TipoCampo} In [1,3]", s)
+        Executa("UPDATE PESSOA_FUNC SET pfuCodLotacao = '01' WHERE pfuCodPessoa = 2")
+        f.SSTab1.Tab = 0
+        CRPLst80.PL.AutoEscolha = Escolhe("lotCodLotacao", "01")
+        f.cmdPList(4).PerformClick()
+        CRPLst80.PL.AutoEscolha = Nothing
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.CRTBAR1.CR_ClicaBotao(9)
+        Executa("UPDATE PESSOA_FUNC SET pfuCodLotacao = '02' WHERE pfuCodPessoa = 2")
+        Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+        Assert.Equal("1//01", Texto("SELECT GROUP_CONCAT(DISTINCT CONCAT(NroFilial, '/', CodArea, '/', CodLotacao)) FROM SAU_PERFIL_ESTATISTICO"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
