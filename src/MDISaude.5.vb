@@ -317,14 +317,8 @@ Partial Class MDISaude
                                                                 .TotalSet = False
                                                                 .MontaSet()
                                                                 If .Retorno = ROTINA_SUCESSO Then
-                                                                    ' DateDiff6 with "yyyy" counts the calendar-year
-                                                                    ' boundaries crossed, not completed years. Someone
-                                                                    ' born 31/12/2000 gives 18 on 01/01/2018, though
-                                                                    ' still 17. The next line steps back one year when
-                                                                    ' the birthday has not yet come this year, so
-                                                                    ' viDiasVencimento holds the completed age in years.
-                                                                    viDiasVencimento = VB6VariantMethods.DateDiff6("yyyy", vo76SauVerifExm.DataNascim, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                                                    If VB6VariantMethods.DateAdd6("yyyy", viDiasVencimento, vo76SauVerifExm.DataNascim) > Today Then viDiasVencimento = viDiasVencimento - 1
+                                                                    ' viDiasVencimento holds the age in completed years.
+                                                                    viDiasVencimento = fIdadeAnos(vo76SauVerifExm.DataNascim, Today)
                                                                     ' Age bands: under 18 uses ExmMedPerMenor18, 18
                                                                     ' through 45 uses ExmMedPer18a45 (Case Is < 46), and
                                                                     ' 46 and over uses ExmMedPerMaior45. Someone aged 45
@@ -720,8 +714,7 @@ Partial Class MDISaude
                                                                             If .Retorno = ROTINA_SUCESSO Then
                                                                                 ' Same age calculation as the individual pass:
                                                                                 ' completed years.
-                                                                                viDiasVencimento = VB6VariantMethods.DateDiff6("yyyy", vo76SauVerifExm.DataNascim, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                                                                If VB6VariantMethods.DateAdd6("yyyy", viDiasVencimento, vo76SauVerifExm.DataNascim) > Today Then viDiasVencimento = viDiasVencimento - 1
+                                                                                viDiasVencimento = fIdadeAnos(vo76SauVerifExm.DataNascim, Today)
                                                                                 Select Case viDiasVencimento
                                                                                     Case Is < 18
                                                                                         vsDataExameVencido = VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, vsDataExame)

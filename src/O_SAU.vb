@@ -567,6 +567,17 @@ Module O_SAU
 
 #Region "AB_SA_0002"
     ''' <summary>
+    ''' Age in completed years on pData. DateDiff with "yyyy" counts calendar-year boundaries, so
+    ''' one year is taken off while the birthday of pData's year is still ahead: someone born
+    ''' 31/12/2000 is 17 on 01/01/2018.
+    ''' </summary>
+    Public Function fIdadeAnos(ByVal pDataNascim As Object, ByVal pData As Object) As Short
+        Dim iIdade As Short = VBLibrary.VB6VariantMethods.DateDiff6("yyyy", pDataNascim, pData)
+        If CDate(VBLibrary.VB6VariantMethods.DateAdd6("yyyy", iIdade, pDataNascim)) > CDate(pData) Then iIdade -= 1
+        Return iIdade
+    End Function
+
+    ''' <summary>
     ''' Maps a periodicity code to its display text. Code 10 and any unknown code give an empty
     ''' string; fVerificaExameVencido handles code 10 by age band rather than fixed months.
     ''' </summary>
@@ -1643,12 +1654,9 @@ FContinua:
                                     Exit Function
                                 End If
                                 'Verificar a periodicidade
-                                nPeriodicidade = DateDiff(DateInterval.Year, CDate(dDtNasc), CDate(pData))
-                                If DateAdd(DateInterval.Year, nPeriodicidade, CDate(dDtNasc)) > CDate(pData) Then nPeriodicidade = nPeriodicidade - 1
-                                ' DateDiff by year counts calendar-year boundaries, not birthdays,
-                                ' so one year is taken off while this year's birthday is still
-                                ' ahead of pData. The bands are under 18, 18 to 45, and 46 and
-                                ' over; each adds its number of months to the last accepted exam.
+                                nPeriodicidade = fIdadeAnos(CDate(dDtNasc), CDate(pData))
+                                ' The age in completed years on pData. The bands are under 18, 18 to 45,
+                                ' and 46 and over; each adds its number of months to the last accepted exam.
                                 ' The exam is overdue only when pData is after that due date. On
                                 ' the due date itself it is still valid.
                                 If nPeriodicidade < 18 Then
@@ -1709,8 +1717,7 @@ FContinua:
                                 End If
                             Else
                                 'Exame multi período (Não é exame compl nem periódico)
-                                nPeriodicidade = DateDiff(DateInterval.Year, CDate(dDtNasc), CDate(pData))
-                                If DateAdd(DateInterval.Year, nPeriodicidade, CDate(dDtNasc)) > CDate(pData) Then nPeriodicidade = nPeriodicidade - 1
+                                nPeriodicidade = fIdadeAnos(CDate(dDtNasc), CDate(pData))
                                 If nPeriodicidade < 18 Then
                                     'Apesar da periodicidade corresponder a 360 dias para digitação no Pessoal, utilizaremos o método de CALCULAR.
                                     PD_sDtVecto = DateAdd(DateInterval.Month, exmPCO.ExmMedCplMenor18, CDate(PD_sUltimoExameMed))
@@ -1883,8 +1890,7 @@ FContinua2:
                                                 Exit Function
                                             End If
                                             'Verificar a periodicidade
-                                            nPeriodicidade = DateDiff(DateInterval.Year, CDate(dDtNasc), CDate(pData))
-                                            If DateAdd(DateInterval.Year, nPeriodicidade, CDate(dDtNasc)) > CDate(pData) Then nPeriodicidade = nPeriodicidade - 1
+                                            nPeriodicidade = fIdadeAnos(CDate(dDtNasc), CDate(pData))
                                             If nPeriodicidade < 18 Then
                                                 ' p_TelaOficial replaces the mapped months with 12
                                                 ' in every age band.
@@ -1961,8 +1967,7 @@ FContinua2:
                                             End If
                                         Else
                                             'Exame multi período (Não é exame compl nem periódico)
-                                            nPeriodicidade = DateDiff(DateInterval.Year, CDate(dDtNasc), CDate(pData))
-                                            If DateAdd(DateInterval.Year, nPeriodicidade, CDate(dDtNasc)) > CDate(pData) Then nPeriodicidade = nPeriodicidade - 1
+                                            nPeriodicidade = fIdadeAnos(CDate(dDtNasc), CDate(pData))
                                             If nPeriodicidade < 18 Then
                                                 'Apesar da periodicidade corresponder a 360 dias para digitação no Pessoal, utilizaremos o método de CALCULAR.
                                                 If p_TelaOficial Then

@@ -724,11 +724,8 @@ cmdContrlVcto_Click_Erro:
                                     .MontaSet()
                                     If .Retorno = 0 Then
 
-                                        ' A "yyyy" DateDiff counts calendar-year boundaries
-                                        ' crossed, not birthdays, so one year is taken off while
-                                        ' this year's birthday is still ahead.
-                                        iIdade = CShort(DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
-                                        If DateDiff6("d", DateAdd6("yyyy", iIdade, oSauVrEx.DataNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade = CShort(iIdade - 1)
+                                        ' The age in completed years.
+                                        iIdade = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
 
                                         ' A period of 0 for the person's age band means the exam
                                         ' does not apply at that age. The bands are under 18, 18
@@ -751,8 +748,7 @@ cmdContrlVcto_Click_Erro:
                                             GravaReg(sCodExameAntes, iSexoPessoa, sObservEx)
                                         Else
 
-                                            iIdade = CShort(DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
-                                            If DateDiff6("d", DateAdd6("yyyy", iIdade, oSauVrEx.DataNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade = CShort(iIdade - 1)
+                                            iIdade = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
 
                                             If iIdade < 18 Then
                                                 ' The due date is the reference exam plus the band's
@@ -905,8 +901,7 @@ AT_READ_EXM:
                                                 .MontaSet()
                                                 If .Retorno = 0 Then
 
-                                                    iIdade = CShort(DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
-                                                    If DateDiff6("d", DateAdd6("yyyy", iIdade, oSauVrEx.DataNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade = CShort(iIdade - 1)
+                                                    iIdade = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
 
                                                     If iIdade < 18 And .ExmMedPerMenor18 = 0 Then
                                                         GoTo AT_READ_ExEmp
@@ -924,8 +919,7 @@ AT_READ_EXM:
 
                                                     Else
 
-                                                        iIdade = CShort(DateDiff6("yyyy", oSauVrEx.DataNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
-                                                        If DateDiff6("d", DateAdd6("yyyy", iIdade, oSauVrEx.DataNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade = CShort(iIdade - 1)
+                                                        iIdade = fIdadeAnos(oSauVrEx.DataNascim, txeData.FormattedText)
 
                                                         If iIdade < 18 Then
                                                             dWDtVcto2 = DateAdd6("m", .ExmMedPerMenor18, dRefencExMed)

@@ -1146,12 +1146,6 @@ lR76outupErr:
         End With
     End Sub
 
-    Private Function fIdadeAnos(ByVal pDataNascim As Object, ByVal pData As Object) As Short
-        Dim iIdade As Short = DateDiff6("yyyy", pDataNascim, pData)
-        If CDate(DateAdd6("yyyy", iIdade, pDataNascim)) > CDate(pData) Then iIdade -= 1
-        Return iIdade
-    End Function
-
     Private Sub cmdSelTpAfTodos_Click() Handles cmdSelTpAfTodos.Click
         Dim X As Short
         For X = 0 To lstTpAfast.ListCount - 1

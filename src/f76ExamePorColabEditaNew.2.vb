@@ -77,13 +77,9 @@ Partial Friend Class f76ExamePorColabEditaNew
                             .TotalSet = False
                             .MontaSet()
                             If .Retorno = 0 Then
-                                ' DateDiff with "yyyy" counts calendar-year boundaries, not
-                                ' completed years. Someone born in December and examined in
-                                ' January 18 calendar years later counts as 18 there, so one
-                                ' year is taken off while the birthday is still to come. The
-                                ' bands are under 18, 18 to 45, and 46 or older.
-                                iIdade = VB6VariantMethods.DateDiff6("yyyy", dtNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iIdade, dtNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade -= 1S
+                                ' The age in completed years. The bands are under 18, 18 to 45,
+                                ' and 46 or older.
+                                iIdade = fIdadeAnos(dtNascim, txeData.FormattedText)
                                 If iIdade < 18 Then
                                     dDataVecPeriodico = VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, dData)
                                 ElseIf iIdade < 46 Then
@@ -170,8 +166,7 @@ Partial Friend Class f76ExamePorColabEditaNew
                                         .TotalSet = False
                                         .MontaSet()
                                         If .Retorno = 0 Then
-                                            iIdade = VB6VariantMethods.DateDiff6("yyyy", dtNascim, txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                            If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iIdade, dtNascim), txeData.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iIdade -= 1S
+                                            iIdade = fIdadeAnos(dtNascim, txeData.FormattedText)
                                             If iIdade < 18 Then
                                                 dDataVecPeriodico = VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, dData)
                                             ElseIf iIdade < 46 Then

@@ -1010,11 +1010,9 @@ Erro:
                                         sTextoEx = "Ausente"
                                         Call IncrementaGrid(iNroVencAusen, sCodEx, sDenomEx, iTipoExame, sTextoEx)
                                     Else
-                                        ' Age in completed years: one year is taken off while this
-                                        ' year's birthday is still ahead of the check date. The
-                                        ' age bands are under 18, 18 to 45, and 46 and over.
-                                        iPeriodEx = VB6VariantMethods.DateDiff6("yyyy", CDate(sDtNascimento), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                        If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iPeriodEx, CDate(sDtNascimento)), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iPeriodEx -= 1
+                                        ' Age in completed years on the check date. The age bands are
+                                        ' under 18, 18 to 45, and 46 and over.
+                                        iPeriodEx = fIdadeAnos(CDate(sDtNascimento), txeDtVerif.FormattedText)
                                         If iPeriodEx < 18 Then
                                             sCodPescEx = VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, CDate(sDataUltExOcup))
                                         Else
@@ -1076,8 +1074,7 @@ Erro:
                                         Call IncrementaGrid(iNroVencAusen, sCodEx, sDenomEx, iTipoExame, sTextoEx)
                                     End If
                                 Else
-                                    iPeriodEx = VB6VariantMethods.DateDiff6("yyyy", CDate(sDtNascimento), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                    If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iPeriodEx, CDate(sDtNascimento)), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iPeriodEx -= 1
+                                    iPeriodEx = fIdadeAnos(CDate(sDtNascimento), txeDtVerif.FormattedText)
                                     ' A band interval of 0 months means the exam is not required
                                     ' at that age. No row is written, though the code is already
                                     ' recorded.
@@ -1237,8 +1234,7 @@ LeExmMpInd:
                                                     sTextoEx = "Ausente"
                                                     Call IncrementaGrid(iNroVencAusen, sCodEx, sDenomEx, iTipoExame, sTextoEx)
                                                 Else
-                                                    iPeriodEx = VB6VariantMethods.DateDiff6("yyyy", CDate(sDtNascimento), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                                    If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iPeriodEx, CDate(sDtNascimento)), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iPeriodEx -= 1
+                                                    iPeriodEx = fIdadeAnos(CDate(sDtNascimento), txeDtVerif.FormattedText)
                                                     If iPeriodEx < 18 Then
                                                         ' When bClienteEspecifico is set, every interval in
                                                         ' the unit and job mapping becomes 12 months. The
@@ -1315,8 +1311,7 @@ LeExmMpInd:
                                                     Call IncrementaGrid(iNroVencAusen, sCodEx, sDenomEx, iTipoExame, sTextoEx)
                                                 End If
                                             Else
-                                                iPeriodEx = VB6VariantMethods.DateDiff6("yyyy", CDate(sDtNascimento), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                                If VB6VariantMethods.DateDiff6("d", VB6VariantMethods.DateAdd6("yyyy", iPeriodEx, CDate(sDtNascimento)), txeDtVerif.FormattedText, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then iPeriodEx -= 1
+                                                iPeriodEx = fIdadeAnos(CDate(sDtNascimento), txeDtVerif.FormattedText)
                                                 If iPeriodEx < 18 And oSauMpExm.ExmMedCplMenor18 = 0 Then
                                                     GoTo LeExmLotaCrg
                                                 End If

@@ -688,11 +688,8 @@ Err_Clicado:
                                                                     ' date is computed and no notice is produced. The
                                                                     ' loop is still left after this first valid row.
                                                                     If .Retorno = 0 Then
-                                                                        ' DateDiff with "yyyy" counts calendar-year
-                                                                        ' boundaries, not birthdays, so one year is taken off
-                                                                        ' while this year's birthday is still ahead.
-                                                                        nIdade = VBLibrary.VB6VariantMethods.DateDiff6("yyyy", oVerificacaoExame.DataNascim, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                                                        If VBLibrary.VB6VariantMethods.DateAdd6("yyyy", nIdade, oVerificacaoExame.DataNascim) > Today Then nIdade = nIdade - 1
+                                                                        ' The age in completed years.
+                                                                        nIdade = fIdadeAnos(oVerificacaoExame.DataNascim, Today)
                                                                         ' Under 18, 18 to 45, and 46 or over each have their
                                                                         ' own interval in months.
                                                                         Select Case nIdade
@@ -1040,8 +1037,7 @@ Err_Clicado:
                                                                                 .TotalSet = False
                                                                                 .MontaSet()
                                                                                 If .Retorno = 0 Then
-                                                                                    nIdade = VBLibrary.VB6VariantMethods.DateDiff6("yyyy", oVerificacaoExame.DataNascim, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                                                                                    If VBLibrary.VB6VariantMethods.DateAdd6("yyyy", nIdade, oVerificacaoExame.DataNascim) > Today Then nIdade = nIdade - 1
+                                                                                    nIdade = fIdadeAnos(oVerificacaoExame.DataNascim, Today)
                                                                                     Select Case nIdade
                                                                                         Case Is < 18
                                                                                             dtAux6M = VBLibrary.VB6VariantMethods.DateAdd6("m", .ExmMedPerMenor18, dtAux3M)
