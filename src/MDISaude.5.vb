@@ -130,19 +130,12 @@ Partial Class MDISaude
                         Call oFAD.CR_fGetParametrosSistema(2, HSIS.CodEmpresa, .NroFilial, 41, vsEmailFilial)
                         viDiasAntecPadrao = Val(vsEmailFilial)
                         ' A zero value stops the whole run at the first such employee. Message 608
-                        ' is shown, and whatever was queued so far is sent before the jump to L7.
+                        ' is shown, and the loop is left, so whatever was queued so far is still sent.
                         If viDiasAntecPadrao = 0 Then
                             viRetorno = oErr.CR_Msg(608, _
                             vbCritical, _
                             "Crítica")
-                            Call CR_s77EnviaEmail(Me, _
-                                0, _
-                                0, _
-                                7, _
-                                False, _
-                                "", _
-                                "")
-                            GoTo L7
+                            Exit Do
 
                         End If
 
@@ -981,7 +974,7 @@ Partial Class MDISaude
             End With
 
             ' Sends the type 7 e-mails once, after every employee has been processed. It runs only
-            ' when the privilege test passed; a zero parameter 41 sends before its GoTo L7.
+            ' when the privilege test passed, also after a zero parameter 41 has ended the loop.
             Call CR_s77EnviaEmail(Me, _
                 0, _
                 0, _

@@ -509,8 +509,7 @@ Err_Clicado:
 
                             If nNroPrmExMed = 0 Then
                                 nRetorno = CR77Lib.oErr.CR_Msg(608, 16, "Crítica")
-                                Call CR77Email.CR_s77EnviaEmail(My.Forms.MDISaude, 0, 0, 7, False, "", "")
-                                GoTo L1
+                                Exit Do
                             End If
 
                             '-- captura email do superior direto
@@ -1273,7 +1272,7 @@ Err_Clicado:
 
                 ' Sends everything gathered in the three CR77Email arrays as type 7. A jump to L1
                 ' skips this call: a lotação without a hierarchy level or no lotação breaks, before
-                ' anything is gathered; a zero parameter 41 sends what was gathered before it jumps.
+                ' anything is gathered. A zero parameter 41 ends the loop, so what was gathered is sent.
                 Call CR77Email.CR_s77EnviaEmail(My.Forms.MDISaude, 0, 0, 7, False, "", "")
             End If
         End With
