@@ -296,6 +296,32 @@ Trata_Erro:
 	End Sub
 
 	''' <summary>
+	''' True when the cargo is linked to the GSE being edited: looked up in oGSECrgVinc when TipoGHE is
+	''' 1, as sMostraGrid does, otherwise in oGHELotCargo, as sMostraGridGHE does. Any Retorno other
+	''' than 1 is taken as a link.
+	''' </summary>
+	Private Function fCargoVinculado(ByVal sCodCargo As String) As Boolean
+		If O_SAU.O_Opcoes.TipoGHE = 1 Then
+			With oGSECrgVinc
+				.CodEmpresa = P_EmpCargo
+				.CodCargo = sCodCargo
+				.CodGSE = O_SAU.P_crgCodGSE
+				.TotalSet = False
+				.MontaSet()
+				Return .Retorno <> 1
+			End With
+		End If
+		With oGHELotCargo
+			.CodEmpLotacao = P_EmpLotac
+			.CodEmpCargo = P_EmpCargo
+			.CodCargo = sCodCargo
+			.CodGHE = O_SAU.P_crgCodGSE
+			.MontaSet(2)
+			Return .Retorno <> 1
+		End With
+	End Function
+
+	''' <summary>
 	''' Searches cargos or units by exact code, depending on the Filtro option. An empty argument
 	''' lists every record of the company. When nothing matches, the grid is left as it was.
 	''' </summary>
@@ -353,32 +379,10 @@ Trata_Erro:
 
                     grCot.Col = 2
 
-                    If O_SAU.O_Opcoes.TipoGHE = 1 Then
-                        With oGSECrgVinc
-                            .CodEmpresa = P_EmpCargo
-                            .CodCargo = vtCodCargo(grCot.Row).CodCargo
-                            .CodGSE = O_SAU.P_crgCodGSE
-                            .TotalSet = False
-                            .MontaSet()
-                            If .Retorno <> 1 Then
-                                grCot.CellFontBold = True
-                                grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
-                                grCot.Text = "X"
-                            End If
-                        End With
-                    Else
-                        With oGHELotCargo
-                            .CodEmpLotacao = P_EmpLotac
-                            .CodEmpCargo = P_EmpCargo
-                            .CodCargo = vtCodCargo(grCot.Row).CodCargo
-                            .CodGHE = O_SAU.P_crgCodGSE
-                            .MontaSet(2)
-                            If .Retorno <> 1 Then
-                                grCot.CellFontBold = True
-                                grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
-                                grCot.Text = "X"
-                            End If
-                        End With
+                    If fCargoVinculado(vtCodCargo(grCot.Row).CodCargo) Then
+                        grCot.CellFontBold = True
+                        grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
+                        grCot.Text = "X"
                     End If
 
                     Item = Item + 1
@@ -515,32 +519,10 @@ Trata_Erro:
 
                     grCot.Col = 2
 
-                    If O_SAU.O_Opcoes.TipoGHE = 1 Then
-                        With oGSECrgVinc
-                            .CodEmpresa = P_EmpCargo
-                            .CodCargo = vtCodCargo(grCot.Row).CodCargo
-                            .CodGSE = O_SAU.P_crgCodGSE
-                            .TotalSet = False
-                            .MontaSet()
-                            If .Retorno <> 1 Then
-                                grCot.CellFontBold = True
-                                grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
-                                grCot.Text = "X"
-                            End If
-                        End With
-                    Else
-                        With oGHELotCargo
-                            .CodEmpLotacao = P_EmpLotac
-                            .CodEmpCargo = P_EmpCargo
-                            .CodCargo = vtCodCargo(grCot.Row).CodCargo
-                            .CodGHE = O_SAU.P_crgCodGSE
-                            .MontaSet(2)
-                            If .Retorno <> 1 Then
-                                grCot.CellFontBold = True
-                                grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
-                                grCot.Text = "X"
-                            End If
-                        End With
+                    If fCargoVinculado(vtCodCargo(grCot.Row).CodCargo) Then
+                        grCot.CellFontBold = True
+                        grCot.CellForeColor = VB6Support.FromOleColor6(QBColor(12))
+                        grCot.Text = "X"
                     End If
 
                     Item = Item + 1

@@ -248,6 +248,33 @@ eTrata:
 		Exit Sub
 	End Sub
 	
+	''' <summary>
+	''' True when the lotação is linked to the GSE being edited: looked up in oGSELotVinc when TipoGHE
+	''' is 1, as sMostraGrid does, otherwise in oGHELotCargo, as sMostraGridGHE does. Any Retorno
+	''' other than 1 is taken as a link.
+	''' </summary>
+	Private Function fLotacaoVinculada(ByVal sCodLotacao As String) As Boolean
+		If O_SAU.O_Opcoes.TipoGHE = 1 Then
+			With oGSELotVinc
+				.CodEmpresa = P_EmpLotac
+				.CodLotacao = sCodLotacao
+				.CodGSE = O_SAU.P_lotCodGSE
+				.TotalSet = False
+				.MontaSet()
+				Return .Retorno <> 1
+			End With
+		End If
+		With oGHELotCargo
+			.CodEmpLotacao = P_EmpLotac
+			.CodEmpCargo = P_EmpCargo
+			.CodLotacao = sCodLotacao
+			.CodGHE = O_SAU.P_lotCodGSE
+			.CodCargo = ""
+			.MontaSet(1)
+			Return .Retorno <> 1
+		End With
+	End Function
+	
 	Private Sub cmdBuscaCodigo_Click() Handles cmdBuscaCodigo.Click
 		
 		Dim sSQL As String
@@ -308,25 +335,7 @@ eTrata:
 					Me.grCot.Text = rRec.Fields("lotDenominacao").Value
 					
 					Me.grCot.Col = 2
-					If O_SAU.O_Opcoes.TipoGHE = 1 Then
-						With oGSELotVinc
-							.CodEmpresa = P_EmpLotac
-							.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
-							.CodGSE = O_SAU.P_lotCodGSE
-							.TotalSet = False
-							.MontaSet()
-						End With
-					Else
-						With oGHELotCargo
-							.CodEmpLotacao = P_EmpLotac
-							.CodEmpCargo = P_EmpCargo
-							.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
-							.CodGHE = O_SAU.P_lotCodGSE
-							.CodCargo = ""
-							.MontaSet(1)
-						End With
-					End If
-					If (O_SAU.O_Opcoes.TipoGHE = 1 AndAlso oGSELotVinc.Retorno <> 1) OrElse (O_SAU.O_Opcoes.TipoGHE <> 1 AndAlso oGHELotCargo.Retorno <> 1) Then
+					If fLotacaoVinculada(vtCodLotac(Me.grCot.Row).CodLot) Then
 						Me.grCot.CellFontBold = True 
 						Me.grCot.CellForeColor = VBLibrary.VB6Support.FromOleColor6(QBColor(12))
 						Me.grCot.Text = "X"
@@ -440,25 +449,7 @@ eTrata:
 					Me.grCot.Text = rRec.Fields("lotDenominacao").Value
 					
 					Me.grCot.Col = 2
-					If O_SAU.O_Opcoes.TipoGHE = 1 Then
-						With oGSELotVinc
-							.CodEmpresa = P_EmpLotac
-							.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
-							.CodGSE = O_SAU.P_lotCodGSE
-							.TotalSet = False
-							.MontaSet()
-						End With
-					Else
-						With oGHELotCargo
-							.CodEmpLotacao = P_EmpLotac
-							.CodEmpCargo = P_EmpCargo
-							.CodLotacao = vtCodLotac(Me.grCot.Row).CodLot
-							.CodGHE = O_SAU.P_lotCodGSE
-							.CodCargo = ""
-							.MontaSet(1)
-						End With
-					End If
-					If (O_SAU.O_Opcoes.TipoGHE = 1 AndAlso oGSELotVinc.Retorno <> 1) OrElse (O_SAU.O_Opcoes.TipoGHE <> 1 AndAlso oGHELotCargo.Retorno <> 1) Then
+					If fLotacaoVinculada(vtCodLotac(Me.grCot.Row).CodLot) Then
 						Me.grCot.CellFontBold = True 
 						Me.grCot.CellForeColor = VBLibrary.VB6Support.FromOleColor6(QBColor(12))
 						Me.grCot.Text = "X"
