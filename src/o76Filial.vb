@@ -300,6 +300,7 @@ Err_Renamed:
         End If
         ' The old recordset is dropped first, so a failed MontaSet leaves LeProximo returning 1
         ' and never the rows of an earlier query.
+        If Not mvarDset Is Nothing AndAlso mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
         mvarDset = Nothing
 
         sSql = "SELECT F.* FROM FILIAL F "
@@ -469,7 +470,7 @@ Err_Renamed:
             Else
                 mvarRetorno = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
                 mvarRetorno = 2
-                Exit Sub
+                GoTo Sai
             End If
         End With
 
@@ -478,6 +479,7 @@ Err_Renamed:
 ' recordset used for the existence check.
 Sai: 
 		'UPGRADE_NOTE: Object rSet may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
+		If Not rSet Is Nothing AndAlso rSet.State <> ADODB.ObjectStateEnum.adStateClosed Then rSet.Close()
 		rSet = Nothing
 		Exit Sub
 Err_Renamed: 
