@@ -647,6 +647,7 @@ Friend Class o76HistoricoAfastamento
 
         'Fecha o Recordset
         If mvarDset IsNot Nothing Then mvarDset.Close()
+        mvarDset = Nothing
 
         'Monta o SQL
         sSQL = "SELECT * FROM HIST_AFASTAMENTO, TIPO_AFASTAMENTO WHERE hafCodPessoa = " & CStr(mhafCodPessoa)
@@ -709,6 +710,7 @@ L0: 'Erro
 
         'Fecha o Recordset
         If mvarDset IsNot Nothing Then mvarDset.Close()
+        mvarDset = Nothing
 
         'Opção de Pesquisa (Maior ou Menor)
 
@@ -772,6 +774,7 @@ L0: 'Erro
 
         'Fecha o Recordset
         If mvarDset IsNot Nothing Then mvarDset.Close()
+        mvarDset = Nothing
 
         'Monta o SQL
 
@@ -832,12 +835,12 @@ L0: 'Erro
                 GoTo L0
             Else
                 mvarRetorno = 45
-                Exit Sub
+                GoTo L1
             End If
         Else
             If pModo = 1 Then
                 mvarRetorno = 15
-                Exit Sub
+                GoTo L1
             Else
                 iInclui = 0
             End If
