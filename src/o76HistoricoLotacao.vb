@@ -616,6 +616,7 @@ Erro_Renamed:
 		' Retorno 2.
 		mvarRetorno = 0
 Sair: 
+		If Not Rst Is Nothing AndAlso Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
 		Rst = Nothing
 		Exit Sub
 		
