@@ -368,6 +368,9 @@ TrataErro:
 
 
         'Destroi o objeto Recordset
+        If Not mRst Is Nothing Then
+            If (mRst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mRst.Close()
+        End If
         mRst = Nothing
         mRst = New ADODB.Recordset
 
@@ -455,6 +458,7 @@ TrataErro:
 
         On Error Resume Next
 
+        If Not mRst Is Nothing Then mRst.Close()
         mRst = Nothing
         mCnx = Nothing
 
