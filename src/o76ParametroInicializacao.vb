@@ -113,6 +113,10 @@ TrataErro:
         mvarSql = "SELECT * FROM PARAMETRO_INSTALACAO "
         mvarSql = mvarSql & " ORDER BY parInsNroSequencial"
 
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
+        End If
+
         mvarDset = CR77LibLogin.HSIS.BDConexao.Execute(mvarSql, , 0)
 
         If mvarDset.EOF Then
@@ -121,7 +125,7 @@ TrataErro:
             mvarParNroSeq = mvarDset.Fields("parInsNroSequencial").Value
             ' Prefixing "" turns a null column into an empty string.
             mvarNomeParam = "" & mvarDset.Fields("parInsNomeParametro").Value
-            mvarParConteudo = Trim(mvarDset.Fields("parInsConteudoParam").Value)
+            mvarParConteudo = Trim("" & mvarDset.Fields("parInsConteudoParam").Value)
             mvarRetorno = 0
         End If
 
@@ -165,10 +169,13 @@ TrataErro:
     End Sub
 
     ''' <summary>
-    ''' Only the recordset reference is dropped. The connection is left alone.
+    ''' The recordset is closed and its reference dropped. The connection is left alone.
     ''' </summary>
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
+        End If
         mvarDset = Nothing
     End Sub
 
