@@ -193,7 +193,8 @@ Friend Class o76PerfEstatis
             Exit Sub
         End If
 
-        ' Any earlier recordset is dropped, so LeProximo always continues from this query.
+        ' Any earlier recordset is closed and dropped, so LeProximo always continues from this query.
+        If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -325,7 +326,7 @@ TrataErro:
 
         Dim vSql As String
         Dim vModoSalva As Short
-        Dim rst As ADODB.Recordset
+        Dim rst As ADODB.Recordset = Nothing
 
         vSql = "SELECT * FROM SAU_PERFIL_ESTATISTICO"
 
@@ -343,6 +344,8 @@ TrataErro:
             Else
                 CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, _
                 16, "Método: Salva", 0)
+
+                mRetorno = 2
 
                 Exit Sub
             End If
@@ -423,7 +426,9 @@ TrataGravacao:
                 CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, _
                 16, "Método: Salva", 0)
 
-                Exit Sub
+                mRetorno = 2
+
+                GoTo TrataSaida
             End If
         End With
 
@@ -431,13 +436,16 @@ TrataGravacao:
         mRetorno = 0
 
 TrataSaida:
+        If Not rst Is Nothing AndAlso rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
+        rst = Nothing
         Exit Sub
 TrataErro:
         Select Case CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, _
         16, "Método: Salva", 0)
-            ' When the user chooses to retry from the error dialog, the same insert or update is
-            ' built again and run again.
+            ' When the user chooses to retry from the error dialog, a failed lookup runs again;
+            ' otherwise the same insert or update is built again and run again.
             Case vbRetry
+                If rst Is Nothing Then Resume
                 Resume TrataGravacao
 
             Case Else
