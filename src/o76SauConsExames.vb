@@ -176,6 +176,9 @@ Friend Class o76SauConsExames
 		
 		'efetua a consulta a tabela
 		
+		If Not mDset Is Nothing Then
+			If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+		End If
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		
@@ -306,6 +309,9 @@ Trata_Erro:
 		
 Trata_Saida: 
 		'fechando o SET
+		If Not chSet Is Nothing Then
+			If chSet.State = ADODB.ObjectStateEnum.adStateOpen Then chSet.Close()
+		End If
 		chSet = Nothing
 		
 		Exit Function
@@ -402,6 +408,7 @@ Monta_Comando:
 			mCnx.Execute(consultaSQLObj.CR_SQLGerado, Missing.Value, - 1)
 		Else
 			oErr.CR_ExibeErros(1019, consultaSQLObj.CR_MsgErro & Chr(13) & Chr(10) & consultaSQLObj.CR_SQLGerado, 16, "Método: Salva", 0)
+			mRetorno = 2
 			Exit Sub
 		End If
 		
@@ -529,6 +536,9 @@ Trata_Erro:
 		End If
 		
 Trata_Saida: 
+		If Not NroSet Is Nothing Then
+			If NroSet.State = ADODB.ObjectStateEnum.adStateOpen Then NroSet.Close()
+		End If
 		NroSet = Nothing
 		
 		Exit Function
@@ -611,6 +621,7 @@ Trata_Erro:
 	
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
+		mDset.Close()
 		
 		'fechando o SET
 		mDset = Nothing
