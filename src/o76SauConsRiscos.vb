@@ -576,6 +576,7 @@ INICIO_Salva:
 
             Else
                 oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
 
             End If
