@@ -676,6 +676,7 @@ ErrorHandler:
                 vDset = mCnx.Execute(.CR_SQLGerado, , 0)
             Else
                 Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -758,7 +759,7 @@ MontaComando:
                 vSql = vSql & "@" & CStr(mDataFicha) & ","
             End If
             vSql = vSql & "$[" & mCodEmpresa & "],"
-            vSql = vSql & "$[" & CStr(mNroFilial) & "],"
+            vSql = vSql & "%" & CStr(mNroFilial) & ","
             vSql = vSql & "$[" & mCodArea & "],"
             vSql = vSql & "$[" & mCodLotacao & "],"
             vSql = vSql & "$[" & mTipoPessoa & "],"
@@ -859,6 +860,7 @@ MontaComando:
                 mCnx.Execute(.CR_SQLGerado, , -1)
             Else
                 Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
