@@ -1162,6 +1162,7 @@ ErrorHandler:
 		wSql = wSql & " AND sleCodLotacao = '" & fTextoSql(pCodLotac) & "'"
 		wSql = wSql & " AND sleCodCargo = '" & fTextoSql(pCodCargo) & "'"
 		wSql = wSql & " AND sleNroFilial = " & pCodFilial
+		wSql = wSql & " AND sleCodExameMedico = '" & fTextoSql(pCodExameMedico) & "'"
 		wSql = wSql & " AND sleCodLotacao = lotCodLotacao AND lotHabilitado=0"
 		wSql = wSql & " AND lotCodEmpresa = dcrCodEmpLotac"
 		wSql = wSql & " AND sleCodExameMedico = exmCodExameMedico"
