@@ -503,7 +503,6 @@ MontaSet_Error:
 		End With
 		
 		mBuscaChave = True
-		BuscaChave = True
 		
 BuscaChave_Exit: 
 		dSet = Nothing
@@ -608,9 +607,9 @@ Retenta:
 			' The update leaves all six key fields unchanged. Changing the registration date or
 			' the operation means deleting the entry and inserting a new one.
 			sSQL = "UPDATE SAU_LOT_EPC_HIST SET "
-			sSQL = sSQL & " lemDataSaida = @" & mlemDataSaida & ","
-			sSQL = sSQL & " lemDataOperacao = @" & mlemDataOperacao & ","
-			sSQL = sSQL & " lemDataRetorno = @" & mlemDataRetorno & ","
+			sSQL = sSQL & " lemDataSaida = " & IIf(Trim(mlemDataSaida) = "", "NULL", "@" & mlemDataSaida) & ","
+			sSQL = sSQL & " lemDataOperacao = " & IIf(Trim(mlemDataOperacao) = "", "NULL", "@" & mlemDataOperacao) & ","
+			sSQL = sSQL & " lemDataRetorno = " & IIf(Trim(mlemDataRetorno) = "", "NULL", "@" & mlemDataRetorno) & ","
 			sSQL = sSQL & " lemCodResponsavel = %" & CStr(mlemCodResponsavel) & ","
 			sSQL = sSQL & " lemObservacao =$[" & oLib.CR_fCheckTexto(mlemObservacao) & "]"
 			sSQL = sSQL & " WHERE "
@@ -630,6 +629,7 @@ Retenta:
 			argCnx.Execute(argTexto, argParam, -1)
 		Else
 			Call oErr.CR_ExibeErros(1019, argSQL.CR_MsgErro & vbNewLine & argSQL.CR_SQLGerado, 16, "Método: Salva", 0)
+			mRetorno = 2
 			Exit Sub
 		End If
 		argSQL = Nothing
