@@ -204,6 +204,7 @@ Retry:
             mCnx.Execute(vCR_Traducao.CR_SQLGerado)
         Else
             Call oErr.CR_ExibeErros(1019, vCR_Traducao.CR_MsgErro & vbCrLf & vCR_Traducao.CR_SQLGerado, 16, "Método: Salva", 0)
+            mRetorno = 2
             Exit Sub
         End If
 
