@@ -940,6 +940,7 @@ BuscaChave_ERR:
 			sSql = sSql & " AND slrDataRegistro = " & CR77Lib.oLib.CR_FormatData(mslrDataRegistro, mvarTipoBanco)
 		End If
 		mvarCn.Execute(sSql)
+		mvarChaveExiste = True
 		mvarRetorno = 0
 Salva_SAIDA: 
 		On Error GoTo 0
