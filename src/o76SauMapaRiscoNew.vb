@@ -1771,6 +1771,8 @@ ErrorHandler:
         Else
             mvarNrRegistros = 0
         End If
+        mvarDset.Close()
+        mvarDset = Nothing
 
         mvarComando = "SELECT * " & mvarComando
         ' Orders by risk and date first, then by branch, workplace and job, so all places exposed
