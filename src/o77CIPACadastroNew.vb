@@ -198,6 +198,7 @@ Friend Class o77CIPACadastroNew
 
         ' Dropped first so that, if the query fails, LeProximo sees Nothing and returns 1 rather
         ' than moving through an old set.
+        If Not mvarDset Is Nothing AndAlso mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
         mvarDset = Nothing
 
         mvarWhere = "SELECT * FROM SAU_CIPA"
@@ -253,13 +254,16 @@ MontaSet_Sair:
         mvarWhere = mvarWhere & " cipCodEmpresa ='" & fTextoSQL(mcipCodEmpresa) & "'"
         mvarWhere = mvarWhere & " AND cipCodCIPA ='" & fTextoSQL(mcipCodCIPA) & "'"
 
-        If mvarCn.Execute(mvarWhere, , 0).EOF Then
+        Dim mvarRsChave As ADODB.Recordset
+        mvarRsChave = mvarCn.Execute(mvarWhere, , 0)
+        If mvarRsChave.EOF Then
             mvarChaveExiste = False
             BuscaChave = False
         Else
             mvarChaveExiste = True
             BuscaChave = True
         End If
+        mvarRsChave.Close()
 
         ' Set only after the query ran; on error it is cleared, so Salva refuses.
         mvarBuscaChave = True
@@ -679,6 +683,7 @@ Exclui_Sair:
     'termino da classe
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mvarDset Is Nothing AndAlso mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
         mvarDset = Nothing
     End Sub
 
