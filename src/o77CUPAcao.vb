@@ -217,6 +217,7 @@ Trata_Erro:
 		mBuscaChave = True
 		
 Sai: 
+		If Not mRset Is Nothing AndAlso mRset.State = ADODB.ObjectStateEnum.adStateOpen Then mRset.Close()
 		mRset = Nothing
 		Exit Function
 		
@@ -304,6 +305,7 @@ Monta:
 				mCnx.Execute(.CR_SQLGerado)
 			Else
 				Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, vbCritical, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
