@@ -300,6 +300,9 @@ Trata_Erro:
 		
 ' Reached on both the normal and the error path, so the lookup recordset is always released.
 Saida: 
+		If Not vSet Is Nothing Then
+			If vSet.State <> ADODB.ObjectStateEnum.adStateClosed Then vSet.Close()
+		End If
 		vSet = Nothing
 		
 		Exit Function
