@@ -208,6 +208,7 @@ Friend Class o77CUPDet
         End If
         '
         '-> Deleta o recordset se ele ja existir
+        If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         ' The previous set is dropped on every call, so a walk already in progress with LeProximo
         ' starts over.
@@ -300,6 +301,7 @@ TrataErros:
         '
 TrataFim:
         ' The lookup row set is only tested for EOF and is released here on every path.
+        If Not rset Is Nothing AndAlso rset.State = ADODB.ObjectStateEnum.adStateOpen Then rset.Close()
         rset = Nothing
         Exit Function
         '
@@ -427,6 +429,7 @@ Repeat: '
             mCnx.Execute(osql.CR_SQLGerado)
         Else
             CR77Lib.oErr.CR_ExibeErros(1019, osql.CR_MsgErro & vbNewLine & osql.CR_SQLGerado, 16, "Método: Salva", 0)
+            mRetorno = 2
             Exit Sub
         End If
 
@@ -625,6 +628,7 @@ TrataErros:
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
         '
+        If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
         '
