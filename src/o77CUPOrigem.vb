@@ -118,6 +118,9 @@ Friend Class o77CUPOrigem
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing Then
+			If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+		End If
 		mDset = Nothing
 		
 		mDset = New ADODB.Recordset
@@ -209,6 +212,9 @@ L0:
 		End If
 		mBuscaChave = True
 L1: 
+		If Not rdoRS Is Nothing Then
+			If rdoRS.State = ADODB.ObjectStateEnum.adStateOpen Then rdoRS.Close()
+		End If
 		rdoRS = Nothing
 		
 		Exit Function
@@ -280,6 +286,7 @@ L1:
 				mCnx.Execute(.CR_SQLGerado,  , ADODB.ExecuteOptionEnum.adOptionUnspecified)
 			Else
 				Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -398,11 +405,14 @@ L0:
 	End Sub
 	
 	''' <summary>
-	''' Only the references are dropped; Close is never called on the connection here.
+	''' An open recordset is closed and the references are dropped; Close is never called on the connection here.
 	''' </summary>
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
 		
+		If Not mDset Is Nothing Then
+			If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+		End If
 		mDset = Nothing
 		mCnx = Nothing
 	End Sub
