@@ -280,6 +280,7 @@ L1:
 				mCnx.Execute(.CR_SQLGerado,  , ADODB.ExecuteOptionEnum.adOptionUnspecified)
 			Else
 				Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
