@@ -221,6 +221,7 @@ MontaSet_Error:
         mBuscaChave = True
 
 BuscaChave_Sai:
+        If Not rs Is Nothing Then If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs = Nothing
         Exit Function
 
@@ -300,6 +301,7 @@ BuscaChave_Error:
             mCnx.Execute(SQL.CR_SQLGerado, , ADODB.CommandTypeEnum.adExecuteNoRecords)
         Else
             oErr.CR_ExibeErros(1019, SQL.CR_MsgErro & vbNewLine & SQL.CR_SQLGerado, 16, "Método: Salva", 0)
+            mRetorno = 2
  
             Exit Sub
         End If
