@@ -298,9 +298,10 @@ Trata_Erro:
             BuscaChave = True
         End If
         mBuscaChave = True
-        BuscaChave = True
+        BuscaChave = mChaveExiste
 Exit_Line:
         'Fecha o Set 
+        If Not rs Is Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs = Nothing
         Exit Function
 Trata_Erro:
@@ -400,6 +401,7 @@ Monta_SQL:
         With oSQL
             If Not .CR_Traduz(sSQL, False) Then
                 oErr.CR_ExibeErros(1019, (.CR_MsgErro & vbNewLine & .CR_SQLGerado), 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
             mCnx.Execute(.CR_SQLGerado, , -1)
