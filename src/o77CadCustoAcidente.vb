@@ -92,7 +92,11 @@ Friend Class o77CadCustoAcidente
 	
 	Public ReadOnly Property Contador() As Short
         Get
-            Contador = mCustoAcidentes.Count
+            If mCustoAcidentes Is Nothing Then
+                Contador = 0
+            Else
+                Contador = mCustoAcidentes.Count
+            End If
         End Get
 	End Property
 	
@@ -136,6 +140,7 @@ Friend Class o77CadCustoAcidente
 			BuscaChave = True
 		End If
 		
+		dSet.Close()
 		dSet = Nothing
 	End Function
 	
