@@ -63,7 +63,11 @@ Class o77CadCustoExame : Implements IDisposable
 
     Public ReadOnly Property Contador() As Short
         Get
-            Contador = mCustoExames.Count
+            If mCustoExames Is Nothing Then
+                Contador = 0
+            Else
+                Contador = mCustoExames.Count
+            End If
         End Get
     End Property
 
@@ -111,6 +115,7 @@ Class o77CadCustoExame : Implements IDisposable
             BuscaChave = True
         End If
 
+        mDSetAuxiliar.Close()
         mDSetAuxiliar = Nothing
 
     End Function
@@ -388,6 +393,7 @@ Class o77CadCustoExame : Implements IDisposable
 
         End If
 
+        mDsetAuxiliar.Close()
         mDsetAuxiliar = Nothing
 
     End Function
@@ -451,6 +457,7 @@ Class o77CadCustoExame : Implements IDisposable
 
         End With
 
+        mDsetAuxiliar.Close()
         mDsetAuxiliar = Nothing
 
     End Function
