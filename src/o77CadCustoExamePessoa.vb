@@ -161,6 +161,7 @@ Friend Class o77CadCustoExamePessoa
             BuscaChave = True
         End If
 		
+		rsTMP.Close()
 		rsTMP = Nothing
 	End Function
 	
@@ -430,6 +431,7 @@ Friend Class o77CadCustoExamePessoa
                 Err.Raise(1019, ctObj & "Inclui", .CR_MsgErro & vbCrLf & .CR_SQLGerado, ctErr)
             End If
         End With
+        If rsTmp Is Nothing Then Exit Sub
 
         Do While Not rsTmp.EOF
             Sql = "INSERT INTO SAU_EXAME_MEDICO_CUSTO_PESSOA "
@@ -461,6 +463,8 @@ Friend Class o77CadCustoExamePessoa
             End With
             rsTmp.MoveNext()
         Loop
+        rsTmp.Close()
+        rsTmp = Nothing
     End Sub
 
 
@@ -512,6 +516,7 @@ Friend Class o77CadCustoExamePessoa
                 Proximo = rsLoc.Fields("M").Value + 1
             End If
         End If
+        rsLoc.Close()
         rsLoc = Nothing
 
     End Function
@@ -560,6 +565,7 @@ Friend Class o77CadCustoExamePessoa
         If Not rsLoc.EOF Then
             Soma = 0 & rsLoc.Fields("Soma").Value
         End If
+        rsLoc.Close()
 
         Sql = "UPDATE EXAME_MEDICO_PESSOA SET "
         Sql = Sql & "expCustoExame = #" & Soma
