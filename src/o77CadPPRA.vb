@@ -225,6 +225,8 @@ Friend Class o77CadPPRA
 		If lDset.EOF = False Then
 			ExistePPRA = True
 		End If
+		lDset.Close()
+		lDset = Nothing
 		ExistePPRA = ExistePPRA
 	End Function
 	
