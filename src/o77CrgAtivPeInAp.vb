@@ -410,6 +410,7 @@ Salva_Executa:
 				mCnx.Execute(.CR_SQLGerado)
 			Else
 				lConn = CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, vbCritical + vbOKOnly, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
