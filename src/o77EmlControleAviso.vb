@@ -172,6 +172,9 @@ Friend Class o77EmlControleAviso
             End If
 
         End If
+        If mOrdemSet = 1 Then
+            lSQL = lSQL & " ORDER BY ecaTipoAviso DESC, ecaDataAviso DESC, ecaHoraAviso DESC, ecaCodUsuario DESC, ecaCodIsolam DESC"
+        End If
 
         With CR77Lib.oSQL
             If .CR_Traduz(lSQL, False) = True Then
@@ -244,6 +247,9 @@ Trata_Erro:
 
         mBuscaChave = True
 Encerrar:
+        If Not lRst Is Nothing Then
+            If lRst.State = ADODB.ObjectStateEnum.adStateOpen Then lRst.Close()
+        End If
         lRst = Nothing
 
         Exit Function
@@ -341,6 +347,7 @@ Tenta:
                 mCnx.Execute(.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adOptionUnspecified)
             Else
                 CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
