@@ -835,6 +835,7 @@ Friend Class o77EsoSauLotCrgRisco
 
     'Move os dados do banco de dados para as variáveis
     Call sMoveDados()
+    If mRetorno = 2 Then GoTo MontaSet_Exit
 
     'Atualiza propriedade de retorno
     mRetorno = 0
@@ -1137,7 +1138,7 @@ BuscaChaveAmb_Error:
       lSQL = lSQL & "%" & memrNroFilialOrig & ","
       lSQL = lSQL & "$[" & memrCodLotacaoOrig & "],"
       lSQL = lSQL & "$[" & memrCodCargoOrig & "],"
-      lSQL = lSQL & "%" & memrCodGrupoRisco & ","
+      lSQL = lSQL & "%" & memrCodGrupoRiscoOrig & ","
       lSQL = lSQL & "%" & memrCodRiscoOrig & ","
       If Trim(memrDataRegistroOrig) = "" Then
         lSQL = lSQL & "NULL,"
@@ -1194,7 +1195,8 @@ BuscaChaveAmb_Error:
       ' read from the stored row. When that date sorts before the one being saved, it replaces it.
       ' The yyyy/mm/dd text compares in date order. For example, stored 2020/03/15 against new
       ' 2021/01/10 keeps 2020/03/15, while a new 2019/12/01 is saved as given.
-      If VB6Methods.Format6(mHemrDataRegistro, "yyyy/mm/dd", 0, 0) < VB6Methods.Format6(memrDataRegistro, "yyyy/mm/dd", 0, 0) Then
+      If VB6Methods.IsDate6(mHemrDataRegistro) = True And
+         VB6Methods.Format6(mHemrDataRegistro, "yyyy/mm/dd", 0, 0) < VB6Methods.Format6(memrDataRegistro, "yyyy/mm/dd", 0, 0) Then
         memrDataRegistro = mHemrDataRegistro
       End If
 
@@ -1315,6 +1317,7 @@ BuscaChaveAmb_Error:
     With oSQL
       If Not .CR_Traduz(lSQL, False) Then
         Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva", 0)
+        mRetorno = 2
         Exit Sub
       Else
         Call mCnx.Execute(.CR_SQLGerado, lExecRet, -1)
