@@ -289,6 +289,7 @@ Friend Class o77EsoSauLotCrgRsEpi
             Exit Sub
         End If
         'Recordset
+        If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
         xSQL = "SELECT * FROM ESO_SAU_LOT_CARGO_RISCO_EPI"
@@ -364,6 +365,7 @@ MontaSetErro:
         End If
         mBuscaChave = True
 BuscaChaveFim:
+        If Not xRsAux2 Is Nothing AndAlso xRsAux2.State <> ADODB.ObjectStateEnum.adStateClosed Then xRsAux2.Close()
         xRsAux2 = Nothing
         Exit Function
 BuscaChaveErro:
@@ -474,6 +476,7 @@ SalvaStatement:
                 Call mCnx.Execute(.CR_SQLGerado)
             Else
                 lResposta = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, vbCritical, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -676,6 +679,7 @@ ExcluiErro:
     '
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
     End Sub
