@@ -153,6 +153,7 @@ Friend Class o77GHELotacaoCargo
 			Exit Sub
 		End If
 		
+		Call sFechaSet(mDset)
 		mDset = Nothing
 		mDset = New adodb.Recordset
 		
@@ -268,6 +269,7 @@ TrataErro:
 		
 		mBuscaChave = True
 Sai: 
+		Call sFechaSet(mDsetAux)
 		mDsetAux = Nothing
 		
 		Exit Function
@@ -338,6 +340,7 @@ TrataErro:
 		End If
 		
 Sai: 
+		Call sFechaSet(mDsetAux)
 		mDsetAux = Nothing
 		
 		Exit Function
@@ -379,6 +382,7 @@ TrataErro:
 		With CR77Lib.oSQL
 			If Not .CR_Traduz(sSql, False) Then
 				Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 			mCnx.Execute(.CR_SQLGerado)
@@ -514,13 +518,22 @@ TrataErro:
 	Private Sub Class_Initialize_VB6()
 	End Sub
 	
+	'Fecha o recordset informado, se estiver aberto.
+	Private Sub sFechaSet(ByVal pSet As ADODB.Recordset)
+		On Error Resume Next
+		If Not pSet Is Nothing Then
+			If pSet.State <> ADODB.ObjectStateEnum.adStateClosed Then pSet.Close()
+		End If
+	End Sub
+	
 	'**********************************************************************************
 	'Termino da Classe - Elimina atributos da memoria
 	'----------------------------------------------------------------------------------
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
-		' Only the references are dropped. Close is never called, so the connection stays open for
-		' whoever supplied it.
+		' The recordset is closed and the references are dropped. Close is never called on the
+		' connection, so it stays open for whoever supplied it.
+		Call sFechaSet(mDset)
 		mDset = Nothing
 		mCnx = Nothing
 	End Sub
