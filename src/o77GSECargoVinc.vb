@@ -361,7 +361,7 @@ Trata_Erro:
 
         mBuscaChave = True
 
-        BuscaChave = True
+        BuscaChave = mChaveExiste
 
 Sair_BuscaChave:
         ' Reached on success, on translation failure and from the error handler, so the lookup
@@ -398,6 +398,7 @@ Trata_Erro:
         '=========================================================================
         '= Verifica se pode inserir um outro registro com mesma chave
         '=========================================================================
+Verifica_Chave:
         vMsgErro = ""
         vSQLGerado = "SELECT * FROM GSE_CARGO_VINC"
         vSQLGerado = vSQLGerado & " WHERE "
@@ -408,6 +409,7 @@ Trata_Erro:
             vRds = mCnx.Execute(vSQL.CR_SQLGerado, , 0)
         Else
             Call oErr.CR_ExibeErros(1019, vSQL.CR_MsgErro, 16, "Método: " & "Salva", 0)
+            mRetorno = 2
             Exit Sub
         End If
         vSQL = Nothing
@@ -440,7 +442,7 @@ Trata_Erro:
         End If
 
 ' Retry point: the error handler comes back here when oErr returns 4, rebuilding the INSERT or
-' UPDATE from the current fields and running it again without repeating the existence check.
+' UPDATE from the current fields and running it again without repeating a completed existence check.
 Monta_Comando:
         If vIncluir = 1 Then
             '=========================================================================
@@ -469,6 +471,7 @@ Monta_Comando:
             mCnx.Execute((vSQL.CR_SQLGerado))
         Else
             Call oErr.CR_ExibeErros(1019, vSQL.CR_MsgErro & vbNewLine & vSQL.CR_SQLGerado, 16, "Método: " & "Salva", 0)
+            mRetorno = 2
             Exit Sub
         End If
         vSQL = Nothing
@@ -484,6 +487,7 @@ Trata_Erro:
             '=========================================================================
             '= Erro de base em uso
             '=========================================================================
+            If vRds Is Nothing Then Resume Verifica_Chave
             Resume Monta_Comando
         End If
 
