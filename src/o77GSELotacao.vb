@@ -133,6 +133,7 @@ Friend Class o77GSELotacao
         '= Executa montagem do recordset de pesquisa
         '=========================================================================
 
+        If Not mDset Is Nothing AndAlso (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -242,6 +243,7 @@ Trata_Erro:
 
 Sair_BuscaChave:
         ' Every path, including the error handler, ends here so the lookup recordset is released.
+        If Not vRds Is Nothing AndAlso (vRds.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then vRds.Close()
         vRds = Nothing
         Exit Function
 
@@ -287,6 +289,7 @@ Trata_Erro:
             vRds = mCnx.Execute(vSQL.CR_SQLGerado, , 0)
         Else
             Call oErr.CR_ExibeErros(1019, vSQL.CR_MsgErro, 16, "Método: " & "Salva", 0)
+            mRetorno = 2
             GoTo Sair_Salva
         End If
         vSQL = Nothing
@@ -345,6 +348,7 @@ Trata_Erro:
             mCnx.Execute((vSQL.CR_SQLGerado))
         Else
             Call oErr.CR_ExibeErros(1019, vSQL.CR_MsgErro & vbNewLine & vSQL.CR_SQLGerado, 16, "Método: " & "Salva", 0)
+            mRetorno = 2
             GoTo Sair_Salva
         End If
         vSQL = Nothing
@@ -352,6 +356,7 @@ Trata_Erro:
         mRetorno = 0
 
 Sair_Salva:
+        If Not vRds Is Nothing AndAlso (vRds.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then vRds.Close()
         vRds = Nothing
         Exit Sub
 
@@ -469,13 +474,14 @@ Trata_Erro:
     End Sub
 
     Private Sub Class_Terminate_VB6()
-        ' Only the references are dropped; the connection is not closed, so whoever passed it
-        ' through BDConexao still owns it.
+        ' The open recordset is closed and the references are dropped; the connection is not
+        ' closed, so whoever passed it through BDConexao still owns it.
         On Error Resume Next
 
         '=========================================================================
         '= Finaliza as variáveis RecordSet e Connection
         '=========================================================================
+        If Not mDset Is Nothing AndAlso (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
 
