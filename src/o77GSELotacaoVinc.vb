@@ -109,6 +109,9 @@ Friend Class o77GSELotacaoVinc
 			Exit Sub
 		End If
 
+		If Not mDset Is Nothing Then
+			If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+		End If
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 
@@ -226,6 +229,9 @@ SQLError:
         Dim sSQL As String
         Dim oSet As ADODB.Recordset
         Dim bOperacao As Short
+        Dim bVazio As Boolean
+
+        bOperacao = -1
 
         sSQL = "SELECT * FROM GSE_LOTACAO_VINC"
         sSQL = sSQL & " WHERE "
@@ -237,6 +243,7 @@ SQLError:
                 oSet = mCnx.Execute(.CR_SQLGerado, , 0)
             Else
                 vParam = oErr.CR_ExibeErros(1019, .CR_MsgErro, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -244,7 +251,10 @@ SQLError:
         ' Existence is tested on company plus location only, so each location holds a single GSE
         ' per company. Mode 1 inserts and fails with 15 if the row exists. Any other mode updates
         ' and fails with 45 if it does not.
-        If oSet.EOF Then
+        bVazio = oSet.EOF
+        oSet.Close()
+        oSet = Nothing
+        If bVazio Then
             If pModo = 1 Then
                 bOperacao = 1
             Else
@@ -287,6 +297,7 @@ SaveGrava:
                 mCnx.Execute(.CR_SQLGerado)
             Else
                 vParam = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -297,8 +308,9 @@ SaveFim:
 
 SQLError:
         ' A handler result of 4 jumps back to SaveGrava, which rebuilds and re-runs the write with
-        ' the bOperacao already chosen. The existence check is not repeated.
+        ' the bOperacao already chosen. Before bOperacao is chosen, the failing statement is retried.
         If oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: Salva", 0) = 4 Then
+            If bOperacao = -1 Then Resume
             Resume SaveGrava
         End If
 
