@@ -223,6 +223,9 @@ Friend Class o77HstCondDifer
             Exit Sub
         End If
         '
+        If Not mDset Is Nothing Then
+            If (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
+        End If
         mDset = Nothing
         'Instância
         mDset = New ADODB.Recordset
@@ -320,6 +323,9 @@ MontaSet_Erro:
         '
 BuscaChave_Sair:
         '
+        If Not rsTemp Is Nothing Then
+            If (rsTemp.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rsTemp.Close()
+        End If
         rsTemp = Nothing
         '
         Exit Function
@@ -425,6 +431,7 @@ Salva_Monta:
         With oSQL
             If Not .CR_Traduz(vSQL, False) Then
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -604,6 +611,9 @@ Exclui_Erro:
         On Error Resume Next
 
         '
+        If Not mDset Is Nothing Then
+            If (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
+        End If
         mDset = Nothing
         mCnx = Nothing
         '
