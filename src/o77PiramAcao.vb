@@ -182,6 +182,9 @@ Friend Class o77PiramAcao
             Exit Sub
         End If
 
+        If Not mDset Is Nothing Then
+            If mDset.State = ObjectStateEnum.adStateOpen Then mDset.Close()
+        End If
         mDset = Nothing
 
         mDset = New Recordset
@@ -284,6 +287,10 @@ TrataErro:
         mBuscaChave = True
 
 SaidaFuncao:
+        On Error Resume Next
+        If Not mDset Is Nothing Then
+            If mDset.State = ObjectStateEnum.adStateOpen Then mDset.Close()
+        End If
         mDset = Nothing
         Exit Function
 
@@ -431,6 +438,7 @@ TratarIncDes:
                 mCnx.Execute(.CR_SQLGerado, , ExecuteOptionEnum.adOptionUnspecified)
             Else
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -563,6 +571,7 @@ TrataErro:
         With oSQL
             If .CR_Traduz(vSQLStr, False) Then
                 mCnx.Execute(.CR_SQLGerado, , ExecuteOptionEnum.adOptionUnspecified)
+                mChaveExiste = False
             Else
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Exclui", 0)
                 mRetorno = 2
