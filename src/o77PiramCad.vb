@@ -137,6 +137,7 @@ Class o77PiramCad
 			Exit Sub
 		End If
 		Dim Ok As Boolean
+		If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		sSql = "SELECT * FROM SAU_PIRAM_CADASTRO"
@@ -223,6 +224,7 @@ MontaSet_Err:
 		End If
 		mBuscaChave = True
 BuscaChave_Exit: 
+		If Not Tabela Is Nothing AndAlso Tabela.State = ADODB.ObjectStateEnum.adStateOpen Then Tabela.Close()
 		Tabela = Nothing
 		Exit Function
 BuscaChave_Err: 
@@ -307,6 +309,7 @@ Salva_1:
 			Else
 				Dim sErr As Short
 				sErr = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -446,10 +449,11 @@ Exclui_err:
 	End Sub
 	
 	''' <summary>
-	''' Only drops this object's references. The connection is not closed here.
+	''' Closes the open set and drops this object's references. The connection is not closed here.
 	''' </summary>
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
+		If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
 		mDset = Nothing
 		mCnx = Nothing
 	End Sub
