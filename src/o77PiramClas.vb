@@ -113,6 +113,9 @@ Class o77PiramClas
 			Exit Sub
 		End If
 		Dim Ok As Boolean
+		If Not mDset Is Nothing Then
+			If (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
+		End If
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		sSql = "SELECT * FROM SAU_PIRAM_CLASSIFICACAO"
@@ -206,6 +209,10 @@ MontaSet_Err:
 		End If
 		mBuscaChave = True
 BuscaChave_Exit: 
+		On Error Resume Next
+		If Not Tabela Is Nothing Then
+			If (Tabela.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then Tabela.Close()
+		End If
 		Tabela = Nothing
 		Exit Function
 BuscaChave_Err: 
@@ -281,6 +288,7 @@ Salva_1:
 			Else
 				Dim sErr As Short
 				sErr = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -385,10 +393,13 @@ Exclui_err:
 	End Sub
 	
 	''' <summary>
-	''' Only drops this object's references. The connection is not closed here.
+	''' Closes this object's own recordset and drops its references. The connection is not closed here.
 	''' </summary>
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
+        If Not mDset Is Nothing Then
+            If (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
+        End If
         mDset = Nothing
         mCnx = Nothing
     End Sub
