@@ -257,6 +257,9 @@ Friend Class o77PiramDet
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing Then
+			If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+		End If
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		'com a chave identidade, não é possível carregar mais de um registro
@@ -342,6 +345,9 @@ MontaSet_Error:
 		
 BuscaChave_Resume: 
 		
+		If Not rs Is Nothing Then
+			If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+		End If
 		rs = Nothing
 		Exit Function
 		
@@ -461,6 +467,7 @@ Salva_Comando:
 				mCnx.Execute(.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adOptionUnspecified)
 			Else
 				Dim tstCR_ExibeErros_12 As Short = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -676,6 +683,9 @@ Exclui_Error:
 		
 		On Error Resume Next
 		
+		If Not mDset Is Nothing Then
+			If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+		End If
 		mDset = Nothing
 		mCnx = Nothing
 		
