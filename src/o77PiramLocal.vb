@@ -126,6 +126,7 @@ Friend Class o77PiramLocal
 
 		End If
 
+		If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 
@@ -225,6 +226,7 @@ sErro:
 		mBuscaChave = True
 		
 sSai: 
+		If Not rsChave Is Nothing AndAlso rsChave.State = ADODB.ObjectStateEnum.adStateOpen Then rsChave.Close()
 		rsChave = Nothing
 		
 		Exit Function
@@ -313,6 +315,7 @@ sMontaSql:
 				mCnx.Execute(.CR_SQLGerado)
 			Else
 				Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
