@@ -129,6 +129,9 @@ Friend Class o77PiramNatureza
 
 		End If
 
+		If Not mDset Is Nothing Then
+			If (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
+		End If
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 
@@ -234,6 +237,9 @@ sErro:
 		mBuscaChave = True
 		
 sSai: 
+		If Not rsChave Is Nothing Then
+			If (rsChave.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rsChave.Close()
+		End If
 		rsChave = Nothing
 		
 		Exit Function
@@ -322,6 +328,7 @@ sMontaSql:
 				mCnx.Execute(.CR_SQLGerado)
 			Else
 				Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -453,6 +460,9 @@ sErro:
 		
 		On Error Resume Next
 		
+		If Not mDset Is Nothing Then
+			If (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
+		End If
 		mDset = Nothing
 		mCnx = Nothing
 		
