@@ -164,7 +164,7 @@ Public Sub MontaSet(pModo As Short)
 	
 	If pModo = 1 Then
 		
-		SQL = "SELECT * CodPessoa FROM RGL_ATV_PEINAP_INDIV"
+		SQL = "SELECT * FROM RGL_ATV_PEINAP_INDIV"
 		SQL = SQL & " WHERE "
 		SQL = SQL & " CodPessoa = %" & mCodPessoa
 		SQL = SQL & " AND CodCargo =$[" & mCodCargo & "]"
@@ -269,6 +269,7 @@ Public Function BuscaChave() As Boolean
 	mBuscaChave = True
 	
 Done: 
+	If Not RS Is Nothing AndAlso RS.State = ADODB.ObjectStateEnum.adStateOpen Then RS.Close()
 	RS = Nothing
 	Exit Function
 	
@@ -356,6 +357,7 @@ MontaSQL:
 		Else
 			
 			ret = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: " & "Salva", 0)
+			mRetorno = 2
 			Exit Sub
 		End If
 	End With
@@ -502,7 +504,7 @@ End Sub
 
 Public Sub LeProximo()
 	
-	On Error Resume Next
+	On Error GoTo ErrorHandler
 	
 	If mDset Is Nothing Then
 		mRetorno = 1
@@ -516,6 +518,12 @@ Public Sub LeProximo()
 			sMoveDados()
 		End If
 	End If
+	
+	Exit Sub
+	
+ErrorHandler: 
+	Dim ret As Short = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: " & "LeProximo", 0)
+	mRetorno = 2
 End Sub
 
 
