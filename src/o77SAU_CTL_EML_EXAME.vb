@@ -250,6 +250,7 @@ vbError:
         End If
 
         'Excluir a instancia das Recordset para poder montar nova
+        If Not mRst Is Nothing AndAlso mRst.State <> ADODB.ObjectStateEnum.adStateClosed Then mRst.Close()
         mRst = Nothing
 
         'Criar nova instancia
@@ -345,6 +346,7 @@ vbError:
 
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mRst Is Nothing AndAlso mRst.State <> ADODB.ObjectStateEnum.adStateClosed Then mRst.Close()
         mRst = Nothing
         mCnx = Nothing
     End Sub
