@@ -226,6 +226,7 @@ vbError:
         If wLen Mod 250 > 0 Then
             wLoop = wLoop + 1
         End If
+        mRetorno = 0
         For lLoop = 0 To wLoop - 1
             lSQL = "INSERT INTO SAU_POS_ACIDENTE_TRABALHO"
             lSQL = lSQL & "("
@@ -248,18 +249,17 @@ vbError:
             ' Mid is 1-based: row 0 takes characters 1-250, row 1 takes 251-500, and the last row
             ' may be shorter.
             wTexto = Mid(mTextoSequencia, (lLoop * 250) + 1, 250)
-            ' Trim runs on each chunk, so spaces at either end of a 250-character slice are not
-            ' stored.
-            lSQL = lSQL & "$[" & Trim(oLib.CR_fCheckTexto(wTexto)) & "]"
+            ' Each chunk is stored as is, so spaces at either end of a 250-character slice are
+            ' kept.
+            lSQL = lSQL & "$[" & oLib.CR_fCheckTexto(wTexto) & "]"
             lSQL = lSQL & ")"
 
             'Executa a Sql
             If oSQL.CR_Traduz(lSQL, False) Then
                 mCnx.Execute(oSQL.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adOptionUnspecified)
-                mRetorno = 0
             Else
-                ' A failed row does not stop the loop, so Retorno reflects only the last row
-                ' attempted.
+                ' A failed row does not stop the loop, and Retorno stays 2 even if later rows
+                ' succeed.
                 lErrNum = oErr.CR_ExibeErros(1019, oSQL.CR_MsgErro & vbNewLine & oSQL.CR_SQLGerado, 16, "Método: Inclui", 0)
                 mRetorno = 2
             End If
