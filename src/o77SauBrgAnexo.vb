@@ -154,6 +154,9 @@ Friend Class o77SauBrgAnexo
             mRetorno = 2
             Exit Sub
         End If
+        If Not mDset Is Nothing Then
+            If (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
+        End If
         mDset = Nothing
         mDset = New ADODB.Recordset
         SQL = "SELECT" & " * " & "FROM SAU_BRGDI_ANEXO"
@@ -231,6 +234,9 @@ ErrorHandler:
 
         mBuscaChave = True
 Final:
+        If Not mvarDSet Is Nothing Then
+            If (mvarDSet.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mvarDSet.Close()
+        End If
         mvarDSet = Nothing
         Exit Function
 ErrorHandler:
@@ -315,6 +321,7 @@ MontaSQL:
                 mCnx.Execute(.CR_SQLGerado)
             Else
                 mvarRetorno = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, vbCritical, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -455,6 +462,9 @@ ErrorHandler:
 
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
+        If Not mDset Is Nothing Then
+            If (mDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
+        End If
         mDset = Nothing
         mCnx = Nothing
     End Sub
