@@ -141,6 +141,9 @@ Friend Class o77SauBrgAta
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing Then
+			If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+		End If
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		
@@ -152,6 +155,8 @@ Friend Class o77SauBrgAta
 		sSQL = sSQL & " AND CodBrigada =$[" & mCodBrigada & "]"
 		sSQL = sSQL & " AND DataReuniao = @" & mDataReuniao
 		sSQL = sSQL & " AND NroReuniao = %" & CStr(mNroReuniao)
+		
+		sSQL = sSQL & " ORDER BY Sequencial"
 		
 		With CR77Lib.oSQL
 			If .CR_Traduz(sSQL, False) Then
@@ -172,6 +177,7 @@ Friend Class o77SauBrgAta
 		Loop 
 		
 		mTextoAta = sTextoTMP
+		mRetorno = 0
 		
 		Exit Sub
 		
@@ -229,6 +235,9 @@ TrataErro:
 		
 		mBuscaChave = True
 Finaliza: 
+		If Not dset Is Nothing Then
+			If dset.State <> ADODB.ObjectStateEnum.adStateClosed Then dset.Close()
+		End If
 		dset = Nothing
 		Exit Function
 		
@@ -284,7 +293,7 @@ TrataErro:
 			sSQL = sSQL & CR77Lib.oLib.CR_FormatDataEdit(mDataReuniao, mTipoBanco, "") & ","
 			sSQL = sSQL & CStr(mNroReuniao) & ","
 			sSQL = sSQL & CStr(i + 1) & ","
-			sSQL = sSQL & "'" & Trim(CR77Lib.oLib.CR_fCheckTexto(Mid(mTextoAta, (i * 250) + 1, 250))) & "')"
+			sSQL = sSQL & "'" & CR77Lib.oLib.CR_fCheckTexto(Mid(mTextoAta, (i * 250) + 1, 250)) & "')"
 			
 			Call sExecutaComando(sSQL, mCodEmpresa, mCodBrigada)
 			
@@ -431,6 +440,7 @@ TrataErro:
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
 		
+		If Not mDset Is Nothing Then mDset.Close()
 		mDset = Nothing
 		mCnx = Nothing
 	End Sub
