@@ -275,6 +275,9 @@ Friend Class o77SauBrgAtividade
 		
 		' ---
 		'UPGRADE_NOTE: Object mDset may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
+		If Not mDset Is Nothing Then
+			If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+		End If
 		mDset = Nothing
 		' ---
 		'UPGRADE_NOTE: Object mDset may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
@@ -374,6 +377,9 @@ Err_Renamed:
 		mBuscaChave = True
 		
 Exit_Function: 
+		If Not J Is Nothing Then
+			If J.State <> ADODB.ObjectStateEnum.adStateClosed Then J.Close()
+		End If
 		J = Nothing
 		
 		' ---
@@ -501,6 +507,7 @@ Monta_SQL:
 				mCnx.Execute(.CR_SQLGerado)
 			Else
 				Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
