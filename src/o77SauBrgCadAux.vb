@@ -204,6 +204,9 @@ Friend Class o77SauBrgCadAux
             mRetorno = 2
             Exit Sub
         End If
+        If Not mDset Is Nothing Then
+            If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+        End If
         mDset = Nothing
         mDset = New ADODB.Recordset
         vSQL = "SELECT * FROM SAU_BRGDI_CADAUX"
@@ -262,12 +265,10 @@ L0:
         End If
 
         vSQL = "SELECT * FROM SAU_BRGDI_CADAUX"
-        If mTipoCad <> "" Then
-            vSQL = vSQL & " WHERE "
-            vSQL = vSQL & " TipoCad =$[" & mTipoCad & "]"
-            vSQL = vSQL & " AND CodDesc =$[" & mCodDesc & "]"
-            vSQL = vSQL & " AND Sequencial = %" & mSequencial
-        End If
+        vSQL = vSQL & " WHERE "
+        vSQL = vSQL & " TipoCad =$[" & mTipoCad & "]"
+        vSQL = vSQL & " AND CodDesc =$[" & mCodDesc & "]"
+        vSQL = vSQL & " AND Sequencial = %" & mSequencial
 
         With oSQL
             If .CR_Traduz(vSQL, False) Then
@@ -292,6 +293,9 @@ L0:
 
 L1:
 
+        If Not vRst Is Nothing Then
+            If vRst.State <> ADODB.ObjectStateEnum.adStateClosed Then vRst.Close()
+        End If
         vRst = Nothing
         BuscaChave = vResult
         Exit Function
@@ -397,6 +401,7 @@ L1:
                 mCnx.Execute(.CR_SQLGerado)
             Else
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & VB.vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -600,6 +605,9 @@ L0:
 
         On Error Resume Next
 
+        If Not mDset Is Nothing Then
+            If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+        End If
         mDset = Nothing
         mCnx = Nothing
 
