@@ -185,6 +185,9 @@ Friend Class o77SauBrgCadastro
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing Then
+			If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+		End If
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		
@@ -274,6 +277,9 @@ Trata_Erro:
 		
 Exit_Function: 
 		
+		If Not mDset Is Nothing Then
+			If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+		End If
 		mDset = Nothing
 		
 		Exit Function
@@ -390,6 +396,7 @@ Monta_SQL:
 			mCnx.Execute(oSQL.CR_SQLGerado)
 		Else 
 			CR77Lib.oErr.CR_ExibeErros((1019), oSQL.CR_MsgErro & Chr(13) & Chr(10) & oSQL.CR_SQLGerado, (16), "Método: Salva", (0))
+			mRetorno = 2
 			Exit Sub
 		End If
 		
