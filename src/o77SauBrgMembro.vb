@@ -196,6 +196,9 @@ Friend Class o77SauBrgMembro
             mRetorno = 2
             Exit Sub
         End If
+        If Not mDset Is Nothing Then
+            If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+        End If
         mDset = Nothing
         mDset = New ADODB.Recordset
         xSql = "SELECT * FROM SAU_BRGDI_MEMBRO"
@@ -288,6 +291,10 @@ vbErrHandler:
 		
 Saida: 
 		
+		On Error Resume Next
+		If Not rst Is Nothing Then
+			If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
+		End If
 		rst = Nothing
 		
 		Exit Function
@@ -402,6 +409,7 @@ MontaSql:
 				mCnx.Execute(.CR_SQLGerado)
 			Else
 				Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, vbCritical Or vbOKOnly, "Método: Salva", 0)
+				mRetorno = 2
 
 				Exit Sub
 			End If
@@ -558,7 +566,7 @@ vbErrHandler:
 	'Move o cursor para o próximo registro
 	
 	Public Sub LeProximo()
-		On Error Resume Next
+		On Error GoTo vbErrHandler
 		
 		If mDset Is Nothing Then
 			mRetorno = 1
@@ -573,6 +581,10 @@ vbErrHandler:
 				sMoveDados()
 			End If
 		End If
+		Exit Sub
+vbErrHandler:
+		Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical Or vbOKOnly, "Método: LeProximo", 0)
+		mRetorno = 2
 	End Sub
 	
 	
@@ -585,6 +597,9 @@ vbErrHandler:
 		On Error Resume Next
 		
         'UPGRADE_NOTE: Object mDset may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
+        If Not mDset Is Nothing Then
+            If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+        End If
         mDset = Nothing
         'UPGRADE_NOTE: Object mCnx may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
         mCnx = Nothing
