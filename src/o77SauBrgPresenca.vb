@@ -144,6 +144,7 @@ Friend Class o77SauBrgPresenca
 		End If
 		
 		' ------- Destroi oDSet se já houver aberto
+		If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		
@@ -244,6 +245,7 @@ ErrorHandler:
 		mBuscaChave = True
 		
 SaiFuncao: 
+		If Not oDSet Is Nothing AndAlso oDSet.State = ADODB.ObjectStateEnum.adStateOpen Then oDSet.Close()
 		oDSet = Nothing
 		' --------- Sucesso
 		
@@ -340,6 +342,7 @@ MontaTexto:
                 Dim sLib As String
                 sLib = .CR_MsgErro & vbNewLine & .CR_SQLGerado
                 Call oErr.CR_ExibeErros(1019, sLib, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
 			End If
 		End With
@@ -492,6 +495,7 @@ ErrorHandler:
 
         On Error Resume Next
 
+        If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
 
