@@ -207,6 +207,9 @@ TrataErro:
         End If
         mBuscaChave = True
 Sair:
+        If Not Rst Is Nothing Then
+            If Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
+        End If
         Rst = Nothing
         Exit Function
 TrataErro:
@@ -292,6 +295,7 @@ MontaSql:
                 ' Erro ao traduzir SQL
                 If oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0) Then
                 End If
+                mRetorno = 2
                 Exit Sub
             End If
         End With
