@@ -135,6 +135,9 @@ Friend Class o77SauBrgSimulPart
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing Then
+			If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+		End If
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		
@@ -232,6 +235,10 @@ ErrorHandler:
 		Resume TrataSaida
 		
 TrataSaida: 
+		On Error Resume Next
+		If Not lDset Is Nothing Then
+			If lDset.State <> ADODB.ObjectStateEnum.adStateClosed Then lDset.Close()
+		End If
 		lDset = Nothing
     End Function
 
@@ -289,6 +296,7 @@ MontaComando:
 
         Else
             lclsSql = "UPDATE " & "SAU_BRGDI_SIMULAPART" & " SET "
+            lclsSql = lclsSql & " CodPessoa = %" & mCodPessoa
             lclsSql = lclsSql & " WHERE "
             lclsSql = lclsSql & " CodEmpresa =$[" & mCodEmpresa & "]"
             lclsSql = lclsSql & " AND NroFilial = %" & mNroFilial
@@ -302,6 +310,7 @@ MontaComando:
                 mCnx.Execute(.CR_SQLGerado)
             Else
                 CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: " & "Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
