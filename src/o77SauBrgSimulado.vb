@@ -289,6 +289,9 @@ Friend Class o77SauBrgSimulado
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing Then
+			If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+		End If
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		
@@ -389,6 +392,9 @@ Err_Rotina:
 		mBuscaChave = True
 		
 Err_Sucesso: 
+		If Not Rst Is Nothing Then
+			If Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
+		End If
 		Rst = Nothing
 		Exit Function
 		
@@ -523,6 +529,7 @@ Err_Rotina:
 				mCnx.Execute(.CR_SQLGerado,  ,  - 1)
 			Else
 				Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -757,6 +764,9 @@ Err_Rotina:
 	Private Sub Class_Terminate_VB6()
 		
 		On Error Resume Next
+		If Not mDset Is Nothing Then
+			If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+		End If
 		mDset = Nothing
 		mCnx = Nothing
 	End Sub
