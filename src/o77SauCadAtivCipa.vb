@@ -177,6 +177,7 @@ L_CR_ERRO:
 		
 L_Final: 
 		'UPGRADE_NOTE: O objeto ltDSet não pode ser destruído. Clique aqui para obter mais informações.
+		If Not ltDSet Is Nothing AndAlso ltDSet.State = ADODB.ObjectStateEnum.adStateOpen Then ltDSet.Close()
 		ltDSet = Nothing
 		Exit Function
 		
@@ -242,6 +243,7 @@ L_Salva:
 		With CR77Lib.oSQL
             If Not .CR_Traduz(lsSql) Then
                 CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
             mCnx.Execute(.CR_SQLGerado, , -1)
