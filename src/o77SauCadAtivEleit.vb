@@ -117,6 +117,7 @@ Class o77SauCadAtivEleit
             Exit Sub
         End If
 
+        If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -205,6 +206,7 @@ Montaset_Erro:
 
 BuscaChave_Fim:
 
+        If Not mRs Is Nothing AndAlso mRs.State <> ADODB.ObjectStateEnum.adStateClosed Then mRs.Close()
         mRs = Nothing
 
         Exit Function
@@ -282,6 +284,7 @@ BuscaChave_Erro:
         With CR77Lib.oSQL
             If Not .CR_Traduz(sSql, False) Then
                 CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, vbCritical, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
 
@@ -411,6 +414,7 @@ Exclui_Erro:
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
 
+        If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
 
