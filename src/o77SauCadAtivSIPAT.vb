@@ -204,6 +204,7 @@ Montaset_Erro:
 
 BuscaChave_Fim:
 
+        If Not mRs Is Nothing AndAlso mRs.State = ADODB.ObjectStateEnum.adStateOpen Then mRs.Close()
         mRs = Nothing
 
         Exit Function
@@ -281,6 +282,7 @@ BuscaChave_Erro:
         With CR77Lib.oSQL
             If Not .CR_Traduz(sSql, False) Then
                 CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, vbCritical, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
 
