@@ -257,9 +257,10 @@ Err_MontaSet:
 		End If
 		
 		mBuscaChave = True
-		BuscaChave = True
+		BuscaChave = mChaveExiste
 		
 Exit_Function: 
+		If Not sCND Is Nothing AndAlso sCND.State = ADODB.ObjectStateEnum.adStateOpen Then sCND.Close()
 		sCND = Nothing
 		
 		Exit Function
@@ -372,6 +373,7 @@ Monta_SQL:
 				mCnx.Execute(.CR_SQLGerado)
 			Else
 				Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, vbCritical, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
