@@ -393,6 +393,7 @@ Erro_Inclusao:
 		mBuscaChave = True
 
 Erro_BuscaChave: 
+		If Not mDSet Is Nothing AndAlso (mDSet.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mDSet.Close()
 		mDSet = Nothing
 		Exit Function
 
@@ -561,6 +562,7 @@ Monta_Instrucao:
 				mCnx.Execute(.CR_SQLGerado, , ADODB.CommandTypeEnum.adCmdUnspecified)
 			Else
 				oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
