@@ -264,6 +264,7 @@ Friend Class o77SauCipaDimen
             mBuscaChave = True
 
             FimBuscaChave:
+            If Not V_DSET Is Nothing AndAlso V_DSET.State = ObjectStateEnum.adStateOpen Then V_DSET.Close()
             V_DSET = Nothing
             Exit Function
 
@@ -358,6 +359,7 @@ Friend Class o77SauCipaDimen
                         mCnx.Execute(.CR_SQLGerado)
                   Else
                         i = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva", 0)
+                        mRetorno = 2
                         Exit Sub
                   End If
             End With
