@@ -161,6 +161,7 @@ Friend Class o77SauCipaEmpregResp
             End If
         End If
 
+        If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -272,6 +273,7 @@ Trata_Erro:
         mBuscaChave = True
 
 Sai_Funcao:
+        If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         Exit Function
 
@@ -381,6 +383,7 @@ Monta_SQL:
             Else
                 Call oErr.CR_ExibeErros(1019, _
                 .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva")
+                mRetorno = 2
                 Exit Sub
                 '-----------
             End If
@@ -538,6 +541,7 @@ Trata_Erro:
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
         'Inicio
+        If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
 
