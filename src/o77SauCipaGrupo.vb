@@ -125,6 +125,7 @@ Friend Class o77SauCipaGrupo
             End If
         End If
 
+        If Not mDSet Is Nothing AndAlso mDSet.State = ADODB.ObjectStateEnum.adStateOpen Then mDSet.Close()
         mDSet = Nothing
         mDSet = New ADODB.Recordset
 
@@ -232,6 +233,7 @@ Trata_Erro:
         mBuscaChave = True
 
 Sai_Funcao:
+        If Not mDSet Is Nothing AndAlso mDSet.State = ADODB.ObjectStateEnum.adStateOpen Then mDSet.Close()
         mDSet = Nothing
         Exit Function
 
@@ -321,6 +323,7 @@ Monta_SQL:
             Else
                 Call oErr.CR_ExibeErros(1019, _
                 .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva")
+                mRetorno = 2
                 Exit Sub
                 '-----------
             End If
@@ -455,6 +458,7 @@ Trata_Erro:
     Private Sub Class_Terminate_VB6()
         On Error Resume Next
         'Inicio
+        If Not mDSet Is Nothing AndAlso mDSet.State = ADODB.ObjectStateEnum.adStateOpen Then mDSet.Close()
         mDSet = Nothing
         mCnx = Nothing
 
