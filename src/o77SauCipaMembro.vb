@@ -340,13 +340,12 @@ Erro_:
             BuscaChave = True
         End If
 
-        ' Marks that the lookup ran, which Salva requires. From here the function returns True
-        ' whether or not the row exists, so callers must not read the result as "row found".
+        ' Marks that the lookup ran, which Salva requires.
         mBuscaChave = True
-        BuscaChave = True
 ExitP:
         ' Every path reaches ExitP, including the error handler through Resume, so the local
         ' recordset is always released.
+        If lDset IsNot Nothing AndAlso lDset.State = ADODB.ObjectStateEnum.adStateOpen Then lDset.Close()
         lDset = Nothing
         Exit Function
 Erro_:
@@ -486,6 +485,7 @@ Grava:
             Else
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, _
                      vbCritical, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
