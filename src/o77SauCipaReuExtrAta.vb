@@ -148,10 +148,11 @@ Friend Class o77SauCipaReuExtrAta
 		sSQL = sSQL &  " AND creCodCIPA ='" &  Replace(mcreCodCIPA, "'", "''") & "'"
 
 		' The two branches filter differently. With mTotalSet False, rows are limited to one
-		' meeting date and no order is requested. With it True, every date for the company and
+		' meeting date, sorted by sequence. With it True, every date for the company and
 		' committee is read, sorted by sequence.
 		If mTotalSet = False Then
 			sSQL = sSQL &  " AND creDataReuniao = " &  CR77Lib.oLib.CR_FormatData(CStr(mcreDataReuniao), mTipoBanco)
+			sSQL = sSQL &  " ORDER BY creNroSeql ASC "
 		Else
 			sSQL = sSQL &  " ORDER BY creNroSeql ASC "
 		End If
@@ -332,7 +333,7 @@ BuscaChave_Err:
 
 			' Piece i covers characters i*250+1 to i*250+250. Mid returns fewer characters for the
 			' last piece.
-			sSQL = sSQL &  "'" &  Trim(CR77Lib.oLib.CR_fCheckTexto(Mid(mcreTextoAta, i * 250 + 1, 250))) & "')"
+			sSQL = sSQL &  "'" &  CR77Lib.oLib.CR_fCheckTexto(Mid(mcreTextoAta, i * 250 + 1, 250)) & "')"
 
 			mCnx.Execute(sSQL)
 		Next i
