@@ -185,6 +185,9 @@ Friend Class o77SauCipaReunConvoc : Implements IDisposable
          Exit Sub
       End If
 
+      If Not (mDset Is Nothing) Then
+         If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+      End If
       mDset = Nothing
       mDset = New ADODB.Recordset
 
@@ -274,6 +277,9 @@ TrataErro:
       'Finalize Corretamente
       mBuscaChave = True
 SaiDaFuncao:
+      If Not (dSet Is Nothing) Then
+         If dSet.State <> ADODB.ObjectStateEnum.adStateClosed Then dSet.Close()
+      End If
       dSet = Nothing
       Exit Function
 
@@ -367,6 +373,7 @@ TrataErro:
       With CR77Lib.oSQL
          If Not .CR_Traduz(sSQL, False) Then
             CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, sSUB, 0)
+            mRetorno = 2
             Exit Sub
          Else
             'Foi usado para poder suportar mais de um banco de dados
@@ -533,6 +540,9 @@ TrataErro:
    Private Sub Class_Terminate_VB6()
       On Error Resume Next
       '-
+      If Not (mDset Is Nothing) Then
+         If mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
+      End If
       mDset = Nothing
       mCnx = Nothing
    End Sub
