@@ -285,7 +285,7 @@ Trata_Erro:
             ' join the text back in order.
             mSQL = mSQL & CStr(x + 1) & ","
 			
-            mSQL = mSQL & "'" & Trim(CR77Lib.oLib.CR_fCheckTexto(Mid(mcraTextoAta, x * 250 + 1, 250))) & "')"
+            mSQL = mSQL & "'" & CR77Lib.oLib.CR_fCheckTexto(Mid(mcraTextoAta, x * 250 + 1, 250)) & "')"
             mCnx.Execute(mSQL)
         Next x
 
@@ -345,7 +345,7 @@ Trata_Err:
             mSQL = mSQL & CR77Lib.oLib.CR_FormatDataEdit(CStr(mcraDataReuniao), mTipoBanco, "") & ","
             mSQL = mSQL & CStr(x + 1) & ","
 			
-            mSQL = mSQL & "'" & Trim(CR77Lib.oLib.CR_fCheckTexto(Mid(ptexto, x * 250 + 1, 250))) & "')"
+            mSQL = mSQL & "'" & CR77Lib.oLib.CR_fCheckTexto(Mid(ptexto, x * 250 + 1, 250)) & "')"
             mCnx.Execute(mSQL)
         Next x
 		
@@ -369,8 +369,8 @@ Trata_Err:
 		
         Dim mSQL As String
         Dim mDSet As ADODB.Recordset
-        ' Each segment passes through a 250-character fixed string before being appended.
-        Dim ptextoaux As New VBLibrary.VB6FixedString(250)
+        ' Each segment passes through a plain string before being appended.
+        Dim ptextoaux As String
         Dim xret As Short
 
         mSQL = "SELECT * FROM SAU_CIPA_REUNIAO_ORD_ATA"
@@ -384,8 +384,8 @@ Trata_Err:
 
         ptexto = ""
         Do While Not mDSet.EOF
-            ptextoaux.Value = "" & mDSet.Fields("TextoSegmento").Value
-            ptexto = ptexto & ptextoaux.Value
+            ptextoaux = "" & mDSet.Fields("craTextoAta").Value
+            ptexto = ptexto & ptextoaux
             mDSet.MoveNext()
         Loop
 
