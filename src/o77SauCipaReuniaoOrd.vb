@@ -487,6 +487,7 @@ Salva_MontaSQL:
                 mCnx.Execute(.CR_SQLGerado)
             Else
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
