@@ -174,6 +174,7 @@ Friend Class o77SauCipaSIPAT
 			Exit Sub
 		End If
 		
+		If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		
@@ -385,6 +386,7 @@ Salva_Grava:
 				mCnx.Execute(.CR_SQLGerado)
 			Else
 				Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -559,6 +561,7 @@ Erro_Exclui:
 		
 		On Error Resume Next
 		
+		If Not mDset Is Nothing AndAlso mDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mDset.Close()
 		mDset = Nothing
 		mCnx = Nothing
 		
@@ -584,7 +587,7 @@ Erro_Exclui:
 		GC.SuppressFinalize(Me)
 	End Sub
 	''' <summary>
-	''' Only drops the references to the recordset and the connection.
+	''' Closes the recordset and drops the references to the recordset and the connection.
 	''' </summary>
 	Protected Overridable Overloads Sub Dispose(ByVal disposing As Boolean)
 		Class_Terminate_VB6()
