@@ -287,7 +287,7 @@ ErrorHandler:
 			End If
 			sSql = sSql & "'" & Replace(mscmHoraConsulta, "'", "''") & "',"
 			sSql = sSql & CStr(mscmCodMedicamento) & ","
-			sSql = sSql & CDbl(mscmQuantidade) & ")"
+			sSql = sSql & CDbl(mscmQuantidade).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 		Else
 			sSql = "UPDATE SAU_CONSULTA_MEDICAMENTO SET "
 			' The WHERE also matches on scmCodMedicamento, so in effect only the quantity changes.
