@@ -230,6 +230,10 @@ ErrorHandler:
 		mBuscaChave = True
 		
 ErrorHandlerExit: 
+		On Error Resume Next
+		If Not mRs Is Nothing Then
+			If mRs.State = ADODB.ObjectStateEnum.adStateOpen Then mRs.Close()
+		End If
 		mRs = Nothing
 		Exit Function
 		
@@ -312,6 +316,7 @@ Reexecuta:
 				mCnx.Execute(.CR_SQLGerado, , -1)
 			Else
 				Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
