@@ -160,6 +160,7 @@ Friend Class o77SauConsMpRisco
 			mRetorno = 2
 			Exit Sub
 		End If
+		If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
 		mDset = Nothing
 		mDset = New ADODB.Recordset
 		lSQL = "SELECT * FROM SAU_CONSIST_MAPA_RISCO"
@@ -239,6 +240,7 @@ MontaSet_Erro:
 		mBuscaChave = True
 		
 Sair: 
+		If Not Rst Is Nothing AndAlso Rst.State = ADODB.ObjectStateEnum.adStateOpen Then Rst.Close()
 		Rst = Nothing
 		Exit Function
 BuscaChave_Erro: 
@@ -319,6 +321,7 @@ Grava:
 				mCnx.Execute(.CR_SQLGerado, , -1)
 			Else
 				lResp = CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -429,7 +432,8 @@ Exclui_Erro:
 	End Sub
 	
 	Public Sub LeProximo()
-		On Error Resume Next
+		On Error GoTo LeProximo_Erro
+		Dim lResp As Short
 		If mDset Is Nothing Then
 			mRetorno = 1
 			Exit Sub
@@ -440,6 +444,10 @@ Exclui_Erro:
 			Exit Sub
 		End If
 		Call sMoveDados()
+		Exit Sub
+LeProximo_Erro: 
+		lResp = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: LeProximo", 0)
+		mRetorno = 2
 	End Sub
 	
 	Private Sub Class_Initialize_VB6()
@@ -464,6 +472,7 @@ Exclui_Erro:
 	
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
+		If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
 		mDset = Nothing
 		mCnx = Nothing
 		
