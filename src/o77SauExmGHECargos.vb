@@ -140,6 +140,9 @@ Friend Class o77SauExmGHECargos
             Exit Sub
         End If
 
+        If Not (mDset Is Nothing) Then
+            If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+        End If
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -186,8 +189,8 @@ MontaSet_Err:
     '   Funções de Banco de Dados (Busca Chave/Salva/Exclui)
     '===============================================================================================
     Public Function BuscaChave() As Boolean
-        ' Returns True whenever the query ran, whether or not a row was found. Whether the row
-        ' exists is kept in mChaveExiste, which Salva reads to choose insert or update.
+        ' Returns whether the row exists, also kept in mChaveExiste, which Salva reads to choose
+        ' insert or update.
         On Error GoTo BuscaChave_Err
 
         Dim bSQLGerado As Boolean
@@ -240,11 +243,13 @@ MontaSet_Err:
         End If
 
         mBuscaChave = True
-        BuscaChave = True
 
 FIM_BUSCA:
-        ' Reached on success and after errors, so the local recordset reference is released either
+        ' Reached on success and after errors, so the local recordset is closed and released either
         ' way.
+        If Not (mDset_A Is Nothing) Then
+            If mDset_A.State = ADODB.ObjectStateEnum.adStateOpen Then mDset_A.Close()
+        End If
         mDset_A = Nothing
 
         Exit Function
@@ -314,6 +319,7 @@ GRAVA_SALVA:
             sSQL = sSQL & "$[" & msgcCodGHE & "])"
         Else
             sSQL = "UPDATE SAU_EXM_GHE_CARGOS SET "
+            sSQL = sSQL & "sgcCodGHE =$[" & msgcCodGHE & "]"
 
             sSQL = sSQL & " WHERE "
             sSQL = sSQL & " sgcCodEmpresa =$[" & msgcCodEmpresa & "]"
@@ -328,6 +334,7 @@ GRAVA_SALVA:
                 mCnx.Execute(.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adOptionUnspecified)
             Else
                 Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
