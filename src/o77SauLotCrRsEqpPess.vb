@@ -363,6 +363,9 @@ Friend Class o77SauLotCrRsEqpPess
             Exit Sub
         End If
 
+        If Not mDSet Is Nothing Then
+            If mDSet.State = ADODB.ObjectStateEnum.adStateOpen Then mDSet.Close()
+        End If
         'UPGRADE_NOTE: Object mDSet may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.10.0/DFCTobject/cnxup1_2?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
         mDSet = Nothing
         mDSet = New ADODB.Recordset
@@ -479,6 +482,9 @@ TrataErro:
         mBuscaChave = True
 
 LimpaRecordSet:
+        If Not rs Is Nothing Then
+            rs.Close()
+        End If
         'UPGRADE_NOTE: Object rs may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.10.0/DFCTobject/cnxup1_2?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
         rs = Nothing
         Exit Function
@@ -610,6 +616,7 @@ MontaSql:
                 mCnx.Execute(.CR_SQLGerado)
             Else
                 oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
 
