@@ -454,6 +454,9 @@ Friend Class o77SauLotCrRsPess
 		End If
 		
 		' Each call discards the previous set, so any position reached with LeProximo is lost.
+		If Not mDSet Is Nothing Then
+			If mDSet.State <> ADODB.ObjectStateEnum.adStateClosed Then mDSet.Close()
+		End If
 		mDSet = Nothing
 		mDSet = New ADODB.Recordset
 		
@@ -589,6 +592,9 @@ trataerro:
 		mBuscaChave = True
 		
 TerminoFunc: 
+		If Not vDSet Is Nothing Then
+			If vDSet.State <> ADODB.ObjectStateEnum.adStateClosed Then vDSet.Close()
+		End If
 		vDSet = Nothing
 		Exit Function
 		
@@ -798,6 +804,7 @@ MontaComando:
 				Call mCnx.Execute(.CR_SQLGerado, , -1)
 			Else
 				Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -1122,6 +1129,9 @@ trataerro:
 		On Error Resume Next
 		' This only drops references and does not close the connection. Whoever supplied the
 		' connection through BDConexao keeps ownership of it.
+		If Not mDSet Is Nothing Then
+			If mDSet.State <> ADODB.ObjectStateEnum.adStateClosed Then mDSet.Close()
+		End If
 		mDSet = Nothing
 		mCnx = Nothing
 	End Sub
@@ -1182,9 +1192,7 @@ trataerro:
 			ElseIf pTpRisco = 2 Then
 				If Not IsDBNull(mDSet.Fields("srsIdCalor").Value) Then
 					fBuscaRscFisico = mDSet.Fields("srsIdCalor").Value
-					' srsIdCalorFrio is read with no NULL test. A NULL there goes to TrataErro and
-					' the function returns 0 even when srsIdCalor held a value.
-					pIdCalorFrio = mDSet.Fields("srsIdCalorFrio").Value
+					If Not IsDBNull(mDSet.Fields("srsIdCalorFrio").Value) Then pIdCalorFrio = mDSet.Fields("srsIdCalorFrio").Value
 				Else
 					fBuscaRscFisico = 0
 				End If
