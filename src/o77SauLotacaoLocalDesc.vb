@@ -209,21 +209,22 @@ ErrorHandler:
             sSQL = sSQL & "$[" & mCodLotacao & "],"
             sSQL = sSQL & "%" & mTipoDescricao & ","
             sSQL = sSQL & "%" & i + 1 & ","
-            ' Each segment is trimmed after CR_fCheckTexto, so spaces at a 250-character boundary
-            ' are lost when the segments are joined again.
-            sSQL = sSQL & "$[" & Trim(oLib.CR_fCheckTexto(Mid(mTextoSegmento, i * 250 + 1, 250))) & "]"
+            ' Each segment is passed through CR_fCheckTexto untrimmed, so spaces at a 250-character
+            ' boundary are kept when the segments are joined again.
+            sSQL = sSQL & "$[" & oLib.CR_fCheckTexto(Mid(mTextoSegmento, i * 250 + 1, 250)) & "]"
             sSQL = sSQL & ")"
 
             With oSQL
                 bSQLGerado = .CR_Traduz(sSQL, False)
-                ' A failed translation does not stop the loop. Later segments are still tried, and
-                ' Retorno reflects only the last one.
+                ' A failed translation stops the loop. Later segments are not tried, and Retorno
+                ' stays 2.
                 If bSQLGerado = True Then
                     mCnx.Execute(.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adOptionUnspecified)
                     mRetorno = 0
                 Else
                     Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Inclui", 0)
                     mRetorno = 2
+                    Exit For
                 End If
             End With
 
@@ -291,6 +292,9 @@ ErrorHandler:
             GoTo NormalExit
         End If
 
+        If Not mRst Is Nothing Then
+            If mRst.State = ADODB.ObjectStateEnum.adStateOpen Then mRst.Close()
+        End If
         mRst = Nothing
         mRst = New ADODB.Recordset
 
@@ -384,11 +388,12 @@ LDefaultErr:
     End Sub
 
     ''' <summary>
-    ''' Drops the references only. The caller's connection is not closed here.
+    ''' Closes the recordset and drops the references. The caller's connection is not closed here.
     ''' </summary>
     Private Sub Class_Terminate_VB6()
         'Fecha o dataset, destroi o objeto e fecha o alerta
         On Error Resume Next
+        mRst.Close()
         mRst = Nothing
         mCnx = Nothing
     End Sub
