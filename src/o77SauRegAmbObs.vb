@@ -175,6 +175,9 @@ Public Sub MontaSet()
 		Exit Sub
 	End If
 	
+	If Not mDset Is Nothing Then
+		If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+	End If
 	mDset = Nothing
 	mDset = New ADODB.Recordset
 	
@@ -254,6 +257,10 @@ Public Function BuscaChave() As Boolean
 	mBuscaChave = True
 	
 Saida: 
+	On Error Resume Next
+	If Not mSet Is Nothing Then
+		If mSet.State = ADODB.ObjectStateEnum.adStateOpen Then mSet.Close()
+	End If
 	mSet = Nothing
 	Exit Function
 	
@@ -343,6 +350,7 @@ Repete:
 			mCnx.Execute(.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adOptionUnspecified)
 		Else
 			Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva", 0)
+			mRetorno = 2
 			Exit Sub
 		End If
 	End With
