@@ -298,6 +298,7 @@ Friend Class oDadoInstrutor
 		' Closes the recordset from a previous call before the reference is replaced.
 		If Not (mvarDset Is Nothing) Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		
 		'FormataComandoSQL
