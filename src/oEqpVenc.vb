@@ -131,6 +131,8 @@ Friend Class oEqpVenc
     ''' </summary>
     Public Sub GeraSetImp(ByVal pParDt As Short)
         Dim pSQL As String
+        Dim pRsVenc As ADODB.Recordset
+        Dim pVazio As Boolean
         pSQL = ""
 
         If mvarCn Is Nothing Then
@@ -146,6 +148,9 @@ Friend Class oEqpVenc
         pSQL = "DELETE FROM EQUIP_VENC "
         pSQL = pSQL & " WHERE eqvCodEmpresa = '" & fSqlTexto(meqvCodEmpresa) & "'"
         mvarCn.Execute(pSQL)
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
+        End If
         mvarDset = Nothing
 
         ' The worker's company comes from CodEmpresa and the equipment catalogue's company from
@@ -186,14 +191,18 @@ Friend Class oEqpVenc
             pSQL = "SELECT * FROM EQUIP_VENC WHERE"
             pSQL = pSQL & " eqvCodEmpresa = '" & fSqlTexto(meqvCodEmpresa) & "'"
             pSQL = pSQL & " AND eqvCodPessoa = " & mvarDset.Fields("eqpCodPessoa").Value
-            pSQL = pSQL & " AND eqvCodEquipamento = '" & mvarDset.Fields("eqpCodEquipamento").Value & "'"
+            pSQL = pSQL & " AND eqvCodEquipamento = '" & fSqlTexto(CStr(mvarDset.Fields("eqpCodEquipamento").Value)) & "'"
 
-            If mvarCn.Execute(pSQL).EOF Then
+            pRsVenc = mvarCn.Execute(pSQL)
+            pVazio = pRsVenc.EOF
+            pRsVenc.Close()
+            pRsVenc = Nothing
+            If pVazio Then
                 pSQL = "INSERT INTO EQUIP_VENC (eqvCodEmpresa,eqvCodPessoa,eqvCodEquipamento,eqvDataEntrega,eqvDataVcto)"
                 pSQL = pSQL & " VALUES ("
                 pSQL = pSQL & "'" & fSqlTexto(meqvCodEmpresa)
                 pSQL = pSQL & "'," & mvarDset.Fields("eqpCodPessoa").Value
-                pSQL = pSQL & ",'" & mvarDset.Fields("eqpCodEquipamento").Value
+                pSQL = pSQL & ",'" & fSqlTexto(CStr(mvarDset.Fields("eqpCodEquipamento").Value))
                 pSQL = pSQL & "'," & CR_fFormatData(CStr(mvarDset.Fields("eqpDataEntrega").Value), mvarTipoBanco)
 
                 ' Delivered 10/01 with validity 6 gives 10/07 in months, or 16/01 in days.
