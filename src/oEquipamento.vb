@@ -86,8 +86,8 @@ Friend Class oEquipamento
             End If
         End If
 
-' Also reached from the error handler when the error is ignored. If the failure came from the
-' existence check, mvarNovo is still 0 and an update is attempted.
+' Also reached from the error handler on a retry. If the failure came from the existence check,
+' mvarNovo follows pModo.
 Grava_Salva:
         If mvarNovo = 1 Then
 
@@ -119,7 +119,7 @@ Grava_Salva:
         mvarCn.Execute(pSQL)
         mvarRetorno = 0
 
-' Every exit path except an ignored error passes here, so the lookup recordset is always released.
+' Every exit path passes here, so the lookup recordset is always released.
 Fim_Salva:
         If mvarSet IsNot Nothing Then
             mvarSet.Close()
@@ -128,8 +128,9 @@ Fim_Salva:
         Exit Sub
 
 Trata_Erro:
-        ' A result of 4 from CR_TrataErros means ignore, and the write is carried out anyway.
+        ' A result of 4 (retry) from CR_TrataErros carries out the write again.
         If CR_TrataErros(Err.Number, Err.Description, 0, "Método: Salva") = 4 Then 'Ignora
+            If pModo = 1 Then mvarNovo = 1
             Resume Grava_Salva
         End If
         mvarRetorno = 2
@@ -156,7 +157,9 @@ Trata_Erro:
         ' recordsets open.
         If mvarDset IsNot Nothing Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
+        mvarSetOpen = False
 
         mvarSQL = "SELECT * FROM EQUIPAMENTO "
 
@@ -170,6 +173,7 @@ Trata_Erro:
         mvarSQL = mvarSQL & " ORDER BY eqiCodEquipamento ASC"
 
         mvarDset = mvarCn.Execute(mvarSQL)
+        mvarSetOpen = True
         If mvarDset.EOF Then
             mvarRetorno = 1
             Exit Sub
@@ -306,7 +310,7 @@ Trata_Erro:
 
         pSQL = "DELETE FROM EQUIPAMENTO "
         pSQL = pSQL & " WHERE eqiCodEmpresa = '" & fSqlTexto(meqiCodEmpresa) & "'"
-        pSQL = pSQL & " AND eqiCodEquipamento='" & fSqlTexto(meqiCodEquipamento) & "'"
+        pSQL = pSQL & " AND eqiCodEquipamento='" & fSqlTexto(pCdEquip) & "'"
         mvarCn.Execute(pSQL)
         mvarRetorno = 0
 
@@ -341,6 +345,7 @@ Trata_Erro:
         'finaliza o objeto e desaloca a memória
         If mvarSetOpen = True Then
             mvarDset.Close()
+            mvarSetOpen = False
         End If
 
         mvarDset = Nothing
