@@ -622,7 +622,10 @@ Trata_Erro:
                pSQL = pSQL & "exmCustoExame,"
                pSQL = pSQL & "exmObservacao,"
                pSQL = pSQL & "exmValidade,"
-               pSQL = pSQL & "exmIdRelAnual)"
+               pSQL = pSQL & "exmIdRelAnual,"
+               pSQL = pSQL & "exmExmMedCplMenor18,"
+               pSQL = pSQL & "exmExmMedCpl18a45,"
+               pSQL = pSQL & "exmExmMedCplMaior45)"
 
                pSQL = pSQL & " VALUES ("
                pSQL = pSQL & "'" & fAspas(mexmCodEmpresa) & "',"
@@ -645,7 +648,10 @@ Trata_Erro:
                pSQL = pSQL & oLib.CR_DesformatVlr(CStr(mexmCustoExame)) & ","
                pSQL = pSQL & "'" & oLib.CR_fCheckTexto(mexmObservacao) & "',"
                pSQL = pSQL & mexmValidade & ","
-               pSQL = pSQL & mexmIdRelAnual & ")"
+               pSQL = pSQL & mexmIdRelAnual & ","
+               pSQL = pSQL & mexmExmMedCplMenor18 & ","
+               pSQL = pSQL & mexmExmMedCpl18a45 & ","
+               pSQL = pSQL & mexmExmMedCplMaior45 & ")"
            Else
                'Alteração de Dados
                '------------------
@@ -664,7 +670,10 @@ Trata_Erro:
                pSQL = pSQL & "exmCustoExame = " & oLib.CR_DesformatVlr(CStr(mexmCustoExame)) & ","
                pSQL = pSQL & "exmObservacao ='" & oLib.CR_fCheckTexto(mexmObservacao) & "',"
                pSQL = pSQL & "exmValidade = " & mexmValidade & ","
-               pSQL = pSQL & "exmIdRelAnual = " & mexmIdRelAnual
+               pSQL = pSQL & "exmIdRelAnual = " & mexmIdRelAnual & ","
+               pSQL = pSQL & "exmExmMedCplMenor18 = " & mexmExmMedCplMenor18 & ","
+               pSQL = pSQL & "exmExmMedCpl18a45 = " & mexmExmMedCpl18a45 & ","
+               pSQL = pSQL & "exmExmMedCplMaior45 = " & mexmExmMedCplMaior45
 
                ' The key columns only locate the row; an update never changes them.
                pSQL = pSQL & " WHERE "
