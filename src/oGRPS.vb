@@ -122,7 +122,7 @@ Friend Class oGRPS
         ' apart from 0.
         If rdoTemp.EOF Then 'SE NAO ENCONTROU
             mvarRetorno = 45
-            Exit Sub
+            GoTo Erro_Salva_Resume
         Else 'ja existe
 
             ' ROTINA DE UPDATE
