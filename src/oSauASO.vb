@@ -1076,6 +1076,9 @@ ErrorHandler:
 			Exit Sub
 		End If
 		
+		If Not mvarDset Is Nothing AndAlso mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then
+			mvarDset.Close()
+		End If
 		mvarDset = Nothing
 		mvarDset = New ADODB.Recordset
 		
@@ -1140,6 +1143,9 @@ ErrorHandler:
             Exit Sub
         End If
 
+        If Not mvarDset Is Nothing AndAlso mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then
+            mvarDset.Close()
+        End If
         mvarDset = Nothing
         mvarDset = New ADODB.Recordset
 
