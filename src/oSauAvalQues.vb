@@ -257,13 +257,13 @@ Friend Class oSauAvalQues
         If msavIdHstAvl <> 1 Then
 
             sSQL = sSQL & " AND saqCodExameMedico ='" & Replace(msaqCodExameMedico, "'", "''") & "'"
-            sSQL = sSQL & " AND saqDataExame = " & CR_FormatData(msaqDataExame, mvarTipoBanco)
+            sSQL = sSQL & sFiltroDataExame()
             sSQL = sSQL & " AND saqCodGrupoAval ='" & Replace(msaqCodGrupoAval, "'", "''") & "'"
             sSQL = sSQL & " AND saqCodQuesito ='" & Replace(msaqCodQuesito, "'", "''") & "'"
         Else
             ' An empty start date skips the range filter. DataFinal is read only when DataInicio
             ' is given.
-            If msavDataInicio <> "" Then
+            If CStr(msavDataInicio) <> "" Then
                 sSQL = sSQL & " AND saqDataExame BETWEEN " & CR_FormatData(msavDataInicio, mvarTipoBanco)
                 sSQL = sSQL & " AND " & CR_FormatData(msavDataFinal, mvarTipoBanco)
             End If
@@ -306,7 +306,7 @@ ErroLeitura:
         sSQL = sSQL & " WHERE "
         sSQL = sSQL & " saqCodPessoa = " & CStr(msaqCodPessoa)
         sSQL = sSQL & " AND saqCodExameMedico ='" & Replace(msaqCodExameMedico, "'", "''") & "'"
-        sSQL = sSQL & " AND saqDataExame = " & CR_FormatData(msaqDataExame, mvarTipoBanco)
+        sSQL = sSQL & sFiltroDataExame()
         sSQL = sSQL & " AND saqCodGrupoAval ='" & Replace(msaqCodGrupoAval, "'", "''") & "'"
         sSQL = sSQL & " AND saqCodQuesito ='" & Replace(msaqCodQuesito, "'", "''") & "'"
 
@@ -382,8 +382,8 @@ ErroLeitura:
             sSQL = sSQL & " VALUES ("
             sSQL = sSQL & CStr(msaqCodPessoa) & ","
             sSQL = sSQL & "'" & Replace(msaqCodExameMedico, "'", "''") & "',"
-            ' A blank exam date is inserted as NULL. Note that the update, Exclui and MontaSet
-            ' match saqDataExame with "=" against the formatted value.
+            ' A blank exam date is inserted as NULL. The update, Exclui, BuscaChave and MontaSet
+            ' match a blank exam date with IS NULL.
             If Trim(msaqDataExame) = "" Then
                 sSQL = sSQL & "NULL,"
             Else
@@ -421,7 +421,7 @@ ErroLeitura:
             sSQL = sSQL & " WHERE "
             sSQL = sSQL & " saqCodPessoa = " & CStr(msaqCodPessoa)
             sSQL = sSQL & " AND saqCodExameMedico ='" & Replace(msaqCodExameMedico, "'", "''") & "'"
-            sSQL = sSQL & " AND saqDataExame = " & CR_FormatData(msaqDataExame, mvarTipoBanco)
+            sSQL = sSQL & sFiltroDataExame()
             sSQL = sSQL & " AND saqCodGrupoAval ='" & Replace(msaqCodGrupoAval, "'", "''") & "'"
             sSQL = sSQL & " AND saqCodQuesito ='" & Replace(msaqCodQuesito, "'", "''") & "'"
 
@@ -546,7 +546,7 @@ ErroMonta:
         sSQL = sSQL & " WHERE "
         sSQL = sSQL & " saqCodPessoa = " & CStr(msaqCodPessoa)
         sSQL = sSQL & " AND saqCodExameMedico ='" & Replace(msaqCodExameMedico, "'", "''") & "'"
-        sSQL = sSQL & " AND saqDataExame = " & CR_FormatData(msaqDataExame, mvarTipoBanco)
+        sSQL = sSQL & sFiltroDataExame()
         sSQL = sSQL & " AND saqCodGrupoAval ='" & Replace(msaqCodGrupoAval, "'", "''") & "'"
         sSQL = sSQL & " AND saqCodQuesito ='" & Replace(msaqCodQuesito, "'", "''") & "'"
 
@@ -579,6 +579,14 @@ ErroGravacao:
 
         Call sMoveDados()
     End Sub
+
+    Private Function sFiltroDataExame() As String
+        If Trim(msaqDataExame) = "" Then
+            sFiltroDataExame = " AND saqDataExame IS NULL"
+        Else
+            sFiltroDataExame = " AND saqDataExame = " & CR_FormatData(msaqDataExame, mvarTipoBanco)
+        End If
+    End Function
 
     Private Sub Class_Initialize_VB6()
     End Sub
