@@ -189,6 +189,17 @@ Friend Class oSauAvalQuesCom
 	End Function
 	
 	''' <summary>
+	''' The exam date filter: a blank exam date, stored as NULL by Salva, is matched with IS NULL.
+	''' </summary>
+	Private Function sFiltroDataExame(ByVal pColuna As String) As String
+		If Trim(msacDataExame) = "" Then
+			sFiltroDataExame = " AND " & pColuna & " IS NULL"
+		Else
+			sFiltroDataExame = " AND " & pColuna & " = " & CR_FormatData(msacDataExame, mvarTipoBanco)
+		End If
+	End Function
+	
+	''' <summary>
 	''' Opens the recordset that LeProximo walks and loads its first row. With IdHstAvl = 1 it lists
 	''' all of the person's answers, ordered by group, question and date. Any other value matches
 	''' the single full key. The join to SAU_QUESITOS and SAU_TPQUESTAO fills DenomQuisito,
@@ -226,13 +237,13 @@ Friend Class oSauAvalQuesCom
         wSql = wSql & " AND sqsTipoQuestao = stqTipoQuestao"
         If msavIdHstAvl <> 1 Then
             wSql = wSql & " AND sacCodExameMedico ='" & fSqlTexto(msacCodExameMedico) & "'"
-            wSql = wSql & " AND sacDataExame = " & CR_FormatData(msacDataExame, mvarTipoBanco)
+            wSql = wSql & sFiltroDataExame("sacDataExame")
             wSql = wSql & " AND sacCodGrupoAval ='" & fSqlTexto(msacCodGrupoAval) & "'"
             wSql = wSql & " AND sacCodQuesito ='" & fSqlTexto(msacCodQuesito) & "'"
         Else
             ' The date filter applies only when DataInicio is set, and DataFinal is then used as
             ' the upper bound of the range.
-            If msavDataInicio <> "" Then
+            If CStr(msavDataInicio) <> "" Then
                 wSql = wSql & " AND sacDataExame BETWEEN " & CR_FormatData(msavDataInicio, mvarTipoBanco)
                 wSql = wSql & " AND " & CR_FormatData(msavDataFinal, mvarTipoBanco)
             End If
@@ -286,7 +297,7 @@ CloseDb:
         wSql = wSql & " WHERE "
         wSql = wSql & " sacCodPessoa = " & msacCodPessoa
         wSql = wSql & " AND sacCodExameMedico ='" & fSqlTexto(msacCodExameMedico) & "'"
-        wSql = wSql & " AND sacDataExame = " & CR_FormatData(msacDataExame, mvarTipoBanco)
+        wSql = wSql & sFiltroDataExame("sacDataExame")
         wSql = wSql & " AND sacCodGrupoAval ='" & fSqlTexto(msacCodGrupoAval) & "'"
         wSql = wSql & " AND sacCodQuesito ='" & fSqlTexto(msacCodQuesito) & "'"
 
@@ -416,7 +427,7 @@ CloseDb:
             wSql = wSql & " WHERE "
             wSql = wSql & " sacCodPessoa = " & msacCodPessoa
             wSql = wSql & " AND sacCodExameMedico ='" & fSqlTexto(msacCodExameMedico) & "'"
-            wSql = wSql & " AND sacDataExame = " & CR_FormatData(msacDataExame, mvarTipoBanco)
+            wSql = wSql & sFiltroDataExame("sacDataExame")
             wSql = wSql & " AND sacCodGrupoAval ='" & fSqlTexto(msacCodGrupoAval) & "'"
             wSql = wSql & " AND sacCodQuesito ='" & fSqlTexto(msacCodQuesito) & "'"
 
@@ -527,7 +538,7 @@ Trata_Erro:
         wSql = wSql & " WHERE "
         wSql = wSql & " sacCodPessoa = " & msacCodPessoa
         wSql = wSql & " AND sacCodExameMedico ='" & fSqlTexto(msacCodExameMedico) & "'"
-        wSql = wSql & " AND sacDataExame = " & CR_FormatData(msacDataExame, mvarTipoBanco)
+        wSql = wSql & sFiltroDataExame("sacDataExame")
         wSql = wSql & " AND sacCodGrupoAval ='" & fSqlTexto(msacCodGrupoAval) & "'"
         wSql = wSql & " AND sacCodQuesito ='" & fSqlTexto(msacCodQuesito) & "'"
 
@@ -537,7 +548,7 @@ Trata_Erro:
         wSql = wSql & " WHERE "
         wSql = wSql & " saqCodPessoa = " & msacCodPessoa
         wSql = wSql & " AND saqCodExameMedico ='" & fSqlTexto(msacCodExameMedico) & "'"
-        wSql = wSql & " AND saqDataExame = " & CR_FormatData(msacDataExame, mvarTipoBanco)
+        wSql = wSql & sFiltroDataExame("saqDataExame")
         wSql = wSql & " AND saqCodGrupoAval ='" & fSqlTexto(msacCodGrupoAval) & "'"
         wSql = wSql & " AND saqCodQuesito ='" & fSqlTexto(msacCodQuesito) & "'"
 
