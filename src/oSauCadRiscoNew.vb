@@ -418,7 +418,7 @@ TrataErro:
             ElseIf pTpRisco = 2 Then
                 If Not IsDBNull(lDset.Fields("srsIdCalor").Value) Then
                     fBuscaRscFisico = lDset.Fields("srsIdCalor").Value
-                    pIdCalorFrio = lDset.Fields("srsIdCalorFrio").Value
+                    If Not IsDBNull(lDset.Fields("srsIdCalorFrio").Value) Then pIdCalorFrio = lDset.Fields("srsIdCalorFrio").Value
                 Else
                     fBuscaRscFisico = 0
                 End If
