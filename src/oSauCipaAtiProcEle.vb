@@ -151,6 +151,9 @@ Friend Class oSauCipaAtiProcEle
         End If
 
         'mDset é private do objeto, então, deixo o método de montar set livre pra montar o que quiser
+        If Not mDset Is Nothing Then
+            If (mDset.State And ObjectStateEnum.adStateOpen) <> 0 Then mDset.Close()
+        End If
         mDset = Nothing
         mDset = New Recordset
 
@@ -247,6 +250,9 @@ trata_erro:
         mBuscaChave = True
 
 Sai:
+        If Not fsBuscaChave Is Nothing Then
+            If (fsBuscaChave.State And ObjectStateEnum.adStateOpen) <> 0 Then fsBuscaChave.Close()
+        End If
         fsBuscaChave = Nothing
         Exit Function
 trata_erro:
@@ -358,6 +364,7 @@ Grava:
                 mCnx.Execute(.CR_SQLGerado)
             Else
                 lRetorno = CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
@@ -503,6 +510,7 @@ trata_erro:
 
         On Error Resume Next
 
+        If Not mDset Is Nothing Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
 
