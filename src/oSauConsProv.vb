@@ -305,6 +305,7 @@ Err_BuscaChave:
             vSQL = vSQL & "'" & Replace(mcspCodProvidencia, "'", "''") & "')"
         Else
             vSQL = "UPDATE SAU_CONSULTA_PROVID SET "
+            vSQL = vSQL & "cspCodProvidencia = cspCodProvidencia"
             vSQL = vSQL & " WHERE "
             vSQL = vSQL & " cspCodPessoa = " & mcspCodPessoa
             vSQL = vSQL & " AND cspDataConsulta = " & CR77Lib.oLib.CR_FormatData(mcspDataConsulta, mvarTipoBanco)
