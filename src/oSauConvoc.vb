@@ -162,6 +162,7 @@ Erro_Exclui:
 
     On Error GoTo Erro_MonstaSet
 
+    If Not mvarDset Is Nothing AndAlso mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
     mvarDset = New ADODB.Recordset
 
     sSQL = "SELECT * FROM SAU_CONVOCACAO, MATRICULA_EXTERNA, EXAME_MEDICO, PESSOA_FUNC"
@@ -245,6 +246,7 @@ Erro_MonstaSet:
 
     On Error GoTo Erro_MonstaSet
 
+    If Not mvarDset Is Nothing AndAlso mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
     mvarDset = New ADODB.Recordset
 
     sSQL = "SELECT * FROM SAU_CONVOCACAO, MATRICULA_EXTERNA, EXAME_MEDICO, PESSOA_FUNC"
