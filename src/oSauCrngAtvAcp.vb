@@ -359,6 +359,7 @@ ErrorHandler:
 		mvarCn.Execute(mvarSql, , -1)
 
 		mvarRetorno = 0
+		mvarChaveExiste = True
 
 ProcExit: 
 		Exit Sub
