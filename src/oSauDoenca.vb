@@ -379,6 +379,7 @@ BuscaChave_Err:
 
 		'-- Executa a sql de atualização
 		mvarCn.Execute(mSQL)
+		mvarChaveExiste = True
 
 		mvarRetorno = 0
 
