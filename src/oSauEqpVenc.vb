@@ -89,11 +89,13 @@ Friend Class oSauEqpVenc
             mvarDset = Nothing
         End If
 
-        ' No join to PESSOA_FUNC is made here while MontaSet joins it, so people without a
-        ' PESSOA_FUNC row are counted but not listed. Tables are not prefixed with BDEsquema.
-        mvarSql = "SELECT count(mteCodPessoa) AS C FROM MATRICULA_EXTERNA "
+        ' PESSOA_FUNC is joined as in MontaSet, so only listed people are counted. Tables are
+        ' not prefixed with BDEsquema.
+        mvarSql = "SELECT count(mteCodPessoa) AS C FROM MATRICULA_EXTERNA, PESSOA_FUNC "
 
         mvarSql = mvarSql & "  WHERE " & "mteCodEmpresa = '" & Replace(meqvCodEmpresa, "'", "''") & "' "
+
+        mvarSql = mvarSql & "  AND mteCodPessoa = pfuCodPessoa"
 
         ' Opcao 2 filters by branch, 3 by branch and person; any other value counts the whole
         ' company.
