@@ -796,10 +796,11 @@ TrataErro:
 		
 		msql = "DELETE FROM SAU_ESTRUT_FICHA_AVAL"
 		msql = msql & " WHERE "
-		msql = msql & " sfaCodFicha ='" & Replace(msfaCodFicha, "'", "''") & "'"
+		msql = msql & " sfaCodEmpresa ='" & Replace(msfaCodEmpresa, "'", "''") & "'"
+		msql = msql & " AND sfaCodFicha ='" & Replace(msfaCodFicha, "'", "''") & "'"
 		msql = msql & " AND sfaCodAvaliacao ='" & Replace(msfaCodAvaliacao, "'", "''") & "'"
 		msql = msql & " AND sfaCodQuesito ='" & Replace(msfaCodQuesito, "'", "''") & "'"
-		' Rows are matched on form, group, question and question type, so TipoQuestao must hold
+		' Rows are matched on company, form, group, question and question type, so TipoQuestao must hold
 		' the stored type. With another value no row is removed and Retorno is still 0.
 		msql = msql & " AND sfaTipoQuestao = " & msfaTipoQuestao
 		
