@@ -171,6 +171,9 @@ Friend Class oSauExmIndiv
 		End If
 		
 		On Error GoTo TrataErro
+		If Not (mvarDset Is Nothing) Then
+			If mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
+		End If
 		mvarDset = Nothing
 		'Monta o SELECT
 		mvarDset = New ADODB.Recordset
@@ -262,6 +265,9 @@ TrataErro:
 		On Error GoTo TrataErro
 		
 		'Monta o SELECT
+		If Not (mvarDset Is Nothing) Then
+			If mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
+		End If
 		mvarDset = New ADODB.Recordset
 		sSQL = "SELECT * FROM SAU_EXAME_INDIV, MATRICULA_EXTERNA, EXAME_MEDICO"
 		sSQL = sSQL & " WHERE mteCodEmpresa = '" & fSqlTexto(mmteCodEmpresa) & "'"
@@ -503,7 +509,7 @@ TrataErro:
 		sSQL = sSQL & " AND exmCodEmpresa = '" & fSqlTexto(pEmpExMed) & "'"
 		
 		If pCodPessoa > 0 Then
-			sSQL = sSQL & " AND seiCodPessoa =" & mseiCodPessoa
+			sSQL = sSQL & " AND seiCodPessoa =" & pCodPessoa
 		End If
 		
 		
