@@ -404,8 +404,8 @@ ErrorHandler:
 	End Sub
 	
 	Public Sub LeProximo()
-		' Errors here are ignored, so Retorno reflects only the Nothing and EOF checks.
-		On Error Resume Next
+		' Errors here are reported and return 2.
+		On Error GoTo ErrorHandler
 		
 		If mvarDset Is Nothing Then
 			mvarRetorno = 1
@@ -423,6 +423,10 @@ ErrorHandler:
 		
 		Exit Sub
 		
+ErrorHandler: 
+		Call CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Método: LeProximo")
+		mvarRetorno = 2
+		Exit Sub
 	End Sub
 	
 	Private Sub Class_Initialize_VB6()
