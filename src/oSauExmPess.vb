@@ -212,7 +212,9 @@ Friend Class oSauExmPess
 
         rs = mvarCn.Execute(sSql, , 0)
         If Not rs.EOF Then
-            GetObserv = rs.Fields("expObservacao").Value
+            If Not IsDBNull(rs.Fields("expObservacao").Value) Then
+                GetObserv = rs.Fields("expObservacao").Value
+            End If
         End If
 
 GetFim:
