@@ -416,9 +416,9 @@ Erro_Exclui:
 	End Sub
 	
 	Public Sub LeProximo()
-		' Errors here are ignored, so Retorno only reflects Nothing, EOF, or the outcome of
-		' sMoveDados.
-		On Error Resume Next
+		' Errors here are logged and give Retorno 2; otherwise Retorno reflects Nothing, EOF, or
+		' the outcome of sMoveDados.
+		On Error GoTo Erro_LeProximo
 		
 		If mvarDset Is Nothing Then
 			mvarRetorno = 1
@@ -435,6 +435,13 @@ Erro_Exclui:
 			
 		End If
 		
+		Exit Sub
+		
+Erro_LeProximo: 
+		
+		oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Método: LeProximo")
+		
+		mvarRetorno = 2
 	End Sub
 	
 	Private Sub Class_Initialize_VB6()
