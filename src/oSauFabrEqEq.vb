@@ -181,7 +181,7 @@ Friend Class oSauFabrEqEq
 			mvarDset = Nothing
 		End If
 		
-		mSQL = "SELECT * FROM " & mvarBDEsquema & "SAU_FABREQUIP_EQUIP, EQUIPAMENTO"
+		mSQL = "SELECT * FROM " & mvarBDEsquema & "SAU_FABREQUIP_EQUIP, " & mvarBDEsquema & "EQUIPAMENTO"
 		mSQL = mSQL & " WHERE "
 		mSQL = mSQL & " feeCodEmpresa ='" & fTrataAspas(mfeeCodEmpresa) & "'"
 		mSQL = mSQL & " AND feeCodEmpresa = eqiCodEmpresa"
@@ -316,7 +316,7 @@ Erro_BuscaChave:
 			mSQL = mSQL & "'" & fTrataAspas(mfeeCodFabricante) & "',"
 			mSQL = mSQL & "'" & fTrataAspas(mfeeCodEquipamento) & "')"
 		Else
-			mSQL = "UPDATE " & mvarBDEsquema & "SAU_FABREQUIP_EQUIP SET "
+			mSQL = "UPDATE " & mvarBDEsquema & "SAU_FABREQUIP_EQUIP SET feeCodEquipamento = feeCodEquipamento"
 			mSQL = mSQL & " WHERE "
 			mSQL = mSQL & " feeCodEmpresa ='" & fTrataAspas(mfeeCodEmpresa) & "'"
 			mSQL = mSQL & " AND feeCodFabricante ='" & fTrataAspas(mfeeCodFabricante) & "'"
