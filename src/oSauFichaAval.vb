@@ -327,6 +327,7 @@ Trata_Erro:
 
         ' ADO field lookup ignores case, so "c" finds the alias C.
         NroRegistros = CInt(mvarDset("c").Value)
+        mvarRetorno = 0
 
         Exit Function
 
