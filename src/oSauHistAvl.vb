@@ -515,7 +515,7 @@ TRATA_ERRO:
 			mvarSql = mvarSql & "savCodLotacao ='" & CR77Lib.oLib.CR_fCheckTexto(msavCodLotacao) & "',"
 			mvarSql = mvarSql & "savCodCargo = " & CStr(msavCodCargo) & ","
 			mvarSql = mvarSql & "savCodFuncao = " & CStr(msavCodFuncao) & ","
-			mvarSql = mvarSql & "savAltura = " & CR77Lib.oLib.CR_fFormataValor(msavAltura) & ","
+			mvarSql = mvarSql & "savAltura = " & CR77Lib.oLib.CR_DesformatVlr(CStr(msavAltura)) & ","
 			mvarSql = mvarSql & "savPeso = " & CR77Lib.oLib.CR_DesformatVlr(CStr(msavPeso)) & ","
 			mvarSql = mvarSql & "savIdade = " & CStr(msavIdade) & ","
 			mvarSql = mvarSql & "savTArtA = " & CStr(msavTArtA) & ","
