@@ -196,9 +196,9 @@ Friend Class oSauLotCargoEpi
         ' Only the value "CST0042" adds the CES_CARGO join and sorts by its Denominacao; any other
         ' value, including empty, leaves it out.
         If mvarCdCustom = "CST0042" Then
-            wSQL = "SELECT * FROM SAU_LOT_CARGO_EPI, LOTACAO, EQUIPAMENTO, EMPRESA_DESCRITOR, CES_CARGO"
+            wSQL = "SELECT * FROM " & mvarBDEsquema & "SAU_LOT_CARGO_EPI, " & mvarBDEsquema & "LOTACAO, " & mvarBDEsquema & "EQUIPAMENTO, " & mvarBDEsquema & "EMPRESA_DESCRITOR, " & mvarBDEsquema & "CES_CARGO"
         Else
-            wSQL = "SELECT * FROM SAU_LOT_CARGO_EPI, LOTACAO, EQUIPAMENTO, EMPRESA_DESCRITOR"
+            wSQL = "SELECT * FROM " & mvarBDEsquema & "SAU_LOT_CARGO_EPI, " & mvarBDEsquema & "LOTACAO, " & mvarBDEsquema & "EQUIPAMENTO, " & mvarBDEsquema & "EMPRESA_DESCRITOR"
         End If
 		wSQL = wSQL & " WHERE "
 		wSQL = wSQL & " lciCodEmpresa ='" & fAspas(mlciCodEmpresa) & "'"
@@ -375,6 +375,7 @@ MontaComando:
 			wSQL = wSQL & "'" & fAspas(mlciCodEquipamento) & "')"
 		Else
 			wSQL = "UPDATE " & mvarBDEsquema & "SAU_LOT_CARGO_EPI SET "
+			wSQL = wSQL & "lciCodEquipamento = lciCodEquipamento"
 			wSQL = wSQL & " WHERE "
 			wSQL = wSQL & " lciCodEmpresa ='" & fAspas(mlciCodEmpresa) & "'"
 			wSQL = wSQL & " AND lciNroFilial = " & CStr(mlciNroFilial)
