@@ -390,10 +390,9 @@ error_Renamed:
         wSQL = wSQL & " lcpCodEmpresa ='" & fSqlTexto(mlcpCodEmpresa) & "'"
         wSQL = wSQL & " AND dcrCodEmpresa = lcpCodEmpresa"
 
-        ' Unlike MontaSet, there is no lotHabilitado=0 filter here, so the count also includes
-        ' entries whose lotação has another lotHabilitado value and can exceed the rows MontaSet
-        ' returns.
-        wSQL = wSQL & " AND lcpCodLotacao = lotCodLotacao"
+        ' As in MontaSet, the lotHabilitado=0 filter leaves out entries whose lotação has another
+        ' lotHabilitado value, so the count matches the rows MontaSet returns.
+        wSQL = wSQL & " AND lcpCodLotacao = lotCodLotacao AND lotHabilitado=0"
         wSQL = wSQL & " AND lotCodEmpresa = dcrCodEmpLotac"
 
         wSQL = wSQL & " AND lcpCodEquipamento = eqiCodEquipamento"
