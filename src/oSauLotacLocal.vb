@@ -41,6 +41,7 @@ Class oSauLotacLocal
 			Return msllCodEmpresa
 		End Get
 		Set(ByVal Value As String)
+			If Value <> msllCodEmpresa Then mvarBuscaChave = False
 			msllCodEmpresa = Value
 		End Set
 	End Property
@@ -56,6 +57,7 @@ Class oSauLotacLocal
 			Return msllNroFilial
 		End Get
 		Set(ByVal Value As Short)
+			If Value <> msllNroFilial Then mvarBuscaChave = False
 			msllNroFilial = Value
 		End Set
 	End Property
@@ -64,6 +66,7 @@ Class oSauLotacLocal
 			Return msllCodLotacao
 		End Get
 		Set(ByVal Value As String)
+			If Value <> msllCodLotacao Then mvarBuscaChave = False
 			msllCodLotacao = Value
 		End Set
 	End Property
@@ -337,6 +340,7 @@ TrataErro:
 		End If '
 		
 		mvarCn.Execute(sSQL, Missing.Value, -1)
+		mvarChaveExiste = True
 		mvarRetorno = 0 ' ok
 Fim: 
 		Exit Sub
@@ -467,6 +471,7 @@ TrataErro:
 		sSQL = sSQL & " AND sllNroFilial = " & CStr(msllNroFilial)
 		sSQL = sSQL & " AND sllCodLotacao ='" & Replace(msllCodLotacao, "'", "''") & "'"
 		mvarCn.Execute(sSQL, Missing.Value, -1)
+		mvarChaveExiste = False
 		mvarRetorno = 0 ' ok
 Fim: 
 		Exit Sub
@@ -479,7 +484,7 @@ TrataErro:
 	End Sub
 	
 	''' <summary>
-	''' Errors raised by MoveNext are swallowed and are not reported through Retorno.
+	''' Errors raised by MoveNext are reported through Retorno as 2.
 	''' </summary>
 	Public Sub LeProximo()
 		'apenas movimenta para o proximo registro ja carregado
@@ -490,7 +495,12 @@ TrataErro:
 			Exit Sub
 		End If '
 		'move o ponteiro
+		Err.Clear()
 		mvarDset.MoveNext()
+		If Err.Number <> 0 Then
+			mvarRetorno = 2
+			Exit Sub
+		End If
 		' verifica se esta no final do arquivo
 		If mvarDset.EOF Then
 			mvarRetorno = 1
