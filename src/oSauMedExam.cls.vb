@@ -289,7 +289,7 @@ TrataErro:
 			
 		Else 
 			
-			sSQL = "UPDATE SAU_MEDICO_EXAM SET "
+			sSQL = "UPDATE SAU_MEDICO_EXAM SET smeCodMedico = " & msmeCodMedico
 			
 			sSQL = sSQL & " WHERE "
 			
