@@ -53,6 +53,7 @@ Friend Class oSauMedResp
 			CodEmpresa = msmrCodEmpresa
 		End Get
 		Set(ByVal Value As String)
+			If Value <> msmrCodEmpresa Then mvarBuscaChave = False
 			msmrCodEmpresa = Value
 		End Set
 	End Property
@@ -68,6 +69,7 @@ Friend Class oSauMedResp
 			NroFilial = msmrNroFilial
 		End Get
 		Set(ByVal Value As Short)
+			If Value <> msmrNroFilial Then mvarBuscaChave = False
 			msmrNroFilial = Value
 		End Set
 	End Property
@@ -288,6 +290,7 @@ Erro_BuscaChave:
 			sSQL = sSQL & " AND smrNroFilial = " & CStr(msmrNroFilial)
 		End If
 		mvarCn.Execute(sSQL, , ADODB.CommandTypeEnum.adCmdUnspecified)
+		mvarChaveExiste = True
 		mvarRetorno = 0
 Saida_Salva: 
 		Exit Sub
