@@ -977,7 +977,7 @@ Trata_Erro:
     '
     Public Sub LeProximo()
         '
-        On Error Resume Next
+        On Error GoTo Trata_Erro
         '
         If mvarDset Is Nothing Then
             mvarRetorno = 1
@@ -992,6 +992,10 @@ Trata_Erro:
             Call sMoveDados()
         End If
         '
+        Exit Sub
+Trata_Erro:
+        Call CR_TrataErros(Err.Number, Err.Description, 0, "Método: LeProximo")
+        mvarRetorno = 2
     End Sub
     '
     Private Function fTrocaAspas(ByVal pTexto As String) As String
