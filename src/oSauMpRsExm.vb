@@ -77,10 +77,10 @@ Friend Class oSauMpRsExm
             mvarSQL = "SELECT * FROM SAU_LOT_CARGO_RISCO_EXAME,SAU_LOT_CARGO_RISCO, LOTACAO, EMPRESA_DESCRITOR, EXAME_MEDICO"
             mvarSQL = mvarSQL & " WHERE "
             mvarSQL = mvarSQL & " sreCodEmpresa ='" & fSqlTexto(msreCodEmpresa) & "'"
-            mvarSQL = mvarSQL & " AND sreCodExame =exmCodExame"
+            mvarSQL = mvarSQL & " AND sreCodExameMedico =exmCodExameMedico"
 
             mvarSQL = mvarSQL & " AND sreCodEmpresa =dcrCodEmpresa"
-            mvarSQL = mvarSQL & " AND eqiCodEmpresa =dcrCodEmpExame"
+            mvarSQL = mvarSQL & " AND exmCodEmpresa =dcrCodEmpExMed"
 
             mvarSQL = mvarSQL & " AND sreCodLotacao = lotCodLotacao"
             mvarSQL = mvarSQL & " AND lotCodEmpresa = dcrCodEmpLotac"
@@ -102,17 +102,17 @@ Friend Class oSauMpRsExm
                 mvarSQL = mvarSQL & " AND sreCodCargo = '" & fSqlTexto(msreCodCargo) & "'"
                 ' An empty CodExame lists every exam of the job instead of one.
                 If Me.msreCodExame <> "" Then
-                    mvarSQL = mvarSQL & " AND lciCodExame ='" & fSqlTexto(msreCodExame) & "'"
+                    mvarSQL = mvarSQL & " AND sreCodExameMedico ='" & fSqlTexto(msreCodExame) & "'"
                 End If
             Else
                 ' OrdemSet matters only when TotalSet is True. Value 1 sorts by denomination; any
                 ' other value sorts by exam code.
                 If mvarOrdemSet = 0 Then
-                    mvarSQL = mvarSQL & " ORDER BY sreNroFilial, sreCodLotacao, sreCodCargo, sreCodExame ASC"
+                    mvarSQL = mvarSQL & " ORDER BY sreNroFilial, sreCodLotacao, sreCodCargo, sreCodExameMedico ASC"
                 ElseIf mvarOrdemSet = 1 Then
-                    mvarSQL = mvarSQL & " ORDER BY sreNroFilial, sreCodLotacao, sreCodCargo, exmDenominacao ASC, eqiCodExame ASC"
+                    mvarSQL = mvarSQL & " ORDER BY sreNroFilial, sreCodLotacao, sreCodCargo, exmDenominacao ASC, exmCodExameMedico ASC"
                 Else
-                    mvarSQL = mvarSQL & " ORDER BY sreNroFilial, sreCodLotacao, sreCodCargo, exmCodExame ASC"
+                    mvarSQL = mvarSQL & " ORDER BY sreNroFilial, sreCodLotacao, sreCodCargo, exmCodExameMedico ASC"
                 End If
             End If
 
