@@ -405,6 +405,7 @@ L1:
 
         '
         mvarCn.Execute(sSQL, , -1)
+        mvarChaveExiste = True
         ' 0 means Execute raised no error. The number of rows written is not checked.
         mvarRetorno = 0
 L1:
