@@ -526,6 +526,11 @@ Trata_erro:
 
         On Error GoTo Trata_erro
 
+        If Not mvarDset Is Nothing Then
+            If (mvarDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then
+                mvarDset.Close()
+            End If
+        End If
         mvarDset = New ADODB.Recordset
 
         szSql = "SELECT * FROM SAU_PERFIL_PROF, MATRICULA_EXTERNA, PESSOA_FUNC"
@@ -596,6 +601,11 @@ Trata_erro:
         End If
 
         On Error GoTo Trata_erro
+        If Not mvarDset Is Nothing Then
+            If (mvarDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then
+                mvarDset.Close()
+            End If
+        End If
         mvarDset = Nothing
 
         mvarDset = New ADODB.Recordset
