@@ -329,10 +329,11 @@ TrataErro:
 			Exit Sub
 		End If
 		On Error GoTo TrataErro
-		' Mode 1 inserts only when the key is absent and returns 15 when it exists. Any other mode
-		' updates only when the key exists and returns 45 when it is absent.
+		' Mode 1 inserts only when the key is absent and returns 15 when it exists. Mode 2 inserts
+		' when the key is absent and updates when it exists. Any other mode updates only when the
+		' key exists and returns 45 when it is absent.
 		If Not mvarChaveExiste Then
-			If pModo = 1 Then
+			If pModo = 1 Or pModo = 2 Then
 				intIncluir = 1
 			Else
 				mvarRetorno = 45
