@@ -187,7 +187,6 @@ Friend Class oSauPPPExames
         'used when assigning a value to the property, on the left side of an assignment.
         Set(ByVal Value As ADODB.Connection)
             mvarCn = Value
-            mvarTotalSet = True
         End Set
     End Property
 
