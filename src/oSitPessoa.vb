@@ -123,6 +123,7 @@ Friend Class oSitPessoa
 
         If Not mvarDset Is Nothing Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
 
         sSQL = "SELECT * FROM SITUACAO_PESSOA "
@@ -189,7 +190,7 @@ MoveErro:
             sSQL = sSQL & oLib.CR_FormatDataEdit(msitDataInicio, mvarTipoBanco) & ","
             ' An empty DataFim is stored as NULL, matching sMoveDados, which turns NULL back into
             ' "".
-            If msitDataFim = "" Then
+            If Trim(msitDataFim) = "" Then
                 sSQL = sSQL + "NULL,"
             Else
                 sSQL = sSQL & oLib.CR_FormatDataEdit(msitDataFim, mvarTipoBanco) & ","
