@@ -314,12 +314,17 @@ TrataErro:
 
         mtppPesFisCadastro = mvarDset.Fields("tppPesFisCadastro").Value
         mtppCodAgrupMatr = mvarDset.Fields("tppCodAgrupMatr").Value
-        ' Only tppCodRetencao and tppCodEspAgrupMatr are checked for NULL; a NULL there
-        ' becomes an empty string.
+        ' Only tppCodRetencao, tppReserva and tppCodEspAgrupMatr are checked for NULL; a NULL
+        ' there becomes an empty string.
         If IsDBNull(mvarDset.Fields("tppCodRetencao").Value) Then
             mtppCodRetencao = ""
         Else
             mtppCodRetencao = mvarDset.Fields("tppCodRetencao").Value
+        End If
+        If IsDBNull(mvarDset.Fields("tppReserva").Value) Then
+            mtppReserva = ""
+        Else
+            mtppReserva = mvarDset.Fields("tppReserva").Value
         End If
 
         ' CodCustom must be set before MontaSet or LeProximo; otherwise CodEspAgrupMatr is
