@@ -271,6 +271,7 @@ Friend Class oTreinNr
         ' again just restarts the read.
         If mvarDset Is Nothing = False Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
 
         sSQL = "SELECT * FROM TREINAM_NR "
@@ -625,6 +626,9 @@ Trata_Erro:
 ' The number is only read, not reserved. If another insert uses it first, a later Salva(1) with it
 ' returns 15.
 L0:
+        If Not Rst Is Nothing Then
+            Rst.Close()
+        End If
         Rst = Nothing
         Exit Function
 TrataErro:
