@@ -38,6 +38,29 @@ Partial Public Class BrigadaPiramideCupTests
         Dim sMensagem As String = Bpc.Mensagem("17PA", dAntes)
         Assert.Contains("Para: resp17@empresa.com", sMensagem)
         Assert.Equal("Pirâmide 17|Pirâmide de Segurança|Corretivo|Segurança do Trabalho|1|1702|Piso escorregadio no galpão|0", Sessao.Valor("SELECT CONCAT(C.Nome, '|', O.Descricao, '|', T.Descricao, '|', R.Descricao, '|', D.CodPesEmitente, '|', D.CodPesResponsavel, '|', D.AcaoRealizar1, '|', A.Status) FROM SAU_CUP_CADASTRO C JOIN SAU_CUP_DET D ON D.CodCUP = C.CodCUP JOIN SAU_CUP_ACAO A ON A.CodCUP = D.CodCUP AND A.NroControle = D.NroControle JOIN SAU_CUP_ORIGEM O ON O.Codigo = D.CodOrigem JOIN SAU_CUP_TIPOPLANO T ON T.Codigo = D.CodTipoPlano JOIN SAU_CUP_RESP R ON R.Codigo = D.CodResp WHERE C.Nome = 'Pirâmide 17'"))
+        ' With a prazo that is no date (31/04), the pending item's line is not written, and its
+        ' insert is not audited as done.
+        f = Bpc.AbrePiramide()
+        f.CRTBAR1.CR_ClicaBotao(3)
+        f.txCodPiram.Text = "17PD"
+        f.txNomePiram.Text = "Pirâmide 17 prazo"
+        f.cbFilial.ListIndex = 0
+        f.mskData.Text = "05/03/2024"
+        f.txDescricao.Text = "Degrau solto"
+        Bpc.Seleciona(f.cbLocal, 1701)
+        Bpc.Seleciona(f.cbNatureza, 1701)
+        Bpc.Seleciona(f.cbClassificacao, 1701)
+        f.CRMATR1.CR_SetPessoa(1)
+        f.CRMATR2.CR_SetPessoa(1702)
+        f.SSTab2.Tab = 1
+        f.cbStatus.ListIndex = 0
+        f.mskPrazo.Text = "31/04/2024"
+        f.CRMATR3.CR_SetPessoa(1702)
+        CRStubs.DialogAnswers.Queue.Enqueue(6)
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Dim sCup As String = CStr(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_CADASTRO WHERE Nome = 'Pirâmide 17 prazo'"))
+        Assert.Null(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_DET WHERE CodCUP = " & sCup))
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Controle Único de Pendências/Inclui/Cód.: " & sCup & "'")))
     End Sub
 
     <Fact>
