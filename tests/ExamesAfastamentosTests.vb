@@ -584,8 +584,12 @@ Public Class ExamesAfastamentosTests
         c.cmdIncPAtg.PerformClick()
         CRPLst80.PL.AutoEscolha = Nothing
         Assert.Equal("753030000(Lat.:E)-Cabeça", c.lstPartAtg.List(0))
+        ' A text past 250 characters is stored in rows of 250; the space that ends the first row stays.
+        Dim sTexto = String.Concat(Enumerable.Repeat("Trabalhador sem sequelas ", 12)) & "fim"
+        c.txtTipoTexto(1).Text = sTexto
         c.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("", Vistos())
+        Assert.Equal(sTexto, Sessao.Valor("SELECT GROUP_CONCAT(TextoSequencia ORDER BY NumeroSequencia SEPARATOR '') FROM SAU_POS_ACIDENTE_TRABALHO WHERE CodPessoa=3 AND TipoTexto=1"))
         Dim sChave = " FROM HIST_ACIDTRAB_DOENCA_OCUP WHERE hacCodPessoa=3 AND hacTipoAfastamento='02' AND hacDataInicioAfast='2024-09-02'"
         Assert.Equal("1|1|753030000(Lat.:E)-Cabeça&", Sessao.Valor("SELECT CONCAT(hacCodAcidTrabalho, '|', hacGravidade, '|', hacLocalAtingido)" & sChave))
 
