@@ -204,6 +204,18 @@ Partial Public Class BrigadaPiramideCupTests
         f.cmdAtaReu.PerformClick()
         Assert.Equal("1 - Reunião 17Q - 10/03/2024", sTitulo)
         Assert.Equal("Aberta a reunião pelo coordenador.", Sessao.Valor("SELECT TextoAta FROM SAU_BRGDI_ATA WHERE CodBrigada = '17Q' AND NroReuniao = 1"))
+        ' Minutes longer than one 250-character row keep the space at the row's edge, and read back whole.
+        Dim sLonga As String = String.Concat(Enumerable.Repeat("Item verificado na ronda ", 10)) & "Encerrada."
+        Sessao.AoAbrir(Of Saude.f77BRGDI_Ata)(
+            Sub(a)
+                a.txtAta.Text = sLonga
+                a.CRTBAR1.CR_ClicaBotao(6)
+            End Sub)
+        f.cmdAtaReu.PerformClick()
+        Dim sLida As String = Nothing
+        Sessao.AoAbrir(Of Saude.f77BRGDI_Ata)(Sub(a) sLida = a.txtAta.Text)
+        f.cmdAtaReu.PerformClick()
+        Assert.Equal(sLonga, sLida)
     End Sub
 
     <Fact>
