@@ -278,6 +278,15 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))
         f.cmdRemovAnexoSimu.PerformClick()
         Assert.Equal(0L, Sessao.Valor("SELECT COUNT(*) FROM SAU_BRGDI_ANEXO WHERE CodBrigada = '17S'"))
+        ' A participant unchecked and saved again leaves the drill.
+        f.grdSimulado.ClickCell(1, 0)
+        f.lstSimuladoPart.Selected(0) = True
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("1,2", Convert.ToString(Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa ORDER BY CodPessoa) FROM SAU_BRGDI_SIMULAPART WHERE CodBrigada = '17S' AND SeqSimulado = 1")))
+        f.grdSimulado.ClickCell(1, 0)
+        f.lstSimuladoPart.Selected(0) = False
+        f.CRTBAR1.CR_ClicaBotao(6)
+        Assert.Equal("2", Convert.ToString(Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa) FROM SAU_BRGDI_SIMULAPART WHERE CodBrigada = '17S' AND SeqSimulado = 1")))
     End Sub
 
     <Fact>
