@@ -219,6 +219,20 @@ Partial Public Class MapasTests
         Assert.Contains("mapexam_o", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
         Assert.Equal("031", Sessao.Valor("SELECT CodCargo FROM SAU_CONSIST_MAPA_EXAME WHERE CodPessoa = 1831"))
         Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_EXAME WHERE CodPessoa = 1830"))
+
+        ' 1831's job gets its exam; run again, the company's earlier rows are cleared first.
+        Executa("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico) VALUES ('001', 1, '01', '031', 'X1815')")
+        m.mnuExmOpc(2).PerformClick()
+        f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
+        f.cmdInconsistencia.PerformClick()
+        p = Application.OpenForms.OfType(Of Saude.f77MapaExameIncons)().First()
+        p.lstDados(0).Selected(0) = True
+        p.mskData.Text = "2024/05"
+        p.CRTBAR1.CR_ClicaBotao(9)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_EXAME WHERE CodPessoa = 1831"))
     End Sub
 
     ''' <summary>
