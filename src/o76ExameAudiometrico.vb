@@ -1747,7 +1747,6 @@ Erro_Renamed:
         End If
 
         mBuscaChave = True
-        BuscaChave = True
 
 Fim:
         ' The handler resumes at Fim, so the recordset is closed and its reference dropped on every
