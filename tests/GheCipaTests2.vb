@@ -267,11 +267,13 @@ Partial Public Class GheCipaTests
         Assert.Equal(1, CInt(Sessao.Valor("SELECT crcPresenca FROM SAU_CIPA_REUNIAO_CONVOC WHERE crcCodCIPA='16R' AND crcCodPessoa=1")))
         Assert.Equal(0, CInt(Sessao.Valor("SELECT crcPresenca FROM SAU_CIPA_REUNIAO_CONVOC WHERE crcCodCIPA='16R' AND crcCodPessoa=3")))
 
-        ' Ata ordinária of that meeting.
+        ' Ata ordinária of that meeting, longer than a stored piece of 250 characters; the 250th
+        ' character is a space.
+        Dim sAta = String.Join(" ", Enumerable.Repeat("Revisada a linha 2 hoje.", 12))
         Sessao.AoAbrir(Of Saude.f77CIPA_AtaOrd)(
             Sub(a)
                 a.grid.ClickCell(1, 0)
-                a.txObserv.Text = "Aberta a reunião."
+                a.txObserv.Text = sAta
                 a.CRTBAR1.CR_ClicaBotao(6)
             End Sub)
         f.cmdAtaOrd.PerformClick()
@@ -281,7 +283,7 @@ Partial Public Class GheCipaTests
             Sub(a)
                 a.CRTBAR1.CR_ClicaBotao(3)
                 a.txtDataReuniao.Text = "32012024"
-                a.txObserv.Text = "Acidente na linha 2."
+                a.txObserv.Text = sAta.Replace("Revisada", "Reparada")
                 a.CRTBAR1.CR_ClicaBotao(6)
                 a.txtDataReuniao.Text = "20012024"
                 a.CRTBAR1.CR_ClicaBotao(6)
@@ -295,11 +297,11 @@ Partial Public Class GheCipaTests
         f.CRTBAR1.CR_ClicaBotao(9)
         Dim sRel = Relatorio()
         Assert.Contains("Presenca= 'Ana Souza'", sRel)
-        Assert.Contains("TextoAux= 'Aberta a reunião.'", sRel)
+        Assert.Contains("TextoAux= '" & sAta & "'", sRel)
         f.opGestaoCipa(5).Value = True
         f.txtDataReuOrd.Text = "20012024"
         f.CRTBAR1.CR_ClicaBotao(9)
-        Assert.Contains("TextoAux= 'Acidente na linha 2.'", Relatorio())
+        Assert.Contains("TextoAux= '" & sAta.Replace("Revisada", "Reparada") & "'", Relatorio())
         Assert.Equal(2, CRStubs.DialogAnswers.Shown.Count)
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
