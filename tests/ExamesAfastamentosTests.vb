@@ -456,7 +456,7 @@ Public Class ExamesAfastamentosTests
                 Assert.Equal(10.0, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
                 Assert.Equal(3.0, CDbl(Sessao.Valor("SELECT mmvQtdeMovimentada FROM SAU_MEDICAMENTO_MOVIM WHERE mmvCodMedicamento=1901 AND mmvOperacao='E' AND mmvDataRegistro=" & sHoje)))
 
-                ' Another consultation's dispense on the same day adds to today's outgoing movement.
+                ' Another consultation's dispense on the same day, of a fraction, adds to today's outgoing movement.
                 f.grConslt.ClickCell(Linha(f.grConslt, 0, "07/08/2024"), 0)
                 f.SSTab1.Tab = 3
                 Sessao.AoAbrir(Of Saude.f77ConsultaAgendaMedicam)(
@@ -464,13 +464,14 @@ Public Class ExamesAfastamentosTests
                         ExA.Escolhe("1")
                         d.cmdPlst(0).PerformClick()
                         d.grComposFarm.ClickCell(Linha(d.grComposFarm, 0, "1901"), 0)
-                        d.txQtde.Text = "2"
+                        d.txQtde.Text = "1,5"
                         d.CRTBAR1.CR_ClicaBotao(SALVA)
                     End Sub)
                 f.cmdInclMedic.PerformClick()
                 CRPLst80.PL.AutoEscolha = Nothing
-                Assert.Equal(8.0, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
-                Assert.Equal(5.0, CDbl(Sessao.Valor("SELECT mmvQtdeMovimentada FROM SAU_MEDICAMENTO_MOVIM WHERE mmvCodMedicamento=1901 AND mmvOperacao='S' AND mmvDataRegistro=" & sHoje)))
+                Assert.Equal(1.5, CDbl(Sessao.Valor("SELECT scmQuantidade FROM SAU_CONSULTA_MEDICAMENTO WHERE scmCodPessoa=3 AND scmCodMedicamento=1901")))
+                Assert.Equal(8.5, CDbl(Sessao.Valor("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento=1901")))
+                Assert.Equal(4.5, CDbl(Sessao.Valor("SELECT mmvQtdeMovimentada FROM SAU_MEDICAMENTO_MOVIM WHERE mmvCodMedicamento=1901 AND mmvOperacao='S' AND mmvDataRegistro=" & sHoje)))
                 VBLibrary.VB6Methods.Unload6(f)
             End Sub)
     End Sub
