@@ -287,6 +287,7 @@ Trata_Erro:
             vRds = mCnx.Execute(vSQL.CR_SQLGerado, , 0)
         Else
             Call oErr.CR_ExibeErros(1019, vSQL.CR_MsgErro, 16, "Método: " & "Salva", 0)
+            mRetorno = 2
             GoTo Sair_Salva
         End If
         vSQL = Nothing
@@ -345,6 +346,7 @@ Trata_Erro:
             mCnx.Execute((vSQL.CR_SQLGerado))
         Else
             Call oErr.CR_ExibeErros(1019, vSQL.CR_MsgErro & vbNewLine & vSQL.CR_SQLGerado, 16, "Método: " & "Salva", 0)
+            mRetorno = 2
             GoTo Sair_Salva
         End If
         vSQL = Nothing
