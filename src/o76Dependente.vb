@@ -848,6 +848,7 @@ Trata_Erro:
 				vDset = mvarCn.Execute(.CR_SQLGerado, , 0)
 			Else
 				vIdErr = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mvarRetorno = 2
 				GoTo Sai_Funcao
 			End If
 		End With
