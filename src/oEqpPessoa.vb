@@ -135,6 +135,7 @@ Friend Class oEqpPessoa
 
 		If Not mvarDset Is Nothing Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 
 		vSQL = "SELECT * FROM EQUIPAMENTO_PESSOA"
