@@ -21,15 +21,20 @@ Partial Public Class MapasTests
         Mapas.Unidades()
         Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1801, 'Ruído 1801', 0)")
         Executa("UPDATE SAU_CAD_RISCO SET srsIdRuido = 1 WHERE srsCodRisco = 1801")
+        ' A heat risk whose heat/cold kind is not filled in.
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsIdCalor) VALUES ('001', 1, 1808, 'Calor 1808', 0, 1)")
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
         Dim sErro As String = ""
+        Dim bCalor As Boolean
         Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
             Sub(e)
                 Try
                     Mapas.Escolhe(e.cmdPLst(0), "01")
                     Mapas.Escolhe(e.cmdPLst(3), "001")
                     e.cbGrupoRisco.ListIndex = 0
+                    Mapas.Escolhe(e.cmdPLst(1), "1808")
+                    bCalor = e.SSTab3.TabEnabled(0)
                     Mapas.Escolhe(e.cmdPLst(1), "1801")
                     e.txeData.Text = "10/01/2024"
                     e.SSTab1.Tab = 2
@@ -44,6 +49,7 @@ Partial Public Class MapasTests
         f.CRTBAR1.CR_ClicaBotao(3)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos(sErro)
+        Assert.True(bCalor)
         Assert.Equal(88.0, CDbl(Sessao.Valor("SELECT slrGerNiveisMedidos FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1801 AND slrNroFilial = 1 AND slrCodLotacao = '01' AND slrCodCargo = '001' AND slrCodGrupoRisco = 1 AND slrDataRegistro = '2024-01-10'")))
     End Sub
 
