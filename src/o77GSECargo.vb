@@ -133,6 +133,9 @@ Friend Class o77GSECargo
         '= Executa montagem do recordset de pesquisa
         '=========================================================================
 
+        If Not mDset Is Nothing Then
+            If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+        End If
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -241,7 +244,10 @@ Trata_Erro:
         mBuscaChave = True
 
 Sair_BuscaChave:
-        ' Every path, including the error handler, ends here so the lookup recordset is released.
+        ' Every path, including the error handler, ends here so the lookup recordset is closed.
+        If Not vRds Is Nothing Then
+            If vRds.State = ADODB.ObjectStateEnum.adStateOpen Then vRds.Close()
+        End If
         vRds = Nothing
         Exit Function
 
@@ -354,6 +360,9 @@ Trata_Erro:
         mRetorno = 0
 
 Sair_Salva:
+        If Not vRds Is Nothing Then
+            If vRds.State = ADODB.ObjectStateEnum.adStateOpen Then vRds.Close()
+        End If
         vRds = Nothing
         Exit Sub
 
