@@ -1159,6 +1159,9 @@ Trata_Erro:
 		mvarRetorno = 0
 
 Sai_Funcao:
+		If Not vDset Is Nothing Then
+			If vDset.State = ADODB.ObjectStateEnum.adStateOpen Then vDset.Close()
+		End If
 		vDset = Nothing
 		Exit Sub
 
