@@ -157,8 +157,11 @@ Public Class EquipamentosRelatoriosTests
         Dim f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
         f.CRMATR1.CR_SetPessoa(3)
         Dim v = Tela(Of Saude.f76EquipSegPessoaVcto)(Sub() f.cmdEqpVcdo.PerformClick())
+        ' A row left by an earlier run is cleared with the whole company's before the new rows.
+        Executa("INSERT INTO EQUIP_VENC (eqvCodEmpresa, eqvCodPessoa, eqvCodEquipamento, eqvCodSituacao, eqvDenomSituacao) VALUES ('001', 2, 'E2118', 2, 'Vencido')")
         v.optOpc(2).Value = True
         v.CRTBAR1.CR_ClicaBotao(9)
+        Assert.Equal("0", Texto("SELECT COUNT(*) FROM EQUIP_VENC WHERE eqvCodEquipamento = 'E2118'"))
         Assert.Equal("E2113|2|Vencido, E2114|1|Ausente",
                      Texto("SELECT GROUP_CONCAT(CONCAT(eqvCodEquipamento, '|', eqvCodSituacao, '|', eqvDenomSituacao) ORDER BY eqvCodEquipamento SEPARATOR ', ') FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento IN ('E2113', 'E2114')"))
         Assert.Equal(dEntrega.AddMonths(1).AddDays(-1).ToString("dd/MM/yyyy"), Texto("SELECT DATE_FORMAT(eqvDataVcto, '%d/%m/%Y') FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento = 'E2113'"))
