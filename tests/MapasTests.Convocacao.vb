@@ -224,6 +224,8 @@ Partial Public Class MapasTests
         Executa("INSERT INTO SAU_CONVOCACAO (scnCodPessoa, scnCodExameMedico, scnDataExame) VALUES (1870, 'X1870', '2024-08-05')")
         Executa("INSERT INTO SAU_LOTACAO_CARGO (slcCodEmpresa, slcNroFilial, slcCodLotacao, slcCodCargo, slcCodFuncao, slcDenominacaoFuncao) VALUES ('001', 1, '02', '070', 7, 'Solda MIG')")
         Executa("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 18, 'Dra. Lúcia')")
+        ' A form row of an earlier run is cleared with the whole company's, so the report leaves it out.
+        Executa("INSERT INTO SAU_FICHA_AVAL (sfaCodEmpresa, sfaCodPessoa, sfaCodExameMedico, sfaDataExame, sfaCodFuncao) VALUES ('001', 1870, 'X1869', '2024-07-01', 7)")
         m.mnuExmOpcConv(2).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMFichaMedica)().First()
         f.cbFilial.ListIndex = 1
@@ -234,6 +236,7 @@ Partial Public Class MapasTests
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos("")
         Assert.Equal(7, CInt(Sessao.Valor("SELECT sfaCodFuncao FROM SAU_FICHA_AVAL WHERE sfaCodPessoa = 1870 AND sfaCodExameMedico = 'X1870' AND sfaDataExame = '2024-08-05'")))
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_FICHA_AVAL WHERE sfaCodExameMedico = 'X1869'")))
         Dim s = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         Assert.Contains("rofich", s)
         Assert.Contains("NomeMedico= 'Dra. Lúcia'", s)
