@@ -848,6 +848,7 @@ Trata_Erro:
 				vDset = mvarCn.Execute(.CR_SQLGerado, , 0)
 			Else
 				vIdErr = oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mvarRetorno = 2
 				GoTo Sai_Funcao
 			End If
 		End With
@@ -1158,6 +1159,9 @@ Trata_Erro:
 		mvarRetorno = 0
 
 Sai_Funcao:
+		If Not vDset Is Nothing Then
+			If vDset.State = ADODB.ObjectStateEnum.adStateOpen Then vDset.Close()
+		End If
 		vDset = Nothing
 		Exit Sub
 

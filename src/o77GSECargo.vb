@@ -133,6 +133,9 @@ Friend Class o77GSECargo
         '= Executa montagem do recordset de pesquisa
         '=========================================================================
 
+        If Not mDset Is Nothing Then
+            If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+        End If
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -241,7 +244,10 @@ Trata_Erro:
         mBuscaChave = True
 
 Sair_BuscaChave:
-        ' Every path, including the error handler, ends here so the lookup recordset is released.
+        ' Every path, including the error handler, ends here so the lookup recordset is closed.
+        If Not vRds Is Nothing Then
+            If vRds.State = ADODB.ObjectStateEnum.adStateOpen Then vRds.Close()
+        End If
         vRds = Nothing
         Exit Function
 
@@ -287,6 +293,7 @@ Trata_Erro:
             vRds = mCnx.Execute(vSQL.CR_SQLGerado, , 0)
         Else
             Call oErr.CR_ExibeErros(1019, vSQL.CR_MsgErro, 16, "Método: " & "Salva", 0)
+            mRetorno = 2
             GoTo Sair_Salva
         End If
         vSQL = Nothing
@@ -345,6 +352,7 @@ Trata_Erro:
             mCnx.Execute((vSQL.CR_SQLGerado))
         Else
             Call oErr.CR_ExibeErros(1019, vSQL.CR_MsgErro & vbNewLine & vSQL.CR_SQLGerado, 16, "Método: " & "Salva", 0)
+            mRetorno = 2
             GoTo Sair_Salva
         End If
         vSQL = Nothing
@@ -352,6 +360,9 @@ Trata_Erro:
         mRetorno = 0
 
 Sair_Salva:
+        If Not vRds Is Nothing Then
+            If vRds.State = ADODB.ObjectStateEnum.adStateOpen Then vRds.Close()
+        End If
         vRds = Nothing
         Exit Sub
 
