@@ -1,4 +1,0 @@
-Partial Class f76ExamePorColabEditaNew
-    Inherits VBLibrary.VB6Form
-
-End Class
