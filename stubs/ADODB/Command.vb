@@ -28,7 +28,7 @@ Namespace ADODB
 
         ' Parameters, when given as an array, replace the values of the appended parameters in order.
         Public Function Execute(Optional ByRef RecordsAffected As Object = Nothing, Optional ByRef Parameters As Object = Nothing,
-                                Optional Options As Integer = -1) As Recordset
+                                Optional Options As Integer = ExecuteOptionEnum.adOptionUnspecified) As Recordset
             If ActiveConnection Is Nothing Then Throw AdoError.Raise(3709)
             Dim Cmd = ActiveConnection.NewCommand(CommandText)
             Dim Values = TryCast(Parameters, Array)

@@ -46,7 +46,7 @@ Namespace ADODB
             mCnx = Nothing
         End Sub
 
-        Public Function Execute(CommandText As String, Optional ByRef RecordsAffected As Object = Nothing, Optional Options As Integer = -1) As Recordset
+        Public Function Execute(CommandText As String, Optional ByRef RecordsAffected As Object = Nothing, Optional Options As Integer = ExecuteOptionEnum.adOptionUnspecified) As Recordset
             Return Run(NewCommand(CommandText), RecordsAffected, Options, Nothing, 0)
         End Function
 
@@ -96,7 +96,7 @@ Namespace ADODB
             Catch Ex As MySqlException
                 Throw ProviderError(Ex)
             End Try
-            If Options <> -1 AndAlso (Options And ExecuteOptionEnum.adExecuteNoRecords) <> 0 Then Return Nothing
+            If Options <> ExecuteOptionEnum.adOptionUnspecified AndAlso (Options And ExecuteOptionEnum.adExecuteNoRecords) <> 0 Then Return Nothing
             Return Result
         End Function
 

@@ -40,7 +40,7 @@ Namespace ADODB
 
         Public Sub Open(Optional Source As Object = Nothing, Optional ActiveConnection As Object = Nothing,
                         Optional CursorType As CursorTypeEnum = CursorTypeEnum.adOpenUnspecified,
-                        Optional LockType As LockTypeEnum = LockTypeEnum.adLockUnspecified, Optional Options As Integer = -1)
+                        Optional LockType As LockTypeEnum = LockTypeEnum.adLockUnspecified, Optional Options As Integer = ExecuteOptionEnum.adOptionUnspecified)
             If mOpen Then Throw AdoError.Raise(3705)
             Dim Cnx = TryCast(ActiveConnection, Connection)
             If Cnx Is Nothing Then
@@ -48,7 +48,7 @@ Namespace ADODB
                 Cnx = New Connection
                 Cnx.Open(CStr(ActiveConnection))
             End If
-            Cnx.Run(Cnx.NewCommand(CStr(Source)), Nothing, -1, Me, MaxRecords)
+            Cnx.Run(Cnx.NewCommand(CStr(Source)), Nothing, ExecuteOptionEnum.adOptionUnspecified, Me, MaxRecords)
         End Sub
 
         Public Sub Close()
