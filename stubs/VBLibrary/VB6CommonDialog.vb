@@ -52,7 +52,7 @@ Namespace VBLibrary
             If mAction = 1 OrElse mAction = 2 Then
                 Dim oResp As Object = CRStubs.DialogAnswers.Pending(DialogTitle, FileName)
                 If TypeOf oResp Is String Then FileName = CStr(oResp) : Return True
-                If oResp IsNot Nothing Then Return CInt(oResp) <> 2
+                If oResp IsNot Nothing Then Return CInt(oResp) <> MsgBoxResult.Cancel
             End If
             Dim d As FileDialog
             Select Case mAction

@@ -15,7 +15,7 @@ Namespace VBLibrary
         Friend Const vbFormMDIForm As Short = 4
         Friend Const vbFormOwner As Short = 5
 
-        Private Const TwipsPerPixel As Integer = 15
+        Friend Const TwipsPerPixel As Integer = 15
 
         Private Shared ReadOnly _loadedForms As New List(Of VB6Form)
 
@@ -163,7 +163,7 @@ Namespace VBLibrary
 
         ' Width of a text in the form's font, in twips as VB6's default ScaleMode.
         Public Function TextWidth(ByVal Str As String) As Single
-            Return TextRenderer.MeasureText(Str, Font).Width * 15
+            Return TextRenderer.MeasureText(Str, Font).Width * TwipsPerPixel
         End Function
 
         Public ReadOnly Property ScaleWidth As Single
@@ -272,7 +272,7 @@ Namespace VBLibrary
         Public Shadows Sub Show(Optional ByVal Modal As Integer = 0, Optional ByVal OwnerForm As Object = Nothing)
             EnsureLoaded()
             If IsUnloaded Then Return
-            If Modal <> 0 Then
+            If Modal <> VBRUN.FormShowConstants.vbModeless Then
                 ShowDialog(TryCast(OwnerForm, IWin32Window))
                 If _unloaded AndAlso Not IsDisposed Then Dispose()
                 Return

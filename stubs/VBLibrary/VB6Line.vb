@@ -40,9 +40,8 @@ Namespace VBLibrary
             If mContainer IsNot Nothing Then mContainer.Invalidate()
         End Sub
 
-        ' 15 twips to the pixel.
         Private Sub PaintOn(sender As Object, e As PaintEventArgs)
-            e.Graphics.DrawLine(Pens.Black, X1 / 15, Y1 / 15, X2 / 15, Y2 / 15)
+            e.Graphics.DrawLine(Pens.Black, X1 / VB6Form.TwipsPerPixel, Y1 / VB6Form.TwipsPerPixel, X2 / VB6Form.TwipsPerPixel, Y2 / VB6Form.TwipsPerPixel)
         End Sub
 
     End Class

@@ -41,10 +41,9 @@ Namespace VBLibrary
             If mContainer IsNot Nothing Then mContainer.Invalidate()
         End Sub
 
-        ' 15 twips to the pixel.
         Private Sub PaintOn(sender As Object, e As PaintEventArgs)
             Using pen As New Pen(BorderColor)
-                e.Graphics.DrawRectangle(pen, Left / 15, Top / 15, Math.Max(Width / 15 - 1, 0), Math.Max(Height / 15 - 1, 0))
+                e.Graphics.DrawRectangle(pen, Left / VB6Form.TwipsPerPixel, Top / VB6Form.TwipsPerPixel, Math.Max(Width / VB6Form.TwipsPerPixel - 1, 0), Math.Max(Height / VB6Form.TwipsPerPixel - 1, 0))
             End Using
         End Sub
 

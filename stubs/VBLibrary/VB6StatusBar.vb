@@ -53,7 +53,7 @@ Namespace VBLibrary
                 Dim label As ToolStripStatusLabel = TryCast(item, ToolStripStatusLabel)
                 If label Is Nothing Then Continue For
                 Dim minWidth As String = VB6Button.TagValue(label.Tag, "MinWidth")
-                If IsNumeric(minWidth) Then label.Width = Math.Max(label.Width, CInt(minWidth) \ 15)
+                If IsNumeric(minWidth) Then label.Width = Math.Max(label.Width, CInt(minWidth) \ VB6Form.TwipsPerPixel)
                 If VB6Button.TagValue(label.Tag, "AutoSize") = "1" Then label.Spring = True
             Next
         End Sub
