@@ -314,8 +314,7 @@ Namespace VBLibrary
             If Not _loadRaised Then Return True
             Dim cancel As Short = 0
             If Not queryAlreadyAsked Then
-                Dim m As Short = mode
-                RaiseEvent QueryUnload(cancel, m)
+                RaiseEvent QueryUnload(cancel, mode)
                 If cancel <> 0 Then Return False
             End If
             RaiseEvent Unload(cancel)

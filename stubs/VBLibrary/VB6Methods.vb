@@ -303,11 +303,9 @@ Namespace VBLibrary
                     Dim am As Boolean = d.Hour < 12
                     Dim pat As String = t.Substring(1)
                     If pat.Length = 3 Then
-                        Dim s As String = If(am, pat.Substring(0, 1), pat.Substring(2, 1))
-                        sb.Append(s)
+                        sb.Append(If(am, pat.Substring(0, 1), pat.Substring(2, 1)))
                     Else
-                        Dim s As String = If(am, pat.Substring(0, 2), pat.Substring(3, 2))
-                        sb.Append(s)
+                        sb.Append(If(am, pat.Substring(0, 2), pat.Substring(3, 2)))
                     End If
                     Continue For
                 End If
