@@ -16,8 +16,8 @@ Namespace CR77Lib
         ' Retorno of the data objects when the operation went through.
         Public Const BDERROR_NONE As Integer = 0
         ' Registry roots for oRegistry.CR_HKEY (the values of CRRegMgr80.crEnumTipoHKEY).
-        Public Const crHKEY_CURRENT_USER As Integer = 1
-        Public Const HKEY_LOCAL_MACHINE As Integer = 2
+        Public Const crHKEY_CURRENT_USER As Integer = CRRegMgr80.crEnumTipoHKEY.crHKEY_CURRENT_USER
+        Public Const HKEY_LOCAL_MACHINE As Integer = CRRegMgr80.crEnumTipoHKEY.HKEY_LOCAL_MACHINE
 
         ' CRTBAR button numbers of the record buttons (Inclui, Salva, Exclui, Cancela, Edita).
         Public Const PRT_BOTAO_NOVO As Integer = 3

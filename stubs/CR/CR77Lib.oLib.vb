@@ -141,15 +141,14 @@ Namespace CR77Lib
             Return iDv = AscW(s(10)) - 48
         End Function
 
-        ' A competence "yyyy/mm" (the mask "####/##"): 0 valid, 1 invalid
-        ' (CRLib80.crEnumValCompetencia.crCompetenciaInvalida).
+        ' A competence "yyyy/mm" (the mask "####/##"): valid or invalid (CRLib80.crEnumValCompetencia).
         Public Function CR_fValidaCompetencia(Competencia As Object) As Integer
             Dim s As String = Digitos(If(Competencia Is Nothing, "", CStr(Competencia)))
-            If s.Length <> 6 Then Return 1
+            If s.Length <> 6 Then Return CRLib80.crEnumValCompetencia.crCompetenciaInvalida
             Dim iAno As Integer = CInt(s.Substring(0, 4))
             Dim iMes As Integer = CInt(s.Substring(4, 2))
-            If iAno < 1900 OrElse iMes < 1 OrElse iMes > 12 Then Return 1
-            Return 0
+            If iAno < 1900 OrElse iMes < 1 OrElse iMes > 12 Then Return CRLib80.crEnumValCompetencia.crCompetenciaInvalida
+            Return CRLib80.crEnumValCompetencia.crCompetenciaValida
         End Function
 
         ' Keeps a reference to an object of the caller under a slot number.

@@ -273,7 +273,7 @@ Namespace CR77Lib
             Dim sValor As String = Trim(CStr(If(Valor, "")))
             If Not IsNumeric(sValor) Then Return -1
             Dim sSQL As String = "SELECT mteCodPessoa FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ? AND " &
-                                 If(TipoBusca = 2, "mteCodPessoa = ?", "mteNroMatrExterno = ?")
+                                 If(TipoBusca = CRModObj.TipoBusPessoaOuMatricula.Pessoa, "mteCodPessoa = ?", "mteNroMatrExterno = ?")
             Dim vArgs As New List(Of Object) From {CodEmpresa, CInt(Val(sValor))}
             If NroFilial > 0 Then
                 sSQL &= " AND mteNroFilial = ?"

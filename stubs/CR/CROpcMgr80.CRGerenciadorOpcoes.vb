@@ -62,7 +62,7 @@ Namespace CROpcMgr80
                 Dim vNovos As New List(Of String)(vValores)
                 Dim oResp As Object = CRStubs.DialogAnswers.Pending(sTitulo, "Opções do módulo " & CR_NroModulo)
                 If oResp IsNot Nothing Then
-                    If CInt(oResp) <> 1 Then Return False
+                    If CInt(oResp) <> MsgBoxResult.Ok Then Return False
                 ElseIf Not MostraDialogo(sTitulo, vNros, vDescricoes, vNovos) Then
                     Return False
                 End If

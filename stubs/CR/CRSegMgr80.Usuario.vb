@@ -12,8 +12,8 @@ Namespace CRSegMgr80
         Public Property Codigo As String = ""
         Public ReadOnly Property Retorno As Integer
             Get
-                If mPos < 0 Then Return 2
-                Return If(mPos < mPerfis.Count, 0, 1)
+                If mPos < 0 Then Return crEnumDBRetorno.crDBErro
+                Return If(mPos < mPerfis.Count, crEnumDBRetorno.crDBOK, crEnumDBRetorno.crDBEOF)
             End Get
         End Property
 

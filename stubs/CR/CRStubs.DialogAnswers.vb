@@ -43,10 +43,10 @@ Namespace CRStubs
 
         Private Function Icone(iEstilo As Integer) As MessageBoxIcon
             Select Case iEstilo And &H70
-                Case 16 : Return MessageBoxIcon.Error
-                Case 32 : Return MessageBoxIcon.Question
-                Case 48 : Return MessageBoxIcon.Warning
-                Case 64 : Return MessageBoxIcon.Information
+                Case MsgBoxStyle.Critical : Return MessageBoxIcon.Error
+                Case MsgBoxStyle.Question : Return MessageBoxIcon.Question
+                Case MsgBoxStyle.Exclamation : Return MessageBoxIcon.Warning
+                Case MsgBoxStyle.Information : Return MessageBoxIcon.Information
             End Select
             Return MessageBoxIcon.None
         End Function
@@ -55,11 +55,11 @@ Namespace CRStubs
         Private Function BotaoPadrao(iEstilo As Integer) As MsgBoxResult
             Dim vBotoes As MsgBoxResult()
             Select Case iEstilo And 7
-                Case 1 : vBotoes = {MsgBoxResult.Ok, MsgBoxResult.Cancel}
-                Case 2 : vBotoes = {MsgBoxResult.Abort, MsgBoxResult.Retry, MsgBoxResult.Ignore}
-                Case 3 : vBotoes = {MsgBoxResult.Yes, MsgBoxResult.No, MsgBoxResult.Cancel}
-                Case 4 : vBotoes = {MsgBoxResult.Yes, MsgBoxResult.No}
-                Case 5 : vBotoes = {MsgBoxResult.Retry, MsgBoxResult.Cancel}
+                Case MsgBoxStyle.OkCancel : vBotoes = {MsgBoxResult.Ok, MsgBoxResult.Cancel}
+                Case MsgBoxStyle.AbortRetryIgnore : vBotoes = {MsgBoxResult.Abort, MsgBoxResult.Retry, MsgBoxResult.Ignore}
+                Case MsgBoxStyle.YesNoCancel : vBotoes = {MsgBoxResult.Yes, MsgBoxResult.No, MsgBoxResult.Cancel}
+                Case MsgBoxStyle.YesNo : vBotoes = {MsgBoxResult.Yes, MsgBoxResult.No}
+                Case MsgBoxStyle.RetryCancel : vBotoes = {MsgBoxResult.Retry, MsgBoxResult.Cancel}
                 Case Else : vBotoes = {MsgBoxResult.Ok}
             End Select
             Dim i As Integer = (iEstilo And &H300) \ &H100
