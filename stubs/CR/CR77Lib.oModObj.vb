@@ -848,14 +848,14 @@ Namespace CR77Lib
         End Function
 
         ' The minutes text, kept in numbered pieces, joined in order.
-        Private Function TextoAta(sTabela As String, p As String, CodEmpresa As String, CodCIPA As String, DataReuniao As Object) As String
+        Private Function TextoAta(sTabela As String, sPrefixo As String, CodEmpresa As String, CodCIPA As String, DataReuniao As Object) As String
             Dim d As Date? = oLib.LeData(DataReuniao)
             If Not d.HasValue Then Return ""
-            Dim rs As ADODB.Recordset = BD.Consulta("SELECT " & p & "TextoAta FROM " & sTabela & " WHERE " & p & "CodEmpresa = ? AND " & p & "CodCIPA = ? AND " &
-                                                    p & "DataReuniao = ? ORDER BY " & p & "NroSeql", CodEmpresa, Trim(CodCIPA), d.Value)
+            Dim rs As ADODB.Recordset = BD.Consulta("SELECT " & sPrefixo & "TextoAta FROM " & sTabela & " WHERE " & sPrefixo & "CodEmpresa = ? AND " & sPrefixo & "CodCIPA = ? AND " &
+                                                    sPrefixo & "DataReuniao = ? ORDER BY " & sPrefixo & "NroSeql", CodEmpresa, Trim(CodCIPA), d.Value)
             Dim sb As New Text.StringBuilder
             Do While Not rs.EOF
-                sb.Append(BD.Campo(rs, p & "TextoAta"))
+                sb.Append(BD.Campo(rs, sPrefixo & "TextoAta"))
                 rs.MoveNext()
             Loop
             rs.Close()

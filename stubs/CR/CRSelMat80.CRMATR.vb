@@ -35,7 +35,7 @@ Namespace CRSelMat80
         Private ReadOnly lbInfo As New Label
         Private mTextoBuscado As String = ""
 
-        Private Const Colunas As String = "SELECT mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial, mteCodAgrupMatr FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ?"
+        Private Const ConsultaMatricula As String = "SELECT mteCodPessoa, mteNroMatrExterno, mteNomeExtenso, mteNroFilial, mteCodAgrupMatr FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ?"
 
         Public Sub New()
             Dim lbMatr As New Label With {.Text = "Matrícula:", .AutoSize = True, .Location = New Point(4, 9)}
@@ -112,7 +112,7 @@ Namespace CRSelMat80
             Dim Achou As Boolean
             Try
                 Dim Valores As New List(Of Object) From {Empresa()}
-                Dim Comando As String = Colunas & Candidato(Valores) & Filtro & " ORDER BY mteNroFilial"
+                Dim Comando As String = ConsultaMatricula & Candidato(Valores) & Filtro & " ORDER BY mteNroFilial"
                 Valores.Add(Valor)
                 Dim rs As ADODB.Recordset = CRStubs.BD.Consulta(Comando, Valores.ToArray())
                 Achou = Not rs.EOF
