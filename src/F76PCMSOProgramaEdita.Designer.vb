@@ -140,7 +140,7 @@ Partial Class f76PCMSOProgramaEdita
         Me.txObservacao.MaxLength = 500
         Me.txObservacao.Multiline = True
         Me.txObservacao.Name = "txObservacao"
-        Me.txObservacao.ScrollBars = VBLibrary.VBRUN.ScrollBarConstants.VB6vbVertical
+        Me.txObservacao.ScrollBars = VBLibrary.VBRUN.ScrollBarConstants.vbVertical
         Me.txObservacao.Size = New System.Drawing.Size(485, 113)
         Me.txObservacao.TabIndex = 7
         '

@@ -986,7 +986,7 @@ Partial Class f76AvalClinica
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.AutoSize = True
 		Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-		Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+		Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
 		Me.ClientSize = New System.Drawing.Size(664, 510)
 		Me.Controls.Add(Me.CRTBAR1)
 		Me.Controls.Add(Me.Picture1)

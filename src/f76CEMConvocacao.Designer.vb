@@ -223,7 +223,7 @@ Partial Class f76CEMConvocacao
     'txeDataInicio
     '
     Me.txeDataInicio.AllowPromptAsInput = False
-    Me.txeDataInicio.ClipMode = VBLibrary.MSMask.ClipModeConstants.ClipLiterals
+    Me.txeDataInicio.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
     Me.txeDataInicio.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
     Me.txeDataInicio.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.txeDataInicio.HidePromptOnLeave = True
@@ -239,7 +239,7 @@ Partial Class f76CEMConvocacao
     'txeDataFinal
     '
     Me.txeDataFinal.AllowPromptAsInput = False
-    Me.txeDataFinal.ClipMode = VBLibrary.MSMask.ClipModeConstants.ClipLiterals
+    Me.txeDataFinal.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
     Me.txeDataFinal.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
     Me.txeDataFinal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.txeDataFinal.HidePromptOnLeave = True
@@ -430,7 +430,7 @@ Partial Class f76CEMConvocacao
     'txeData
     '
     Me.txeData.AllowPromptAsInput = False
-    Me.txeData.ClipMode = VBLibrary.MSMask.ClipModeConstants.ClipLiterals
+    Me.txeData.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
     Me.txeData.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
     Me.txeData.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.txeData.HidePromptOnLeave = True
@@ -446,7 +446,7 @@ Partial Class f76CEMConvocacao
     'txeHorario
     '
     Me.txeHorario.AllowPromptAsInput = False
-    Me.txeHorario.ClipMode = VBLibrary.MSMask.ClipModeConstants.ClipLiterals
+    Me.txeHorario.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
     Me.txeHorario.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
     Me.txeHorario.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.txeHorario.HidePromptOnLeave = True
@@ -1015,7 +1015,7 @@ Partial Class f76CEMConvocacao
     Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
     Me.AutoSize = True
     Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-    Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+    Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
     Me.ClientSize = New System.Drawing.Size(799, 598)
     Me.Controls.Add(Me.CRTBAR1)
     Me.Controls.Add(Me.Picture1)

@@ -325,7 +325,7 @@ Partial Class f76EquipSegPessoaCadastro
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
         Me.ClientSize = New System.Drawing.Size(710, 514)
         Me.Controls.Add(Me.cmdDocumentos)
         Me.Controls.Add(Me.cmdEPIAdmisssionais)

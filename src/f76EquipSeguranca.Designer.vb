@@ -206,7 +206,7 @@ Partial Class f76EquipSeguranca
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.AutoSize = True
 		Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-		Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+		Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
 		Me.ClientSize = New System.Drawing.Size(967, 563)
 		Me.Controls.Add(Me.Frame1)
 		Me.Controls.Add(Me.grEquip)

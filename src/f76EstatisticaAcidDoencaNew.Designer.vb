@@ -395,7 +395,7 @@
         'txeDataInicial
         '
         Me.txeDataInicial.AllowPromptAsInput = False
-        Me.txeDataInicial.ClipMode = VBLibrary.MSMask.ClipModeConstants.VB6_ClipLiterals
+        Me.txeDataInicial.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
         Me.txeDataInicial.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.txeDataInicial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txeDataInicial.HidePromptOnLeave = True
@@ -411,7 +411,7 @@
         'txeDataFinal
         '
         Me.txeDataFinal.AllowPromptAsInput = False
-        Me.txeDataFinal.ClipMode = VBLibrary.MSMask.ClipModeConstants.VB6_ClipLiterals
+        Me.txeDataFinal.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
         Me.txeDataFinal.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         Me.txeDataFinal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txeDataFinal.HidePromptOnLeave = True

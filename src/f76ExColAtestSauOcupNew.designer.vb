@@ -232,7 +232,7 @@ Partial Class f76ExColAtestSauOcupNew
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
         Me.ClientSize = New System.Drawing.Size(455, 228)
         Me.Controls.Add(Me.CRTBAR1)
         Me.Controls.Add(Me.Picture1)

@@ -137,37 +137,37 @@ Partial Class f76ExameMedCadastroNew
         'grExMed
         '
         Me.grExMed.AllowBigSelection = false
-        Me.grExMed.AllowUserResizing = VBLibrary.MSFlexGridLib.AllowUserResizeSettings.VB6FlexGridResizeColumns
-        Me.grExMed.Appearance = VBLibrary.MSFlexGridLib.AppearanceSettings.VB6FlexGridFlat
+        Me.grExMed.AllowUserResizing = VBLibrary.MSFlexGridLib.AllowUserResizeSettings.flexResizeColumns
+        Me.grExMed.Appearance = VBLibrary.MSFlexGridLib.AppearanceSettings.flexFlat
         Me.grExMed.BackColorBkg = System.Drawing.Color.Empty
         Me.grExMed.BackColorFixed = System.Drawing.Color.Empty
         Me.grExMed.BackColorSel = System.Drawing.Color.Empty
-        Me.grExMed.BorderStyle = VBLibrary.MSFlexGridLib.BorderStyleSettings.VB6FlexGridNone
+        Me.grExMed.BorderStyle = VBLibrary.MSFlexGridLib.BorderStyleSettings.flexBorderNone
         Me.grExMed.Cols = 3
         Me.grExMed.FixedCols = 2
-        Me.grExMed.FocusRect = VBLibrary.MSFlexGridLib.FocusRectSettings.VB6FlexGridFocusHeavy
+        Me.grExMed.FocusRect = VBLibrary.MSFlexGridLib.FocusRectSettings.flexFocusHeavy
         Me.grExMed.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.grExMed.ForeColorFixed = System.Drawing.Color.Empty
         Me.grExMed.ForeColorSel = System.Drawing.Color.Empty
         Me.grExMed.FormatString = Nothing
         Me.grExMed.GridColor = System.Drawing.Color.Empty
         Me.grExMed.GridColorFixed = System.Drawing.Color.Empty
-        Me.grExMed.GridLines = VBLibrary.MSFlexGridLib.GridLineSettings.VB6FlexGridNone
-        Me.grExMed.GridLinesFixed = VBLibrary.MSFlexGridLib.GridLineSettings.VB6FlexGridNone
+        Me.grExMed.GridLines = VBLibrary.MSFlexGridLib.GridLineSettings.flexGridNone
+        Me.grExMed.GridLinesFixed = VBLibrary.MSFlexGridLib.GridLineSettings.flexGridNone
         Me.grExMed.GridLineWidth = CType(0,Short)
-        Me.grExMed.HighLight = VBLibrary.MSFlexGridLib.HighLightSettings.VB6FlexGridHighlightWithFocus
+        Me.grExMed.HighLight = VBLibrary.MSFlexGridLib.HighLightSettings.flexHighlightWithFocus
         Me.grExMed.Location = New System.Drawing.Point(8, 92)
         Me.grExMed.Name = "grExMed"
         Me.grExMed.Redraw = false
         Me.grExMed.Rows = 3
-        Me.grExMed.SelectionMode = VBLibrary.MSFlexGridLib.SelectionModeSettings.VB6FlexGridSelectionByRow
+        Me.grExMed.SelectionMode = VBLibrary.MSFlexGridLib.SelectionModeSettings.flexSelectionByRow
         Me.grExMed.Size = New System.Drawing.Size(973, 285)
         Me.grExMed.TabIndex = 0
         Me.grExMed.WordWrap = true
         '
         'CRTBAR1
         '
-        Me.CRTBAR1.Align = VBLibrary.VBRUN.AlignConstants.VB6AlignTop
+        Me.CRTBAR1.Align = VBLibrary.VBRUN.AlignConstants.vbAlignTop
         Me.CRTBAR1.BackColor = System.Drawing.SystemColors.Control
         Me.CRTBAR1.Dock = System.Windows.Forms.DockStyle.Top
         Me.CRTBAR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
@@ -181,7 +181,7 @@ Partial Class f76ExameMedCadastroNew
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoSize = true
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.VB6FixedSingle
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
         Me.ClientSize = New System.Drawing.Size(989, 418)
         Me.Controls.Add(Me.CRTBAR1)
         Me.Controls.Add(Me.Picture1)

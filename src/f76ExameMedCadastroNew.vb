@@ -118,7 +118,7 @@ Partial Friend Class f76ExameMedCadastroNew
 				Exit Sub
 			End If
 			
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 			P_exmCodExMed = grExMed.Text
 			
 			grExMed.Col = 1
@@ -126,7 +126,7 @@ Partial Friend Class f76ExameMedCadastroNew
 			
 			f76ExameMedInfOcupac.Show(1, Nothing)
 			VBLibrary.VB6Methods.DoEvents6()
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		End If
 
 	End Sub
@@ -150,7 +150,7 @@ Partial Friend Class f76ExameMedCadastroNew
 				Exit Sub
 			End If
 			
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 			P_exmCodExMed = grExMed.Text
 			
 			grExMed.Col = 1
@@ -158,7 +158,7 @@ Partial Friend Class f76ExameMedCadastroNew
 			
 			f76ExameMedInfQI.Show(1, Nothing)
 			VBLibrary.VB6Methods.DoEvents6()
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		End If
 		
 	End Sub
@@ -185,7 +185,7 @@ Partial Friend Class f76ExameMedCadastroNew
 				Exit Sub
 			End If
 			
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 			P_exmCodExMed = grExMed.Text
 			
 			grExMed.Col = 1
@@ -193,7 +193,7 @@ Partial Friend Class f76ExameMedCadastroNew
 			
 			f76ExameMedInfQII.Show(1, Nothing)
 			VBLibrary.VB6Methods.DoEvents6()
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		End If
 		
 	End Sub
@@ -221,7 +221,7 @@ Partial Friend Class f76ExameMedCadastroNew
 				Exit Sub
 			End If
 			
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 			P_exmCodExMed = grExMed.Text
 			
 			grExMed.Col = 1
@@ -229,7 +229,7 @@ Partial Friend Class f76ExameMedCadastroNew
 			
 			f77GHEVinc.Show(1, Nothing)
 			VBLibrary.VB6Methods.DoEvents6()
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		End If
 
 	End Sub
@@ -259,7 +259,7 @@ Partial Friend Class f76ExameMedCadastroNew
 				
 				' Set before the dialog opens: 1 here and 0 in both edit paths.
 				P_ModoOperacao = 1
-				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 				
                 ' Show with 1 is modal, so the lines below run only after the dialog closes and
                 ' P_CodRetorno holds its outcome.
@@ -361,7 +361,7 @@ Partial Friend Class f76ExameMedCadastroNew
 					Exit Sub
 				End If
 				
-				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 				P_exmCodExMed = grExMed.Text
 				
 				grExMed.Col = 1
@@ -502,7 +502,7 @@ Partial Friend Class f76ExameMedCadastroNew
 					Exit Sub
 				End If
 				
-				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 				Me.CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.EXCLUI, CRToolBar80.crEnumTBBotaoStatus.INATIVO)
 				Me.CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.EDITA, CRToolBar80.crEnumTBBotaoStatus.INATIVO)
 				Me.CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.CANCELA, CRToolBar80.crEnumTBBotaoStatus.INATIVO)
@@ -529,7 +529,7 @@ Partial Friend Class f76ExameMedCadastroNew
 				
 				'----- Confirma exclusão
 				If oErr.CR_Msg(12, 292, "Exclusão") <> MsgBoxResult.Yes Then
-					Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+					Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 					Exit Sub
 				End If
 				
@@ -554,7 +554,7 @@ Partial Friend Class f76ExameMedCadastroNew
 						sMostraGrid()
 					End If
 				End With
-				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 				
 			Case "CANCELA"
 				
@@ -575,7 +575,7 @@ Partial Friend Class f76ExameMedCadastroNew
 					Exit Sub
 				End If
 				
-				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 				
 				grExMed.Col = 0
 				P_exmCodExMed = grExMed.Text
@@ -586,11 +586,11 @@ Partial Friend Class f76ExameMedCadastroNew
 				
 				VBLibrary.VB6Methods.DoEvents6()
 				Me.Refresh()
-				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 				
 		End Select
 Saida:
-		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		
 		Exit Sub
 		
@@ -626,28 +626,28 @@ Trata_Erro:
 		' Rows fill the grid height at 230 units per row. For example, a height of 4600 gives 20
 		' rows.
 		grExMed.Rows = CInt(Me.grExMed.Height / 230)
-        grExMed.FixedAlignment(0) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(1) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(2) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(3) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(4) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(5) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(6) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(7) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(8) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(9) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(10) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(11) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(15) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(16) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(17) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(18) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(19) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(20) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(21) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(22) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(23) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
-        grExMed.FixedAlignment(24) = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
+        grExMed.FixedAlignment(0) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(1) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(2) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(3) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(4) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(5) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(6) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(7) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(8) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(9) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(10) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(11) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(15) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(16) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(17) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(18) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(19) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(20) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(21) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(22) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(23) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
+        grExMed.FixedAlignment(24) = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
 
         grExMed.ColWidth(0) = 1250
         grExMed.ColWidth(1) = 3500
@@ -694,9 +694,9 @@ Trata_Erro:
 		
 		On Error Resume Next
 		
-		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 		
-		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		
 	End Sub
 	
@@ -805,7 +805,7 @@ Trata_Erro:
 			' the row or saving go to Trata_Erro, which restores the pointer.
 			On Error GoTo Trata_Erro
 			
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 			
 			P_exmCodExMed = grExMed.Text
 			
@@ -926,14 +926,14 @@ Trata_Erro:
 				End With
 				
 			End If
-			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		End If
 		
 		Exit Sub
 Trata_Erro: 
 		
 		Call oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Atualização")
-		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		
 	End Sub
 	
@@ -947,7 +947,7 @@ Trata_Erro:
 
         On Error GoTo Trata_Erro
 
-        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Hourglass
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 
         ' Clear empties the text but keeps the row count. The header is rewritten right after.
         grExMed.Clear()
@@ -959,7 +959,7 @@ Trata_Erro:
         ' the advanced filter is disabled.
         If oExmMedPC.Retorno Then
             CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.FILTRO_AVANCADO, CRToolBar80.crEnumTBBotaoStatus.INATIVO)
-            Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+            Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
             Exit Sub
         End If
         CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.FILTRO_AVANCADO, CRToolBar80.crEnumTBBotaoStatus.ATIVO)
@@ -972,17 +972,17 @@ Trata_Erro:
         Do
             grExMed.Row = sinAux
             grExMed.Col = 0
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignLeftBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
             grExMed.Text = oExmMedPC.CodExameMedico
             grExMed.Col = 1
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignLeftBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignLeftBottom
             grExMed.Text = oExmMedPC.Denominacao
 
             grExMed.Col = 2
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             grExMed.Text = O_SAU.T_fTipoExame(oExmMedPC.TipoExame)
             grExMed.Col = 3
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             ' Type 1 exams show dashes instead of a periodicity. The stored value stays in hidden
             ' column 13.
             If oExmMedPC.TipoExame = 1 Then
@@ -993,7 +993,7 @@ Trata_Erro:
 
 
             grExMed.Col = 4
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.TipoExame = 1 Then
                 grExMed.Text = "----------"
             ElseIf oExmMedPC.ComplPartExAdm = 0 Then
@@ -1003,7 +1003,7 @@ Trata_Erro:
             End If
 
             grExMed.Col = 5
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.TipoExame = 1 Then
                 grExMed.Text = "----------"
             ElseIf oExmMedPC.ComplPartExAdm = 0 Then
@@ -1013,7 +1013,7 @@ Trata_Erro:
             End If
 
             grExMed.Col = 6
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.TipoExame = 1 Then
                 grExMed.Text = "----------"
             Else
@@ -1021,7 +1021,7 @@ Trata_Erro:
             End If
 
             grExMed.Col = 7
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.TipoExame = 1 Then
                 grExMed.Text = "----------"
             Else
@@ -1029,7 +1029,7 @@ Trata_Erro:
             End If
 
             grExMed.Col = 8
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.TipoExame = 1 Then
                 grExMed.Text = "----------"
             Else
@@ -1037,7 +1037,7 @@ Trata_Erro:
             End If
 
             grExMed.Col = 9
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.TipoExame = 1 Then
                 grExMed.Text = "----------"
             Else
@@ -1045,7 +1045,7 @@ Trata_Erro:
             End If
 
             grExMed.Col = 10
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.Sexo = 1 Then
                 grExMed.Text = "M"
             ElseIf oExmMedPC.Sexo = 2 Then
@@ -1057,11 +1057,11 @@ Trata_Erro:
             End If
 
             grExMed.Col = 11
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             grExMed.Text = IIf(oExmMedPC.IdRelAnual = 0, "N", "S")
 
             grExMed.Col = 16
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignRightBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignRightBottom
             ' The edit paths read this text back with CDbl, so the format must stay one CDbl can
             ' parse.
             grExMed.Text = VBLibrary.VB6Methods.Format6(oExmMedPC.CustoExame, "#,##0.00", 0, 0)
@@ -1080,7 +1080,7 @@ Trata_Erro:
 
             '----- Inicio Proj. Esocial
             grExMed.Col = 17
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.TipoExame = 1 Then
                 grExMed.Text = "-"
             Else
@@ -1088,7 +1088,7 @@ Trata_Erro:
             End If
 
             grExMed.Col = 18
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.TipoExame = 1 Then
                 grExMed.Text = "-"
             Else
@@ -1097,7 +1097,7 @@ Trata_Erro:
             End If
 
             grExMed.Col = 19
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterBottom
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterBottom
             If oExmMedPC.TipoExame = 1 Then
                 grExMed.Text = "-"
             Else
@@ -1115,12 +1115,12 @@ Trata_Erro:
 
 
             grExMed.Col = 23
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
             ' 0 is shown as "Sim", and the readers map "Sim" back to 0.
             grExMed.Text = IIf(oExmMedPC.ExmHabilitado = 0, "Sim", "Não")
 
             grExMed.Col = 24
-            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.VB6FlexGridAlignCenterCenter
+            grExMed.CellAlignment = VBLibrary.MSFlexGridLib.AlignmentSettings.flexAlignCenterCenter
             grExMed.Text = oExmMedPC.ESprocRealizado
             
             sinAux = sinAux + 1
@@ -1137,7 +1137,7 @@ Trata_Erro:
             End If
         Loop
 
-        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 
         Exit Sub
 
@@ -1149,7 +1149,7 @@ Trata_Erro:
             Case 5
                 Resume Next
         End Select
-        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 
     End Sub
 End Class

@@ -135,7 +135,7 @@ Partial Class f77AtestadosImprime
     Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
     Me.AutoSize = true
     Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-    Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+    Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
     Me.ClientSize = New System.Drawing.Size(274, 185)
     Me.Controls.Add(Me.CRTBAR1)
     Me.Controls.Add(Me.Picture1)

@@ -451,7 +451,7 @@ Partial Class f77GSECargoVinc
 		'
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-		Me.BorderStyle = VBRUN.FormBorderStyleConstants.FixedSingle
+		Me.BorderStyle = VBRUN.FormBorderStyleConstants.vbFixedSingle
 		Me.ClientSize = New System.Drawing.Size(927, 539)
 		Me.Controls.Add(Me.cmdFiltros)
 		Me.Controls.Add(Me.FrmFiltros)
