@@ -298,7 +298,7 @@ BuscaChave_Error:
         Dim SQL As CRSql80.CRSql
         SQL = oSQL
         If SQL.CR_Traduz(lSql) Then
-            mCnx.Execute(SQL.CR_SQLGerado, , ADODB.CommandTypeEnum.adExecuteNoRecords)
+            mCnx.Execute(SQL.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adExecuteNoRecords)
         Else
             oErr.CR_ExibeErros(1019, SQL.CR_MsgErro & vbNewLine & SQL.CR_SQLGerado, 16, "Método: Salva", 0)
             mRetorno = 2
@@ -371,7 +371,7 @@ sMoveDados_Error:
         SQL = oSQL
         If SQL.CR_Traduz(lSql) Then
 
-            mCnx.Execute(SQL.CR_SQLGerado, , ADODB.CommandTypeEnum.adExecuteNoRecords)
+            mCnx.Execute(SQL.CR_SQLGerado, , ADODB.ExecuteOptionEnum.adExecuteNoRecords)
 
         Else
 
