@@ -363,7 +363,7 @@ L4:     '***** Erro
         P_exmComplPartExRet = chkComplPartExRet.Value
         P_exmComplPartExTrc = chkComplPartExTrc.Value
         ' Sex: 1 male only, 2 female only, 3 both, 0 neither.
-        P_exmSexo = If(chkSexoMasc.Value = 1, 1, 0) + If(chkSexoFem.Value = 1, 2, 0)
+        P_exmSexo = If(chkSexoMasc.Value = vbChecked, 1, 0) + If(chkSexoFem.Value = vbChecked, 2, 0)
         P_exmIdRelAnual = chkIdRelAnual.Value
         P_exmObservacao = txObservacao.Text
         P_exmExmAsoVincGHECargos = chkExmAsoVincGHECargos.Value

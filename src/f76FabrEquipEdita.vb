@@ -97,7 +97,7 @@ Partial Class f76FabrEquipEdita
   End Sub
 
     Private Sub cmdIncEquip_Click() Handles cmdIncEquip.Click
-        If Not CR_f76ChecaUsrPriv(O_Priv.CadFornec, 2, 0) Then Exit Sub
+        If Not CR_f76ChecaUsrPriv(O_Priv.CadFornec, CRSegMgr80.crEnumPrivilegios.PrivPodeIncluir, 0) Then Exit Sub
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
         'Preparando pick list de estados
         PL1.DBClasse = HSIS.BDClasse

@@ -160,7 +160,7 @@ Friend Class f76UnidadesCadastro
                 If Trim(txMatr.Text) = "" Then
                     lCodPessoa = 0
                 ElseIf lblNomeCol.Caption = "" Then
-                    txMatr_KeyPress(13)
+                    txMatr_KeyPress(vbKeyReturn)
                     If lCodPessoa < 0 Then Exit Sub
                 End If
 

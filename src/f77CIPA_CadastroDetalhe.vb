@@ -62,7 +62,7 @@ Partial Friend Class f77CIPA_CadastroDetalhe
 				sCodigo = ""
 				txCodigo.Text = ""
 				txDenom.Text = ""
-				chkDesabilitada.Value = 0
+				chkDesabilitada.Value = vbUnchecked
 				lfLoading = False
 				frEdicao.Visible = True
 				frEdicao.Enabled = True
@@ -83,7 +83,7 @@ Partial Friend Class f77CIPA_CadastroDetalhe
 				txCodigo.Text = CStr(oTab.CodAtividade)
 				txDenom.Text = oTab.NomeAtividade
 				' Habilitado 0 is an enabled activity, so the "Desabilitada" box shows the stored flag.
-				chkDesabilitada.Value = If(oTab.Habilitado = 0, 0, 1)
+				chkDesabilitada.Value = If(oTab.Habilitado = 0, vbUnchecked, vbChecked)
 				lfLoading = False
 				frEdicao.Visible = True
 				frEdicao.Enabled = True
@@ -173,7 +173,7 @@ L4:
 		sCodigo = ""
 		txCodigo.Text = ""
 		txDenom.Text = ""
-		chkDesabilitada.Value = 0
+		chkDesabilitada.Value = vbUnchecked
 		lfLoading = False
 		frEdicao.Visible = False
 		frEdicao.Enabled = False

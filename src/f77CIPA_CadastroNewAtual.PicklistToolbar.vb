@@ -51,7 +51,7 @@ Partial Class f77CIPA_CadastroNewAtual
                 ' none is chosen.
                 If iNroFilial = 0 Then
                     oErr.CR_Msg(577, 16, "Crítica")
-                    MousePointer = 0
+                    MousePointer = vbDefault
                     Exit Sub
                 End If
 

@@ -611,7 +611,7 @@ Exclui_Err:
     Private Sub sFechaSet()
         On Error Resume Next
         If Not mvarDset Is Nothing Then
-            If mvarDset.State <> 0 Then mvarDset.Close()
+            If mvarDset.State <> ADODB.ObjectStateEnum.adStateClosed Then mvarDset.Close()
         End If
     End Sub
 End Class

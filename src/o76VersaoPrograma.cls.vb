@@ -108,7 +108,7 @@ Friend Class o76VersaoPrograma
     End If
 
     If Not IsNothing(mvarDset) Then
-      If mvarDset.State = 1 Then mvarDset.Close()
+      If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
     End If
     mvarDset = Nothing
     'UPGRADE_WARNING: o objeto mvarDset já foi liberado. Referenciá-lo pode provocar um comportamento inesperado. Clique aqui para obter mais informações: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
