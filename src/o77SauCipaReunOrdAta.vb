@@ -369,8 +369,6 @@ Trata_Err:
 		
         Dim mSQL As String
         Dim mDSet As ADODB.Recordset
-        ' Each segment passes through a plain string before being appended.
-        Dim ptextoaux As String
         Dim xret As Short
 
         mSQL = "SELECT * FROM SAU_CIPA_REUNIAO_ORD_ATA"
@@ -384,8 +382,7 @@ Trata_Err:
 
         ptexto = ""
         Do While Not mDSet.EOF
-            ptextoaux = "" & mDSet.Fields("craTextoAta").Value
-            ptexto = ptexto & ptextoaux
+            ptexto = ptexto & mDSet.Fields("craTextoAta").Value
             mDSet.MoveNext()
         Loop
 
