@@ -191,7 +191,7 @@ Friend Class oEqpVenc
             pSQL = "SELECT * FROM EQUIP_VENC WHERE"
             pSQL = pSQL & " eqvCodEmpresa = '" & fSqlTexto(meqvCodEmpresa) & "'"
             pSQL = pSQL & " AND eqvCodPessoa = " & mvarDset.Fields("eqpCodPessoa").Value
-            pSQL = pSQL & " AND eqvCodEquipamento = '" & fSqlTexto(CStr(mvarDset.Fields("eqpCodEquipamento").Value)) & "'"
+            pSQL = pSQL & " AND eqvCodEquipamento = '" & fSqlTexto(mvarDset.Fields("eqpCodEquipamento").Value) & "'"
 
             pRsVenc = mvarCn.Execute(pSQL)
             pVazio = pRsVenc.EOF
@@ -202,7 +202,7 @@ Friend Class oEqpVenc
                 pSQL = pSQL & " VALUES ("
                 pSQL = pSQL & "'" & fSqlTexto(meqvCodEmpresa)
                 pSQL = pSQL & "'," & mvarDset.Fields("eqpCodPessoa").Value
-                pSQL = pSQL & ",'" & fSqlTexto(CStr(mvarDset.Fields("eqpCodEquipamento").Value))
+                pSQL = pSQL & ",'" & fSqlTexto(mvarDset.Fields("eqpCodEquipamento").Value)
                 pSQL = pSQL & "'," & CR_fFormatData(CStr(mvarDset.Fields("eqpDataEntrega").Value), mvarTipoBanco)
 
                 ' Delivered 10/01 with validity 6 gives 10/07 in months, or 16/01 in days.
