@@ -52,14 +52,14 @@ Module VisualBasic6_Support
         End Property
 
         Private Shared Function CheckPrevInstance() As Boolean
-            Dim me_ As Process = Process.GetCurrentProcess()
+            Dim current As Process = Process.GetCurrentProcess()
             Dim marker As String = Path.Combine(Path.GetTempPath(), GetType(App6).Assembly.GetName().Name & ".instance")
             Dim running As Boolean = False
             Try
                 If File.Exists(marker) Then
                     Dim parts As String() = File.ReadAllText(marker).Split(";"c)
                     Dim pid As Integer
-                    If parts.Length = 2 AndAlso Integer.TryParse(parts(0), pid) AndAlso pid <> me_.Id Then
+                    If parts.Length = 2 AndAlso Integer.TryParse(parts(0), pid) AndAlso pid <> current.Id Then
                         Try
                             Dim other As Process = Process.GetProcessById(pid)
                             running = Not other.HasExited AndAlso other.StartTime.Ticks.ToString() = parts(1).Trim()
@@ -68,7 +68,7 @@ Module VisualBasic6_Support
                         End Try
                     End If
                 End If
-                If Not running Then File.WriteAllText(marker, me_.Id & ";" & me_.StartTime.Ticks)
+                If Not running Then File.WriteAllText(marker, current.Id & ";" & current.StartTime.Ticks)
             Catch ex As IOException
             Catch ex As UnauthorizedAccessException
             End Try

@@ -254,16 +254,16 @@ MontaSet_Sair:
         mvarWhere = mvarWhere & " cipCodEmpresa ='" & fTextoSQL(mcipCodEmpresa) & "'"
         mvarWhere = mvarWhere & " AND cipCodCIPA ='" & fTextoSQL(mcipCodCIPA) & "'"
 
-        Dim mvarRsChave As ADODB.Recordset
-        mvarRsChave = mvarCn.Execute(mvarWhere, , 0)
-        If mvarRsChave.EOF Then
+        Dim rsChave As ADODB.Recordset
+        rsChave = mvarCn.Execute(mvarWhere, , 0)
+        If rsChave.EOF Then
             mvarChaveExiste = False
             BuscaChave = False
         Else
             mvarChaveExiste = True
             BuscaChave = True
         End If
-        mvarRsChave.Close()
+        rsChave.Close()
 
         ' Set only after the query ran; on error it is cleared, so Salva refuses.
         mvarBuscaChave = True
