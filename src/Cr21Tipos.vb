@@ -101,7 +101,7 @@ Public Enum O_PAIS
 End Enum
 
 ''' <summary>
-''' No lookup button gives this index yet.
+''' No lookup button gives this index.
 ''' </summary>
 Public Enum TUCNAE
     tuCodCNAE = 18

@@ -1,4 +1,4 @@
-' The program's VB6 support module (App, Screen and Forms of VB6) that the migrated files name but that was missing; it sits on the VBLibrary stand-in.
+' The program's VB6 support module (App, Screen and Forms of VB6) that the migrated files name; it sits on the VBLibrary stand-in.
 Imports System.Globalization
 Imports System.IO
 Imports System.Threading
