@@ -56,7 +56,7 @@ Partial Class f76PCMSOProgramaEdita
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label9)
         Me.Picture1.Controls.Add(Me.Label10)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -71,7 +71,7 @@ Partial Class f76PCMSOProgramaEdita
         '
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Control
-        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label9.Location = New System.Drawing.Point(8, 4)
@@ -84,7 +84,7 @@ Partial Class f76PCMSOProgramaEdita
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(24, 24)
@@ -207,7 +207,7 @@ Partial Class f76PCMSOProgramaEdita
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(245, 172)
@@ -220,7 +220,7 @@ Partial Class f76PCMSOProgramaEdita
         '
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(125, 172)
@@ -233,7 +233,7 @@ Partial Class f76PCMSOProgramaEdita
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(117, 124)
@@ -246,7 +246,7 @@ Partial Class f76PCMSOProgramaEdita
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(8, 96)
@@ -259,7 +259,7 @@ Partial Class f76PCMSOProgramaEdita
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(369, 172)
@@ -270,10 +270,10 @@ Partial Class f76PCMSOProgramaEdita
         '
         'Label2
         '
-        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label2.Location = New System.Drawing.Point(5, 216)
@@ -286,7 +286,7 @@ Partial Class f76PCMSOProgramaEdita
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(5, 172)
@@ -299,7 +299,7 @@ Partial Class f76PCMSOProgramaEdita
         '
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
-        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label8.Location = New System.Drawing.Point(5, 124)

@@ -269,7 +269,7 @@ Partial Friend Class F77CUP_Cadastro
 		'CRMATR2
 		'
 		Me.CRMATR2.BackColor = System.Drawing.SystemColors.Control
-		Me.CRMATR2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.CRMATR2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.CRMATR2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.CRMATR2.Location = New System.Drawing.Point(2, 16)
 		Me.CRMATR2.MaximumSize = New System.Drawing.Size(694, 98)
@@ -295,7 +295,7 @@ Partial Friend Class F77CUP_Cadastro
 		'CRMATR1
 		'
 		Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-		Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.CRMATR1.Location = New System.Drawing.Point(2, 16)
 		Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -860,10 +860,10 @@ Partial Friend Class F77CUP_Cadastro
 		'
 		'Label32
 		'
-		Me.Label32.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+		Me.Label32.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label32.AutoSize = True
 		Me.Label32.BackColor = System.Drawing.SystemColors.Window
-		Me.Label32.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label32.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label32.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label32.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label32.Location = New System.Drawing.Point(15, 18)
@@ -874,10 +874,10 @@ Partial Friend Class F77CUP_Cadastro
 		'
 		'Label34
 		'
-		Me.Label34.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+		Me.Label34.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label34.AutoSize = True
 		Me.Label34.BackColor = System.Drawing.SystemColors.Window
-		Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label34.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label34.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label34.Location = New System.Drawing.Point(87, 18)
@@ -989,10 +989,10 @@ Partial Friend Class F77CUP_Cadastro
 		'
 		'Label7
 		'
-		Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+		Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label7.AutoSize = True
 		Me.Label7.BackColor = System.Drawing.SystemColors.Window
-		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label7.Location = New System.Drawing.Point(12, 58)
@@ -1014,10 +1014,10 @@ Partial Friend Class F77CUP_Cadastro
 		'
 		'lbLotacao
 		'
-		Me.lbLotacao.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+		Me.lbLotacao.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.lbLotacao.AutoSize = True
 		Me.lbLotacao.BackColor = System.Drawing.SystemColors.Window
-		Me.lbLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lbLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lbLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lbLotacao.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.lbLotacao.Location = New System.Drawing.Point(388, 58)
@@ -1039,10 +1039,10 @@ Partial Friend Class F77CUP_Cadastro
 		'
 		'lbFilial
 		'
-		Me.lbFilial.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+		Me.lbFilial.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.lbFilial.AutoSize = True
 		Me.lbFilial.BackColor = System.Drawing.SystemColors.Window
-		Me.lbFilial.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lbFilial.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lbFilial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lbFilial.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.lbFilial.Location = New System.Drawing.Point(500, 17)
@@ -1145,7 +1145,7 @@ Partial Friend Class F77CUP_Cadastro
 		'
 		Me.Label5.AutoSize = True
 		Me.Label5.BackColor = System.Drawing.SystemColors.Control
-		Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label5.Location = New System.Drawing.Point(8, 4)
@@ -1158,7 +1158,7 @@ Partial Friend Class F77CUP_Cadastro
 		'
 		Me.Label6.AutoSize = True
 		Me.Label6.BackColor = System.Drawing.SystemColors.Control
-		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label6.Location = New System.Drawing.Point(32, 24)

@@ -525,7 +525,7 @@ Partial Friend Class MDISaude
 		'picSelEmp
 		'
 		Me.picSelEmp.BackColor = System.Drawing.SystemColors.Control
-		Me.picSelEmp.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.picSelEmp.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.picSelEmp.Controls.Add(Me.cbEmpresa)
 		Me.picSelEmp.Controls.Add(Me.cmdFecha)
 		Me.picSelEmp.Controls.Add(Me.Label1)

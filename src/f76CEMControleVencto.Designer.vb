@@ -100,7 +100,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VB6.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VB6.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label96)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -115,7 +115,7 @@ Partial Class f76CEMControleVencto
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.lblTitulo.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -128,7 +128,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Label96.AutoSize = True
         Me.Label96.BackColor = System.Drawing.SystemColors.Control
-        Me.Label96.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label96.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label96.Location = New System.Drawing.Point(28, 24)
@@ -366,7 +366,7 @@ Partial Class f76CEMControleVencto
         Me.Label4.Appearance = VB6.VB6AppearanceConstants.vbFlat
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label4.Location = New System.Drawing.Point(11, 23)
@@ -380,7 +380,7 @@ Partial Class f76CEMControleVencto
         Me.Label1.Appearance = VB6.VB6AppearanceConstants.vbFlat
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Window
-        Me.Label1.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label1.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label1.Location = New System.Drawing.Point(144, 23)
@@ -458,7 +458,7 @@ Partial Class f76CEMControleVencto
         'Label5
         '
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label5.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.Color.Blue
         Me.Label5.Location = New System.Drawing.Point(302, 276)
@@ -471,7 +471,7 @@ Partial Class f76CEMControleVencto
         '
         Me.lblCodFicha.AutoSize = True
         Me.lblCodFicha.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodFicha.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.lblCodFicha.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.lblCodFicha.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodFicha.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblCodFicha.Location = New System.Drawing.Point(197, 276)
@@ -496,7 +496,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(249, 120)
@@ -521,7 +521,7 @@ Partial Class f76CEMControleVencto
         '
         Me.lblCodCargo.AutoSize = True
         Me.lblCodCargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodCargo.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.lblCodCargo.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.lblCodCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodCargo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblCodCargo.Location = New System.Drawing.Point(8, 183)
@@ -534,7 +534,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(6, 95)
@@ -547,7 +547,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Control
-        Me.Label12.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label12.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label12.Location = New System.Drawing.Point(5, 356)
@@ -560,7 +560,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Label22.AutoSize = True
         Me.Label22.BackColor = System.Drawing.SystemColors.Control
-        Me.Label22.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label22.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label22.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label22.Location = New System.Drawing.Point(183, 95)
@@ -585,7 +585,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Control
-        Me.Label11.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label11.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label11.Location = New System.Drawing.Point(224, 183)
@@ -598,7 +598,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Control
-        Me.Label13.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label13.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label13.Location = New System.Drawing.Point(5, 276)
@@ -611,7 +611,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.SystemColors.Control
-        Me.Label14.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label14.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label14.Location = New System.Drawing.Point(113, 276)
@@ -625,7 +625,7 @@ Partial Class f76CEMControleVencto
         Me.Label15.Appearance = VB6.VB6AppearanceConstants.vbFlat
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = System.Drawing.SystemColors.Window
-        Me.Label15.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label15.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label15.Location = New System.Drawing.Point(5, 316)
@@ -638,7 +638,7 @@ Partial Class f76CEMControleVencto
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label10.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(5, 120)

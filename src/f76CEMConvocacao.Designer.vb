@@ -132,7 +132,7 @@ Partial Class f76CEMConvocacao
     Me.Picture1.AutoRedraw = True
     Me.Picture1.AutoSize = True
     Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-    Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.Fixed3D
+    Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
     Me.Picture1.Controls.Add(Me.Label7)
     Me.Picture1.Controls.Add(Me.Label3)
     Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -147,7 +147,7 @@ Partial Class f76CEMConvocacao
     '
     Me.Label7.AutoSize = True
     Me.Label7.BackColor = System.Drawing.SystemColors.Control
-    Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label7.Location = New System.Drawing.Point(8, 4)
@@ -160,7 +160,7 @@ Partial Class f76CEMConvocacao
     '
     Me.Label3.AutoSize = True
     Me.Label3.BackColor = System.Drawing.SystemColors.Control
-    Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label3.Location = New System.Drawing.Point(24, 24)
@@ -254,10 +254,10 @@ Partial Class f76CEMConvocacao
     '
     'Label4
     '
-    Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+    Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
     Me.Label4.AutoSize = True
     Me.Label4.BackColor = System.Drawing.SystemColors.Control
-    Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
     Me.Label4.Location = New System.Drawing.Point(50, 23)
@@ -268,10 +268,10 @@ Partial Class f76CEMConvocacao
     '
     'Label1
     '
-    Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+    Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
     Me.Label1.AutoSize = True
     Me.Label1.BackColor = System.Drawing.SystemColors.Window
-    Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
     Me.Label1.Location = New System.Drawing.Point(223, 23)
@@ -340,7 +340,7 @@ Partial Class f76CEMConvocacao
     'CRMATR1
     '
     Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-    Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.CRMATR1.Location = New System.Drawing.Point(7, 8)
     Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -461,10 +461,10 @@ Partial Class f76CEMConvocacao
     '
     'Label16
     '
-    Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+    Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
     Me.Label16.AutoSize = True
     Me.Label16.BackColor = System.Drawing.SystemColors.Window
-    Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label16.ForeColor = System.Drawing.SystemColors.WindowText
     Me.Label16.Location = New System.Drawing.Point(9, 199)
@@ -489,7 +489,7 @@ Partial Class f76CEMConvocacao
     '
     Me.lblCodFicha.AutoSize = True
     Me.lblCodFicha.BackColor = System.Drawing.SystemColors.Control
-    Me.lblCodFicha.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.lblCodFicha.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.lblCodFicha.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.lblCodFicha.ForeColor = System.Drawing.SystemColors.ControlText
     Me.lblCodFicha.Location = New System.Drawing.Point(161, 152)
@@ -500,10 +500,10 @@ Partial Class f76CEMConvocacao
     '
     'Label15
     '
-    Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+    Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
     Me.Label15.AutoSize = True
     Me.Label15.BackColor = System.Drawing.SystemColors.Window
-    Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label15.ForeColor = System.Drawing.SystemColors.WindowText
     Me.Label15.Location = New System.Drawing.Point(9, 243)
@@ -527,7 +527,7 @@ Partial Class f76CEMConvocacao
     '
     Me.Label13.AutoSize = True
     Me.Label13.BackColor = System.Drawing.SystemColors.Control
-    Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label13.Location = New System.Drawing.Point(9, 152)
@@ -540,7 +540,7 @@ Partial Class f76CEMConvocacao
     '
     Me.Label11.AutoSize = True
     Me.Label11.BackColor = System.Drawing.SystemColors.Control
-    Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label11.Location = New System.Drawing.Point(9, 108)
@@ -653,7 +653,7 @@ Partial Class f76CEMConvocacao
     '
     Me.Label5.AutoSize = True
     Me.Label5.BackColor = System.Drawing.SystemColors.Control
-    Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label5.Location = New System.Drawing.Point(79, 11)
@@ -666,7 +666,7 @@ Partial Class f76CEMConvocacao
     '
     Me.Label2.AutoSize = True
     Me.Label2.BackColor = System.Drawing.SystemColors.Control
-    Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label2.Location = New System.Drawing.Point(25, 36)
@@ -989,7 +989,7 @@ Partial Class f76CEMConvocacao
     '
     Me.Label10.AutoSize = True
     Me.Label10.BackColor = System.Drawing.SystemColors.Control
-    Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label10.Location = New System.Drawing.Point(369, 143)

@@ -101,7 +101,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label96)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -116,7 +116,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -129,7 +129,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Label96.AutoSize = True
         Me.Label96.BackColor = System.Drawing.SystemColors.Control
-        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label96.Location = New System.Drawing.Point(28, 24)
@@ -335,7 +335,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.lblNomeMedico.AutoSize = True
         Me.lblNomeMedico.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeMedico.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblNomeMedico.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblNomeMedico.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeMedico.ForeColor = System.Drawing.Color.Blue
         Me.lblNomeMedico.Location = New System.Drawing.Point(112, 360)
@@ -348,7 +348,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Label34.AutoSize = True
         Me.Label34.BackColor = System.Drawing.SystemColors.Control
-        Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label34.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label34.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label34.Location = New System.Drawing.Point(13, 340)
@@ -361,7 +361,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Label23.AutoSize = True
         Me.Label23.BackColor = System.Drawing.SystemColors.Control
-        Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label23.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label23.Location = New System.Drawing.Point(13, 128)
@@ -374,7 +374,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Label22.AutoSize = True
         Me.Label22.BackColor = System.Drawing.SystemColors.Control
-        Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label22.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label22.Location = New System.Drawing.Point(173, 95)
@@ -387,7 +387,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.lblExibeNome.AutoSize = True
         Me.lblExibeNome.BackColor = System.Drawing.SystemColors.Control
-        Me.lblExibeNome.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblExibeNome.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblExibeNome.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblExibeNome.ForeColor = System.Drawing.Color.Blue
         Me.lblExibeNome.Location = New System.Drawing.Point(135, 147)
@@ -400,7 +400,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(233, 180)
@@ -413,7 +413,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.lblNomeCargo.AutoSize = True
         Me.lblNomeCargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeCargo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblNomeCargo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblNomeCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeCargo.ForeColor = System.Drawing.Color.Blue
         Me.lblNomeCargo.Location = New System.Drawing.Point(139, 268)
@@ -426,7 +426,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.lblCodCargo.AutoSize = True
         Me.lblCodCargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodCargo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblCodCargo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblCodCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodCargo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblCodCargo.Location = New System.Drawing.Point(13, 248)
@@ -439,7 +439,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(13, 95)
@@ -452,7 +452,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.lblDenomExame.AutoSize = True
         Me.lblDenomExame.BackColor = System.Drawing.SystemColors.Control
-        Me.lblDenomExame.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblDenomExame.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblDenomExame.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDenomExame.ForeColor = System.Drawing.Color.Blue
         Me.lblDenomExame.Location = New System.Drawing.Point(135, 319)
@@ -465,7 +465,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Control
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label11.Location = New System.Drawing.Point(13, 300)
@@ -478,7 +478,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Control
-        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label13.Location = New System.Drawing.Point(350, 304)
@@ -491,7 +491,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(13, 180)
@@ -504,7 +504,7 @@ Partial Class f76CEMFichaMedica
         '
         Me.lblNomeLotacao.AutoSize = True
         Me.lblNomeLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblNomeLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblNomeLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeLotacao.ForeColor = System.Drawing.Color.Blue
         Me.lblNomeLotacao.Location = New System.Drawing.Point(16, 221)

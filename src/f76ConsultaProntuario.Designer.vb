@@ -55,7 +55,7 @@ Private Sub InitializeComponent()
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.None
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSNone
         Me.Picture1.Controls.Add(Me.Label5)
         Me.Picture1.Controls.Add(Me.Label4)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -70,7 +70,7 @@ Private Sub InitializeComponent()
         '
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(12, 4)
@@ -83,7 +83,7 @@ Private Sub InitializeComponent()
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(24, 24)

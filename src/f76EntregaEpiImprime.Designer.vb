@@ -115,7 +115,7 @@ Partial Class f76EntregaEpiImprime
                 '
                 Me.Picture1.AutoSize = True
                 Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-                Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+                Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
                 Me.Picture1.Controls.Add(Me.lblTitulo)
                 Me.Picture1.Controls.Add(Me.Label96)
                 Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -130,7 +130,7 @@ Partial Class f76EntregaEpiImprime
                 '
                 Me.lblTitulo.AutoSize = True
                 Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-                Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+                Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
                 Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
                 Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -143,7 +143,7 @@ Partial Class f76EntregaEpiImprime
                 '
                 Me.Label96.AutoSize = True
                 Me.Label96.BackColor = System.Drawing.SystemColors.Control
-                Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+                Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
                 Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
                 Me.Label96.Location = New System.Drawing.Point(28, 24)
@@ -215,10 +215,10 @@ Partial Class f76EntregaEpiImprime
                 '
                 'Label3
                 '
-                Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+                Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
                 Me.Label3.AutoSize = True
                 Me.Label3.BackColor = System.Drawing.SystemColors.Window
-                Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+                Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
                 Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 Me.Label3.ForeColor = System.Drawing.SystemColors.WindowText
                 Me.Label3.Location = New System.Drawing.Point(244, 23)
@@ -229,10 +229,10 @@ Partial Class f76EntregaEpiImprime
                 '
                 'Label4
                 '
-                Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+                Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
                 Me.Label4.AutoSize = True
                 Me.Label4.BackColor = System.Drawing.SystemColors.Window
-                Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+                Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
                 Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
                 Me.Label4.Location = New System.Drawing.Point(31, 23)
@@ -381,7 +381,7 @@ Partial Class f76EntregaEpiImprime
                 'CRMATR1
                 '
                 Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-                Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+                Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
                 Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 Me.CRMATR1.Location = New System.Drawing.Point(3, 88)
                 Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -395,7 +395,7 @@ Partial Class f76EntregaEpiImprime
                 '
                 Me.Label13.AutoSize = True
                 Me.Label13.BackColor = System.Drawing.SystemColors.Control
-                Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+                Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
                 Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
                 Me.Label13.Location = New System.Drawing.Point(8, 487)
@@ -408,7 +408,7 @@ Partial Class f76EntregaEpiImprime
                 '
                 Me.Label2.AutoSize = True
                 Me.Label2.BackColor = System.Drawing.SystemColors.Control
-                Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+                Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
                 Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
                 Me.Label2.Location = New System.Drawing.Point(4, 331)
@@ -421,7 +421,7 @@ Partial Class f76EntregaEpiImprime
                 '
                 Me.Label7.AutoSize = True
                 Me.Label7.BackColor = System.Drawing.SystemColors.Control
-                Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+                Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
                 Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
                 Me.Label7.Location = New System.Drawing.Point(5, 184)

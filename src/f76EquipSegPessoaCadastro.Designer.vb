@@ -77,7 +77,7 @@ Partial Class f76EquipSegPessoaCadastro
         '
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label96)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -92,7 +92,7 @@ Partial Class f76EquipSegPessoaCadastro
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -105,7 +105,7 @@ Partial Class f76EquipSegPessoaCadastro
         '
         Me.Label96.AutoSize = True
         Me.Label96.BackColor = System.Drawing.SystemColors.Control
-        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label96.Location = New System.Drawing.Point(28, 24)
@@ -273,7 +273,7 @@ Partial Class f76EquipSegPessoaCadastro
         'CRMATR1
         '
         Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATR1.Location = New System.Drawing.Point(5, 89)
         Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -286,7 +286,7 @@ Partial Class f76EquipSegPessoaCadastro
         'lblEquip
         '
         Me.lblEquip.BackColor = System.Drawing.SystemColors.Control
-        Me.lblEquip.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+        Me.lblEquip.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblEquip.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblEquip.ForeColor = System.Drawing.Color.Blue
         Me.lblEquip.Location = New System.Drawing.Point(11, 317)
@@ -298,7 +298,7 @@ Partial Class f76EquipSegPessoaCadastro
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(604, 113)

@@ -56,7 +56,7 @@ Partial Class f76EquipSegPessoaEdita
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label5)
         Me.Picture1.Controls.Add(Me.Label4)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

@@ -130,7 +130,7 @@ Partial Class f76EstatisMedic
 		'Picture1
 		'
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.lblTitulo)
 		Me.Picture1.Controls.Add(Me.lblDescricao)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -145,7 +145,7 @@ Partial Class f76EstatisMedic
 		'
 		Me.lblTitulo.AutoSize = True
 		Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-		Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -158,7 +158,7 @@ Partial Class f76EstatisMedic
 		'
 		Me.lblDescricao.AutoSize = True
 		Me.lblDescricao.BackColor = System.Drawing.SystemColors.Control
-		Me.lblDescricao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lblDescricao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lblDescricao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblDescricao.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.lblDescricao.Location = New System.Drawing.Point(32, 24)
@@ -280,7 +280,7 @@ Partial Class f76EstatisMedic
 		'
 		Me.Label3.AutoSize = True
 		Me.Label3.BackColor = System.Drawing.SystemColors.Control
-		Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label3.Location = New System.Drawing.Point(5, 19)
@@ -293,7 +293,7 @@ Partial Class f76EstatisMedic
 		'
 		Me.Denominacao.AutoSize = True
 		Me.Denominacao.BackColor = System.Drawing.SystemColors.Control
-		Me.Denominacao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Denominacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Denominacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Denominacao.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Denominacao.Location = New System.Drawing.Point(116, 19)
@@ -1067,7 +1067,7 @@ Partial Class f76EstatisMedic
 		'lblGlicemia
 		'
 		Me.lblGlicemia.BackColor = System.Drawing.SystemColors.Control
-		Me.lblGlicemia.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblGlicemia.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblGlicemia.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblGlicemia.ForeColor = System.Drawing.Color.Blue
 		Me.lblGlicemia.Location = New System.Drawing.Point(296, 144)
@@ -1078,7 +1078,7 @@ Partial Class f76EstatisMedic
 		'lblColesterol
 		'
 		Me.lblColesterol.BackColor = System.Drawing.SystemColors.Control
-		Me.lblColesterol.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblColesterol.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblColesterol.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblColesterol.ForeColor = System.Drawing.Color.Blue
 		Me.lblColesterol.Location = New System.Drawing.Point(16, 144)
@@ -1089,7 +1089,7 @@ Partial Class f76EstatisMedic
 		'lblTriglicerides
 		'
 		Me.lblTriglicerides.BackColor = System.Drawing.SystemColors.Control
-		Me.lblTriglicerides.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblTriglicerides.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblTriglicerides.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblTriglicerides.ForeColor = System.Drawing.Color.Blue
 		Me.lblTriglicerides.Location = New System.Drawing.Point(296, 64)
@@ -1100,7 +1100,7 @@ Partial Class f76EstatisMedic
 		'lblTabagismo
 		'
 		Me.lblTabagismo.BackColor = System.Drawing.SystemColors.Control
-		Me.lblTabagismo.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblTabagismo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblTabagismo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblTabagismo.ForeColor = System.Drawing.Color.Blue
 		Me.lblTabagismo.Location = New System.Drawing.Point(16, 64)

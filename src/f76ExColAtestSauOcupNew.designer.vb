@@ -47,7 +47,7 @@ Partial Class f76ExColAtestSauOcupNew
         '
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label96)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -62,7 +62,7 @@ Partial Class f76ExColAtestSauOcupNew
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(16, 4)
@@ -75,7 +75,7 @@ Partial Class f76ExColAtestSauOcupNew
         '
         Me.Label96.AutoSize = True
         Me.Label96.BackColor = System.Drawing.SystemColors.Control
-        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label96.Location = New System.Drawing.Point(28, 24)
@@ -152,7 +152,7 @@ Partial Class f76ExColAtestSauOcupNew
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 198)
@@ -165,7 +165,7 @@ Partial Class f76ExColAtestSauOcupNew
         '
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(12, 170)
@@ -178,7 +178,7 @@ Partial Class f76ExColAtestSauOcupNew
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(12, 152)
@@ -192,7 +192,7 @@ Partial Class f76ExColAtestSauOcupNew
         '
         Me.lblDenomExame.AutoSize = True
         Me.lblDenomExame.BackColor = System.Drawing.SystemColors.Control
-        Me.lblDenomExame.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.lblDenomExame.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblDenomExame.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDenomExame.ForeColor = System.Drawing.Color.Blue
         Me.lblDenomExame.Location = New System.Drawing.Point(110, 116)
@@ -205,7 +205,7 @@ Partial Class f76ExColAtestSauOcupNew
         '
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Control
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label11.Location = New System.Drawing.Point(13, 96)
@@ -218,7 +218,7 @@ Partial Class f76ExColAtestSauOcupNew
         '
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Control
-        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label13.Location = New System.Drawing.Point(362, 96)

@@ -62,7 +62,7 @@ Me.SuspendLayout()
 Me.Picture1.AutoRedraw = True
 Me.Picture1.AutoSize = True
 Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 Me.Picture1.Controls.Add(Me.Label6)
 Me.Picture1.Controls.Add(Me.Label8)
 Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -77,7 +77,7 @@ Me.Picture1.TabIndex = 17
 '
 Me.Label6.AutoSize = True
 Me.Label6.BackColor = System.Drawing.SystemColors.Control
-Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
 Me.Label6.Location = New System.Drawing.Point(8, 4)
@@ -90,7 +90,7 @@ Me.Label6.Text = "Informações Exame Ocupacional"
 '
 Me.Label8.AutoSize = True
 Me.Label8.BackColor = System.Drawing.SystemColors.Control
-Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
 Me.Label8.Location = New System.Drawing.Point(24, 24)
@@ -137,7 +137,7 @@ Me.txRsc1e2.TabIndex = 4
 '
 Me.Label5.AutoSize = True
 Me.Label5.BackColor = System.Drawing.SystemColors.Control
-Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
 Me.Label5.Location = New System.Drawing.Point(12, 44)
@@ -150,7 +150,7 @@ Me.Label5.Text = "Empresa de Grau de Risco 3 e 4"
 '
 Me.Label7.AutoSize = True
 Me.Label7.BackColor = System.Drawing.SystemColors.Control
-Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
 Me.Label7.Location = New System.Drawing.Point(12, 20)
@@ -186,7 +186,7 @@ Me.txRetorno.TabIndex = 3
 '
 Me.Label4.AutoSize = True
 Me.Label4.BackColor = System.Drawing.SystemColors.Control
-Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 Me.Label4.Location = New System.Drawing.Point(12, 20)
@@ -244,7 +244,7 @@ Me.txMenor18.TabIndex = 0
 '
 Me.Label2.AutoSize = True
 Me.Label2.BackColor = System.Drawing.SystemColors.Control
-Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 Me.Label2.Location = New System.Drawing.Point(16, 67)
@@ -257,7 +257,7 @@ Me.Label2.Text = "Colaboradores acima de 45 anos"
 '
 Me.Label1.AutoSize = True
 Me.Label1.BackColor = System.Drawing.SystemColors.Control
-Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 Me.Label1.Location = New System.Drawing.Point(16, 43)
@@ -270,7 +270,7 @@ Me.Label1.Text = "Colaboradores entre 18 e 45 anos"
 '
 Me.Label3.AutoSize = True
 Me.Label3.BackColor = System.Drawing.SystemColors.Control
-Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 Me.Label3.Location = New System.Drawing.Point(16, 19)
@@ -293,7 +293,7 @@ Me.CRTBAR1.TabIndex = 20
 'lbDenominacao
 '
 Me.lbDenominacao.BackColor = System.Drawing.SystemColors.Control
-Me.lbDenominacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+Me.lbDenominacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 Me.lbDenominacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.lbDenominacao.ForeColor = System.Drawing.Color.Blue
 Me.lbDenominacao.Location = New System.Drawing.Point(12, 108)
@@ -305,7 +305,7 @@ Me.lbDenominacao.TabIndex = 7
 '
 Me.Label13.AutoSize = True
 Me.Label13.BackColor = System.Drawing.SystemColors.Control
-Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
 Me.Label13.Location = New System.Drawing.Point(9, 92)

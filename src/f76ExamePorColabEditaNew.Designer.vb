@@ -529,7 +529,7 @@ Partial Class f76ExamePorColabEditaNew
         '
         'Label3
         '
-        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Window
         Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -543,7 +543,7 @@ Partial Class f76ExamePorColabEditaNew
         '
         'Label5
         '
-        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Window
         Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -557,7 +557,7 @@ Partial Class f76ExamePorColabEditaNew
         '
         'Label6
         '
-        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
         Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -571,7 +571,7 @@ Partial Class f76ExamePorColabEditaNew
         '
         'Label9
         '
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
         Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1238,7 +1238,7 @@ Partial Class f76ExamePorColabEditaNew
         '
         'Label15
         '
-        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = System.Drawing.SystemColors.Window
         Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1300,7 +1300,7 @@ Partial Class f76ExamePorColabEditaNew
         '
         'Label45
         '
-        Me.Label45.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label45.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label45.AutoSize = True
         Me.Label45.BackColor = System.Drawing.SystemColors.Window
         Me.Label45.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1314,7 +1314,7 @@ Partial Class f76ExamePorColabEditaNew
         '
         'Label46
         '
-        Me.Label46.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label46.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label46.AutoSize = True
         Me.Label46.BackColor = System.Drawing.SystemColors.Window
         Me.Label46.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -99,7 +99,7 @@ Partial Friend Class f76ExamePorColaboradorImprime
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
-        Me.Label6.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6BackStyleTransparent
+        Me.Label6.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(132, 24)
@@ -112,7 +112,7 @@ Partial Friend Class f76ExamePorColaboradorImprime
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6BackStyleTransparent
+        Me.Label1.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(12, 24)
@@ -125,7 +125,7 @@ Partial Friend Class f76ExamePorColaboradorImprime
         '
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = Global.VBLibrary.VB6BorderStyleConstants.VB6BorderStyleFixedSingle
+        Me.Picture1.BorderStyle = Global.VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label96)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -140,7 +140,7 @@ Partial Friend Class f76ExamePorColaboradorImprime
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6BackStyleTransparent
+        Me.lblTitulo.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -153,7 +153,7 @@ Partial Friend Class f76ExamePorColaboradorImprime
         '
         Me.Label96.AutoSize = True
         Me.Label96.BackColor = System.Drawing.SystemColors.Control
-        Me.Label96.BackStyle = Global.VBLibrary.VB6BackStyleConstants.VB6BackStyleTransparent
+        Me.Label96.BackStyle = Global.VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label96.Location = New System.Drawing.Point(26, 24)

@@ -73,7 +73,7 @@ Partial Class f76FAEstrFichaAval
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VB6.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VB6.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label3)
         Me.Picture1.Controls.Add(Me.Label2)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -88,7 +88,7 @@ Partial Class f76FAEstrFichaAval
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label3.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(8, 4)
@@ -101,7 +101,7 @@ Partial Class f76FAEstrFichaAval
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(24, 24)
@@ -376,7 +376,7 @@ Partial Class f76FAEstrFichaAval
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label1.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(9, 20)
@@ -389,7 +389,7 @@ Partial Class f76FAEstrFichaAval
         '
         Me.Denominação.AutoSize = True
         Me.Denominação.BackColor = System.Drawing.SystemColors.Control
-        Me.Denominação.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Denominação.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Denominação.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Denominação.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Denominação.Location = New System.Drawing.Point(101, 20)
@@ -414,7 +414,7 @@ Partial Class f76FAEstrFichaAval
         '
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
-        Me.Label8.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label8.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label8.Location = New System.Drawing.Point(9, 60)
@@ -439,7 +439,7 @@ Partial Class f76FAEstrFichaAval
         '
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Control
-        Me.Label9.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label9.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label9.Location = New System.Drawing.Point(9, 100)
@@ -464,7 +464,7 @@ Partial Class f76FAEstrFichaAval
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VB6.VB6BackStyleConstants.Transparent
+        Me.Label10.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(9, 140)

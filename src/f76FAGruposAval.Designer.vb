@@ -256,7 +256,7 @@ Partial Class f76FAGruposAval
         '
         'Label3
         '
-        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Window
         Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -270,7 +270,7 @@ Partial Class f76FAGruposAval
         '
         'Label2
         '
-        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Window
         Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

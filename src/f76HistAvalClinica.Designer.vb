@@ -55,7 +55,7 @@
 		'
 		Me.Picture1.AutoSize = True
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.lblTitulo)
 		Me.Picture1.Controls.Add(Me.Label96)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -70,7 +70,7 @@
 		'
 		Me.lblTitulo.AutoSize = True
 		Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-		Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -83,7 +83,7 @@
 		'
 		Me.Label96.AutoSize = True
 		Me.Label96.BackColor = System.Drawing.SystemColors.Control
-		Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label96.Location = New System.Drawing.Point(28, 24)
@@ -95,7 +95,7 @@
 		'CRMATR1
 		'
 		Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-		Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.CRMATR1.Location = New System.Drawing.Point(7, 91)
 		Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -175,10 +175,10 @@
 		'
 		'Label1
 		'
-		Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.FlatControl
+		Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label1.AutoSize = True
 		Me.Label1.BackColor = System.Drawing.SystemColors.Control
-		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label1.Location = New System.Drawing.Point(232, 20)
@@ -189,10 +189,10 @@
 		'
 		'Label4
 		'
-		Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.FlatControl
+		Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label4.AutoSize = True
 		Me.Label4.BackColor = System.Drawing.SystemColors.Window
-		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label4.Location = New System.Drawing.Point(36, 20)

@@ -317,7 +317,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 		'
 		Me.lblTitulo.AutoSize = True
 		Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-		Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbBSTransparent
+		Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -330,7 +330,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 		'
 		Me.Label61.AutoSize = True
 		Me.Label61.BackColor = System.Drawing.SystemColors.Control
-		Me.Label61.BackStyle = VBLibrary.VB6BackStyleConstants.vbBSTransparent
+		Me.Label61.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label61.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label61.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label61.Location = New System.Drawing.Point(20, 24)
@@ -432,7 +432,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 		Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label4.AutoSize = True
 		Me.Label4.BackColor = System.Drawing.SystemColors.Window
-		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbBSTransparent
+		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label4.Location = New System.Drawing.Point(188, 12)
@@ -446,7 +446,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 		Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label6.AutoSize = True
 		Me.Label6.BackColor = System.Drawing.SystemColors.Window
-		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbBSTransparent
+		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label6.Location = New System.Drawing.Point(101, 52)
@@ -460,7 +460,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 		Me.Label23.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label23.AutoSize = True
 		Me.Label23.BackColor = System.Drawing.SystemColors.Window
-		Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vbBSTransparent
+		Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label23.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label23.Location = New System.Drawing.Point(101, 12)
@@ -474,7 +474,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 		Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label1.AutoSize = True
 		Me.Label1.BackColor = System.Drawing.SystemColors.Window
-		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbBSTransparent
+		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label1.Location = New System.Drawing.Point(9, 12)
@@ -488,7 +488,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 		Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label5.AutoSize = True
 		Me.Label5.BackColor = System.Drawing.SystemColors.Window
-		Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbBSTransparent
+		Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label5.Location = New System.Drawing.Point(9, 52)
@@ -756,7 +756,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 		Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label15.AutoSize = True
 		Me.Label15.BackColor = System.Drawing.SystemColors.Window
-		Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbBSTransparent
+		Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label15.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label15.Location = New System.Drawing.Point(7, 17)
@@ -835,7 +835,7 @@ Partial Friend Class f76HistoricoAfastComplemento
 		'
 		Me.Label26.AutoSize = True
 		Me.Label26.BackColor = System.Drawing.SystemColors.Control
-		Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.vbBSTransparent
+		Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label26.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label26.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label26.Location = New System.Drawing.Point(54, 20)

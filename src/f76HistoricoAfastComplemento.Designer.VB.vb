@@ -108,7 +108,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label71.AutoSize = true
         Me.Label71.BackColor = System.Drawing.SystemColors.Control
-        Me.Label71.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label71.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label71.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label71.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label71.Location = New System.Drawing.Point(273, 235)
@@ -121,7 +121,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label42.AutoSize = true
         Me.Label42.BackColor = System.Drawing.SystemColors.Control
-        Me.Label42.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label42.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label42.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label42.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label42.Location = New System.Drawing.Point(117, 235)
@@ -134,7 +134,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label43.AutoSize = true
         Me.Label43.BackColor = System.Drawing.SystemColors.Control
-        Me.Label43.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label43.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label43.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label43.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label43.Location = New System.Drawing.Point(449, 235)
@@ -145,10 +145,10 @@ Partial Class f76HistoricoAfastComplemento
         '
         'Label44
         '
-        Me.Label44.Appearance = VBLibrary.VB6AppearanceConstants.ccFlat
+        Me.Label44.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label44.AutoSize = true
         Me.Label44.BackColor = System.Drawing.SystemColors.Control
-        Me.Label44.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label44.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label44.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label44.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label44.Location = New System.Drawing.Point(9, 235)
@@ -161,7 +161,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label45.AutoSize = true
         Me.Label45.BackColor = System.Drawing.SystemColors.Control
-        Me.Label45.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label45.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label45.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label45.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label45.Location = New System.Drawing.Point(9, 192)
@@ -174,7 +174,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label46.AutoSize = true
         Me.Label46.BackColor = System.Drawing.SystemColors.Control
-        Me.Label46.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label46.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label46.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label46.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label46.Location = New System.Drawing.Point(9, 148)
@@ -187,7 +187,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label47.AutoSize = true
         Me.Label47.BackColor = System.Drawing.SystemColors.Control
-        Me.Label47.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label47.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label47.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label47.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label47.Location = New System.Drawing.Point(197, 107)
@@ -200,7 +200,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label48.AutoSize = true
         Me.Label48.BackColor = System.Drawing.SystemColors.Control
-        Me.Label48.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label48.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label48.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label48.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label48.Location = New System.Drawing.Point(9, 106)
@@ -213,7 +213,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label49.AutoSize = true
         Me.Label49.BackColor = System.Drawing.SystemColors.Control
-        Me.Label49.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label49.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label49.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label49.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label49.Location = New System.Drawing.Point(9, 61)
@@ -226,7 +226,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label50.AutoSize = true
         Me.Label50.BackColor = System.Drawing.SystemColors.Control
-        Me.Label50.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label50.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label50.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label50.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label50.Location = New System.Drawing.Point(9, 17)
@@ -427,7 +427,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label72.AutoSize = true
         Me.Label72.BackColor = System.Drawing.SystemColors.Control
-        Me.Label72.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label72.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label72.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label72.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label72.Location = New System.Drawing.Point(273, 235)
@@ -440,7 +440,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label51.AutoSize = true
         Me.Label51.BackColor = System.Drawing.SystemColors.Control
-        Me.Label51.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label51.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label51.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label51.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label51.Location = New System.Drawing.Point(117, 235)
@@ -453,7 +453,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label52.AutoSize = true
         Me.Label52.BackColor = System.Drawing.SystemColors.Control
-        Me.Label52.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label52.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label52.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label52.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label52.Location = New System.Drawing.Point(449, 235)
@@ -464,10 +464,10 @@ Partial Class f76HistoricoAfastComplemento
         '
         'Label53
         '
-        Me.Label53.Appearance = VBLibrary.VB6AppearanceConstants.ccFlat
+        Me.Label53.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label53.AutoSize = true
         Me.Label53.BackColor = System.Drawing.SystemColors.Control
-        Me.Label53.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label53.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label53.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label53.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label53.Location = New System.Drawing.Point(9, 235)
@@ -480,7 +480,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label54.AutoSize = true
         Me.Label54.BackColor = System.Drawing.SystemColors.Control
-        Me.Label54.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label54.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label54.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label54.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label54.Location = New System.Drawing.Point(9, 192)
@@ -493,7 +493,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label55.AutoSize = true
         Me.Label55.BackColor = System.Drawing.SystemColors.Control
-        Me.Label55.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label55.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label55.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label55.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label55.Location = New System.Drawing.Point(9, 148)
@@ -506,7 +506,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label56.AutoSize = true
         Me.Label56.BackColor = System.Drawing.SystemColors.Control
-        Me.Label56.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label56.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label56.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label56.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label56.Location = New System.Drawing.Point(197, 107)
@@ -519,7 +519,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label57.AutoSize = true
         Me.Label57.BackColor = System.Drawing.SystemColors.Control
-        Me.Label57.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label57.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label57.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label57.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label57.Location = New System.Drawing.Point(9, 106)
@@ -532,7 +532,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label58.AutoSize = true
         Me.Label58.BackColor = System.Drawing.SystemColors.Control
-        Me.Label58.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label58.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label58.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label58.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label58.Location = New System.Drawing.Point(9, 61)
@@ -545,7 +545,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label59.AutoSize = true
         Me.Label59.BackColor = System.Drawing.SystemColors.Control
-        Me.Label59.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label59.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label59.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label59.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label59.Location = New System.Drawing.Point(9, 17)
@@ -697,7 +697,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label64.AutoSize = true
         Me.Label64.BackColor = System.Drawing.SystemColors.Control
-        Me.Label64.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label64.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label64.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label64.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label64.Location = New System.Drawing.Point(17, 148)
@@ -710,7 +710,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label63.AutoSize = true
         Me.Label63.BackColor = System.Drawing.SystemColors.Control
-        Me.Label63.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label63.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label63.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label63.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label63.Location = New System.Drawing.Point(17, 76)
@@ -723,7 +723,7 @@ Partial Class f76HistoricoAfastComplemento
         '
         Me.Label62.AutoSize = true
         Me.Label62.BackColor = System.Drawing.SystemColors.Control
-        Me.Label62.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label62.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label62.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label62.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label62.Location = New System.Drawing.Point(17, 8)

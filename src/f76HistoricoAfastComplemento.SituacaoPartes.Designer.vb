@@ -44,7 +44,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.Label70.Size = New System.Drawing.Size(113, 13)
         Me.Label70.TabIndex = 154
         Me.Label70.Text = "Cód. Município (IBGE)"
-        Me.Label69.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label69.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label69.AutoSize = True
         Me.Label69.BackColor = System.Drawing.SystemColors.Window
         Me.Label69.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -55,7 +55,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.Label69.Size = New System.Drawing.Size(26, 13)
         Me.Label69.TabIndex = 153
         Me.Label69.Text = "Cep"
-        Me.Label68.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label68.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label68.AutoSize = True
         Me.Label68.BackColor = System.Drawing.SystemColors.Window
         Me.Label68.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -66,7 +66,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.Label68.Size = New System.Drawing.Size(34, 13)
         Me.Label68.TabIndex = 152
         Me.Label68.Text = "Bairro"
-        Me.Label67.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label67.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label67.AutoSize = True
         Me.Label67.BackColor = System.Drawing.SystemColors.Window
         Me.Label67.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -77,7 +77,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.Label67.Size = New System.Drawing.Size(71, 13)
         Me.Label67.TabIndex = 151
         Me.Label67.Text = "Complemento"
-        Me.Label65.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label65.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label65.AutoSize = True
         Me.Label65.BackColor = System.Drawing.SystemColors.Window
         Me.Label65.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -88,7 +88,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.Label65.Size = New System.Drawing.Size(44, 13)
         Me.Label65.TabIndex = 150
         Me.Label65.Text = "Número"
-        Me.Label38.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label38.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label38.AutoSize = True
         Me.Label38.BackColor = System.Drawing.SystemColors.Window
         Me.Label38.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -118,7 +118,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.lblEspecifLocal.Size = New System.Drawing.Size(359, 13)
         Me.lblEspecifLocal.TabIndex = 95
         Me.lblEspecifLocal.Text = "lblEspecifLocal"
-        Me.Label25.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label25.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label25.AutoSize = True
         Me.Label25.BackColor = System.Drawing.SystemColors.Window
         Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -139,7 +139,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.Label24.Size = New System.Drawing.Size(54, 13)
         Me.Label24.TabIndex = 92
         Me.Label24.Text = "Município"
-        Me.Label22.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label22.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label22.AutoSize = True
         Me.Label22.BackColor = System.Drawing.SystemColors.Window
         Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -169,7 +169,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.lblLocalAcidente.Size = New System.Drawing.Size(474, 13)
         Me.lblLocalAcidente.TabIndex = 88
         Me.lblLocalAcidente.Text = "lblLocalAcidente"
-        Me.Label17.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label17.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label17.AutoSize = True
         Me.Label17.BackColor = System.Drawing.SystemColors.Window
         Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -371,7 +371,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.Label39.Size = New System.Drawing.Size(65, 13)
         Me.Label39.TabIndex = 254
         Me.Label39.Text = "Observação"
-        Me.Label66.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label66.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label66.AutoSize = True
         Me.Label66.BackColor = System.Drawing.SystemColors.Window
         Me.Label66.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -401,7 +401,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.lblGrav.Size = New System.Drawing.Size(56, 13)
         Me.lblGrav.TabIndex = 108
         Me.lblGrav.Text = "Gravidade"
-        Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label16.AutoSize = True
         Me.Label16.BackColor = System.Drawing.SystemColors.Window
         Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -430,7 +430,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.lblAcid.Size = New System.Drawing.Size(379, 14)
         Me.lblAcid.TabIndex = 104
         Me.lblAcid.Text = "Acid Trab"
-        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
         Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent
@@ -441,7 +441,7 @@ Partial Class f76HistoricoAfastComplemento
         Me.Label10.Size = New System.Drawing.Size(100, 13)
         Me.Label10.TabIndex = 103
         Me.Label10.Text = "Tipo Acid. Trabalho"
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.VbAppearanceFlat
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
         Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.VbTransparent

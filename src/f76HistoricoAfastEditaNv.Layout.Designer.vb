@@ -477,7 +477,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'lblDataParto
         '
-        Me.lblDataParto.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.lblDataParto.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblDataParto.AutoSize = True
         Me.lblDataParto.BackColor = System.Drawing.SystemColors.Window
         Me.lblDataParto.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -513,7 +513,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'lblCodCID
         '
-        Me.lblCodCID.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.lblCodCID.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblCodCID.AutoSize = True
         Me.lblCodCID.BackColor = System.Drawing.SystemColors.Window
         Me.lblCodCID.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -614,7 +614,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label4
         '
-        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Window
         Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -628,7 +628,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label3
         '
-        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Window
         Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -642,7 +642,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label2
         '
-        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Window
         Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -656,7 +656,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label1
         '
-        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Window
         Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -774,7 +774,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label5
         '
-        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Window
         Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -825,7 +825,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'lblHorasAfastamento
         '
-        Me.lblHorasAfastamento.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.lblHorasAfastamento.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblHorasAfastamento.AutoSize = True
         Me.lblHorasAfastamento.BackColor = System.Drawing.SystemColors.Window
         Me.lblHorasAfastamento.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -839,7 +839,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'lblMinutosAfastamento
         '
-        Me.lblMinutosAfastamento.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.lblMinutosAfastamento.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblMinutosAfastamento.AutoSize = True
         Me.lblMinutosAfastamento.BackColor = System.Drawing.SystemColors.Window
         Me.lblMinutosAfastamento.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -853,7 +853,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label21
         '
-        Me.Label21.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label21.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label21.AutoSize = True
         Me.Label21.BackColor = System.Drawing.SystemColors.Control
         Me.Label21.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -895,7 +895,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label13
         '
-        Me.Label13.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label13.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Window
         Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1017,7 +1017,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label15
         '
-        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = System.Drawing.SystemColors.Window
         Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1031,7 +1031,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label9
         '
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Control
         Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1045,7 +1045,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label7
         '
-        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
         Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1143,7 +1143,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label16
         '
-        Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label16.AutoSize = True
         Me.Label16.BackColor = System.Drawing.SystemColors.Window
         Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1157,7 +1157,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label14
         '
-        Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.SystemColors.Window
         Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1171,7 +1171,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label12
         '
-        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Window
         Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1185,7 +1185,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label10
         '
-        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
         Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1262,7 +1262,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label30
         '
-        Me.Label30.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label30.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label30.AutoSize = True
         Me.Label30.BackColor = System.Drawing.SystemColors.Window
         Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1276,7 +1276,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label29
         '
-        Me.Label29.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label29.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label29.AutoSize = True
         Me.Label29.BackColor = System.Drawing.SystemColors.Window
         Me.Label29.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1290,7 +1290,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label28
         '
-        Me.Label28.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label28.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label28.AutoSize = True
         Me.Label28.BackColor = System.Drawing.SystemColors.Window
         Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1304,7 +1304,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'lblPerLicMat
         '
-        Me.lblPerLicMat.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.lblPerLicMat.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblPerLicMat.BackColor = System.Drawing.SystemColors.Window
         Me.lblPerLicMat.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblPerLicMat.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1318,7 +1318,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label17
         '
-        Me.Label17.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label17.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label17.BackColor = System.Drawing.SystemColors.Window
         Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1343,7 +1343,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label6
         '
-        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
         Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1357,7 +1357,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label8
         '
-        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Window
         Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1577,7 +1577,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label25
         '
-        Me.Label25.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label25.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label25.AutoSize = True
         Me.Label25.BackColor = System.Drawing.SystemColors.Window
         Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1696,7 +1696,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label79
         '
-        Me.Label79.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label79.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label79.BackColor = System.Drawing.SystemColors.Window
         Me.Label79.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label79.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1805,7 +1805,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label23
         '
-        Me.Label23.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label23.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label23.AutoSize = True
         Me.Label23.BackColor = System.Drawing.SystemColors.Window
         Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -1913,7 +1913,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'VB6Label1
         '
-        Me.VB6Label1.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.VB6Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.VB6Label1.AutoSize = True
         Me.VB6Label1.BackColor = System.Drawing.SystemColors.Window
         Me.VB6Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -2010,7 +2010,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label27
         '
-        Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label27.AutoSize = True
         Me.Label27.BackColor = System.Drawing.SystemColors.Window
         Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -2024,7 +2024,7 @@ Partial Class f76HistoricoAfastEditaNv
         '
         'Label26
         '
-        Me.Label26.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label26.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label26.AutoSize = True
         Me.Label26.BackColor = System.Drawing.SystemColors.Window
         Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -178,7 +178,7 @@ Partial Friend Class f76HistoricoAfastImp
         '
         'Label1
         '
-        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
         Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -192,7 +192,7 @@ Partial Friend Class f76HistoricoAfastImp
         '
         'Label4
         '
-        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Window
         Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

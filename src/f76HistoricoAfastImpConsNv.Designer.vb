@@ -97,10 +97,10 @@ Partial Class f76HistoricoAfastImpConsNv
     '
     'Label6
     '
-    Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+    Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
     Me.Label6.AutoSize = True
     Me.Label6.BackColor = System.Drawing.SystemColors.Window
-    Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+    Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
     Me.Label6.Location = New System.Drawing.Point(12, 20)
@@ -113,7 +113,7 @@ Partial Class f76HistoricoAfastImpConsNv
     '
     Me.Picture1.AutoSize = True
     Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-    Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6Single
+    Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
     Me.Picture1.Controls.Add(Me.lblTitulo)
     Me.Picture1.Controls.Add(Me.Label96)
     Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -128,7 +128,7 @@ Partial Class f76HistoricoAfastImpConsNv
     '
     Me.lblTitulo.AutoSize = True
     Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-    Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+    Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
     Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -141,7 +141,7 @@ Partial Class f76HistoricoAfastImpConsNv
     '
     Me.Label96.AutoSize = True
     Me.Label96.BackColor = System.Drawing.SystemColors.Control
-    Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+    Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label96.Location = New System.Drawing.Point(28, 24)

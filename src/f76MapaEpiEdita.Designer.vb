@@ -75,7 +75,7 @@ Partial Class f76MapaEpiEdita
     Me.Picture1.AutoRedraw = True
     Me.Picture1.AutoSize = True
     Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-    Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+    Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
     Me.Picture1.Controls.Add(Me.Label3)
     Me.Picture1.Controls.Add(Me.Label4)
     Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -90,7 +90,7 @@ Partial Class f76MapaEpiEdita
     '
     Me.Label3.AutoSize = True
     Me.Label3.BackColor = System.Drawing.SystemColors.Control
-    Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label3.Location = New System.Drawing.Point(8, 4)
@@ -103,7 +103,7 @@ Partial Class f76MapaEpiEdita
     '
     Me.Label4.AutoSize = True
     Me.Label4.BackColor = System.Drawing.SystemColors.Control
-    Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label4.Location = New System.Drawing.Point(24, 24)
@@ -297,7 +297,7 @@ Partial Class f76MapaEpiEdita
     Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
     Me.Label14.AutoSize = True
     Me.Label14.BackColor = System.Drawing.SystemColors.Window
-    Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label14.ForeColor = System.Drawing.SystemColors.WindowText
     Me.Label14.Location = New System.Drawing.Point(63, 115)
@@ -321,7 +321,7 @@ Partial Class f76MapaEpiEdita
     '
     Me.lblNomeCargo.AutoSize = True
     Me.lblNomeCargo.BackColor = System.Drawing.SystemColors.Control
-    Me.lblNomeCargo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.lblNomeCargo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.lblNomeCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.lblNomeCargo.ForeColor = System.Drawing.Color.Blue
     Me.lblNomeCargo.Location = New System.Drawing.Point(180, 64)
@@ -334,7 +334,7 @@ Partial Class f76MapaEpiEdita
     '
     Me.lblCodCargo.AutoSize = True
     Me.lblCodCargo.BackColor = System.Drawing.SystemColors.Control
-    Me.lblCodCargo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.lblCodCargo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.lblCodCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.lblCodCargo.ForeColor = System.Drawing.SystemColors.ControlText
     Me.lblCodCargo.Location = New System.Drawing.Point(178, 83)
@@ -347,7 +347,7 @@ Partial Class f76MapaEpiEdita
     '
     Me.lblNomeLotacao.AutoSize = True
     Me.lblNomeLotacao.BackColor = System.Drawing.SystemColors.Control
-    Me.lblNomeLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.lblNomeLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.lblNomeLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.lblNomeLotacao.ForeColor = System.Drawing.Color.Blue
     Me.lblNomeLotacao.Location = New System.Drawing.Point(276, 32)
@@ -360,7 +360,7 @@ Partial Class f76MapaEpiEdita
     '
     Me.Label7.AutoSize = True
     Me.Label7.BackColor = System.Drawing.SystemColors.Control
-    Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label7.Location = New System.Drawing.Point(5, 12)
@@ -373,7 +373,7 @@ Partial Class f76MapaEpiEdita
     '
     Me.Label6.AutoSize = True
     Me.Label6.BackColor = System.Drawing.SystemColors.Control
-    Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label6.Location = New System.Drawing.Point(105, 12)
@@ -386,7 +386,7 @@ Partial Class f76MapaEpiEdita
     '
     Me.Label8.AutoSize = True
     Me.Label8.BackColor = System.Drawing.SystemColors.Control
-    Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
     Me.Label8.Location = New System.Drawing.Point(5, 143)
@@ -399,7 +399,7 @@ Partial Class f76MapaEpiEdita
     '
     Me.lblNomeEquipamento.AutoSize = True
     Me.lblNomeEquipamento.BackColor = System.Drawing.SystemColors.Control
-    Me.lblNomeEquipamento.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+    Me.lblNomeEquipamento.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
     Me.lblNomeEquipamento.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.lblNomeEquipamento.ForeColor = System.Drawing.Color.Blue
     Me.lblNomeEquipamento.Location = New System.Drawing.Point(268, 144)

@@ -180,7 +180,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(5, 12)
@@ -236,7 +236,7 @@ Partial Class f76MapaExameEdita
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.Fixed3D
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label31)
         Me.Picture1.Controls.Add(Me.Label30)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -251,7 +251,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label31.AutoSize = True
         Me.Label31.BackColor = System.Drawing.SystemColors.Control
-        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label31.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label31.Location = New System.Drawing.Point(8, 4)
@@ -264,7 +264,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label30.AutoSize = True
         Me.Label30.BackColor = System.Drawing.SystemColors.Control
-        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label30.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label30.Location = New System.Drawing.Point(24, 24)
@@ -344,7 +344,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Control
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label11.Location = New System.Drawing.Point(8, 27)
@@ -483,7 +483,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Control
-        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label13.Location = New System.Drawing.Point(338, 23)
@@ -496,7 +496,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Control
-        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label12.Location = New System.Drawing.Point(181, 23)
@@ -509,7 +509,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(11, 23)
@@ -623,7 +623,7 @@ Partial Class f76MapaExameEdita
         '
         Me.lblPeriodicidade.AutoSize = True
         Me.lblPeriodicidade.BackColor = System.Drawing.SystemColors.Control
-        Me.lblPeriodicidade.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblPeriodicidade.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblPeriodicidade.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPeriodicidade.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblPeriodicidade.Location = New System.Drawing.Point(9, 12)
@@ -708,7 +708,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(16, 17)
@@ -721,7 +721,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(24, 37)
@@ -734,7 +734,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(28, 60)
@@ -770,7 +770,7 @@ Partial Class f76MapaExameEdita
         'Label4
         '
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(10, 35)
@@ -819,7 +819,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(15, 23)
@@ -832,7 +832,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Control
-        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label9.Location = New System.Drawing.Point(353, 23)
@@ -933,7 +933,7 @@ Partial Class f76MapaExameEdita
         '
         Me.lblNomeExame.AutoSize = True
         Me.lblNomeExame.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeExame.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblNomeExame.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblNomeExame.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeExame.ForeColor = System.Drawing.Color.Blue
         Me.lblNomeExame.Location = New System.Drawing.Point(232, 204)
@@ -946,7 +946,7 @@ Partial Class f76MapaExameEdita
         '
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
-        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label8.Location = New System.Drawing.Point(6, 202)
@@ -959,7 +959,7 @@ Partial Class f76MapaExameEdita
         '
         Me.lblCodLotacao.AutoSize = True
         Me.lblCodLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblCodLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblCodLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodLotacao.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblCodLotacao.Location = New System.Drawing.Point(254, 112)
@@ -983,7 +983,7 @@ Partial Class f76MapaExameEdita
         '
         Me.lblCodCargo.AutoSize = True
         Me.lblCodCargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodCargo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblCodCargo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblCodCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodCargo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblCodCargo.Location = New System.Drawing.Point(309, 152)

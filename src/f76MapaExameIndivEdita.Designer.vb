@@ -145,7 +145,7 @@ Partial Friend Class f76MapaExameIndivEdita
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBorderStyleFixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label6)
         Me.Picture1.Controls.Add(Me.Label7)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

@@ -92,7 +92,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label96)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -107,7 +107,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -120,7 +120,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.Label96.AutoSize = True
         Me.Label96.BackColor = System.Drawing.SystemColors.Control
-        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label96.Location = New System.Drawing.Point(28, 24)
@@ -332,7 +332,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.Label23.AutoSize = True
         Me.Label23.BackColor = System.Drawing.SystemColors.Control
-        Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label23.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label23.Location = New System.Drawing.Point(13, 128)
@@ -345,7 +345,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.Label22.AutoSize = True
         Me.Label22.BackColor = System.Drawing.SystemColors.Control
-        Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label22.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label22.Location = New System.Drawing.Point(174, 95)
@@ -358,7 +358,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.lblExibeNome.AutoSize = True
         Me.lblExibeNome.BackColor = System.Drawing.SystemColors.Control
-        Me.lblExibeNome.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblExibeNome.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblExibeNome.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblExibeNome.ForeColor = System.Drawing.Color.Blue
         Me.lblExibeNome.Location = New System.Drawing.Point(137, 148)
@@ -371,7 +371,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(233, 180)
@@ -384,7 +384,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(5, 95)
@@ -397,7 +397,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(13, 180)
@@ -410,7 +410,7 @@ Partial Class f76MapaExameIndivImprime
         '
         Me.lblNomeLotacao.AutoSize = True
         Me.lblNomeLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblNomeLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblNomeLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeLotacao.ForeColor = System.Drawing.Color.Blue
         Me.lblNomeLotacao.Location = New System.Drawing.Point(16, 220)

@@ -410,7 +410,7 @@ Partial Class f76MapaRiscoEditaNew
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label31)
         Me.Picture1.Controls.Add(Me.Label30)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -425,7 +425,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label31.AutoSize = True
         Me.Label31.BackColor = System.Drawing.SystemColors.Control
-        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label31.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label31.Location = New System.Drawing.Point(8, 4)
@@ -438,7 +438,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label30.AutoSize = True
         Me.Label30.BackColor = System.Drawing.SystemColors.Control
-        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label30.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label30.Location = New System.Drawing.Point(24, 24)
@@ -576,7 +576,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.Color.Blue
         Me.Label2.Location = New System.Drawing.Point(848, 125)
@@ -613,7 +613,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label51.AutoSize = True
         Me.Label51.BackColor = System.Drawing.SystemColors.Control
-        Me.Label51.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label51.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label51.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label51.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label51.Location = New System.Drawing.Point(12, 16)

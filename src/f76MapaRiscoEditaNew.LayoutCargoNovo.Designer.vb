@@ -88,7 +88,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label29.AutoSize = True
         Me.Label29.BackColor = System.Drawing.SystemColors.Control
-        Me.Label29.BackStyle = VBLibrary.VB6BackStyleConstants.bsTransparent
+        Me.Label29.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label29.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label29.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label29.Location = New System.Drawing.Point(4, 40)
@@ -112,7 +112,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label28.AutoSize = True
         Me.Label28.BackColor = System.Drawing.SystemColors.Control
-        Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.bsTransparent
+        Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label28.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label28.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label28.Location = New System.Drawing.Point(44, 16)
@@ -124,7 +124,7 @@ Partial Class f76MapaRiscoEditaNew
         'lblGSECargo
         '
         Me.lblGSECargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblGSECargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.lblGSECargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblGSECargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblGSECargo.ForeColor = System.Drawing.Color.Blue
         Me.lblGSECargo.Location = New System.Drawing.Point(472, 132)
@@ -136,7 +136,7 @@ Partial Class f76MapaRiscoEditaNew
         'lblGSELotacao
         '
         Me.lblGSELotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblGSELotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.lblGSELotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblGSELotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblGSELotacao.ForeColor = System.Drawing.Color.Blue
         Me.lblGSELotacao.Location = New System.Drawing.Point(472, 92)
@@ -161,7 +161,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.bsTransparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(742, 191)
@@ -173,8 +173,8 @@ Partial Class f76MapaRiscoEditaNew
         'lblNomeRisco
         '
         Me.lblNomeRisco.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeRisco.BackStyle = VBLibrary.VB6BackStyleConstants.bsTransparent
-        Me.lblNomeRisco.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.lblNomeRisco.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
+        Me.lblNomeRisco.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeRisco.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeRisco.ForeColor = System.Drawing.Color.Red
         Me.lblNomeRisco.Location = New System.Drawing.Point(332, 199)
@@ -187,7 +187,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
-        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.bsTransparent
+        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label8.Location = New System.Drawing.Point(234, 180)
@@ -200,7 +200,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.bsTransparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(9, 176)
@@ -213,7 +213,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.lblCodLotacao.AutoSize = True
         Me.lblCodLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.bsTransparent
+        Me.lblCodLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblCodLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodLotacao.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblCodLotacao.Location = New System.Drawing.Point(301, 92)
@@ -226,7 +226,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.bsTransparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(9, 93)
@@ -238,7 +238,7 @@ Partial Class f76MapaRiscoEditaNew
         'lblNomeLotacao
         '
         Me.lblNomeLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.lblNomeLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeLotacao.ForeColor = System.Drawing.Color.Blue
         Me.lblNomeLotacao.Location = New System.Drawing.Point(472, 112)
@@ -251,7 +251,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         Me.lblCodCargo.AutoSize = True
         Me.lblCodCargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodCargo.BackStyle = VBLibrary.VB6BackStyleConstants.bsTransparent
+        Me.lblCodCargo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblCodCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodCargo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblCodCargo.Location = New System.Drawing.Point(349, 132)
@@ -263,7 +263,7 @@ Partial Class f76MapaRiscoEditaNew
         'lblNomeCargo
         '
         Me.lblNomeCargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.lblNomeCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeCargo.ForeColor = System.Drawing.Color.Blue
         Me.lblNomeCargo.Location = New System.Drawing.Point(472, 152)
@@ -277,7 +277,7 @@ Partial Class f76MapaRiscoEditaNew
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+        Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
         Me.ClientSize = New System.Drawing.Size(975, 569)
         Me.Controls.Add(Me.CRTBAR1)
         Me.Controls.Add(Me.Picture1)

@@ -378,7 +378,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         'Label46
         '
-        Me.Label46.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label46.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label46.AutoSize = True
         Me.Label46.BackColor = System.Drawing.SystemColors.Window
         Me.Label46.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -392,7 +392,7 @@ Partial Class f76MapaRiscoEditaNew
         '
         'Label45
         '
-        Me.Label45.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label45.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label45.AutoSize = True
         Me.Label45.BackColor = System.Drawing.SystemColors.Window
         Me.Label45.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

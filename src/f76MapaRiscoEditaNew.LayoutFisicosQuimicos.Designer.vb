@@ -112,7 +112,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label11.Text = "Tempo de Exposição"
 		Me.Label23.AutoSize = True
 		Me.Label23.BackColor = System.Drawing.SystemColors.Control
-		Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label23.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label23.Location = New System.Drawing.Point(182, 68)
@@ -122,7 +122,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label23.Text = "Níveis Medidos"
 		Me.Label24.AutoSize = True
 		Me.Label24.BackColor = System.Drawing.SystemColors.Control
-		Me.Label24.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label24.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label24.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label24.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label24.Location = New System.Drawing.Point(182, 116)
@@ -132,7 +132,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label24.Text = "Níveis Tolerados"
 		Me.Label41.AutoSize = True
 		Me.Label41.BackColor = System.Drawing.SystemColors.Control
-		Me.Label41.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label41.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label41.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label41.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label41.Location = New System.Drawing.Point(13, 68)
@@ -142,7 +142,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label41.Text = "Níveis Medidos Mínimos"
 		Me.Label42.AutoSize = True
 		Me.Label42.BackColor = System.Drawing.SystemColors.Control
-		Me.Label42.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label42.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label42.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label42.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label42.Location = New System.Drawing.Point(13, 116)
@@ -226,7 +226,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.txFRadDenominacao.TabIndex = 148
 		Me.Label34.AutoSize = True
 		Me.Label34.BackColor = System.Drawing.SystemColors.Control
-		Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label34.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label34.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label34.Location = New System.Drawing.Point(10, 104)
@@ -236,7 +236,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label34.Text = "Níveis Medidos"
 		Me.Label35.AutoSize = True
 		Me.Label35.BackColor = System.Drawing.SystemColors.Control
-		Me.Label35.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label35.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label35.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label35.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label35.Location = New System.Drawing.Point(10, 148)
@@ -244,10 +244,10 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label35.Size = New System.Drawing.Size(88, 13)
 		Me.Label35.TabIndex = 155
 		Me.Label35.Text = "Níveis Tolerados"
-		Me.Label43.Appearance = VBLibrary.VB6AppearanceConstants.VB6FLAT
+		Me.Label43.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label43.AutoSize = True
 		Me.Label43.BackColor = System.Drawing.SystemColors.Window
-		Me.Label43.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label43.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label43.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label43.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label43.Location = New System.Drawing.Point(9, 16)
@@ -291,7 +291,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.txFUmiNivToler.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
 		Me.Label32.AutoSize = True
 		Me.Label32.BackColor = System.Drawing.SystemColors.Control
-		Me.Label32.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label32.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label32.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label32.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label32.Location = New System.Drawing.Point(9, 24)
@@ -301,7 +301,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label32.Text = "Níveis Medidos IBUTG"
 		Me.Label33.AutoSize = True
 		Me.Label33.BackColor = System.Drawing.SystemColors.Control
-		Me.Label33.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label33.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label33.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label33.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label33.Location = New System.Drawing.Point(9, 76)
@@ -345,7 +345,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.txFVibNivToler.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
 		Me.Label36.AutoSize = True
 		Me.Label36.BackColor = System.Drawing.SystemColors.Control
-		Me.Label36.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label36.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label36.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label36.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label36.Location = New System.Drawing.Point(9, 24)
@@ -355,7 +355,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label36.Text = "Níveis Medidos"
 		Me.Label37.AutoSize = True
 		Me.Label37.BackColor = System.Drawing.SystemColors.Control
-		Me.Label37.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label37.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label37.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label37.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label37.Location = New System.Drawing.Point(9, 76)
@@ -423,7 +423,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label38.Text = "Tempo de Exposição"
 		Me.Label39.AutoSize = True
 		Me.Label39.BackColor = System.Drawing.SystemColors.Control
-		Me.Label39.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label39.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label39.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label39.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label39.Location = New System.Drawing.Point(17, 52)
@@ -433,7 +433,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label39.Text = "Níveis Medidos Kgf/cm²"
 		Me.Label40.AutoSize = True
 		Me.Label40.BackColor = System.Drawing.SystemColors.Control
-		Me.Label40.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label40.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label40.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label40.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label40.Location = New System.Drawing.Point(17, 100)
@@ -531,7 +531,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.txQNivToler.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
 		Me.Label16.AutoSize = True
 		Me.Label16.BackColor = System.Drawing.SystemColors.Control
-		Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label16.Location = New System.Drawing.Point(137, 16)
@@ -541,7 +541,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label16.Text = "Mg/m³"
 		Me.Label15.AutoSize = True
 		Me.Label15.BackColor = System.Drawing.SystemColors.Control
-		Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label15.Location = New System.Drawing.Point(9, 16)
@@ -549,10 +549,10 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label15.Size = New System.Drawing.Size(30, 13)
 		Me.Label15.TabIndex = 186
 		Me.Label15.Text = "PPM"
-		Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.VB6FLAT
+		Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label27.AutoSize = True
 		Me.Label27.BackColor = System.Drawing.SystemColors.Window
-		Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label27.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label27.Location = New System.Drawing.Point(9, 120)
@@ -562,7 +562,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label27.Text = "Substância Ativa"
 		Me.Label21.AutoSize = True
 		Me.Label21.BackColor = System.Drawing.SystemColors.Control
-		Me.Label21.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label21.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label21.Location = New System.Drawing.Point(9, 68)
@@ -572,7 +572,7 @@ Partial Class f76MapaRiscoEditaNew
 		Me.Label21.Text = "Níveis Medidos"
 		Me.Label22.AutoSize = True
 		Me.Label22.BackColor = System.Drawing.SystemColors.Control
-		Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.BACK_TRANSPARENT
+		Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label22.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label22.Location = New System.Drawing.Point(133, 68)

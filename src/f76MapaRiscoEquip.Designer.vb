@@ -668,7 +668,7 @@ Partial Class f76MapaRiscoEquip
         '
         'Label14
         '
-        Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label14.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.SystemColors.Window
         Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -438,7 +438,7 @@ Partial Class f76MapaRiscoEquipIndiv
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VB6BorderStyleConstants.ccFixedSingle
+        Me.Picture1.BorderStyle = VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label31)
         Me.Picture1.Controls.Add(Me.Label30)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -453,7 +453,7 @@ Partial Class f76MapaRiscoEquipIndiv
         '
         Me.Label31.AutoSize = True
         Me.Label31.BackColor = System.Drawing.SystemColors.Control
-        Me.Label31.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label31.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label31.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label31.Location = New System.Drawing.Point(8, 4)
@@ -466,7 +466,7 @@ Partial Class f76MapaRiscoEquipIndiv
         '
         Me.Label30.AutoSize = True
         Me.Label30.BackColor = System.Drawing.SystemColors.Control
-        Me.Label30.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label30.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label30.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label30.Location = New System.Drawing.Point(24, 24)
@@ -563,10 +563,10 @@ Partial Class f76MapaRiscoEquipIndiv
         '
         'Label14
         '
-        Me.Label14.Appearance = VB6AppearanceConstants.ccFlat
+        Me.Label14.Appearance = VB6AppearanceConstants.vbFlat
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.SystemColors.Window
-        Me.Label14.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label14.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label14.Location = New System.Drawing.Point(9, 88)
@@ -590,7 +590,7 @@ Partial Class f76MapaRiscoEquipIndiv
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
-        Me.Label6.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label6.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(9, 128)
@@ -603,7 +603,7 @@ Partial Class f76MapaRiscoEquipIndiv
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label1.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(9, 172)

@@ -105,7 +105,7 @@ Partial Class f76MedicosEdita
         Me.Picture1.AutoRedraw = true
         Me.Picture1.AutoSize = true
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label30)
         Me.Picture1.Controls.Add(Me.Label28)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -120,7 +120,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label30.AutoSize = true
         Me.Label30.BackColor = System.Drawing.SystemColors.Control
-        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label30.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label30.Location = New System.Drawing.Point(8, 4)
@@ -133,7 +133,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label28.AutoSize = true
         Me.Label28.BackColor = System.Drawing.SystemColors.Control
-        Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label28.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label28.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label28.Location = New System.Drawing.Point(24, 24)
@@ -558,7 +558,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label33.AutoSize = true
         Me.Label33.BackColor = System.Drawing.SystemColors.Control
-        Me.Label33.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label33.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label33.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label33.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label33.Location = New System.Drawing.Point(6, 160)
@@ -570,7 +570,7 @@ Partial Class f76MedicosEdita
         'lbEspecMedica
         '
         Me.lbEspecMedica.BackColor = System.Drawing.SystemColors.Control
-        Me.lbEspecMedica.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.lbEspecMedica.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lbEspecMedica.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.lbEspecMedica.ForeColor = System.Drawing.Color.Blue
         Me.lbEspecMedica.Location = New System.Drawing.Point(265, 179)
@@ -583,7 +583,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label32.AutoSize = true
         Me.Label32.BackColor = System.Drawing.SystemColors.Control
-        Me.Label32.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label32.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label32.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label32.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label32.Location = New System.Drawing.Point(146, 160)
@@ -596,7 +596,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label31.AutoSize = true
         Me.Label31.BackColor = System.Drawing.SystemColors.Control
-        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label31.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label31.Location = New System.Drawing.Point(442, 118)
@@ -609,7 +609,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label11.AutoSize = true
         Me.Label11.BackColor = System.Drawing.SystemColors.Control
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label11.Location = New System.Drawing.Point(7, 203)
@@ -622,7 +622,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label25.AutoSize = true
         Me.Label25.BackColor = System.Drawing.SystemColors.Control
-        Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label25.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label25.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label25.Location = New System.Drawing.Point(6, 118)
@@ -635,7 +635,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label24.AutoSize = true
         Me.Label24.BackColor = System.Drawing.SystemColors.Control
-        Me.Label24.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label24.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label24.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label24.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label24.Location = New System.Drawing.Point(286, 118)
@@ -648,7 +648,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label23.AutoSize = true
         Me.Label23.BackColor = System.Drawing.SystemColors.Control
-        Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label23.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label23.Location = New System.Drawing.Point(146, 118)
@@ -661,7 +661,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label45.AutoSize = true
         Me.Label45.BackColor = System.Drawing.SystemColors.Control
-        Me.Label45.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label45.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label45.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label45.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label45.Location = New System.Drawing.Point(354, 76)
@@ -674,7 +674,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label44.AutoSize = true
         Me.Label44.BackColor = System.Drawing.SystemColors.Control
-        Me.Label44.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label44.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label44.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label44.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label44.Location = New System.Drawing.Point(246, 75)
@@ -687,7 +687,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label43.AutoSize = true
         Me.Label43.BackColor = System.Drawing.SystemColors.Control
-        Me.Label43.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label43.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label43.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label43.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label43.Location = New System.Drawing.Point(146, 75)
@@ -700,7 +700,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label42.AutoSize = true
         Me.Label42.BackColor = System.Drawing.SystemColors.Control
-        Me.Label42.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label42.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label42.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label42.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label42.Location = New System.Drawing.Point(6, 75)
@@ -713,7 +713,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label22.AutoSize = true
         Me.Label22.BackColor = System.Drawing.SystemColors.Control
-        Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label22.ForeColor = System.Drawing.Color.Blue
         Me.Label22.Location = New System.Drawing.Point(6, 48)
@@ -726,7 +726,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label29.AutoSize = true
         Me.Label29.BackColor = System.Drawing.SystemColors.Control
-        Me.Label29.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label29.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label29.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label29.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label29.Location = New System.Drawing.Point(98, 8)
@@ -738,7 +738,7 @@ Partial Class f76MedicosEdita
         'lblNacion
         '
         Me.lblNacion.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNacion.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.lblNacion.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblNacion.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.lblNacion.ForeColor = System.Drawing.Color.Blue
         Me.lblNacion.Location = New System.Drawing.Point(170, 27)
@@ -751,7 +751,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label26.AutoSize = true
         Me.Label26.BackColor = System.Drawing.SystemColors.Control
-        Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label26.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label26.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label26.Location = New System.Drawing.Point(6, 8)
@@ -798,7 +798,7 @@ Partial Class f76MedicosEdita
         'Label3
         '
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(9, 8)
@@ -810,7 +810,7 @@ Partial Class f76MedicosEdita
         'Label4
         '
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(325, 8)
@@ -822,7 +822,7 @@ Partial Class f76MedicosEdita
         'Label13
         '
         Me.Label13.BackColor = System.Drawing.SystemColors.Control
-        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label13.Location = New System.Drawing.Point(405, 8)
@@ -834,7 +834,7 @@ Partial Class f76MedicosEdita
         'Label14
         '
         Me.Label14.BackColor = System.Drawing.SystemColors.Control
-        Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label14.Location = New System.Drawing.Point(9, 62)
@@ -846,7 +846,7 @@ Partial Class f76MedicosEdita
         'Label15
         '
         Me.Label15.BackColor = System.Drawing.SystemColors.Control
-        Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label15.Location = New System.Drawing.Point(233, 62)
@@ -857,9 +857,9 @@ Partial Class f76MedicosEdita
         '
         'Label16
         '
-        Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label16.BackColor = System.Drawing.SystemColors.Window
-        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label16.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label16.Location = New System.Drawing.Point(453, 62)
@@ -871,7 +871,7 @@ Partial Class f76MedicosEdita
         'Label17
         '
         Me.Label17.BackColor = System.Drawing.SystemColors.Control
-        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label17.Location = New System.Drawing.Point(121, 115)
@@ -883,7 +883,7 @@ Partial Class f76MedicosEdita
         'Label18
         '
         Me.Label18.BackColor = System.Drawing.SystemColors.Control
-        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label18.Location = New System.Drawing.Point(245, 115)
@@ -895,7 +895,7 @@ Partial Class f76MedicosEdita
         'Label21
         '
         Me.Label21.BackColor = System.Drawing.SystemColors.Control
-        Me.Label21.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label21.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label21.Location = New System.Drawing.Point(9, 115)
@@ -907,7 +907,7 @@ Partial Class f76MedicosEdita
         'Label10
         '
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(9, 227)
@@ -919,7 +919,7 @@ Partial Class f76MedicosEdita
         'Label9
         '
         Me.Label9.BackColor = System.Drawing.SystemColors.Control
-        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label9.Location = New System.Drawing.Point(9, 171)
@@ -1087,10 +1087,10 @@ Partial Class f76MedicosEdita
         '
         'Label27
         '
-        Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label27.AutoSize = true
         Me.Label27.BackColor = System.Drawing.SystemColors.Window
-        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label27.ForeColor = System.Drawing.Color.Blue
         Me.Label27.Location = New System.Drawing.Point(2, 40)
@@ -1114,7 +1114,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label2.AutoSize = true
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(105, 92)
@@ -1127,7 +1127,7 @@ Partial Class f76MedicosEdita
         '
         Me.Label1.AutoSize = true
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(6, 92)

@@ -79,7 +79,7 @@ Partial Class f76PPPCat
 		Me.txeData.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
 		Me.Label8.AutoSize = True
 		Me.Label8.BackColor = System.Drawing.SystemColors.Control
-		Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label8.Location = New System.Drawing.Point(5, 71)
@@ -89,7 +89,7 @@ Partial Class f76PPPCat
 		Me.Label8.Text = "Número C.A.T."
 		Me.Label27.AutoSize = True
 		Me.Label27.BackColor = System.Drawing.SystemColors.Control
-		Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label27.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label27.Location = New System.Drawing.Point(5, 23)
@@ -106,7 +106,7 @@ Partial Class f76PPPCat
 		Me.CRTBAR1.Size = New System.Drawing.Size(398, 39)
 		Me.CRTBAR1.TabIndex = 5
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Label1)
 		Me.Picture1.Controls.Add(Label2)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -118,7 +118,7 @@ Partial Class f76PPPCat
 		Me.Picture1.TabIndex = 2
 		Me.Label1.AutoSize = True
 		Me.Label1.BackColor = System.Drawing.SystemColors.Control
-		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label1.Location = New System.Drawing.Point(12, 4)
@@ -128,7 +128,7 @@ Partial Class f76PPPCat
 		Me.Label1.Text = "Históricos C.A.T."
 		Me.Label2.AutoSize = True
 		Me.Label2.BackColor = System.Drawing.SystemColors.Control
-		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(24, 24)

@@ -145,7 +145,7 @@ Partial Friend Class f76PPPEdicao
 		Me.Picture1.AutoRedraw = True
 		Me.Picture1.AutoSize = True
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBorderNormal
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.Label21)
 		Me.Picture1.Controls.Add(Me.Label23)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

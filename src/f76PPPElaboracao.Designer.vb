@@ -84,7 +84,7 @@ Partial Class f76PPPElaboracao
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label3)
         Me.Picture1.Controls.Add(Me.Label4)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -99,7 +99,7 @@ Partial Class f76PPPElaboracao
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(8, 4)
@@ -112,7 +112,7 @@ Partial Class f76PPPElaboracao
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(24, 24)
@@ -176,7 +176,7 @@ Partial Class f76PPPElaboracao
         '
         Me.Label27.AutoSize = True
         Me.Label27.BackColor = System.Drawing.SystemColors.Control
-        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label27.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label27.Location = New System.Drawing.Point(229, 23)
@@ -189,7 +189,7 @@ Partial Class f76PPPElaboracao
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(25, 22)
@@ -267,7 +267,7 @@ Partial Class f76PPPElaboracao
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(8, 152)
@@ -280,7 +280,7 @@ Partial Class f76PPPElaboracao
         '
         Me.Label20.AutoSize = True
         Me.Label20.BackColor = System.Drawing.SystemColors.Control
-        Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label20.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label20.Location = New System.Drawing.Point(12, 180)
@@ -292,7 +292,7 @@ Partial Class f76PPPElaboracao
         'Label19
         '
         Me.Label19.BackColor = System.Drawing.SystemColors.Control
-        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label19.Location = New System.Drawing.Point(12, 132)
@@ -306,7 +306,7 @@ Partial Class f76PPPElaboracao
         '
         Me.Label18.AutoSize = True
         Me.Label18.BackColor = System.Drawing.SystemColors.Control
-        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label18.Location = New System.Drawing.Point(12, 100)
@@ -318,7 +318,7 @@ Partial Class f76PPPElaboracao
         'Label17
         '
         Me.Label17.BackColor = System.Drawing.SystemColors.Control
-        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label17.Location = New System.Drawing.Point(12, 60)
@@ -332,7 +332,7 @@ Partial Class f76PPPElaboracao
         'Label16
         '
         Me.Label16.BackColor = System.Drawing.SystemColors.Control
-        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label16.Location = New System.Drawing.Point(12, 20)

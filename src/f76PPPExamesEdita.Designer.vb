@@ -449,7 +449,7 @@ Partial Class f76PPPExamesEdita
         '
         'Label7
         '
-        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
         Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -142,7 +142,7 @@ Imports VB6 = VBLibrary
 		Me.Picture1.AutoRedraw = True
 		Me.Picture1.AutoSize = True
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VB6.VB6BorderStyleConstants.FixedSingle
+		Me.Picture1.BorderStyle = VB6.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Label9)
 		Me.Picture1.Controls.Add(Label10)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -156,7 +156,7 @@ Imports VB6 = VBLibrary
 		'BEGIN: VB6.VB6Label
 		Me.Label9.AutoSize = True
 		Me.Label9.BackColor = System.Drawing.SystemColors.Control
-		Me.Label9.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label9.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label9.Location = New System.Drawing.Point(8, 4)
@@ -168,7 +168,7 @@ Imports VB6 = VBLibrary
 		'BEGIN: VB6.VB6Label
 		Me.Label10.AutoSize = True
 		Me.Label10.BackColor = System.Drawing.SystemColors.Control
-		Me.Label10.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label10.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label10.Location = New System.Drawing.Point(24, 24)
@@ -315,10 +315,10 @@ Imports VB6 = VBLibrary
 		Me.CRTBAR1.TabIndex = 23
 		'END: CRToolBar80.CRTBAR
 		'BEGIN: VB6.VB6Label
-		Me.Label4.Appearance = VB6.VB6AppearanceConstants.Flat
+		Me.Label4.Appearance = VB6.VB6AppearanceConstants.vbFlat
 		Me.Label4.AutoSize = True
 		Me.Label4.BackColor = System.Drawing.SystemColors.Window
-		Me.Label4.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label4.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label4.Location = New System.Drawing.Point(9, 368)
@@ -328,10 +328,10 @@ Imports VB6 = VBLibrary
 		Me.Label4.Text = "Observação"
 		'END: VB6.VB6Label
 		'BEGIN: VB6.VB6Label
-		Me.Label3.Appearance = VB6.VB6AppearanceConstants.Flat
+		Me.Label3.Appearance = VB6.VB6AppearanceConstants.vbFlat
 		Me.Label3.AutoSize = True
 		Me.Label3.BackColor = System.Drawing.SystemColors.Window
-		Me.Label3.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label3.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label3.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label3.Location = New System.Drawing.Point(5, 168)
@@ -343,7 +343,7 @@ Imports VB6 = VBLibrary
 		'BEGIN: VB6.VB6Label
 		Me.Label2.AutoSize = True
 		Me.Label2.BackColor = System.Drawing.SystemColors.Control
-		Me.Label2.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label2.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(301, 340)
@@ -353,10 +353,10 @@ Imports VB6 = VBLibrary
 		Me.Label2.Text = "Certificado de  Aprovação do EPI"
 		'END: VB6.VB6Label
 		'BEGIN: VB6.VB6Label
-		Me.Label7.Appearance = VB6.VB6AppearanceConstants.Flat
+		Me.Label7.Appearance = VB6.VB6AppearanceConstants.vbFlat
 		Me.Label7.AutoSize = True
 		Me.Label7.BackColor = System.Drawing.SystemColors.Window
-		Me.Label7.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label7.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label7.Location = New System.Drawing.Point(4, 95)
@@ -366,10 +366,10 @@ Imports VB6 = VBLibrary
 		Me.Label7.Text = "Data Início"
 		'END: VB6.VB6Label
 		'BEGIN: VB6.VB6Label
-		Me.Label1.Appearance = VB6.VB6AppearanceConstants.Flat
+		Me.Label1.Appearance = VB6.VB6AppearanceConstants.vbFlat
 		Me.Label1.AutoSize = True
 		Me.Label1.BackColor = System.Drawing.SystemColors.Window
-		Me.Label1.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label1.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label1.Location = New System.Drawing.Point(194, 94)
@@ -379,10 +379,10 @@ Imports VB6 = VBLibrary
 		Me.Label1.Text = "Data Final"
 		'END: VB6.VB6Label
 		'BEGIN: VB6.VB6Label
-		Me.Label8.Appearance = VB6.VB6AppearanceConstants.Flat
+		Me.Label8.Appearance = VB6.VB6AppearanceConstants.vbFlat
 		Me.Label8.AutoSize = True
 		Me.Label8.BackColor = System.Drawing.SystemColors.Window
-		Me.Label8.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label8.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label8.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label8.Location = New System.Drawing.Point(5, 212)
@@ -394,7 +394,7 @@ Imports VB6 = VBLibrary
 		'BEGIN: VB6.VB6Label
 		Me.Label5.AutoSize = True
 		Me.Label5.BackColor = System.Drawing.SystemColors.Control
-		Me.Label5.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label5.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label5.Location = New System.Drawing.Point(5, 256)
@@ -406,7 +406,7 @@ Imports VB6 = VBLibrary
 		'BEGIN: VB6.VB6Label
 		Me.Label13.AutoSize = True
 		Me.Label13.BackColor = System.Drawing.SystemColors.Control
-		Me.Label13.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label13.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label13.Location = New System.Drawing.Point(113, 124)
@@ -416,10 +416,10 @@ Imports VB6 = VBLibrary
 		Me.Label13.Text = "Agente Nocivo"
 		'END: VB6.VB6Label
 		'BEGIN: VB6.VB6Label
-		Me.Label6.Appearance = VB6.VB6AppearanceConstants.Flat
+		Me.Label6.Appearance = VB6.VB6AppearanceConstants.vbFlat
 		Me.Label6.AutoSize = True
 		Me.Label6.BackColor = System.Drawing.SystemColors.Window
-		Me.Label6.BackStyle = VB6.VB6BackStyleConstants.Transparent
+		Me.Label6.BackStyle = VB6.VB6BackStyleConstants.vbTransparent
 		Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label6.Location = New System.Drawing.Point(5, 124)

@@ -407,7 +407,7 @@ Partial Class f76PPPHistProfissionalEdita
         '
         'Label9
         '
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
         Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -434,7 +434,7 @@ Partial Class f76PPPHistProfissionalEdita
         '
         'Label7
         '
-        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
         Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -448,7 +448,7 @@ Partial Class f76PPPHistProfissionalEdita
         '
         'Label1
         '
-        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Window
         Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -462,7 +462,7 @@ Partial Class f76PPPHistProfissionalEdita
         '
         'Label8
         '
-        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Window
         Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -476,7 +476,7 @@ Partial Class f76PPPHistProfissionalEdita
         '
         'Label4
         '
-        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Window
         Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -503,7 +503,7 @@ Partial Class f76PPPHistProfissionalEdita
         '
         'Label3
         '
-        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Window
         Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -517,7 +517,7 @@ Partial Class f76PPPHistProfissionalEdita
         '
         'Label2
         '
-        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label2.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Window
         Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -544,7 +544,7 @@ Partial Class f76PPPHistProfissionalEdita
         '
         'Label6
         '
-        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vb2D
+        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
         Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -129,7 +129,7 @@ Partial Class f76RiscoCadastroNew
 		Me.Picture1.AutoRedraw = True
 		Me.Picture1.AutoSize = True
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.Label6)
 		Me.Picture1.Controls.Add(Me.Label4)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -144,7 +144,7 @@ Partial Class f76RiscoCadastroNew
 		'
 		Me.Label6.AutoSize = True
 		Me.Label6.BackColor = System.Drawing.SystemColors.Control
-		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label6.Location = New System.Drawing.Point(8, 4)
@@ -157,7 +157,7 @@ Partial Class f76RiscoCadastroNew
 		'
 		Me.Label4.AutoSize = True
 		Me.Label4.BackColor = System.Drawing.SystemColors.Control
-		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label4.Location = New System.Drawing.Point(24, 24)
@@ -202,7 +202,7 @@ Partial Class f76RiscoCadastroNew
 		'lblGrpRisco
 		'
 		Me.lblGrpRisco.BackColor = System.Drawing.SystemColors.Control
-		Me.lblGrpRisco.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblGrpRisco.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblGrpRisco.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblGrpRisco.ForeColor = System.Drawing.Color.Blue
 		Me.lblGrpRisco.Location = New System.Drawing.Point(8, 528)
@@ -213,7 +213,7 @@ Partial Class f76RiscoCadastroNew
 		'lblRisco
 		'
 		Me.lblRisco.BackColor = System.Drawing.SystemColors.Control
-		Me.lblRisco.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblRisco.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblRisco.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblRisco.ForeColor = System.Drawing.Color.Blue
 		Me.lblRisco.Location = New System.Drawing.Point(296, 528)
@@ -331,7 +331,7 @@ Partial Class f76RiscoCadastroNew
 		'
 		Me.Label7.AutoSize = True
 		Me.Label7.BackColor = System.Drawing.SystemColors.Control
-		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label7.Location = New System.Drawing.Point(192, 11)
@@ -570,7 +570,7 @@ Partial Class f76RiscoCadastroNew
 		'
 		Me.lbTipoAgente.AutoSize = True
 		Me.lbTipoAgente.BackColor = System.Drawing.SystemColors.Control
-		Me.lbTipoAgente.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.lbTipoAgente.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.lbTipoAgente.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lbTipoAgente.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.lbTipoAgente.Location = New System.Drawing.Point(8, 18)
@@ -605,7 +605,7 @@ Partial Class f76RiscoCadastroNew
 		'Label2
 		'
 		Me.Label2.BackColor = System.Drawing.SystemColors.Control
-		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label2.ForeColor = System.Drawing.Color.Blue
 		Me.Label2.Location = New System.Drawing.Point(128, 11)
@@ -619,7 +619,7 @@ Partial Class f76RiscoCadastroNew
 		'
 		Me.Label11.AutoSize = True
 		Me.Label11.BackColor = System.Drawing.SystemColors.Control
-		Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label11.Location = New System.Drawing.Point(9, 109)
@@ -631,8 +631,8 @@ Partial Class f76RiscoCadastroNew
 		'lblDenomAgente
 		'
 		Me.lblDenomAgente.BackColor = System.Drawing.SystemColors.Control
-		Me.lblDenomAgente.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
-		Me.lblDenomAgente.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.lblDenomAgente.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
+		Me.lblDenomAgente.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.lblDenomAgente.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.lblDenomAgente.ForeColor = System.Drawing.Color.Blue
 		Me.lblDenomAgente.Location = New System.Drawing.Point(140, 126)
@@ -645,7 +645,7 @@ Partial Class f76RiscoCadastroNew
 		'
 		Me.Label8.AutoSize = True
 		Me.Label8.BackColor = System.Drawing.SystemColors.Control
-		Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label8.Location = New System.Drawing.Point(81, 67)
@@ -658,7 +658,7 @@ Partial Class f76RiscoCadastroNew
 		'
 		Me.Label3.AutoSize = True
 		Me.Label3.BackColor = System.Drawing.SystemColors.Control
-		Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label3.Location = New System.Drawing.Point(10, 67)
@@ -671,7 +671,7 @@ Partial Class f76RiscoCadastroNew
 		'
 		Me.Label1.AutoSize = True
 		Me.Label1.BackColor = System.Drawing.SystemColors.Control
-		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label1.Location = New System.Drawing.Point(10, 23)

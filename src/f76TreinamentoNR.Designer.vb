@@ -99,7 +99,7 @@ Partial Class f76TreinamentoNR
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label3)
         Me.Picture1.Controls.Add(Me.Label10)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -114,7 +114,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(8, 4)
@@ -127,7 +127,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(24, 24)
@@ -151,7 +151,7 @@ Partial Class f76TreinamentoNR
         '
         Me.CRMATR1.AutoRedraw = True
         Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATR1.Location = New System.Drawing.Point(8, 92)
         Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -632,7 +632,7 @@ Partial Class f76TreinamentoNR
         '
         Me.lblCodInstr1.AutoSize = True
         Me.lblCodInstr1.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodInstr1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblCodInstr1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblCodInstr1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodInstr1.ForeColor = System.Drawing.Color.Blue
         Me.lblCodInstr1.Location = New System.Drawing.Point(526, 138)
@@ -646,7 +646,7 @@ Partial Class f76TreinamentoNR
         '
         Me.lblCodInstr2.AutoSize = True
         Me.lblCodInstr2.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodInstr2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblCodInstr2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblCodInstr2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodInstr2.ForeColor = System.Drawing.Color.Blue
         Me.lblCodInstr2.Location = New System.Drawing.Point(526, 153)
@@ -660,7 +660,7 @@ Partial Class f76TreinamentoNR
         '
         Me.lblCodInstr3.AutoSize = True
         Me.lblCodInstr3.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodInstr3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblCodInstr3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblCodInstr3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodInstr3.ForeColor = System.Drawing.Color.Blue
         Me.lblCodInstr3.Location = New System.Drawing.Point(526, 175)
@@ -674,7 +674,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(334, 133)
@@ -688,7 +688,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(334, 152)
@@ -702,7 +702,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Control
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label11.Location = New System.Drawing.Point(334, 174)
@@ -715,7 +715,7 @@ Partial Class f76TreinamentoNR
         'lblCodTreiCap
         '
         Me.lblCodTreiCap.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodTreiCap.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblCodTreiCap.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblCodTreiCap.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodTreiCap.ForeColor = System.Drawing.Color.Blue
         Me.lblCodTreiCap.Location = New System.Drawing.Point(225, 93)
@@ -728,7 +728,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.Color.Blue
         Me.Label2.Location = New System.Drawing.Point(14, 96)
@@ -741,7 +741,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(4, 85)
@@ -754,7 +754,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label29.AutoSize = True
         Me.Label29.BackColor = System.Drawing.SystemColors.Control
-        Me.Label29.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label29.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label29.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label29.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label29.Location = New System.Drawing.Point(6, 115)
@@ -767,7 +767,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.SystemColors.Control
-        Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label14.Location = New System.Drawing.Point(524, 47)
@@ -780,7 +780,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label19.AutoSize = True
         Me.Label19.BackColor = System.Drawing.SystemColors.Control
-        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label19.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label19.Location = New System.Drawing.Point(567, 70)
@@ -793,7 +793,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label17.AutoSize = True
         Me.Label17.BackColor = System.Drawing.SystemColors.Control
-        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label17.Location = New System.Drawing.Point(405, 70)
@@ -806,7 +806,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label16.AutoSize = True
         Me.Label16.BackColor = System.Drawing.SystemColors.Control
-        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label16.Location = New System.Drawing.Point(49, 70)
@@ -819,7 +819,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = System.Drawing.SystemColors.Control
-        Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label15.Location = New System.Drawing.Point(40, 47)
@@ -832,7 +832,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Control
-        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label13.Location = New System.Drawing.Point(16, 23)
@@ -845,7 +845,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Control
-        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label12.Location = New System.Drawing.Point(484, 184)
@@ -858,7 +858,7 @@ Partial Class f76TreinamentoNR
         '
         Me.Label100.AutoSize = True
         Me.Label100.BackColor = System.Drawing.SystemColors.Control
-        Me.Label100.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label100.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label100.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label100.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label100.Location = New System.Drawing.Point(478, 212)

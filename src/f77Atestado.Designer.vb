@@ -110,7 +110,7 @@ Partial Class f77Atestado
         '
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label96)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -125,7 +125,7 @@ Partial Class f77Atestado
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -138,7 +138,7 @@ Partial Class f77Atestado
         '
         Me.Label96.AutoSize = True
         Me.Label96.BackColor = System.Drawing.SystemColors.Control
-        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label96.Location = New System.Drawing.Point(28, 24)
@@ -163,7 +163,7 @@ Partial Class f77Atestado
         'CRMATR1
         '
         Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATR1.Location = New System.Drawing.Point(3, 88)
         Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -598,7 +598,7 @@ Partial Class f77Atestado
         'Label14
         '
         Me.Label14.BackColor = System.Drawing.SystemColors.Control
-        Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label14.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label14.Location = New System.Drawing.Point(134, 19)
@@ -611,7 +611,7 @@ Partial Class f77Atestado
         '
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Control
-        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label13.Location = New System.Drawing.Point(8, 19)
@@ -624,7 +624,7 @@ Partial Class f77Atestado
         '
         Me.Label22.AutoSize = True
         Me.Label22.BackColor = System.Drawing.SystemColors.Control
-        Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label22.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label22.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label22.Location = New System.Drawing.Point(8, 195)
@@ -637,7 +637,7 @@ Partial Class f77Atestado
         '
         Me.Label21.AutoSize = True
         Me.Label21.BackColor = System.Drawing.SystemColors.Control
-        Me.Label21.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label21.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label21.Location = New System.Drawing.Point(21, 219)
@@ -650,7 +650,7 @@ Partial Class f77Atestado
         '
         Me.Label17.AutoSize = True
         Me.Label17.BackColor = System.Drawing.SystemColors.Control
-        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label17.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label17.Location = New System.Drawing.Point(237, 195)
@@ -673,10 +673,10 @@ Partial Class f77Atestado
         '
         'Label16
         '
-        Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.vb6Flat
+        Me.Label16.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label16.AutoSize = True
         Me.Label16.BackColor = System.Drawing.SystemColors.Window
-        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label16.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label16.Location = New System.Drawing.Point(274, 95)
@@ -701,7 +701,7 @@ Partial Class f77Atestado
         '
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Control
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label11.Location = New System.Drawing.Point(121, 152)
@@ -714,7 +714,7 @@ Partial Class f77Atestado
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label10.Location = New System.Drawing.Point(277, 71)
@@ -727,7 +727,7 @@ Partial Class f77Atestado
         '
         Me.Label27.AutoSize = True
         Me.Label27.BackColor = System.Drawing.SystemColors.Control
-        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label27.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label27.Location = New System.Drawing.Point(96, 50)
@@ -752,7 +752,7 @@ Partial Class f77Atestado
         '
         Me.Label34.AutoSize = True
         Me.Label34.BackColor = System.Drawing.SystemColors.Control
-        Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label34.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label34.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label34.Location = New System.Drawing.Point(9, 316)
@@ -776,7 +776,7 @@ Partial Class f77Atestado
         '
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Control
-        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vb6Transparent
+        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label9.Location = New System.Drawing.Point(12, 132)

@@ -172,8 +172,8 @@ Partial Class f77AtvCargosPeInAp
         'lblNomeCargo
         '
         Me.lblNomeCargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeCargo.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
-        Me.lblNomeCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblNomeCargo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
+        Me.lblNomeCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeCargo.ForeColor = System.Drawing.Color.Red
         Me.lblNomeCargo.Location = New System.Drawing.Point(109, 94)
@@ -184,8 +184,8 @@ Partial Class f77AtvCargosPeInAp
         'lblNomeLotacao
         '
         Me.lblNomeLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
-        Me.lblNomeLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblNomeLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
+        Me.lblNomeLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeLotacao.ForeColor = System.Drawing.Color.Red
         Me.lblNomeLotacao.Location = New System.Drawing.Point(109, 56)
@@ -197,7 +197,7 @@ Partial Class f77AtvCargosPeInAp
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(5, 40)
@@ -210,7 +210,7 @@ Partial Class f77AtvCargosPeInAp
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Control
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label7.Location = New System.Drawing.Point(7, 19)
@@ -222,8 +222,8 @@ Partial Class f77AtvCargosPeInAp
         'lblNomeAtv
         '
         Me.lblNomeAtv.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeAtv.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
-        Me.lblNomeAtv.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblNomeAtv.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
+        Me.lblNomeAtv.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeAtv.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeAtv.ForeColor = System.Drawing.Color.Red
         Me.lblNomeAtv.Location = New System.Drawing.Point(109, 138)
@@ -235,7 +235,7 @@ Partial Class f77AtvCargosPeInAp
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label3.Location = New System.Drawing.Point(5, 120)
@@ -248,7 +248,7 @@ Partial Class f77AtvCargosPeInAp
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(5, 80)
@@ -262,7 +262,7 @@ Partial Class f77AtvCargosPeInAp
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label8)
         Me.Picture1.Controls.Add(Me.Label4)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -277,7 +277,7 @@ Partial Class f77AtvCargosPeInAp
         '
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
-        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label8.Location = New System.Drawing.Point(8, 4)
@@ -290,7 +290,7 @@ Partial Class f77AtvCargosPeInAp
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(24, 24)
@@ -383,7 +383,7 @@ Partial Class f77AtvCargosPeInAp
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Control
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label1.Location = New System.Drawing.Point(312, 395)

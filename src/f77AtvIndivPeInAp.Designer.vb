@@ -162,7 +162,7 @@ Partial Class f77AtvIndivPeInAp
         '
         Me.lblNomeCargo.BackColor = System.Drawing.SystemColors.Control
         Me.lblNomeCargo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
-        Me.lblNomeCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.lblNomeCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeCargo.ForeColor = System.Drawing.Color.Red
         Me.lblNomeCargo.Location = New System.Drawing.Point(110, 34)
@@ -187,7 +187,7 @@ Partial Class f77AtvIndivPeInAp
         '
         Me.lblNomeAtv.BackColor = System.Drawing.SystemColors.Control
         Me.lblNomeAtv.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
-        Me.lblNomeAtv.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.lblNomeAtv.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeAtv.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeAtv.ForeColor = System.Drawing.Color.Red
         Me.lblNomeAtv.Location = New System.Drawing.Point(110, 83)
@@ -200,7 +200,7 @@ Partial Class f77AtvIndivPeInAp
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label31)
         Me.Picture1.Controls.Add(Me.Label30)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

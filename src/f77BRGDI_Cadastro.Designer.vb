@@ -490,7 +490,7 @@ Partial Class f77BRGDI_Cadastro
         'lblLotacao
         '
         Me.lblLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6bsFixedSingle
+        Me.lblLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblLotacao.ForeColor = System.Drawing.Color.Blue
         Me.lblLotacao.Location = New System.Drawing.Point(145, 109)
@@ -524,10 +524,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'lbLotacao
         '
-        Me.lbLotacao.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.lbLotacao.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lbLotacao.AutoSize = True
         Me.lbLotacao.BackColor = System.Drawing.SystemColors.Window
-        Me.lbLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.lbLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lbLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbLotacao.ForeColor = System.Drawing.SystemColors.WindowText
         Me.lbLotacao.Location = New System.Drawing.Point(13, 93)
@@ -538,10 +538,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'lbFilial
         '
-        Me.lbFilial.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.lbFilial.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lbFilial.AutoSize = True
         Me.lbFilial.BackColor = System.Drawing.SystemColors.Window
-        Me.lbFilial.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.lbFilial.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lbFilial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbFilial.ForeColor = System.Drawing.SystemColors.WindowText
         Me.lbFilial.Location = New System.Drawing.Point(11, 55)
@@ -553,7 +553,7 @@ Partial Class f77BRGDI_Cadastro
         'lblTime
         '
         Me.lblTime.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTime.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6bsFixedSingle
+        Me.lblTime.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblTime.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTime.ForeColor = System.Drawing.Color.Blue
         Me.lblTime.Location = New System.Drawing.Point(146, 150)
@@ -563,10 +563,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label7
         '
-        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label7.Location = New System.Drawing.Point(12, 134)
@@ -775,7 +775,7 @@ Partial Class f77BRGDI_Cadastro
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6bsFixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label5)
         Me.Picture1.Controls.Add(Me.Label6)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -790,7 +790,7 @@ Partial Class f77BRGDI_Cadastro
         '
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(8, 4)
@@ -803,7 +803,7 @@ Partial Class f77BRGDI_Cadastro
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(32, 24)
@@ -981,10 +981,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label9
         '
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
-        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label9.Location = New System.Drawing.Point(9, 63)
@@ -995,10 +995,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label8
         '
-        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label8.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Window
-        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label8.Location = New System.Drawing.Point(8, 16)
@@ -1050,7 +1050,7 @@ Partial Class f77BRGDI_Cadastro
         'CRMATR1
         '
         Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATR1.Location = New System.Drawing.Point(447, 8)
         Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -1074,10 +1074,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label15
         '
-        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label15.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = System.Drawing.SystemColors.Window
-        Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label15.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label15.Location = New System.Drawing.Point(449, 123)
@@ -1089,7 +1089,7 @@ Partial Class f77BRGDI_Cadastro
         'lblDescMotivo
         '
         Me.lblDescMotivo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblDescMotivo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6bsFixedSingle
+        Me.lblDescMotivo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblDescMotivo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDescMotivo.ForeColor = System.Drawing.Color.Blue
         Me.lblDescMotivo.Location = New System.Drawing.Point(583, 139)
@@ -1099,10 +1099,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label13
         '
-        Me.Label13.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label13.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Window
-        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label13.Location = New System.Drawing.Point(449, 85)
@@ -1114,7 +1114,7 @@ Partial Class f77BRGDI_Cadastro
         'lblDescFuncao
         '
         Me.lblDescFuncao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblDescFuncao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6bsFixedSingle
+        Me.lblDescFuncao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblDescFuncao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDescFuncao.ForeColor = System.Drawing.Color.Blue
         Me.lblDescFuncao.Location = New System.Drawing.Point(582, 100)
@@ -1264,10 +1264,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label11
         '
-        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Window
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label11.Location = New System.Drawing.Point(320, 60)
@@ -1278,10 +1278,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label23
         '
-        Me.Label23.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label23.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label23.AutoSize = True
         Me.Label23.BackColor = System.Drawing.SystemColors.Window
-        Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label23.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label23.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label23.Location = New System.Drawing.Point(248, 60)
@@ -1292,10 +1292,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label21
         '
-        Me.Label21.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label21.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label21.AutoSize = True
         Me.Label21.BackColor = System.Drawing.SystemColors.Window
-        Me.Label21.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label21.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label21.Location = New System.Drawing.Point(9, 59)
@@ -1601,10 +1601,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label17
         '
-        Me.Label17.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label17.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label17.AutoSize = True
         Me.Label17.BackColor = System.Drawing.SystemColors.Control
-        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label17.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label17.Location = New System.Drawing.Point(13, 18)
@@ -1681,10 +1681,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'lblDtR
         '
-        Me.lblDtR.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.lblDtR.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblDtR.AutoSize = True
         Me.lblDtR.BackColor = System.Drawing.SystemColors.Control
-        Me.lblDtR.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.lblDtR.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblDtR.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDtR.ForeColor = System.Drawing.SystemColors.WindowText
         Me.lblDtR.Location = New System.Drawing.Point(6, 20)
@@ -1695,10 +1695,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'lblHrR
         '
-        Me.lblHrR.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.lblHrR.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblHrR.AutoSize = True
         Me.lblHrR.BackColor = System.Drawing.SystemColors.Window
-        Me.lblHrR.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.lblHrR.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblHrR.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblHrR.ForeColor = System.Drawing.SystemColors.WindowText
         Me.lblHrR.Location = New System.Drawing.Point(87, 20)
@@ -1757,10 +1757,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label24
         '
-        Me.Label24.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label24.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label24.AutoSize = True
         Me.Label24.BackColor = System.Drawing.SystemColors.Window
-        Me.Label24.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label24.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label24.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label24.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label24.Location = New System.Drawing.Point(7, 16)
@@ -1771,10 +1771,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label25
         '
-        Me.Label25.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label25.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label25.AutoSize = True
         Me.Label25.BackColor = System.Drawing.SystemColors.Window
-        Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label25.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label25.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label25.Location = New System.Drawing.Point(7, 58)
@@ -1785,10 +1785,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label26
         '
-        Me.Label26.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label26.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label26.AutoSize = True
         Me.Label26.BackColor = System.Drawing.SystemColors.Window
-        Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label26.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label26.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label26.Location = New System.Drawing.Point(52, 16)
@@ -2011,10 +2011,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label4
         '
-        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label4.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Window
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label4.Location = New System.Drawing.Point(293, 24)
@@ -2026,7 +2026,7 @@ Partial Class f77BRGDI_Cadastro
         'lblReuOrd
         '
         Me.lblReuOrd.BackColor = System.Drawing.SystemColors.Control
-        Me.lblReuOrd.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb6bsFixedSingle
+        Me.lblReuOrd.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblReuOrd.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblReuOrd.ForeColor = System.Drawing.Color.Blue
         Me.lblReuOrd.Location = New System.Drawing.Point(12, 40)
@@ -2211,10 +2211,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label27
         '
-        Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label27.AutoSize = True
         Me.Label27.BackColor = System.Drawing.SystemColors.Window
-        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label27.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label27.Location = New System.Drawing.Point(369, 18)
@@ -2225,10 +2225,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label28
         '
-        Me.Label28.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label28.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label28.AutoSize = True
         Me.Label28.BackColor = System.Drawing.SystemColors.Control
-        Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label28.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label28.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label28.Location = New System.Drawing.Point(277, 18)
@@ -2239,10 +2239,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label29
         '
-        Me.Label29.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label29.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label29.AutoSize = True
         Me.Label29.BackColor = System.Drawing.SystemColors.Window
-        Me.Label29.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label29.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label29.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label29.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label29.Location = New System.Drawing.Point(7, 18)
@@ -2253,10 +2253,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label30
         '
-        Me.Label30.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label30.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label30.AutoSize = True
         Me.Label30.BackColor = System.Drawing.SystemColors.Window
-        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label30.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label30.Location = New System.Drawing.Point(48, 18)
@@ -2267,10 +2267,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label31
         '
-        Me.Label31.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label31.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label31.AutoSize = True
         Me.Label31.BackColor = System.Drawing.SystemColors.Window
-        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label31.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label31.Location = New System.Drawing.Point(603, 18)
@@ -2765,10 +2765,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label34
         '
-        Me.Label34.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label34.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label34.AutoSize = True
         Me.Label34.BackColor = System.Drawing.SystemColors.Window
-        Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label34.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label34.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label34.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label34.Location = New System.Drawing.Point(92, 17)
@@ -2779,10 +2779,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label33
         '
-        Me.Label33.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label33.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label33.AutoSize = True
         Me.Label33.BackColor = System.Drawing.SystemColors.Window
-        Me.Label33.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label33.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label33.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label33.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label33.Location = New System.Drawing.Point(10, 57)
@@ -2793,10 +2793,10 @@ Partial Class f77BRGDI_Cadastro
         '
         'Label32
         '
-        Me.Label32.Appearance = VBLibrary.VB6AppearanceConstants.vb6opFlat
+        Me.Label32.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label32.AutoSize = True
         Me.Label32.BackColor = System.Drawing.SystemColors.Window
-        Me.Label32.BackStyle = VBLibrary.VB6BackStyleConstants.vb6bsTransparent
+        Me.Label32.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label32.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label32.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label32.Location = New System.Drawing.Point(9, 17)

@@ -133,7 +133,7 @@ Partial Class f77CIPA_Atividades
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label2)
         Me.Picture1.Controls.Add(Me.Label4)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -148,7 +148,7 @@ Partial Class f77CIPA_Atividades
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(8, 4)
@@ -161,7 +161,7 @@ Partial Class f77CIPA_Atividades
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(24, 24)
@@ -376,10 +376,10 @@ Partial Class f77CIPA_Atividades
         '
         'Label12
         '
-        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label12.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label12.AutoSize = True
         Me.Label12.BackColor = System.Drawing.SystemColors.Window
-        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label12.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label12.Location = New System.Drawing.Point(117, 56)
@@ -390,10 +390,10 @@ Partial Class f77CIPA_Atividades
         '
         'Label11
         '
-        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Control
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label11.Location = New System.Drawing.Point(435, 56)
@@ -404,10 +404,10 @@ Partial Class f77CIPA_Atividades
         '
         'Label10
         '
-        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label10.Location = New System.Drawing.Point(7, 56)
@@ -418,10 +418,10 @@ Partial Class f77CIPA_Atividades
         '
         'Label9
         '
-        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
-        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label9.Location = New System.Drawing.Point(7, 14)
@@ -478,10 +478,10 @@ Partial Class f77CIPA_Atividades
         '
         'lblDtR
         '
-        Me.lblDtR.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.lblDtR.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblDtR.AutoSize = True
         Me.lblDtR.BackColor = System.Drawing.SystemColors.Control
-        Me.lblDtR.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblDtR.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblDtR.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDtR.ForeColor = System.Drawing.SystemColors.WindowText
         Me.lblDtR.Location = New System.Drawing.Point(11, 21)
@@ -492,10 +492,10 @@ Partial Class f77CIPA_Atividades
         '
         'lblHrR
         '
-        Me.lblHrR.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.lblHrR.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblHrR.AutoSize = True
         Me.lblHrR.BackColor = System.Drawing.SystemColors.Window
-        Me.lblHrR.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.lblHrR.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblHrR.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblHrR.ForeColor = System.Drawing.SystemColors.WindowText
         Me.lblHrR.Location = New System.Drawing.Point(230, 21)
@@ -585,10 +585,10 @@ Partial Class f77CIPA_Atividades
         '
         'Label6
         '
-        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label6.Location = New System.Drawing.Point(5, 28)
@@ -686,10 +686,10 @@ Partial Class f77CIPA_Atividades
         '
         'Label7
         '
-        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
-        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label7.Location = New System.Drawing.Point(224, 21)
@@ -700,10 +700,10 @@ Partial Class f77CIPA_Atividades
         '
         'Label5
         '
-        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label5.Location = New System.Drawing.Point(11, 21)

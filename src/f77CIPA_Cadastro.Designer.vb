@@ -247,7 +247,7 @@ Partial Class f77CIPA_Cadastro
         '
         'Label1
         '
-        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Window
         Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -348,7 +348,7 @@ Partial Class f77CIPA_Cadastro
         '
         'lbLotacao
         '
-        Me.lbLotacao.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.lbLotacao.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lbLotacao.AutoSize = True
         Me.lbLotacao.BackColor = System.Drawing.SystemColors.Window
         Me.lbLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -362,7 +362,7 @@ Partial Class f77CIPA_Cadastro
         '
         'lbFilial
         '
-        Me.lbFilial.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.lbFilial.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lbFilial.AutoSize = True
         Me.lbFilial.BackColor = System.Drawing.SystemColors.Window
         Me.lbFilial.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

@@ -254,10 +254,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'Label28
         '
-        Me.Label28.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.Label28.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label28.AutoSize = True
         Me.Label28.BackColor = System.Drawing.SystemColors.Window
-        Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label28.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label28.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label28.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label28.Location = New System.Drawing.Point(243, 18)
@@ -269,10 +269,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'Label26
         '
-        Me.Label26.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.Label26.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label26.AutoSize = True
         Me.Label26.BackColor = System.Drawing.SystemColors.Window
-        Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label26.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label26.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label26.Location = New System.Drawing.Point(8, 18)
@@ -284,10 +284,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'Label27
         '
-        Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.Label27.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label27.AutoSize = True
         Me.Label27.BackColor = System.Drawing.SystemColors.Window
-        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label27.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label27.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label27.Location = New System.Drawing.Point(72, 18)
@@ -298,10 +298,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'Label25
         '
-        Me.Label25.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.Label25.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label25.AutoSize = True
         Me.Label25.BackColor = System.Drawing.SystemColors.Window
-        Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label25.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label25.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label25.Location = New System.Drawing.Point(127, 18)
@@ -312,10 +312,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'Label1
         '
-        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.Label1.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = System.Drawing.SystemColors.Window
-        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label1.Location = New System.Drawing.Point(184, 18)
@@ -449,10 +449,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'Label17
         '
-        Me.Label17.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.Label17.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label17.AutoSize = True
         Me.Label17.BackColor = System.Drawing.SystemColors.Window
-        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label17.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label17.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label17.Location = New System.Drawing.Point(62, 17)
@@ -463,10 +463,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'Label18
         '
-        Me.Label18.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.Label18.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label18.AutoSize = True
         Me.Label18.BackColor = System.Drawing.SystemColors.Window
-        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label18.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label18.Location = New System.Drawing.Point(7, 17)
@@ -614,10 +614,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'lblHrR
         '
-        Me.lblHrR.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.lblHrR.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblHrR.AutoSize = True
         Me.lblHrR.BackColor = System.Drawing.SystemColors.Window
-        Me.lblHrR.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.lblHrR.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblHrR.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblHrR.ForeColor = System.Drawing.SystemColors.WindowText
         Me.lblHrR.Location = New System.Drawing.Point(140, 65)
@@ -1053,10 +1053,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'lblDataReu
         '
-        Me.lblDataReu.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.lblDataReu.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lblDataReu.AutoSize = True
         Me.lblDataReu.BackColor = System.Drawing.SystemColors.Window
-        Me.lblDataReu.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.lblDataReu.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblDataReu.Enabled = False
         Me.lblDataReu.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDataReu.ForeColor = System.Drawing.SystemColors.WindowText
@@ -1188,10 +1188,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'Label11
         '
-        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.Label11.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label11.AutoSize = True
         Me.Label11.BackColor = System.Drawing.SystemColors.Window
-        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label11.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label11.Location = New System.Drawing.Point(8, 23)
@@ -1455,7 +1455,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         'lblNomAnteriorCIPA
         '
         Me.lblNomAnteriorCIPA.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomAnteriorCIPA.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.lblNomAnteriorCIPA.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomAnteriorCIPA.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomAnteriorCIPA.ForeColor = System.Drawing.Color.Blue
         Me.lblNomAnteriorCIPA.Location = New System.Drawing.Point(12, 61)
@@ -1586,7 +1586,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         'lblLotacao
         '
         Me.lblLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.lblLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblLotacao.ForeColor = System.Drawing.Color.Blue
         Me.lblLotacao.Location = New System.Drawing.Point(136, 110)
@@ -1620,10 +1620,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'lbLotacao
         '
-        Me.lbLotacao.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.lbLotacao.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lbLotacao.AutoSize = True
         Me.lbLotacao.BackColor = System.Drawing.SystemColors.Window
-        Me.lbLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.lbLotacao.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lbLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbLotacao.ForeColor = System.Drawing.SystemColors.WindowText
         Me.lbLotacao.Location = New System.Drawing.Point(9, 94)
@@ -1634,10 +1634,10 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         'lbFilial
         '
-        Me.lbFilial.Appearance = VBLibrary.VB6AppearanceConstants.VB6Flat
+        Me.lbFilial.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.lbFilial.AutoSize = True
         Me.lbFilial.BackColor = System.Drawing.SystemColors.Window
-        Me.lbFilial.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.lbFilial.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lbFilial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbFilial.ForeColor = System.Drawing.SystemColors.WindowText
         Me.lbFilial.Location = New System.Drawing.Point(7, 53)
@@ -1660,7 +1660,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         'Picture1
         '
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.VB6FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label5)
         Me.Picture1.Controls.Add(Me.Label6)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -1675,7 +1675,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label5.Location = New System.Drawing.Point(8, 4)
@@ -1688,7 +1688,7 @@ Partial Friend Class f77CIPA_CadastroNewAtual
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Control
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.VB6Transparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label6.Location = New System.Drawing.Point(32, 24)

@@ -109,7 +109,7 @@ Partial Class f77CIPA_Candidatos
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label2)
         Me.Picture1.Controls.Add(Me.Label4)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -124,7 +124,7 @@ Partial Class f77CIPA_Candidatos
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(8, 4)
@@ -137,7 +137,7 @@ Partial Class f77CIPA_Candidatos
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(24, 24)
@@ -407,10 +407,10 @@ Partial Class f77CIPA_Candidatos
         '
         'Label7
         '
-        Me.Label7.Appearance = VB6AppearanceConstants.Flat
+        Me.Label7.Appearance = VB6AppearanceConstants.vbFlat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
-        Me.Label7.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label7.Location = New System.Drawing.Point(259, 21)
@@ -421,10 +421,10 @@ Partial Class f77CIPA_Candidatos
         '
         'Label5
         '
-        Me.Label5.Appearance = VB6AppearanceConstants.Flat
+        Me.Label5.Appearance = VB6AppearanceConstants.vbFlat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label5.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label5.Location = New System.Drawing.Point(83, 21)
@@ -448,7 +448,7 @@ Partial Class f77CIPA_Candidatos
         'CRMATR1
         '
         Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATR1.BackStyle = VB6BackStyleConstants.Transparent
+        Me.CRMATR1.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATR1.Location = New System.Drawing.Point(7, 16)
         Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)

@@ -82,7 +82,7 @@ Partial Friend Class f77CIPA_Cronograma
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label2)
         Me.Picture1.Controls.Add(Me.Label4)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -97,7 +97,7 @@ Partial Friend Class f77CIPA_Cronograma
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(8, 4)
@@ -110,7 +110,7 @@ Partial Friend Class f77CIPA_Cronograma
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(25, 24)
@@ -325,10 +325,10 @@ Partial Friend Class f77CIPA_Cronograma
         '
         'Label5
         '
-        Me.Label5.Appearance = VB6AppearanceConstants.Flat
+        Me.Label5.Appearance = VB6AppearanceConstants.vbFlat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
-        Me.Label5.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label5.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label5.Location = New System.Drawing.Point(356, 51)
@@ -339,10 +339,10 @@ Partial Friend Class f77CIPA_Cronograma
         '
         'Label3
         '
-        Me.Label3.Appearance = VB6AppearanceConstants.Flat
+        Me.Label3.Appearance = VB6AppearanceConstants.vbFlat
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.SystemColors.Control
-        Me.Label3.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label3.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label3.Location = New System.Drawing.Point(192, 51)
@@ -353,10 +353,10 @@ Partial Friend Class f77CIPA_Cronograma
         '
         'Label7
         '
-        Me.Label7.Appearance = VB6AppearanceConstants.Flat
+        Me.Label7.Appearance = VB6AppearanceConstants.vbFlat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
-        Me.Label7.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label7.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label7.Location = New System.Drawing.Point(11, 51)
@@ -367,10 +367,10 @@ Partial Friend Class f77CIPA_Cronograma
         '
         'Label6
         '
-        Me.Label6.Appearance = VB6AppearanceConstants.Flat
+        Me.Label6.Appearance = VB6AppearanceConstants.vbFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
-        Me.Label6.BackStyle = VB6BackStyleConstants.Transparent
+        Me.Label6.BackStyle = VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label6.Location = New System.Drawing.Point(11, 23)

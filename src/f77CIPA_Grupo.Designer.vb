@@ -67,7 +67,7 @@ Partial Class f77CIPA_Grupo
 		Me.Picture1.AutoRedraw = True
 		Me.Picture1.AutoSize = True
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.Label2)
 		Me.Picture1.Controls.Add(Me.Label4)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -79,7 +79,7 @@ Partial Class f77CIPA_Grupo
 		Me.Picture1.TabIndex = 7
 		Me.Label2.AutoSize = True
 		Me.Label2.BackColor = System.Drawing.SystemColors.Control
-		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label2.Location = New System.Drawing.Point(8, 4)
@@ -89,7 +89,7 @@ Partial Class f77CIPA_Grupo
 		Me.Label2.Text = "Cadastro de Grupos da CIPA"
 		Me.Label4.AutoSize = True
 		Me.Label4.BackColor = System.Drawing.SystemColors.Control
-		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Label4.Location = New System.Drawing.Point(25, 24)
@@ -157,10 +157,10 @@ Partial Class f77CIPA_Grupo
 		Me.txtDesc.Name = "txtDesc"
 		Me.txtDesc.Size = New System.Drawing.Size(361, 20)
 		Me.txtDesc.TabIndex = 2
-		Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+		Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label5.AutoSize = True
 		Me.Label5.BackColor = System.Drawing.SystemColors.Control
-		Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label5.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label5.Location = New System.Drawing.Point(447, 24)
@@ -168,10 +168,10 @@ Partial Class f77CIPA_Grupo
 		Me.Label5.Size = New System.Drawing.Size(63, 13)
 		Me.Label5.TabIndex = 11
 		Me.Label5.Text = "Grupo CIPA"
-		Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+		Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label7.AutoSize = True
 		Me.Label7.BackColor = System.Drawing.SystemColors.Window
-		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label7.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label7.Location = New System.Drawing.Point(7, 24)
@@ -179,10 +179,10 @@ Partial Class f77CIPA_Grupo
 		Me.Label7.Size = New System.Drawing.Size(72, 13)
 		Me.Label7.TabIndex = 6
 		Me.Label7.Text = "Codigo CNAE"
-		Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.Flat
+		Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
 		Me.Label6.AutoSize = True
 		Me.Label6.BackColor = System.Drawing.SystemColors.Window
-		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+		Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
 		Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label6.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.Label6.Location = New System.Drawing.Point(82, 24)

@@ -282,7 +282,7 @@ Partial Class f77CIPA_Sipat
         '
         'Label10
         '
-        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label10.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Window
         Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -334,7 +334,7 @@ Partial Class f77CIPA_Sipat
         '
         'Label6
         '
-        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
         Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -394,7 +394,7 @@ Partial Class f77CIPA_Sipat
         '
         'Label7
         '
-        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label7.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.SystemColors.Window
         Me.Label7.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
@@ -408,7 +408,7 @@ Partial Class f77CIPA_Sipat
         '
         'Label5
         '
-        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbAppearFlat
+        Me.Label5.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.SystemColors.Control
         Me.Label5.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent

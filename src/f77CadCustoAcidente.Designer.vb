@@ -235,7 +235,7 @@ Partial Class f77CadCustoAcidente
 		'txeDataOcorrencia
 		'
 		Me.txeDataOcorrencia.AllowPromptAsInput = False
-		Me.txeDataOcorrencia.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludePrompt
+		Me.txeDataOcorrencia.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
 		Me.txeDataOcorrencia.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
 		Me.txeDataOcorrencia.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.txeDataOcorrencia.HidePromptOnLeave = True
@@ -260,7 +260,7 @@ Partial Class f77CadCustoAcidente
 		'txValorCusto
 		'
 		Me.txValorCusto.AllowPromptAsInput = False
-		Me.txValorCusto.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludePrompt
+		Me.txValorCusto.ClipMode = VBLibrary.MSMask.ClipModeConstants.mskExcludeLiterals
 		Me.txValorCusto.CutCopyMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
 		Me.txValorCusto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.txValorCusto.Format = "#,##0.00"

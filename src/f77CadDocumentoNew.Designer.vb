@@ -101,7 +101,7 @@ Partial Class f77CadDocumentoNew
         'lbldoc
         '
         Me.lbldoc.BackColor = System.Drawing.SystemColors.Control
-        Me.lbldoc.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb60FixedSingle
+        Me.lbldoc.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lbldoc.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbldoc.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lbldoc.Location = New System.Drawing.Point(12, 436)
@@ -112,7 +112,7 @@ Partial Class f77CadDocumentoNew
         'lblLocalDoc
         '
         Me.lblLocalDoc.BackColor = System.Drawing.SystemColors.Control
-        Me.lblLocalDoc.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb60FixedSingle
+        Me.lblLocalDoc.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblLocalDoc.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblLocalDoc.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblLocalDoc.Location = New System.Drawing.Point(12, 372)
@@ -166,7 +166,7 @@ Partial Class f77CadDocumentoNew
         'CRMATR1
         '
         Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vb60Transparent
+        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATR1.Location = New System.Drawing.Point(7, 8)
         Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -236,7 +236,7 @@ Partial Class f77CadDocumentoNew
         '
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vb60FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.lblTitulo)
         Me.Picture1.Controls.Add(Me.Label96)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -251,7 +251,7 @@ Partial Class f77CadDocumentoNew
         '
         Me.lblTitulo.AutoSize = True
         Me.lblTitulo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vb60Transparent
+        Me.lblTitulo.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.lblTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitulo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblTitulo.Location = New System.Drawing.Point(8, 4)
@@ -264,7 +264,7 @@ Partial Class f77CadDocumentoNew
         '
         Me.Label96.AutoSize = True
         Me.Label96.BackColor = System.Drawing.SystemColors.Control
-        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vb60Transparent
+        Me.Label96.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label96.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label96.Location = New System.Drawing.Point(28, 24)

@@ -98,7 +98,7 @@ Partial Class f77GSECargoVinc
 		'Picture1
 		'
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VB6BorderStyleConstants.vbBSSingle
+		Me.Picture1.BorderStyle = VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.Label20)
 		Me.Picture1.Controls.Add(Me.Label17)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top

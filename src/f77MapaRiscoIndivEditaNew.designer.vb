@@ -162,7 +162,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.SystemColors.Control
-        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label10.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.Color.Black
         Me.Label10.Location = New System.Drawing.Point(8, 15)
@@ -198,7 +198,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label13.AutoSize = True
         Me.Label13.BackColor = System.Drawing.SystemColors.Control
-        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label13.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label13.Location = New System.Drawing.Point(12, 15)
@@ -330,7 +330,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         Me.Label9.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.SystemColors.Window
-        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label9.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label9.Location = New System.Drawing.Point(4, 39)
@@ -360,7 +360,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         'Label50
         '
         Me.Label50.BackColor = System.Drawing.SystemColors.Control
-        Me.Label50.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label50.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label50.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label50.ForeColor = System.Drawing.Color.Blue
         Me.Label50.Location = New System.Drawing.Point(209, 19)
@@ -406,7 +406,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         Me.Label25.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label25.AutoSize = True
         Me.Label25.BackColor = System.Drawing.SystemColors.Window
-        Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label25.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label25.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label25.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Label25.Location = New System.Drawing.Point(9, 20)
@@ -419,7 +419,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label26.AutoSize = True
         Me.Label26.BackColor = System.Drawing.SystemColors.Control
-        Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label26.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label26.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label26.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label26.Location = New System.Drawing.Point(9, 68)
@@ -638,7 +638,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label3.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label3.BackColor = System.Drawing.SystemColors.Window
-        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label3.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Blue
         Me.Label3.Location = New System.Drawing.Point(12, 36)
@@ -674,7 +674,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = System.Drawing.SystemColors.Control
-        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label2.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label2.Location = New System.Drawing.Point(12, 6)
@@ -754,7 +754,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         'lblCursoR
         '
         Me.lblCursoR.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCursoR.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblCursoR.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblCursoR.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCursoR.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblCursoR.Location = New System.Drawing.Point(28, 72)
@@ -1067,7 +1067,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label6.Appearance = VBLibrary.VB6AppearanceConstants.vbFlat
         Me.Label6.BackColor = System.Drawing.SystemColors.Window
-        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label6.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.Color.Blue
         Me.Label6.Location = New System.Drawing.Point(12, 123)
@@ -1133,7 +1133,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.SystemColors.Control
-        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label4.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label4.Location = New System.Drawing.Point(5, 16)
@@ -1146,7 +1146,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label8.AutoSize = True
         Me.Label8.BackColor = System.Drawing.SystemColors.Control
-        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label8.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label8.Location = New System.Drawing.Point(5, 57)
@@ -1158,8 +1158,8 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         'lblNomeRisco
         '
         Me.lblNomeRisco.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeRisco.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
-        Me.lblNomeRisco.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblNomeRisco.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
+        Me.lblNomeRisco.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeRisco.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeRisco.ForeColor = System.Drawing.Color.Red
         Me.lblNomeRisco.Location = New System.Drawing.Point(113, 73)
@@ -1172,7 +1172,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         Me.Picture1.AutoRedraw = True
         Me.Picture1.AutoSize = True
         Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.Picture1.Controls.Add(Me.Label31)
         Me.Picture1.Controls.Add(Me.Label30)
         Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -1187,7 +1187,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label31.AutoSize = True
         Me.Label31.BackColor = System.Drawing.SystemColors.Control
-        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label31.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label31.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label31.Location = New System.Drawing.Point(8, 4)
@@ -1200,7 +1200,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         '
         Me.Label30.AutoSize = True
         Me.Label30.BackColor = System.Drawing.SystemColors.Control
-        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.Label30.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label30.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label30.Location = New System.Drawing.Point(24, 24)
@@ -1234,7 +1234,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         'CRMATR1
         '
         Me.CRMATR1.BackColor = System.Drawing.SystemColors.Control
-        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.Transparent
+        Me.CRMATR1.BackStyle = VBLibrary.VB6BackStyleConstants.vbTransparent
         Me.CRMATR1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CRMATR1.Location = New System.Drawing.Point(393, 88)
         Me.CRMATR1.MaximumSize = New System.Drawing.Size(694, 98)
@@ -1258,7 +1258,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         'lblNomeCargo
         '
         Me.lblNomeCargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblNomeCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeCargo.ForeColor = System.Drawing.Color.Blue
         Me.lblNomeCargo.Location = New System.Drawing.Point(8, 208)
@@ -1270,7 +1270,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         'lblCodCargo
         '
         Me.lblCodCargo.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblCodCargo.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblCodCargo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodCargo.ForeColor = System.Drawing.Color.Blue
         Me.lblCodCargo.Location = New System.Drawing.Point(8, 184)
@@ -1282,7 +1282,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         'lblCodLotacao
         '
         Me.lblCodLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblCodLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblCodLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblCodLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCodLotacao.ForeColor = System.Drawing.Color.Blue
         Me.lblCodLotacao.Location = New System.Drawing.Point(8, 136)
@@ -1294,7 +1294,7 @@ Partial Friend Class f77MapaRiscoIndivEditaNew
         'lblNomeLotacao
         '
         Me.lblNomeLotacao.BackColor = System.Drawing.SystemColors.Control
-        Me.lblNomeLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.FixedSingle
+        Me.lblNomeLotacao.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
         Me.lblNomeLotacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNomeLotacao.ForeColor = System.Drawing.Color.Blue
         Me.lblNomeLotacao.Location = New System.Drawing.Point(8, 160)

@@ -3,7 +3,6 @@ Namespace VBLibrary.VBRUN
 
     Public Enum MousePointerConstants
         vbDefault = 0
-        VB6Default = 0
         vbArrow = 1
         vbCrosshair = 2
         vbIbeam = 3
@@ -15,7 +14,6 @@ Namespace VBLibrary.VBRUN
         vbSizeWE = 9
         vbUpArrow = 10
         vbHourglass = 11
-        VB6Hourglass = 11
         vbNoDrop = 12
         vbArrowHourglass = 13
         vbArrowQuestion = 14
@@ -32,7 +30,6 @@ Namespace VBLibrary.VBRUN
     Public Enum AlignConstants
         vbAlignNone = 0
         vbAlignTop = 1
-        VB6AlignTop = 1
         vbAlignBottom = 2
         vbAlignLeft = 3
         vbAlignRight = 4
@@ -41,8 +38,6 @@ Namespace VBLibrary.VBRUN
     Public Enum FormBorderStyleConstants
         vbBSNone = 0
         vbFixedSingle = 1
-        FixedSingle = 1
-        VB6FixedSingle = 1
         vbSizable = 2
         vbFixedDouble = 3
         vbFixedToolWindow = 4
@@ -59,7 +54,6 @@ Namespace VBLibrary.VBRUN
         vbSBNone = 0
         vbHorizontal = 1
         vbVertical = 2
-        VB6vbVertical = 2
         vbBoth = 3
     End Enum
 
@@ -126,71 +120,22 @@ End Namespace
 
 Namespace VBLibrary
 
-    ' VB6 BackStyle: 0 transparent, 1 opaque (the migration wrote the transparent value under many names).
+    ' VB6 BackStyle: 0 transparent, 1 opaque.
     Public Enum VB6BackStyleConstants
         vbTransparent = 0
-        Transparent = 0
-        VB6Transparent = 0
-        vb6bsTransparent = 0
-        BACK_TRANSPARENT = 0
-        VB6_Transparent = 0
-        vbBSTransparent = 0
-        bsTransparent = 0
-        ccTransparent = 0
-        VB6BackStyleTransparent = 0
-        vb6TransparentX = 0
-        vb60Transparent = 0
-        tvwTransparent = 0
-        BackTransparent = 0
         vbOpaque = 1
-        Opaque = 1
     End Enum
 
     ' VB6 Appearance: 0 flat, 1 3D.
     Public Enum VB6AppearanceConstants
         vbFlat = 0
-        vb2D = 0
-        Flat = 0
-        VB6Flat = 0
-        vb6opFlat = 0
-        vbAppearFlat = 0
-        VbAppearanceFlat = 0
-        ccFlat = 0
-        Flat3D = 0
-        FlatControl = 0
-        vb6AppearanceFlat = 0
         vb3D = 1
-        ThreeD = 1
     End Enum
 
     ' VB6 BorderStyle of controls: 0 none, 1 fixed single (lines and shapes: 1 solid).
     Public Enum VB6BorderStyleConstants
-        None = 0
         vbBSNone = 0
         vbFixedSingle = 1
-        FixedSingle = 1
-        vb6FixedSingle = 1
-        vbBSSolid = 1
-        vbBSSingle = 1
-        vb6bsFixedSingle = 1
-        Fixed3D = 1
-        VB6_FixedSingle = 1
-        ccFixedSingle = 1
-        vb60FixedSingle = 1
-        vb6Fixed = 1
-        Fixed_Single = 1
-        Solid = 1
-        vbPBFixedSingle = 1
-        bsSingle = 1
-        BorderFixedSingle = 1
-        vb6BS_FixedSingle = 1
-        VB6BorderStyleFixedSingle = 1
-        VB6_FIXED_SINGLE = 1
-        [Fixed] = 1
-        VB6Single = 1
-        vbBorderStyleFixedSingle = 1
-        vbBorderNormal = 1
-        tvwFixedSingle = 1
         vbBSDash = 2
         vbBSDot = 3
         vbBSDashDot = 4

@@ -1,43 +1,33 @@
-' Stand-in for VBLibrary.MSFlexGridLib (VB6 migration runtime): the MSFlexGrid enums with VB6's values, plus the synonyms the migrated code spells.
+' Stand-in for VBLibrary.MSFlexGridLib (VB6 migration runtime): the MSFlexGrid enums with VB6's values.
 Namespace VBLibrary.MSFlexGridLib
 
     Public Enum AlignmentSettings
         flexAlignLeftTop = 0
         flexAlignLeftCenter = 1
         flexAlignLeftBottom = 2
-        VB6FlexGridAlignLeftBottom = 2
         flexAlignCenterTop = 3
         flexAlignCenterCenter = 4
-        VB6FlexGridAlignCenterCenter = 4
         flexAlignCenterBottom = 5
-        VB6FlexGridAlignCenterBottom = 5
         flexAlignRightTop = 6
         flexAlignRightCenter = 7
         flexAlignRightBottom = 8
-        VB6FlexGridAlignRightBottom = 8
         flexAlignGeneral = 9
     End Enum
 
     Public Enum AllowUserResizeSettings
         flexResizeNone = 0
         flexResizeColumns = 1
-        Columns = 1
-        VB6FlexGridResizeColumns = 1
         flexResizeRows = 2
         flexResizeBoth = 3
     End Enum
 
     Public Enum AppearanceSettings
         flexFlat = 0
-        Flat = 0
-        VB6FlexGridFlat = 0
         flex3D = 1
     End Enum
 
     Public Enum BorderStyleSettings
         flexBorderNone = 0
-        None = 0
-        VB6FlexGridNone = 0
         flexBorderSingle = 1
     End Enum
 
@@ -45,14 +35,10 @@ Namespace VBLibrary.MSFlexGridLib
         flexFocusNone = 0
         flexFocusLight = 1
         flexFocusHeavy = 2
-        Heavy = 2
-        VB6FlexGridFocusHeavy = 2
     End Enum
 
     Public Enum GridLineSettings
         flexGridNone = 0
-        None = 0
-        VB6FlexGridNone = 0
         flexGridFlat = 1
         flexGridInset = 2
         flexGridRaised = 3
@@ -62,15 +48,11 @@ Namespace VBLibrary.MSFlexGridLib
         flexHighlightNever = 0
         flexHighlightAlways = 1
         flexHighlightWithFocus = 2
-        WithFocus = 2
-        VB6FlexGridHighlightWithFocus = 2
     End Enum
 
     Public Enum SelectionModeSettings
         flexSelectionFree = 0
         flexSelectionByRow = 1
-        ByRow = 1
-        VB6FlexGridSelectionByRow = 1
         flexSelectionByColumn = 2
     End Enum
 
