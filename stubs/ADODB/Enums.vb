@@ -28,7 +28,6 @@ Namespace ADODB
         adCmdTable = 2
         adCmdStoredProc = 4
         adCmdUnknown = 8
-        adExecuteNoRecords = 128
     End Enum
 
     Public Enum ExecuteOptionEnum
