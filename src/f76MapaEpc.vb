@@ -79,7 +79,7 @@ Friend Class f76MapaEpc
 
             .ImageList = MDISaude.ImageList1
 
-            oNode = .Nodes.Add(Nothing, MSComctlLib.RelationshipConstants.tvwNext, "Root", "Mapa de Epc", 0, 0)
+            oNode = .Nodes.Add(Nothing, MSComctlLib.TreeRelationshipConstants.tvwNext, "Root", "Mapa de Epc", 0, 0)
             oNode.Image = 14
             oNode.Expanded = True
         End With
@@ -98,10 +98,10 @@ Friend Class f76MapaEpc
             Do While .Retorno = 0
                 If .NroFilial <> liFilial_Nro Then 'Identificação da filial
                     If .NroFilial = 0 Then
-                        oNode = TWMpEpc.Nodes.Add("Root", MSComctlLib.RelationshipConstants.tvwChild, "F" & .NroFilial, "Empresa " & " (Geral)", 0, 0)
+                        oNode = TWMpEpc.Nodes.Add("Root", MSComctlLib.TreeRelationshipConstants.tvwChild, "F" & .NroFilial, "Empresa " & " (Geral)", 0, 0)
                         oNode.Image = 22
                     Else
-                        oNode = TWMpEpc.Nodes.Add("Root", MSComctlLib.RelationshipConstants.tvwChild, "F" & .NroFilial, .NroFilial & " - " & oModObj.CR_fGetNomeFilial(.NroFilial), 0, 0)
+                        oNode = TWMpEpc.Nodes.Add("Root", MSComctlLib.TreeRelationshipConstants.tvwChild, "F" & .NroFilial, .NroFilial & " - " & oModObj.CR_fGetNomeFilial(.NroFilial), 0, 0)
                         oNode.Image = 17
                     End If
                     oNode.Tag = "F" & .NroFilial
@@ -115,7 +115,7 @@ Friend Class f76MapaEpc
                     ' then by location, or a repeated node key raises an error that lands in L1.
                     lsNodeAtu = "F" & .NroFilial
                     lsNodeAux = lsNodeAtu & "@" & .CodLotacao
-                    oNode = TWMpEpc.Nodes.Add(lsNodeAtu, MSComctlLib.RelationshipConstants.tvwChild, lsNodeAux, .CodLotacao & " - " & Trim(.LDenominacao), 0, 0)
+                    oNode = TWMpEpc.Nodes.Add(lsNodeAtu, MSComctlLib.TreeRelationshipConstants.tvwChild, lsNodeAux, .CodLotacao & " - " & Trim(.LDenominacao), 0, 0)
 
                     ' Location tags start with "@", not "*", so clicking one is treated as a
                     ' non-equipment node.
@@ -130,7 +130,7 @@ Friend Class f76MapaEpc
                 If .CodLotacao <> lsLotacao Then 'Identificação da lotação
                     lsNodeAtu = "F" & .NroFilial
                     lsNodeAux = lsNodeAtu & "@" & .CodLotacao
-                    oNode = TWMpEpc.Nodes.Add(lsNodeAtu, MSComctlLib.RelationshipConstants.tvwChild, lsNodeAux, .CodLotacao & " - " & Trim(.LDenominacao), 0, 0)
+                    oNode = TWMpEpc.Nodes.Add(lsNodeAtu, MSComctlLib.TreeRelationshipConstants.tvwChild, lsNodeAux, .CodLotacao & " - " & Trim(.LDenominacao), 0, 0)
 
                     oNode.Tag = "@" & .CodLotacao & "#" & .NroFilial
 
@@ -146,7 +146,7 @@ Friend Class f76MapaEpc
                     lsNodeChv = lsNodeAtu & "@" & .CodLotacao
                     lsNodeAuxChv = lsNodeChv & "+" & .CodEquipamento
 
-                    oNode = TWMpEpc.Nodes.Add(lsNodeChv, MSComctlLib.RelationshipConstants.tvwChild, lsNodeAuxChv, .CodEquipamento & "  -  " & .DenomEquip & "   (" & .TipoEquip & ")", 0, 0)
+                    oNode = TWMpEpc.Nodes.Add(lsNodeChv, MSComctlLib.TreeRelationshipConstants.tvwChild, lsNodeAuxChv, .CodEquipamento & "  -  " & .DenomEquip & "   (" & .TipoEquip & ")", 0, 0)
                     ' The tag packs the fields in the order "*Tipo+Cod@Lot#Filial%Denom", and
                     ' TWMpEpc_NodeClick parses them in exactly that order. Only the last field may
                     ' contain a separator, because it is read to the end of the tag.

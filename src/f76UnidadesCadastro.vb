@@ -466,7 +466,7 @@ L7:
             .Indentation = 2
             .LabelEdit = MSComctlLib.LabelEditConstants.tvwManual
             .ImageList = MDISaude.ImageList1
-            oNoTrab = .Nodes.Add(Nothing, MSComctlLib.RelationshipConstants.tvwNext, "Root", "Cadastro de Unidades", 0, 0)
+            oNoTrab = .Nodes.Add(Nothing, MSComctlLib.TreeRelationshipConstants.tvwNext, "Root", "Cadastro de Unidades", 0, 0)
             oNoTrab.Image = 14
             oNoTrab.Expanded = True
         End With
@@ -482,9 +482,9 @@ L7:
             While .Retorno = 0
                 If .NroFilial <> iNroFilialQuebra Then
                     If .NroFilial = 0 Then
-                        oNoTrab = TWUnidade.Nodes.Add("Root", MSComctlLib.RelationshipConstants.tvwChild, "F" & (.NroFilial), "Empresa  (Geral)", 0, 0)
+                        oNoTrab = TWUnidade.Nodes.Add("Root", MSComctlLib.TreeRelationshipConstants.tvwChild, "F" & (.NroFilial), "Empresa  (Geral)", 0, 0)
                     Else
-                        oNoTrab = TWUnidade.Nodes.Add("Root", MSComctlLib.RelationshipConstants.tvwChild, "F" & (.NroFilial), .NroFilial & " - " & CR77Lib.oModObj.CR_fGetNomeFilial(.NroFilial), 0, 0)
+                        oNoTrab = TWUnidade.Nodes.Add("Root", MSComctlLib.TreeRelationshipConstants.tvwChild, "F" & (.NroFilial), .NroFilial & " - " & CR77Lib.oModObj.CR_fGetNomeFilial(.NroFilial), 0, 0)
                     End If
                     oNoTrab.Tag = "F" & (.NroFilial)
                     oNoTrab.Image = 17
@@ -495,7 +495,7 @@ L7:
                 If .CodLotacao <> "" Then
                     sNoTmpFilial = "F" & (.NroFilial)
                     sNoTmpUnidade = sNoTmpFilial & "L" & (.CodLotacao)
-                    oNoTrab = TWUnidade.Nodes.Add(sNoTmpFilial, MSComctlLib.RelationshipConstants.tvwChild, sNoTmpUnidade, .CodLotacao & " - " & Trim(.LDenominacao) & "   (" & CR77Lib.oModObj.CR_f76LotacaoNomePosicao(.NivelHierarquico) & ")", 0, 0)
+                    oNoTrab = TWUnidade.Nodes.Add(sNoTmpFilial, MSComctlLib.TreeRelationshipConstants.tvwChild, sNoTmpUnidade, .CodLotacao & " - " & Trim(.LDenominacao) & "   (" & CR77Lib.oModObj.CR_f76LotacaoNomePosicao(.NivelHierarquico) & ")", 0, 0)
 
                     ' The "@" prefix marks a unit node for TWUnidade_NodeClick, which splits the
                     ' tag at "#".

@@ -163,7 +163,7 @@ trata_erro:
       .LabelEdit = VBLibrary.MSComctlLib.LabelEditConstants.tvwManual
       .ImageList = FMDI.ImageList1
 
-      oNode = .Nodes.Add(Nothing, VBLibrary.MSComctlLib.RelationshipConstants.tvwNext, "Root", "Instrutores Existentes", 0, 0)
+      oNode = .Nodes.Add(Nothing, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwNext, "Root", "Instrutores Existentes", 0, 0)
       oNode.Image = 24
       oNode.Expanded = True
 
@@ -189,7 +189,7 @@ trata_erro:
         End If
         ' Node keys must be unique, so a repeated instructor code makes Add raise an error. That
         ' error goes to trata_erro.
-        oNode = TWInstr.Nodes.Add("Root", VBLibrary.MSComctlLib.RelationshipConstants.tvwChild, "I" & .CodInstrutor, sOrigem & " - " & .CodInstrutor & " - " & .Nome, 0, 0)
+        oNode = TWInstr.Nodes.Add("Root", VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, "I" & .CodInstrutor, sOrigem & " - " & .CodInstrutor & " - " & .Nome, 0, 0)
         ' The Tag holds the bare code, without the "I" key prefix. NodeClick copies it into
         ' T_itrCodInstrutor, which edit and delete then use.
         oNode.Tag = (.CodInstrutor)

@@ -9,14 +9,6 @@ Namespace VBLibrary.MSComctlLib
         tvwChild = 4
     End Enum
 
-    Public Enum RelationshipConstants
-        tvwFirst = 0
-        tvwLast = 1
-        tvwNext = 2
-        tvwPrevious = 3
-        tvwChild = 4
-    End Enum
-
     Public Enum LabelEditConstants
         tvwAutomatic = 0
         tvwManual = 1
