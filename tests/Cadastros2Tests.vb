@@ -2,8 +2,7 @@ Imports Saude.Tests.AuxCadastros
 Imports Xunit
 
 ''' <summary>
-''' Jobs of the Cadastros menu (issue 15), second part: CNES, activities of the cargos and
-''' employees, instructors.
+''' Jobs of the Cadastros menu: CNES, activities of the cargos and employees, instructors.
 ''' </summary>
 Public Class Cadastros2Tests
     Public Sub New()

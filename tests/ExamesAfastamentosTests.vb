@@ -3,7 +3,7 @@ Imports Xunit
 Imports Saude.Tests.ExA
 
 ''' <summary>
-''' Jobs of Mapas/Exames, part 2 (issue 19): exams per employee, ASO, consultations, absences and
+''' Jobs of Mapas/Exames: exams per employee, ASO, consultations, absences and
 ''' accidents, certificates and clinical history, each opened from its menu entry or toolbar
 ''' button and checked in the database or the report request.
 ''' </summary>
@@ -775,7 +775,7 @@ Public Class ExamesAfastamentosTests
 End Class
 
 ''' <summary>
-''' Small helpers of the tests of issue 19.
+''' Small helpers of the exam and absence tests.
 ''' </summary>
 Namespace AuxExames
 Friend Module ExA

@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' Mapas/Exames, part 1: the jobs of the risk map (this file), of the exam maps
+''' Mapas/Exames: the jobs of the risk map (this file), of the exam maps
 ''' (MapasTests.Exames.vb) and of the convocations (MapasTests.Convocacao.vb), driven from MDISaude's
 ''' menus. Test rows use codes from 18.. (risks 18xx, exams X18xx, employees 18xx).
 ''' </summary>
