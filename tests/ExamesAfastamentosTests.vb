@@ -779,7 +779,6 @@ End Class
 ''' </summary>
 Namespace AuxExames
 Friend Module ExA
-    ' The toolbar's buttons (CRTBAR.CR_ClicaBotao).
 
     ''' <summary>
     ''' An employee of filial 1 (lotação 02) of this test file's own, whose absences no other test
