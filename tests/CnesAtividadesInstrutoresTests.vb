@@ -4,7 +4,7 @@ Imports Xunit
 ''' <summary>
 ''' Jobs of the Cadastros menu: CNES, activities of the cargos and employees, instructors.
 ''' </summary>
-Public Class Cadastros2Tests
+Public Class CnesAtividadesInstrutoresTests
     Public Sub New()
         Sessao.BaseDaClasse(Me)
     End Sub
