@@ -542,7 +542,7 @@ Public Class EquipamentosRelatoriosTests
     <Fact>
     Public Sub EstatisticasMedicasFiltroRelatorioEArquivoDeQualidadeDeVida()
         Dim m = Sessao.MDI()
-        FichaDeAvaliacao21()
+        FichaDeAvaliacaoF21()
         Dim f = Tela(Of Saude.f76EstatisMedic)(Sub() m.mnuRelOpc(1).PerformClick())
         CRPLst80.PL.AutoEscolha = Escolhe("sfaCodFicha", "F21")
         f.cmdPList(2).PerformClick()
@@ -580,7 +580,7 @@ Public Class EquipamentosRelatoriosTests
     <Fact>
     Public Sub PerfilEstatisticoContaOsNiveisEGrafico()
         Dim m = Sessao.MDI()
-        FichaDeAvaliacao21()
+        FichaDeAvaliacaoF21()
         Dim f = Tela(Of Saude.f76EstatisMedic)(Sub() m.mnuRelOpc(1).PerformClick())
         CRPLst80.PL.AutoEscolha = Escolhe("sfaCodFicha", "F21")
         f.cmdPList(2).PerformClick()
@@ -731,7 +731,7 @@ Public Class EquipamentosRelatoriosTests
     ''' An evaluation form F21 with two questions (smoker, yes/no; cholesterol, a number) and the
     ''' 2024 evaluations of Ana (39, smoker, 180) and Bruno (34, non-smoker, 250).
     ''' </summary>
-    Private Shared Sub FichaDeAvaliacao21()
+    Private Shared Sub FichaDeAvaliacaoF21()
         Executa("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqTipoResposta, stqNroColunas) VALUES (2101, 'Sim/Nao', 0, 2), (2102, 'Valor', 3, 0)")
         Executa("INSERT INTO SAU_TITCOL (sttTipoQuestao, sttNroOrdem, sttTituloColuna, sttDenomColuna) VALUES (2101, 1, 'S', 'Sim'), (2101, 2, 'N', 'Nao')")
         Executa("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('01', 'Q21', 'Fumante', 2101), ('01', 'Q22', 'Colesterol total', 2102)")
