@@ -10,7 +10,7 @@ Partial Public Class BrigadaPiramideCupTests
     Public Sub PendenciaIsSavedWithItsExecution()
         Bpc.CodigosCup()
         Dim f As Saude.F77CUP_Cadastro = Bpc.AbreCup()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txNomeCUP.Text = "Pendência 17"
         f.cbFilial.ListIndex = 0
         f.mskData.Text = "04/03/2024"
@@ -26,7 +26,7 @@ Partial Public Class BrigadaPiramideCupTests
         f.mskConclusao.Text = "20/03/2024"
         f.txDescricao.Text = "Corrimão trocado"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("1|1701|1701|1701|1|3|Trocar o corrimão|2024-03-29|2|2024-03-20|Corrimão trocado",
                      Sessao.Valor("SELECT CONCAT(D.NroControle, '|', D.CodTipoPlano, '|', D.CodOrigem, '|', D.CodResp, '|', D.CodPesEmitente, '|', D.CodPesResponsavel, '|', D.AcaoRealizar1, '|', DATE(D.PrazoExec), '|', A.Status, '|', DATE(A.Conclusao), '|', A.Obs1) FROM SAU_CUP_CADASTRO C JOIN SAU_CUP_DET D ON D.CodCUP = C.CodCUP JOIN SAU_CUP_ACAO A ON A.CodCUP = D.CodCUP AND A.NroControle = D.NroControle WHERE C.Nome = 'Pendência 17'"))
@@ -36,19 +36,19 @@ Partial Public Class BrigadaPiramideCupTests
     Public Sub PendenciaSaveNeedsActionAndACancellationNeedsItsReason()
         Bpc.CodigosCup()
         Dim f As Saude.F77CUP_Cadastro = Bpc.AbreCup()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txNomeCUP.Text = "Pendência 17 cancelada"
         f.mskData.Text = "04/03/2024"
         f.mskPrazo.Text = "29/03/2024"
         f.CRMATR1.CR_SetPessoa(1)
         f.CRMATR2.CR_SetPessoa(3)
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Single(CRStubs.DialogAnswers.Shown)
         f.txAcao.Text = "Cancelar a compra"
         f.cbStatus1.ListIndex = 3
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("justificativa para o cancelamento", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_CADASTRO WHERE Nome = 'Pendência 17 cancelada'"))
         ' Typed into a screen just opened, with no plan type, origin or responsible chosen, nothing
@@ -61,7 +61,7 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRMATR2.CR_SetPessoa(3)
         f.txAcao.Text = "Cancelar a compra"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("não informado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_CADASTRO WHERE Nome = 'Pendência 17 cancelada'"))
     End Sub
@@ -117,14 +117,14 @@ Partial Public Class BrigadaPiramideCupTests
         Dim iCod As Integer = Bpc.Cup("Pendência 17 impressa")
         Bpc.Cup("Pendência 17 fora")
         Dim f As Saude.F77CUP_Cadastro = Bpc.AbreCup()
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p As Saude.f77CUP_Imprime = Application.OpenForms.OfType(Of Saude.f77CUP_Imprime)().First()
         p.mskDataIni.Text = "01/01/2024"
         p.mskDataFim.Text = "31/12/2024"
         p.lstCUP.Selected(p.lstCUP.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString().StartsWith(CStr(iCod) & " "))) = True
         p.lstOrigem.Selected(p.lstOrigem.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString().StartsWith("1701 "))) = True
         p.cbStatus.ListIndex = 1
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim sPedido As String = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         Assert.Contains("sauCadCUP.rpt", sPedido)
         Assert.Contains("{SAU_CUP_DET.DATACAD} In Date(2024,1,1) To Date(2024,12,31)", sPedido)
@@ -141,7 +141,7 @@ Partial Public Class BrigadaPiramideCupTests
         Dim f As Saude.F77CUP_Cadastro = Bpc.AbreCup()
         f.grdCUP.ClickCell(Linha(f.grdCUP, 0, CStr(iCod)), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal("1|0|0|0", Sessao.Valor("SELECT CONCAT((SELECT COUNT(*) FROM SAU_CUP_CADASTRO WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_DET WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_ACAO WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_ANEXO WHERE CodCUP = " & iCod & "))"))
     End Sub
 

@@ -12,7 +12,7 @@ Partial Public Class BrigadaPiramideCupTests
         Executa("INSERT INTO MATRICULA_EXTERNA (mteCodPessoa, mteCodEmpresa, mteNroFilial, mteNroMatrExterno, mteNomeExtenso, mteCodAgrupMatr, mteCandidato, mteUltSituacao) VALUES (1702, '001', 1, 1702, 'Responsável 17', 'EMP', 0, '1')")
         Executa("INSERT INTO PESSOA_PESS (pesCodPessoa, pesTipoPessoa, pesEmail) VALUES (1702, '01', 'resp17@empresa.com')")
         Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txCodPiram.Text = "17PA"
         f.txNomePiram.Text = "Pirâmide 17"
         f.cbFilial.ListIndex = 0
@@ -30,7 +30,7 @@ Partial Public Class BrigadaPiramideCupTests
         Dim dAntes As Date = Now.AddSeconds(-1)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("Controle Único de Pendência gerado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Pirâmide 17|1", Sessao.Valor("SELECT CONCAT(Nome, '|', NroFilial) FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PA'"))
         Assert.Equal("1|1701|1701|1701|1|1702", Sessao.Valor("SELECT CONCAT(NroControle, '|', CodLocal, '|', CodNatureza, '|', CodClassificacao, '|', CodPesEmitente, '|', CodPesResponsavel) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PA'"))
@@ -41,7 +41,7 @@ Partial Public Class BrigadaPiramideCupTests
         ' With a prazo that is no date (31/04), the pending item's line is not written, and its
         ' insert is not audited as done.
         f = Bpc.AbrePiramide()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txCodPiram.Text = "17PD"
         f.txNomePiram.Text = "Pirâmide 17 prazo"
         f.cbFilial.ListIndex = 0
@@ -57,7 +57,7 @@ Partial Public Class BrigadaPiramideCupTests
         f.mskPrazo.Text = "31/04/2024"
         f.CRMATR3.CR_SetPessoa(1702)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Dim sCup As String = CStr(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_CADASTRO WHERE Nome = 'Pirâmide 17 prazo'"))
         Assert.Null(Sessao.Valor("SELECT CodCUP FROM SAU_CUP_DET WHERE CodCUP = " & sCup))
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Controle Único de Pendências/Inclui/Cód.: " & sCup & "'")))
@@ -67,15 +67,15 @@ Partial Public Class BrigadaPiramideCupTests
     Public Sub PiramideSaveNeedsDescriptionAndResponsible()
         Bpc.CodigosPiramide()
         Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txCodPiram.Text = "17PB"
         f.mskData.Text = "05/03/2024"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Single(CRStubs.DialogAnswers.Shown)
         f.txDescricao.Text = "Sem responsável"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("Responsável pelo cadastro não informado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT Nome FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PB'"))
         ' Typed into a screen just opened, with no local, classification or nature chosen, nothing
@@ -87,7 +87,7 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRMATR1.CR_SetPessoa(1)
         f.CRMATR2.CR_SetPessoa(2)
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("não informado", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT Nome FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PB'"))
     End Sub
@@ -140,14 +140,14 @@ Partial Public Class BrigadaPiramideCupTests
         Bpc.Piramide("17PR", 1)
         Bpc.Piramide("17PS", 1)
         Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p As Saude.f77Piram_Imprime = Application.OpenForms.OfType(Of Saude.f77Piram_Imprime)().First()
         p.mskDataIni.Text = "01/01/2024"
         p.mskDataFim.Text = "31/12/2024"
         p.lstPiramide.Selected(p.lstPiramide.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString().StartsWith("17PS "))) = True
         p.cbStatus.ListIndex = 0
         p.opTipoRelat(3).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim sPedido As String = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         Assert.Contains("sauCadPiram4.rpt", sPedido)
         Assert.Contains("{SAU_PIRAM_DET.DATACAD} In Date(2024,1,1) To Date(2024,12,31)", sPedido)
@@ -163,7 +163,7 @@ Partial Public Class BrigadaPiramideCupTests
         Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
         f.grdPiramide.ClickCell(Linha(f.grdPiramide, 0, "17PX"), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal("0|0|0|0|0", Sessao.Valor("SELECT CONCAT((SELECT COUNT(*) FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ACAO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ANEXO WHERE CodPiram = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ARQUIVO WHERE ChavePrincipal = '001_17PX_1_1'))"))
         Assert.Throws(Of Xunit.Sdk.XunitException)(Function() Linha(f.grdPiramide, 0, "17PX"))
     End Sub

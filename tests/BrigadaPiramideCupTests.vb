@@ -29,7 +29,7 @@ Partial Public Class BrigadaPiramideCupTests
     Public Sub BrigadaIsSavedFromItsScreen()
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.AbreBrigada()
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txCodBrigada.Text = "17A"
         f.txDescricao.Text = "Brigada 17"
         f.txeDataInicio.Text = "01/01/2024"
@@ -38,13 +38,13 @@ Partial Public Class BrigadaPiramideCupTests
         f.cbFilial.ListIndex = 0
         Bpc.Escolhe("02")
         f.cmdPlst(0).PerformClick()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Brigada 17|1|02|2024-12-31", Sessao.Valor("SELECT CONCAT(DescBrigada, '|', NroFilial, '|', CodLotacao, '|', DATE(dtVigFim)) FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17A'"))
         ' Edited right after the add, in the same screen.
         f.grdBrigada.ClickCell(Linha(f.grdBrigada, 0, "17A"), 0)
         f.txDescricao.Text = "Brigada 17 editada"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Brigada 17 editada", Sessao.Valor("SELECT DescBrigada FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17A'"))
     End Sub
@@ -52,15 +52,15 @@ Partial Public Class BrigadaPiramideCupTests
     <Fact>
     Public Sub BrigadaSaveRefusesMissingCodeAndBadDate()
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.AbreBrigada()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txDescricao.Text = "Brigada sem código"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Single(CRStubs.DialogAnswers.Shown)
         f.txCodBrigada.Text = "17X"
         f.txeDataInicio.Text = "31/02/2024"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Single(CRStubs.DialogAnswers.Shown)
         Assert.Null(Sessao.Valor("SELECT CodBrigada FROM SAU_BRGDI_CADASTRO WHERE CodBrigada = '17X'"))
     End Sub
@@ -73,11 +73,11 @@ Partial Public Class BrigadaPiramideCupTests
         Dim sCod As String = f.txtCodDescAux.Text
         Assert.StartsWith("MDS", sCod)
         f.txtDescAux.Text = "Transferência 17"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Motivo da Saída", Sessao.Valor("SELECT TipoCad FROM SAU_BRGDI_CADAUX WHERE DescCadAux = 'Transferência 17'"))
         f.grdCadAux.ClickCell(Linha(f.grdCadAux, 0, sCod), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Null(Sessao.Valor("SELECT TipoCad FROM SAU_BRGDI_CADAUX WHERE DescCadAux = 'Transferência 17'"))
     End Sub
 
@@ -92,20 +92,20 @@ Partial Public Class BrigadaPiramideCupTests
         f.cmdPlst(2).PerformClick()
         f.mskEngaj.Text = "01/02/2024"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("FCB1701", Sessao.Valor("SELECT CodFuncao FROM SAU_BRGDI_MEMBRO WHERE CodBrigada = '17M' AND CodPessoa = 2"))
 
         f.CRMATR1.CR_SetPessoa(1701)
         f.cmdPlst(2).PerformClick()
         f.mskEngaj.Text = "01/02/2024"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("afastamento de (Afastado)", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT CodFuncao FROM SAU_BRGDI_MEMBRO WHERE CodBrigada = '17M' AND CodPessoa = 1701"))
 
         f.grdMembros.ClickCell(Linha(f.grdMembros, 0, "102"), 0)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Null(Sessao.Valor("SELECT CodFuncao FROM SAU_BRGDI_MEMBRO WHERE CodBrigada = '17M' AND CodPessoa = 2"))
     End Sub
 
@@ -123,7 +123,7 @@ Partial Public Class BrigadaPiramideCupTests
         f.mskDtPrivIni.Text = "10/03/2024"
         f.optAtivconcluida(1).Value = True
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("3|Galpão|0|2024-03-10", Sessao.Valor("SELECT CONCAT(CodPessoaResp, '|', Local, '|', AtivConcluida, '|', DATE(dtInicio)) FROM SAU_BRGDI_ATIVIDADE WHERE CodBrigada = '17T' AND CodAtividade = 'DDA1701'"))
     End Sub
@@ -138,11 +138,11 @@ Partial Public Class BrigadaPiramideCupTests
         f.txtDtPrevReu.Text = "12/03/2024"
         f.optRealizadaSim.Value = True
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("data de Realização", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT Descricao FROM SAU_BRGDI_CALENDARIO WHERE CodBrigada = '17K'"))
         f.txtDtReuRealizada.Text = "13/03/2024"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Reunião de março|1|1|2024-03-13", Sessao.Valor("SELECT CONCAT(Descricao, '|', NroReuniao, '|', ReuniaoRealizada, '|', DATE(DataReuniaoEfetiva)) FROM SAU_BRGDI_CALENDARIO WHERE CodBrigada = '17K'"))
     End Sub
 
@@ -154,11 +154,11 @@ Partial Public Class BrigadaPiramideCupTests
         Bpc.Escolhe("1")
         f.cmdPlst(6).PerformClick()
         Assert.Equal("10/03/2024", f.mskDtReuOrd.FormattedText)
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("1|0", Sessao.Valor("SELECT CONCAT(NroReuniao, '|', TipoReuniao) FROM SAU_BRGDI_REUNIAO WHERE CodBrigada = '17R' AND DataReuniao = '2024-03-10'"))
         f.optTpReu(1).Value = True
         f.mskDtReuOrd.Text = "20/03/2024"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("2|1", Sessao.Valor("SELECT CONCAT(NroReuniao, '|', TipoReuniao) FROM SAU_BRGDI_REUNIAO WHERE CodBrigada = '17R' AND DataReuniao = '2024-03-20'"))
     End Sub
 
@@ -199,7 +199,7 @@ Partial Public Class BrigadaPiramideCupTests
             Sub(a)
                 sTitulo = a.lblTitulo.Caption
                 a.txtAta.Text = "Aberta a reunião pelo coordenador."
-                a.CRTBAR1.CR_ClicaBotao(6)
+                a.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdAtaReu.PerformClick()
         Assert.Equal("1 - Reunião 17Q - 10/03/2024", sTitulo)
@@ -209,7 +209,7 @@ Partial Public Class BrigadaPiramideCupTests
         Sessao.AoAbrir(Of Saude.f77BRGDI_Ata)(
             Sub(a)
                 a.txtAta.Text = sLonga
-                a.CRTBAR1.CR_ClicaBotao(6)
+                a.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdAtaReu.PerformClick()
         Dim sLida As String = Nothing
@@ -228,10 +228,10 @@ Partial Public Class BrigadaPiramideCupTests
         f.SSTab2.Tab = 4
         f.grdPresencaReu.ClickCell(1, 0)
         f.chkMarcaTodos.Value = 1
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("1:1,2:1", Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa, ':', Presenca ORDER BY CodPessoa) FROM SAU_BRGDI_PRESENCA WHERE CodBrigada = '17P' AND NroReuniao = 1"))
         ' Saved again with the attendance untouched, the stored attendance stays.
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("1:1,2:1", Convert.ToString(Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa, ':', Presenca ORDER BY CodPessoa) FROM SAU_BRGDI_PRESENCA WHERE CodBrigada = '17P' AND NroReuniao = 1")))
     End Sub
 
@@ -246,7 +246,7 @@ Partial Public Class BrigadaPiramideCupTests
         f.cmdPlst(5).PerformClick()
         f.mskDtSimulado.Text = "15/04/2024"
         f.lstSimuladoPart.Selected(1) = True
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("1|DDS1701|2024-04-15", Sessao.Valor("SELECT CONCAT(SeqSimulado, '|', CodSimulado, '|', DATE(DataRealiz)) FROM SAU_BRGDI_SIMULADO WHERE CodBrigada = '17S'"))
         Assert.Equal("2", Convert.ToString(Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa) FROM SAU_BRGDI_SIMULAPART WHERE CodBrigada = '17S' AND SeqSimulado = 1")))
 
@@ -259,7 +259,7 @@ Partial Public Class BrigadaPiramideCupTests
         ' Cancel in the description window, then closing it, leaves the stored text alone.
         f.grdSimulado.ClickCell(1, 0)
         CRStubs.DialogAnswers.Shown.Clear()
-        Sessao.AoAbrir(Of Saude.f77BRGDI_Simulado)(Sub(d) d.CRTBAR1.CR_ClicaBotao(7))
+        Sessao.AoAbrir(Of Saude.f77BRGDI_Simulado)(Sub(d) d.CRTBAR1.CR_ClicaBotao(CANCELA))
         f.cmdDescAtaSimulado.PerformClick()
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Evacuação em 4 minutos.", Sessao.Valor("SELECT Descricao1 FROM SAU_BRGDI_SIMULADO WHERE CodBrigada = '17S' AND SeqSimulado = 1"))
@@ -281,11 +281,11 @@ Partial Public Class BrigadaPiramideCupTests
         ' A participant unchecked and saved again leaves the drill.
         f.grdSimulado.ClickCell(1, 0)
         f.lstSimuladoPart.Selected(0) = True
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("1,2", Convert.ToString(Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa ORDER BY CodPessoa) FROM SAU_BRGDI_SIMULAPART WHERE CodBrigada = '17S' AND SeqSimulado = 1")))
         f.grdSimulado.ClickCell(1, 0)
         f.lstSimuladoPart.Selected(0) = False
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("2", Convert.ToString(Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa) FROM SAU_BRGDI_SIMULAPART WHERE CodBrigada = '17S' AND SeqSimulado = 1")))
     End Sub
 
@@ -303,7 +303,7 @@ Partial Public Class BrigadaPiramideCupTests
             f.optRelatorios(i).Value = True
             Bpc.Escolhe("3")
             f.cmdPlst(7).PerformClick()
-            f.CRTBAR1.CR_ClicaBotao(9)
+            f.CRTBAR1.CR_ClicaBotao(IMPRIME)
             Dim sPedido As String = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
             Assert.Contains(vRelatorios(i) & ".rpt", sPedido)
             Assert.Contains("{SAU_BRGDI_CADASTRO.CodBrigada} = '17L' AND {SAU_BRGDI_" & If(i = 0, "CALENDARIO.NroReuniao", If(i = 3, "SIMULADO.SeqSimulado", "REUNIAO.NroReuniao")) & "} = 3", sPedido)

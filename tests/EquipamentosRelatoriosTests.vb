@@ -77,9 +77,9 @@ Public Class EquipamentosRelatoriosTests
             Sub(e)
                 rEdita = DirectCast(e, Form).Bounds
                 e.txQuantidade.Text = "2"
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
                 e.txeData.Text = sEntrega
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdIncluiEquip.PerformClick()
         ' Form_Load centres it on the screen.
@@ -126,19 +126,19 @@ Public Class EquipamentosRelatoriosTests
         r.txeData.Text = ""
         CRStubs.DialogAnswers.Shown.Clear()
         CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo = ""
-        r.CRTBAR1.CR_ClicaBotao(9)
+        r.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal({"Crítica: Data inválida!"}, CRStubs.DialogAnswers.Shown)
         Assert.Equal("", CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
 
         r.txeData.Text = "02/04/2024"
-        r.CRTBAR1.CR_ClicaBotao(9)
+        r.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("roeneq.rpt", s)
         Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa} = 2 AND {EQUIPAMENTO_PESSOA.eqpDataEntrega} in Date(2024,3,1) to  Date(2024,3,31)", s)
         Assert.Contains("DataEmissao= '02/04/2024'", s)
         ' A later matrícula search that finds no one drops the per-person filter.
         r.CRMATR1.CR_SetPessoa(99)
-        r.CRTBAR1.CR_ClicaBotao(9)
+        r.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.DoesNotContain("mteCodPessoa", Relatorio())
         VBLibrary.VB6Methods.Unload6(r)
         VBLibrary.VB6Methods.Unload6(f)
@@ -160,7 +160,7 @@ Public Class EquipamentosRelatoriosTests
         ' A row left by an earlier run is cleared with the whole company's before the new rows.
         Executa("INSERT INTO EQUIP_VENC (eqvCodEmpresa, eqvCodPessoa, eqvCodEquipamento, eqvCodSituacao, eqvDenomSituacao) VALUES ('001', 2, 'E2118', 2, 'Vencido')")
         v.optOpc(2).Value = True
-        v.CRTBAR1.CR_ClicaBotao(9)
+        v.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal("0", Texto("SELECT COUNT(*) FROM EQUIP_VENC WHERE eqvCodEquipamento = 'E2118'"))
         Assert.Equal("E2113|2|Vencido, E2114|1|Ausente",
                      Texto("SELECT GROUP_CONCAT(CONCAT(eqvCodEquipamento, '|', eqvCodSituacao, '|', eqvDenomSituacao) ORDER BY eqvCodEquipamento SEPARATOR ', ') FROM EQUIP_VENC WHERE eqvCodPessoa = 3 AND eqvCodEquipamento IN ('E2113', 'E2114')"))
@@ -183,9 +183,9 @@ Public Class EquipamentosRelatoriosTests
         Dim m = Sessao.MDI()
         Dim f = Tela(Of Saude.f76EquipSegPessoaCadastro)(Sub() m.mnuEquipOpc(0).PerformClick())
         f.CRMATR1.CR_SetPessoa(2)
-        Dim p = Tela(Of Saude.f76EquipSegPessoaImprime)(Sub() f.CRTBAR1.CR_ClicaBotao(9))
+        Dim p = Tela(Of Saude.f76EquipSegPessoaImprime)(Sub() f.CRTBAR1.CR_ClicaBotao(IMPRIME))
         p.optOpc(2).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("roeqcl.rpt", s)
         Assert.Contains("{MATRICULA_EXTERNA.mteCodAgrupMatr} = 'EMP'", s)
@@ -252,7 +252,7 @@ Public Class EquipamentosRelatoriosTests
                     CRPLst80.PL.AutoEscolha = Nothing
                     e.txeData.Text = "10/04/2024"
                     e.txQuantidade.Text = "3"
-                    e.CRTBAR1.CR_ClicaBotao(6)
+                    e.CRTBAR1.CR_ClicaBotao(SALVA)
                 End Sub)
             f.cmdInclui.PerformClick()
             Assert.Equal("10/04/2024", Texto("SELECT DATE_FORMAT(eqpDataEntrega, '%d/%m/%Y') FROM EQUIPAMENTO_PESSOA WHERE eqpCodPessoa = 2 AND eqpCodEquipamento = 'E2115'"))
@@ -290,19 +290,19 @@ Public Class EquipamentosRelatoriosTests
                 e.cmdPlst(0).PerformClick()
                 CRPLst80.PL.AutoEscolha = Escolhe("CodCargo", "002")
                 e.cmdPlst(3).PerformClick()
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
                 CRPLst80.PL.AutoEscolha = Escolhe("eqiCodEquipamento", "E2116")
                 e.cmdPlst(1).PerformClick()
                 CRPLst80.PL.AutoEscolha = Nothing
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         Assert.Equal({"Crítica: Campo obrigatório não informado ou com valor inválido!"}, CRStubs.DialogAnswers.Shown)
         Assert.Equal("1", Texto("SELECT lciNroFilial FROM SAU_LOT_CARGO_EPI WHERE lciCodLotacao = '02' AND lciCodCargo = '002' AND lciCodEquipamento = 'E2116'"))
 
-        Dim p = Tela(Of Saude.f76MapaEpiImprime)(Sub() f.CRTBAR1.CR_ClicaBotao(9))
+        Dim p = Tela(Of Saude.f76MapaEpiImprime)(Sub() f.CRTBAR1.CR_ClicaBotao(IMPRIME))
         p.optOpc(3).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("rorepi.rpt", s)
         Assert.Contains("{SAU_LOT_CARGO_EPI.lciNroFilial} = 1 AND {SAU_LOT_CARGO_EPI.lciCodLotacao} = '02' AND {SAU_LOT_CARGO_EPI.lciCodCargo} = '002'", s)
@@ -310,7 +310,7 @@ Public Class EquipamentosRelatoriosTests
 
         f.TWMpEpi.ClickNode(f.TWMpEpi.Nodes("F1@02$002+E2116"))
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal("", Texto("SELECT lciNroFilial FROM SAU_LOT_CARGO_EPI WHERE lciCodEquipamento = 'E2116'"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
@@ -329,17 +329,17 @@ Public Class EquipamentosRelatoriosTests
                 e.cmdPlst(1).PerformClick()
                 CRPLst80.PL.AutoEscolha = Nothing
                 e.txObservacao.Text = "Sala de maquinas"
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.TWMpEpc.ClickNode(f.TWMpEpc.Nodes("F1@01+C2101"))
         Assert.Equal("Sala de maquinas", f.txObservacao.Text)
         f.txObservacao.Text = "Sala de maquinas 2"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Sala de maquinas 2", Texto("SELECT lcpObservacao1 FROM SAU_LOT_EPC WHERE lcpCodEquipamento = 'C2101' AND lcpNroFilial = 1 AND lcpCodLotacao = '01'"))
         ' The location clicked next leaves Save off, so the equipment's notes are not blanked.
         f.TWMpEpc.ClickNode(f.TWMpEpc.Nodes("F1@01"))
-        If f.CRTBAR1.CR_BotaoAtivo(6) Then f.CRTBAR1.CR_ClicaBotao(6)
+        If f.CRTBAR1.CR_BotaoAtivo(SALVA) Then f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Sala de maquinas 2", Texto("SELECT lcpObservacao1 FROM SAU_LOT_EPC WHERE lcpCodEquipamento = 'C2101' AND lcpNroFilial = 1 AND lcpCodLotacao = '01'"))
         f.TWMpEpc.ClickNode(f.TWMpEpc.Nodes("F1@01+C2101"))
 
@@ -351,7 +351,7 @@ Public Class EquipamentosRelatoriosTests
                     Sub(e)
                         e.txeDataRegistro.Text = "31/02/2024"
                         CRStubs.DialogAnswers.Shown.Clear()
-                        e.CRTBAR1.CR_ClicaBotao(6)
+                        e.CRTBAR1.CR_ClicaBotao(SALVA)
                         sAvisos = String.Join(" | ", CRStubs.DialogAnswers.Shown)
                         e.txeDataRegistro.Text = dOperacao.ToString("dd/MM/yyyy")
                         e.txeDataOperacao.Text = dOperacao.ToString("dd/MM/yyyy")
@@ -361,10 +361,10 @@ Public Class EquipamentosRelatoriosTests
                         e.cmdPLst(0).PerformClick()
                         CRPLst80.PL.AutoEscolha = Nothing
                         CRStubs.DialogAnswers.Shown.Clear()
-                        e.CRTBAR1.CR_ClicaBotao(6)
+                        e.CRTBAR1.CR_ClicaBotao(SALVA)
                         sAvisos &= " / " & String.Join(" | ", CRStubs.DialogAnswers.Shown) & e.txMatr.Text
                     End Sub)
-                h.CRTBAR1.CR_ClicaBotao(3)
+                h.CRTBAR1.CR_ClicaBotao(INCLUI)
                 sStatus = h.StatusBar1.Panels(1).Text & "|" & h.grHsEpc.TextMatrix(1, 1)
             End Sub)
         f.cmdHistMov.PerformClick()
@@ -376,16 +376,16 @@ Public Class EquipamentosRelatoriosTests
         v.optOpc(2).Value = True
         v.chkExtCil.Value = 1
         v.chkMangTH.Value = 1
-        v.CRTBAR1.CR_ClicaBotao(9)
+        v.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal("7|" & dOperacao.AddMonths(12).ToString("dd/MM/yyyy") & "|1", Texto("SELECT CONCAT(levCodOperacao, '|', DATE_FORMAT(levDataVecto, '%d/%m/%Y'), '|', levCodSituacao) FROM SAU_LOT_EPC_VENC WHERE levCodEquipamento = 'C2101'"))
         Dim s As String = Relatorio()
         Assert.Contains("roeqcv.rpt", s)
         Assert.Contains("{SAU_LOT_EPC.lcpNroFilial} = 1 AND {SAU_LOT_EPC.lcpCodLotacao} = '01'", s)
         VBLibrary.VB6Methods.Unload6(v)
 
-        Dim p = Tela(Of Saude.f76MapaEpcImprime)(Sub() f.CRTBAR1.CR_ClicaBotao(9))
+        Dim p = Tela(Of Saude.f76MapaEpcImprime)(Sub() f.CRTBAR1.CR_ClicaBotao(IMPRIME))
         p.chkHist.Value = 1
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("roreph.rpt", Relatorio())
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
@@ -398,7 +398,7 @@ Public Class EquipamentosRelatoriosTests
         Dim m = Sessao.MDI()
         Executa("INSERT INTO SAU_MEDICAMENTO (mdcCodEmpresa, mdcCodMedicamento, mdcDenomMedicamento, mdcTipoMedicamento, mdcTipoQuantidade) VALUES ('001', 2101, 'Atadura 21', '01', 'UN')")
         Dim f = Tela(Of Saude.f76PSLocalizacaoKits)(Sub() m.mnuPrimSocOpc(0).PerformClick())
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.cbFilial.ListIndex = 1
         CRPLst80.PL.AutoEscolha = Escolhe("lotCodLotacao", "02")
         f.cmdPLst(0).PerformClick()
@@ -408,7 +408,7 @@ Public Class EquipamentosRelatoriosTests
         f.cmdPLst(2).PerformClick()
         CRPLst80.PL.AutoEscolha = Nothing
         f.txDenominacao.Text = "Kit da producao"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("1|Kit da producao", Texto("SELECT CONCAT(slmCodPessoaResp, '|', slmDenominacao) FROM SAU_LOCAL_MEDICAMENTO WHERE slmNroFilial = 1 AND slmCodLotacao = '02'"))
 
         ' The stored kit is clicked in a freshly opened screen, then edited.
@@ -417,7 +417,7 @@ Public Class EquipamentosRelatoriosTests
         f.TWUnidade.ClickNode(f.TWUnidade.Nodes("F1@02"))
         Assert.Equal("1|" & f.cbTpPess.List(1) & "|1", f.cbFilial.Text & "|" & f.cbTpPess.Text & "|" & f.cbFilialResp.Text)
         f.txObserv.Text = "Revisado"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("1|Revisado", Texto("SELECT CONCAT(slmCodPessoaResp, '|', slmObservacao) FROM SAU_LOCAL_MEDICAMENTO WHERE slmNroFilial = 1 AND slmCodLotacao = '02'"))
         Sessao.AoAbrir(Of Saude.f76PSComposicao)(
             Sub(c)
@@ -427,9 +427,9 @@ Public Class EquipamentosRelatoriosTests
                         e.cmdPlst(0).PerformClick()
                         CRPLst80.PL.AutoEscolha = Nothing
                         e.txQtde.Text = "5"
-                        e.CRTBAR1.CR_ClicaBotao(6)
+                        e.CRTBAR1.CR_ClicaBotao(SALVA)
                     End Sub)
-                c.CRTBAR1.CR_ClicaBotao(3)
+                c.CRTBAR1.CR_ClicaBotao(INCLUI)
             End Sub)
         f.cmdComposicao.PerformClick()
         Assert.Equal("5", Texto("SELECT smfQuantidade FROM SAU_MEDICAM_FARMACIA WHERE smfNroFilial = 1 AND smfCodLotacao = '02' AND smfCodMedicamento = 2101"))
@@ -444,15 +444,15 @@ Public Class EquipamentosRelatoriosTests
                         e.txeDataRegistro.Text = "10/03/2024"
                         e.opOper(1).Value = True
                         e.txQtde.Text = "2"
-                        e.CRTBAR1.CR_ClicaBotao(6)
+                        e.CRTBAR1.CR_ClicaBotao(SALVA)
                     End Sub)
-                c.CRTBAR1.CR_ClicaBotao(3)
+                c.CRTBAR1.CR_ClicaBotao(INCLUI)
             End Sub)
         f.cmdHistMov.PerformClick()
         Assert.Equal("S|2|10/03/2024", Texto("SELECT CONCAT(mmvOperacao, '|', mmvQtdeMovimentada, '|', DATE_FORMAT(mmvDataRegistro, '%d/%m/%Y')) FROM SAU_MEDICAMENTO_MOVIM WHERE mmvNroFilial = 1 AND mmvCodMedicamento = 2101"))
         Assert.Equal("3", Texto("SELECT GROUP_CONCAT(smfQuantidade) FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento = 2101"))
 
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p = Application.OpenForms.OfType(Of Saude.f76PSImprime)().First()
         p.oprel(2).Value = True
         p.optOpc(2).Value = True
@@ -460,13 +460,13 @@ Public Class EquipamentosRelatoriosTests
         p.txCodLotacao.Text = "02"
         p.txeDataInicio.Text = "01/03/2024"
         p.txeDataFinal.Text = "31/03/2024"
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("romvfr.rpt", s)
         Assert.Contains("{SAU_LOCAL_MEDICAMENTO.slmNroFilial} = 1 AND {SAU_LOCAL_MEDICAMENTO.slmCodLotacao} = '02' AND {SAU_MEDICAMENTO_MOVIM.mmvDataRegistro} In Date(2024,3,1) To Date(2024,3,31)", s)
         VBLibrary.VB6Methods.Unload6(p)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal("", Texto("SELECT slmDenominacao FROM SAU_LOCAL_MEDICAMENTO WHERE slmCodLotacao = '02'"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
@@ -480,7 +480,7 @@ Public Class EquipamentosRelatoriosTests
             Sub(e)
                 e.txCodMedicamento.Text = "2121"
                 CRStubs.DialogAnswers.Shown.Clear()
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
                 sAvisos = String.Join(" | ", CRStubs.DialogAnswers.Shown)
                 e.txDenomMedicamento.Text = "Gaze 21"
                 CRPLst80.PL.AutoEscolha = Escolhe("cadCodDetAssunto", "02")
@@ -488,22 +488,22 @@ Public Class EquipamentosRelatoriosTests
                 CRPLst80.PL.AutoEscolha = Escolhe("cadCodDetAssunto", "CX")
                 e.cmdPlst(1).PerformClick()
                 CRPLst80.PL.AutoEscolha = Nothing
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         Assert.Equal("Crítica: Denominação não informada!", sAvisos)
         Assert.Equal("Gaze 21|02|CX", Texto("SELECT CONCAT(mdcDenomMedicamento, '|', mdcTipoMedicamento, '|', mdcTipoQuantidade) FROM SAU_MEDICAMENTO WHERE mdcCodMedicamento = 2121"))
 
         Executa("INSERT INTO SAU_MEDICAM_FARMACIA (smfCodEmpresa, smfNroFilial, smfCodLotacao, smfCodMedicamento, smfQuantidade) VALUES ('001', 1, '01', 2121, 1)")
         f.grMedicam.Row = Linha(f.grMedicam, 0, "2121")
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal({"Exclusão: Exclusão não permitida: o registro está em uso em Material(Primeiros Socorros)!"}, CRStubs.DialogAnswers.Shown)
         Assert.Equal("Gaze 21", Texto("SELECT mdcDenomMedicamento FROM SAU_MEDICAMENTO WHERE mdcCodMedicamento = 2121"))
 
         Executa("DELETE FROM SAU_MEDICAM_FARMACIA WHERE smfCodMedicamento = 2121")
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal("", Texto("SELECT mdcDenomMedicamento FROM SAU_MEDICAMENTO WHERE mdcCodMedicamento = 2121"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
@@ -518,11 +518,11 @@ Public Class EquipamentosRelatoriosTests
         f.txeDataInicial.Text = "01/01/2024"
         f.txeDataFinal.Text = "30/06/2024"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal({"Crítica: Nenhum Tipo de Estatística/Gráfico foi selecionado!"}, CRStubs.DialogAnswers.Shown)
 
         f.lstTpEst.Selected(2) = True
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("roestc.rpt", s)
         Assert.Contains("{HIST_AFASTAMENTO.hafDataInicioAfast} <= Date(2024,6,30) AND (IsNull({HIST_AFASTAMENTO.hafDataRetorno}) OR {HIST_AFASTAMENTO.hafDataRetorno} >= Date(2024,1,1)) AND {HIST_ACIDTRAB_DOENCA_OCUP.hacAcidDoenca} = 1", s)
@@ -532,7 +532,7 @@ Public Class EquipamentosRelatoriosTests
         CRPLst80.PL.AutoEscolha = Escolhe("lotCodLotacao", "02")
         f.cmdPLst(1).PerformClick()
         CRPLst80.PL.AutoEscolha = Nothing
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         s = Relatorio()
         Assert.Contains("roesgl.rpt", s)
         Assert.Contains("{HIST_AFASTAMENTO.hafNroFilial} = 1 AND {HIST_ACIDTRAB_DOENCA_OCUP.hacLotacaoAcidTrabalho} = '02' AND", s)
@@ -559,7 +559,7 @@ Public Class EquipamentosRelatoriosTests
         f.optRel(0).Value = True
         f.LstQuesitos.Selected(2) = True
         f.LstQuesitos.Selected(8) = True
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal("1|Idade=39|Fumante=Sim", Texto("SELECT GROUP_CONCAT(CONCAT(CodPessoa, '|', NomeColuna1, '=', ValorColuna1, '|', NomeColuna2, '=', ValorColuna2)) FROM SAU_ESTATIS_MEDICA"))
         Assert.Contains("roemed.rpt", Relatorio())
 
@@ -569,7 +569,7 @@ Public Class EquipamentosRelatoriosTests
         f.optRel(1).Value = True
         f.LstQuesitos.Selected(2) = True
         f.LstQuesitos.Selected(8) = True
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim vLinhas As String() = IO.File.ReadAllLines(sArquivo, Text.Encoding.GetEncoding(1252))
         Assert.Equal("Seq;RE;Nome;Filial;CodArea;Area;CodLotac;Lotação;Afast;Idade;Fumante;", vLinhas(5))
         Assert.Equal("1;101;Ana Souza;1;;;01;Administração;Ativo;39;Sim;", vLinhas(6))
@@ -595,7 +595,7 @@ Public Class EquipamentosRelatoriosTests
         f.cmdPList(7).PerformClick()
         f.cmdPList(8).PerformClick()
         CRPLst80.PL.AutoEscolha = Nothing
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         ' Ana: F, 39 years, 70 kg, 1,75 m, 120x80, smoker, 180; Bruno: M, 34, 95 kg, 1,80 m, 140x95,
         ' non-smoker, 250 (the same answer for cholesterol, triglycerides and glycaemia).
         Assert.Equal("1.1=1 1.2=1 2.1=1 2.2=2 3.3=2 4.2=1 4.3=1 5.4=1 5.7=1 6.1=1 6.2=1 7.2=1 7.3=1",
@@ -606,7 +606,7 @@ Public Class EquipamentosRelatoriosTests
         f.optRel(3).Value = True
         f.chkGraf(1).Value = 1
         f.chkGraf(3).Value = 1
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("ropfgr.rpt", s)
         Assert.Contains("{SAU_PERFIL_ESTATISTICO.TipoCampo} In [1,3]", s)
@@ -616,7 +616,7 @@ Public Class EquipamentosRelatoriosTests
         f.cmdPList(4).PerformClick()
         CRPLst80.PL.AutoEscolha = Nothing
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Executa("UPDATE PESSOA_FUNC SET pfuCodLotacao = '02' WHERE pfuCodPessoa = 2")
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("1//01", Texto("SELECT GROUP_CONCAT(DISTINCT CONCAT(NroFilial, '/', CodArea, '/', CodLotacao)) FROM SAU_PERFIL_ESTATISTICO"))
@@ -632,7 +632,7 @@ Public Class EquipamentosRelatoriosTests
         f.lstTpAfast.Selected(0) = True
         f.txeDataInicial.Text = "01/01/2021"
         f.txeDataFinal.Text = "31/12/2021"
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("roctab.rpt", s)
         Assert.Contains("{PESSOA_PESS.pesTipoPessoa} in ['01'] AND {HIST_AFASTAMENTO.hafTipoAfastamento} in ['01'] AND {HIST_AFASTAMENTO.hafDataInicioAfast} <= Date(2021,12,31)", s)
@@ -660,12 +660,12 @@ Public Class EquipamentosRelatoriosTests
         f.mskData(2).Text = "32/01/2024"
         CRStubs.DialogAnswers.Shown.Clear()
         CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo = ""
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal({"Crítica: Data inválida!"}, CRStubs.DialogAnswers.Shown)
         Assert.Equal("", CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
 
         f.mskData(2).Text = "15/01/2024"
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("rorqex.rpt", s)
         Assert.Contains("Seleção: {MATRICULA_EXTERNA.MTECODEMPRESA} = '001' AND {MATRICULA_EXTERNA.MTECODPESSOA} = 1" & vbLf, s.Replace(vbCrLf, vbLf))
@@ -693,7 +693,7 @@ Public Class EquipamentosRelatoriosTests
             Assert.Equal(2, f.lstCargo.ListCount)
             f.lstLotac.Selected(1) = True
             f.lstTpEquipamento.Selected(Enumerable.Range(0, f.lstTpEquipamento.ListCount).First(Function(i) f.lstTpEquipamento.List(i).StartsWith("EPI "))) = True
-            f.CRTBAR1.CR_ClicaBotao(9)
+            f.CRTBAR1.CR_ClicaBotao(IMPRIME)
             Dim s As String = Relatorio()
             Assert.Contains("roaadq.rpt", s)
             Assert.Contains("{MATRICULA_EXTERNA.mteCodEmpresa} in ['001'] AND (({MATRICULA_EXTERNA.mteCodEmpresa} = '001' AND {PESSOA_FUNC.pfuCodLotacao} = '02')) AND {EQUIPAMENTO.eqiTipoEquipamento} in ['EPI']", s)
@@ -715,14 +715,14 @@ Public Class EquipamentosRelatoriosTests
         CRPLst80.PL.AutoEscolha = Nothing
         Assert.Equal("Lista especial|Sem arquivo", f.lstRelEsp.List(0) & "|" & f.lstRelEsp.List(1))
         f.lstRelEsp.ListIndex = 0
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("esp21.rpt", s)
         Assert.Contains("P_EmpEquip= '001'", s)
 
         f.lstRelEsp.ListIndex = 1
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal({"Impressão: Arquivo do relatório não encontrado!"}, CRStubs.DialogAnswers.Shown)
         VBLibrary.VB6Methods.Unload6(f)
     End Sub

@@ -10,16 +10,16 @@ Partial Public Class GheCipaTests
         Dim m = Sessao.MDI()
         m.mnuCadOpc(11).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f77CIPA_Cadastro
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txCodCIPA.Text = "16A"
         f.txDescricao.Text = "CIPA 16"
         f.cbFilial.ListIndex = 0
         f.txeDataInicio.Text = "01012024"
         f.txeDataFim.Text = "31132024"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
         f.txeDataFim.Text = "31122024"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
         Assert.Equal("CIPA 16", Sessao.Valor("SELECT cipDenominacao FROM SAU_CIPA WHERE cipCodCIPA='16A'"))
 
@@ -31,7 +31,7 @@ Partial Public Class GheCipaTests
         Sessao.AoAbrir(Of Saude.f77CIPA_Membros)(
             Sub(mb)
                 mb.grid.ClickCell(1, 0)
-                mb.CRTBAR1.CR_ClicaBotao(3)
+                mb.CRTBAR1.CR_ClicaBotao(INCLUI)
                 mb.CRMATR1.CR_SetPessoa(2)
                 CRPLst80.PL.AutoEscolha = Function(t) 0
                 mb.cmdPlist.PerformClick()
@@ -39,16 +39,16 @@ Partial Public Class GheCipaTests
                 mb.txeDataFimMandato.Text = "31122024"
                 mb.opTipoRepr(1).Value = True
                 mb.opESTipoMembro(0).Value = True
-                mb.CRTBAR1.CR_ClicaBotao(6)
-                mb.CRTBAR1.CR_ClicaBotao(1)
+                mb.CRTBAR1.CR_ClicaBotao(SALVA)
+                mb.CRTBAR1.CR_ClicaBotao(SAI)
             End Sub)
         f.cmdMembros.PerformClick()
         Assert.Equal("1|3|0|0|", Sessao.Valor("SELECT CONCAT_WS('|', cipCodCargoCIPA, cipESTipoMembro, cipVotos, cipSituacao, COALESCE(cipESDataIniEstabilidade, '')) FROM SAU_CIPA_MEMBRO WHERE cipCodCIPA='16A' AND cipCodPessoa=2"))
 
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p = Saude.My.MyProject.Forms.f77CIPA_Imprime
         p.optOpc(1).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim sRel = File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         Assert.Contains("rocipa", sRel)
         Assert.Contains("{SAU_CIPA.cipCodCipa} = '16A'", sRel)
@@ -64,31 +64,31 @@ Partial Public Class GheCipaTests
         ' CNAE of filial 1 (seed: 8610101) into group C16.
         m.mnuCadOpcCipa(6).PerformClick()
         Dim g = Saude.My.MyProject.Forms.f77CIPA_Grupo
-        g.CRTBAR1.CR_ClicaBotao(3)
+        g.CRTBAR1.CR_ClicaBotao(INCLUI)
         g.TXTCNAE.Text = "8610101"
         g.txtDesc.Text = "Hospitais"
-        g.CRTBAR1.CR_ClicaBotao(6)
+        g.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
         g.txtGrupo.Text = "C16"
-        g.CRTBAR1.CR_ClicaBotao(6)
+        g.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("C16", Sessao.Valor("SELECT grpCodGrupo FROM SAU_CIPA_GRUPO WHERE grpCodCNAE='8610101'"))
         VBLibrary.VB6Methods.Unload6(g)
 
         ' Band 0-100 employees of C16: 2 titulares, 1 suplente.
         m.mnuCadOpcCipa(7).PerformClick()
         Dim d = Saude.My.MyProject.Forms.f77CIPA_Dimen
-        d.CRTBAR1.CR_ClicaBotao(3)
+        d.CRTBAR1.CR_ClicaBotao(INCLUI)
         d.cboGrupo.ListIndex = 0
         d.txtNroFaixa.Text = "1"
         d.txtFaixaIni.Text = "100"
         d.txtFaixaFim.Text = "50"
         d.txtNroEfetivos.Text = "2"
         d.txtNroSuplentes.Text = "1"
-        d.CRTBAR1.CR_ClicaBotao(6)
+        d.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("faixa final", CRStubs.DialogAnswers.Shown.Last())
         d.txtFaixaIni.Text = "0"
         d.txtFaixaFim.Text = "100"
-        d.CRTBAR1.CR_ClicaBotao(6)
+        d.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal(2, CInt(Sessao.Valor("SELECT dimNroEfetivo FROM SAU_CIPA_DIMEN WHERE dimCodGrupo='C16'")))
         VBLibrary.VB6Methods.Unload6(d)
         Assert.Equal(2, CRStubs.DialogAnswers.Shown.Count)
@@ -96,16 +96,16 @@ Partial Public Class GheCipaTests
         ' The mandate: no filial is refused; then saved, read back with its dimensioning.
         m.mnuCadOpcCipa(0).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f77CIPA_CadastroNewAtual
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txCodCIPA.Text = "16G"
         f.txDescricao.Text = "CIPA Gestão 16"
         f.txeDataInicio.Text = "01012024"
         f.txeDataFim.Text = "31122024"
         f.txtDataVotacao.Text = "15122023"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.EndsWith("Informe a Filial!", CRStubs.DialogAnswers.Shown.Last())
         f.cbFilial.ListIndex = 0
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("CIPA Gestão 16", Sessao.Valor("SELECT cipDenominacao FROM SAU_CIPA WHERE cipCodCIPA='16G'"))
         CRStubs.DialogAnswers.Shown.Clear()
         ClicaLinha(f.grCIPA, "16G")
@@ -129,7 +129,7 @@ Partial Public Class GheCipaTests
         ' A document whose date is missing is not printed.
         CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo = ""
         f.opProcEleitoral(1).Value = True
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("edital de constituição", CRStubs.DialogAnswers.Shown.Last())
         Assert.Equal("", CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
 
@@ -151,7 +151,7 @@ Partial Public Class GheCipaTests
             f.txtPresenca.Text = "2"
             f.txtDataAta.Text = "20122023"
             f.txtTreinamento.Text = "20 horas"
-            f.CRTBAR1.CR_ClicaBotao(9)
+            f.CRTBAR1.CR_ClicaBotao(IMPRIME)
             Dim sRel = Relatorio()
             Assert.Contains(vEleicao(i), sRel)
             Assert.Contains("{SAU_CIPA.cipCodCipa} = '16E'", sRel)
@@ -162,7 +162,7 @@ Partial Public Class GheCipaTests
         For i As Integer = 0 To 6
             f.opGestaoCipa(i).Value = True
             f.txtDataReuOrd.Text = "10012024"
-            f.CRTBAR1.CR_ClicaBotao(9)
+            f.CRTBAR1.CR_ClicaBotao(IMPRIME)
             Assert.Contains(vGestao(i), Relatorio())
         Next
         Assert.Contains("Date(2024,01,10)", Relatorio())
@@ -178,11 +178,11 @@ Partial Public Class GheCipaTests
         ' Comissão Eleitoral: person 2 as Presidente.
         Sessao.AoAbrir(Of Saude.f77CIPA_ComiEle)(
             Sub(c)
-                c.CRTBAR1.CR_ClicaBotao(3)
+                c.CRTBAR1.CR_ClicaBotao(INCLUI)
                 c.CRMATR1.CR_SetPessoa(2)
-                c.CRTBAR1.CR_ClicaBotao(6)
+                c.CRTBAR1.CR_ClicaBotao(SALVA)
                 c.cboCargoComiEle.ListIndex = 2
-                c.CRTBAR1.CR_ClicaBotao(6)
+                c.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdComiEle.PerformClick()
         Assert.Equal(2, CInt(Sessao.Valor("SELECT cceCodCargoComissao FROM SAU_CIPA_COMIS_ELEIT WHERE cceCodCIPA='16M' AND cceCodPessoa=2")))
@@ -191,15 +191,15 @@ Partial Public Class GheCipaTests
         ' Candidatos: person 3 registered, with the receipt printed; an elected candidate needs votes.
         f.cmdCandidatos.PerformClick()
         Dim k = Saude.My.MyProject.Forms.f77CIPA_Candidatos
-        k.CRTBAR1.CR_ClicaBotao(3)
+        k.CRTBAR1.CR_ClicaBotao(INCLUI)
         k.CRMATR1.CR_SetPessoa(3)
         k.optEleito.Value = True
         k.txtVotos.Text = "0"
-        k.CRTBAR1.CR_ClicaBotao(6)
+        k.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("votos inválido", CRStubs.DialogAnswers.Shown.Last())
         k.optInscrito.Value = True
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        k.CRTBAR1.CR_ClicaBotao(6)
+        k.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal(1, CInt(Sessao.Valor("SELECT cipSituacao FROM SAU_CIPA_MEMBRO WHERE cipCodCIPA='16M' AND cipCodPessoa=3")))
         Dim sRel = Relatorio()
         Assert.Contains("cipa_Recibo_Candidato", sRel)
@@ -209,14 +209,14 @@ Partial Public Class GheCipaTests
         ' Membros: person 1, titular for the employees.
         Sessao.AoAbrir(Of Saude.f77CIPA_Membros)(
             Sub(mb)
-                mb.CRTBAR1.CR_ClicaBotao(3)
+                mb.CRTBAR1.CR_ClicaBotao(INCLUI)
                 mb.CRMATR1.CR_SetPessoa(1)
                 mb.txCodCargoCIPA.Text = "1"
                 mb.txeDataFimMandato.Text = "31122024"
                 mb.txeDataFimEstabil.Text = "31122025"
                 mb.opTipoRepr(0).Value = True
                 mb.opESTipoMembro(0).Value = True
-                mb.CRTBAR1.CR_ClicaBotao(6)
+                mb.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdMembros.PerformClick()
         Assert.Equal(1, CInt(Sessao.Valor("SELECT cipESTipoMembro FROM SAU_CIPA_MEMBRO WHERE cipCodCIPA='16M' AND cipCodPessoa=1")))
@@ -234,16 +234,16 @@ Partial Public Class GheCipaTests
         ' Calendário: a meeting held on 10/01/2024; the place is required.
         Sessao.AoAbrir(Of Saude.f77CIPA_ReuOrd)(
             Sub(r)
-                r.CRTBAR1.CR_ClicaBotao(3)
+                r.CRTBAR1.CR_ClicaBotao(INCLUI)
                 r.txtDescricao.Text = "Primeira reunião"
                 r.txtDtPrevReu.Text = "10012024"
                 r.txtHrPrevReu.Text = "0900"
-                r.CRTBAR1.CR_ClicaBotao(6)
+                r.CRTBAR1.CR_ClicaBotao(SALVA)
                 r.txtLocal.Text = "Sala 1"
                 r.optRealizadaSim.Value = True
                 r.txtDtReuRealizada.Text = "10012024"
                 r.txtObserv.Text = "Pauta"
-                r.CRTBAR1.CR_ClicaBotao(6)
+                r.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdReuOrd.PerformClick()
         Assert.Contains("Local", CRStubs.DialogAnswers.Shown.Last())
@@ -257,11 +257,11 @@ Partial Public Class GheCipaTests
                 p.grdMembros.ClickCell(1, 0, True)
                 p.optPresenteNao.Value = True
                 p.optJustificaNao.Value = True
-                p.CRTBAR1.CR_ClicaBotao(6)
+                p.CRTBAR1.CR_ClicaBotao(SALVA)
                 p.grdMembros.ClickCell(2, 0)
                 p.optPresenteSim.Value = True
                 p.optJustificaNao.Value = True
-                p.CRTBAR1.CR_ClicaBotao(6)
+                p.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdPresenca.PerformClick()
         Assert.Equal(1, CInt(Sessao.Valor("SELECT crcPresenca FROM SAU_CIPA_REUNIAO_CONVOC WHERE crcCodCIPA='16R' AND crcCodPessoa=1")))
@@ -274,19 +274,19 @@ Partial Public Class GheCipaTests
             Sub(a)
                 a.grid.ClickCell(1, 0)
                 a.txObserv.Text = sAta
-                a.CRTBAR1.CR_ClicaBotao(6)
+                a.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdAtaOrd.PerformClick()
 
         ' Ata extraordinária: a bad date is refused.
         Sessao.AoAbrir(Of Saude.f77CIPA_AtaExtraOrd)(
             Sub(a)
-                a.CRTBAR1.CR_ClicaBotao(3)
+                a.CRTBAR1.CR_ClicaBotao(INCLUI)
                 a.txtDataReuniao.Text = "32012024"
                 a.txObserv.Text = sAta.Replace("Revisada", "Reparada")
-                a.CRTBAR1.CR_ClicaBotao(6)
+                a.CRTBAR1.CR_ClicaBotao(SALVA)
                 a.txtDataReuniao.Text = "20012024"
-                a.CRTBAR1.CR_ClicaBotao(6)
+                a.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdAtaExtraOrd.PerformClick()
         Assert.Contains("Extraordinária inválida", CRStubs.DialogAnswers.Shown.Last())
@@ -294,13 +294,13 @@ Partial Public Class GheCipaTests
         ' The minutes print with the attendance and texts.
         f.opGestaoCipa(4).Value = True
         f.txtDataReuOrd.Text = "10012024"
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim sRel = Relatorio()
         Assert.Contains("Presenca= 'Ana Souza'", sRel)
         Assert.Contains("TextoAux= '" & sAta & "'", sRel)
         f.opGestaoCipa(5).Value = True
         f.txtDataReuOrd.Text = "20012024"
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("TextoAux= '" & sAta.Replace("Revisada", "Reparada") & "'", Relatorio())
         Assert.Equal(2, CRStubs.DialogAnswers.Shown.Count)
         VBLibrary.VB6Methods.Unload6(f)
@@ -328,12 +328,12 @@ Partial Public Class GheCipaTests
         ' Cronograma of the election.
         Sessao.AoAbrir(Of Saude.f77CIPA_Cronograma)(
             Sub(c)
-                c.CRTBAR1.CR_ClicaBotao(3)
+                c.CRTBAR1.CR_ClicaBotao(INCLUI)
                 c.cmdPlist.PerformClick()
                 c.txtDataInicio.Text = "01112023"
                 c.txtDataFim.Text = "10112023"
                 c.cboRealizado.ListIndex = 1
-                c.CRTBAR1.CR_ClicaBotao(6)
+                c.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdCronograma.PerformClick()
         Assert.Equal(1, CInt(Sessao.Valor("SELECT caeAtivRealizada FROM SAU_CIPA_ATIV_PROC_ELEIT WHERE caeCodCIPA='16T' AND caeCodAtividade=16")))
@@ -341,16 +341,16 @@ Partial Public Class GheCipaTests
         ' Atividades: the place is required; the owner is a member.
         Sessao.AoAbrir(Of Saude.f77CIPA_Atividades)(
             Sub(a)
-                a.CRTBAR1.CR_ClicaBotao(3)
+                a.CRTBAR1.CR_ClicaBotao(INCLUI)
                 a.cmdPlist.PerformClick()
                 a.txtDtPrevIni.Text = "15022024"
                 a.txtHrPrevIni.Text = "1000"
                 a.optPautaSim.Value = True
                 a.optConcluidoNao.Value = True
                 a.cboResponsavel.ListIndex = Enumerable.Range(0, a.cboResponsavel.ListCount).First(Function(i) a.cboResponsavel.List(i).StartsWith("Carla Mendes"))
-                a.CRTBAR1.CR_ClicaBotao(6)
+                a.CRTBAR1.CR_ClicaBotao(SALVA)
                 a.txtLocal.Text = "Galpão"
-                a.CRTBAR1.CR_ClicaBotao(6)
+                a.CRTBAR1.CR_ClicaBotao(SALVA)
             End Sub)
         f.cmdAtividades.PerformClick()
         Assert.Contains("Local", CRStubs.DialogAnswers.Shown.Last())
@@ -359,17 +359,17 @@ Partial Public Class GheCipaTests
         ' SIPAT, and its print.
         f.cmdSipat.PerformClick()
         Dim s = Saude.My.MyProject.Forms.f77CIPA_Sipat
-        s.CRTBAR1.CR_ClicaBotao(3)
+        s.CRTBAR1.CR_ClicaBotao(INCLUI)
         s.cmdPlist.PerformClick()
         s.txtDtPrevIni.Text = "04032024"
         s.txtHrPrevIni.Text = "0900"
         s.txtLocal.Text = "Auditório"
         s.txtCusto.Text = "150"
-        s.CRTBAR1.CR_ClicaBotao(6)
+        s.CRTBAR1.CR_ClicaBotao(SALVA)
         CRPLst80.PL.AutoEscolha = Nothing
         Assert.Equal(150.0, CDbl(Sessao.Valor("SELECT csiCustoAtividade FROM SAU_CIPA_SIPAT WHERE csiCodCIPA='16T' AND csiCodAtividade=16")))
         Assert.Contains("150,00", s.lblValor.Caption)
-        s.CRTBAR1.CR_ClicaBotao(9)
+        s.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim sRel = Relatorio()
         Assert.Contains("cipa_Sipat", sRel)
         Assert.Contains("{SAU_CIPA.cipCodCipa} = '16T'", sRel)
@@ -384,22 +384,22 @@ Partial Public Class GheCipaTests
         Dim m = Sessao.MDI()
         m.mnuCadOpcCipa(2).PerformClick()
         Dim r = Saude.My.MyProject.Forms.f77CIPA_CadResp
-        r.CRTBAR1.CR_ClicaBotao(3)
+        r.CRTBAR1.CR_ClicaBotao(INCLUI)
         r.cbFilial.ListIndex = 1
         r.CRMATR1.CR_SetPessoa(1)
         Assert.Equal("Ana Souza", r.txNomeResp.Text)
         r.txCargoResp.Text = "Gerente"
-        r.CRTBAR1.CR_ClicaBotao(6)
+        r.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal(1, CRStubs.DialogAnswers.Shown.Count)
         r.txeDataInicio.Text = "01012024"
-        r.CRTBAR1.CR_ClicaBotao(6)
+        r.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Gerente", Sessao.Valor("SELECT crpCargoResp FROM SAU_CIPA_EMPREGADOR_RESP WHERE crpNroFilial=1 AND crpCodPessoaResp=1"))
         Assert.Equal(3, r.TWResp.Nodes.Count)
         ' Opened again from the tree, only the role is changed: filial and person stay.
         r.TWResp.ClickNode(Enumerable.Range(1, r.TWResp.Nodes.Count).Select(Function(i) r.TWResp.Nodes(i)).First(Function(n) Convert.ToString(n.Tag).StartsWith("%")))
         Assert.Equal("1", r.cbFilial.Text)
         r.txCargoResp.Text = "Diretor"
-        r.CRTBAR1.CR_ClicaBotao(6)
+        r.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Diretor|1", Sessao.Valor("SELECT CONCAT_WS('|', crpCargoResp, crpCodPessoaResp) FROM SAU_CIPA_EMPREGADOR_RESP WHERE crpNroFilial=1"))
         VBLibrary.VB6Methods.Unload6(r)
 
@@ -407,7 +407,7 @@ Partial Public Class GheCipaTests
         Dim f = AbreGestao("16P")
         CRStubs.DialogAnswers.Shown.Clear()
         f.opProcEleitoral(10).Value = True
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("Responsavel= 'Ana Souza'", Relatorio())
         VBLibrary.VB6Methods.Unload6(f)
         Assert.Empty(CRStubs.DialogAnswers.Shown)

@@ -40,11 +40,11 @@ Partial Public Class GheCipaTests
         pCab.grCot.ClickCell(pLinha, 0)
         pCab.cmdCaract.PerformClick()
         Dim d = Saude.My.MyProject.Forms.f77CIPA_CadastroDetalhe
-        d.CRTBAR1.CR_ClicaBotao(3)
+        d.CRTBAR1.CR_ClicaBotao(INCLUI)
         Assert.True(d.frEdicao.Visible)
         d.txCodigo.Text = "16"
         d.txDenom.Text = pNome
-        d.CRTBAR1.CR_ClicaBotao(6)
+        d.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("16", Enumerable.Range(1, d.grCot.Rows - 1).Select(Function(i) d.grCot.TextMatrix(i, 0)))
         Assert.False(d.frEdicao.Visible)
         VBLibrary.VB6Methods.Unload6(d)
@@ -56,32 +56,32 @@ Partial Public Class GheCipaTests
         Dim m = Sessao.MDI()
         m.mnuCadGSEOpc(0).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f77GSELotacao
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txCodArea.Text = "16L1"
         f.txDenomArea.Text = "GHE Teste 16"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("GHE Teste 16", Sessao.Valor("SELECT Denominacao FROM GSE_LOTACAO WHERE CodGSE='16L1'"))
         ClicaLinha(f.grArea, "16L1")
         Sessao.AoAbrir(Of Saude.f77GSELotacaoVinc)(
             Sub(v)
                 ClicaLinha(v.grCot, "02")
-                v.CRTBAR1.CR_ClicaBotao(1)
+                v.CRTBAR1.CR_ClicaBotao(SAI)
             End Sub)
         f.cmdVcLotac.PerformClick()
         Assert.Equal("02", Sessao.Valor("SELECT CodLotacao FROM GSE_LOTACAO_VINC WHERE CodGSE='16L1'"))
         ClicaLinha(f.grArea, "16L1")
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Contains("em uso", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM GSE_LOTACAO WHERE CodGSE='16L1'")))
 
         ' Print: groups, links, groups without lotações.
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p = Saude.My.MyProject.Forms.f77GSELotacaoImprime
         Dim sRels As New List(Of String)
         For i As Integer = 0 To 2
             p.optOpc(i).Value = True
-            p.CRTBAR1.CR_ClicaBotao(9)
+            p.CRTBAR1.CR_ClicaBotao(IMPRIME)
             sRels.Add(Relatorio())
         Next
         Assert.Contains("rogsel", sRels(0))
@@ -91,7 +91,7 @@ Partial Public Class GheCipaTests
         Assert.Contains("{LOTACAO.lotCodEmpresa} in ['']", sRels(2))
         ' The groups printed again after a filtered print are not filtered.
         p.optOpc(0).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.DoesNotContain("lotCodEmpresa", Relatorio())
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
@@ -103,55 +103,55 @@ Partial Public Class GheCipaTests
         Dim m = Sessao.MDI()
         m.mnuCadGSEOpc(1).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f77GSECargo
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.txCodArea.Text = "16C1"
         f.txDenomArea.Text = "GHE Cargo 16"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("GHE Cargo 16", Sessao.Valor("SELECT Denominacao FROM GSE_CARGO WHERE CodGSE='16C1'"))
 
         ' Read back: Edita loads the row clicked.
         ClicaLinha(f.grArea, "16C1")
-        f.CRTBAR1.CR_ClicaBotao(4)
+        f.CRTBAR1.CR_ClicaBotao(EDITA)
         Assert.Equal("GHE Cargo 16", f.txDenomArea.Text)
-        f.CRTBAR1.CR_ClicaBotao(7)
+        f.CRTBAR1.CR_ClicaBotao(CANCELA)
 
         ' Link cargo 002, then unlink it.
         ClicaLinha(f.grArea, "16C1")
         Sessao.AoAbrir(Of Saude.f77GSECargoVinc)(
             Sub(v)
                 ClicaLinha(v.grCot, "002")
-                v.CRTBAR1.CR_ClicaBotao(1)
+                v.CRTBAR1.CR_ClicaBotao(SAI)
             End Sub)
         f.cmdVcLotac.PerformClick()
         Assert.Equal("002", Sessao.Valor("SELECT CodCargo FROM GSE_CARGO_VINC WHERE CodGSE='16C1'"))
         ClicaLinha(f.grArea, "16C1")
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Contains("em uso", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Sessao.AoAbrir(Of Saude.f77GSECargoVinc)(
             Sub(v)
                 ClicaLinha(v.grCot, "002")
-                v.CRTBAR1.CR_ClicaBotao(1)
+                v.CRTBAR1.CR_ClicaBotao(SAI)
             End Sub)
         ClicaLinha(f.grArea, "16C1")
         f.cmdVcLotac.PerformClick()
         Assert.Null(Sessao.Valor("SELECT CodCargo FROM GSE_CARGO_VINC WHERE CodGSE='16C1'"))
 
         ' Print the links.
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p = Saude.My.MyProject.Forms.f77GSECargoImprime
         p.optOpc(1).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("rovcgc", Relatorio())
         p.optOpc(0).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.DoesNotContain("CES_CARGO.CodEmpresa", Relatorio())
         VBLibrary.VB6Methods.Unload6(p)
 
         ' Delete, confirmed.
         CRStubs.DialogAnswers.Queue.Enqueue(6)
         ClicaLinha(f.grArea, "16C1")
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Null(Sessao.Valor("SELECT CodGSE FROM GSE_CARGO WHERE CodGSE='16C1'"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
@@ -167,10 +167,10 @@ Partial Public Class GheCipaTests
             m.mnuCadGSEOpc(0).PerformClick()
             Dim f = Saude.My.MyProject.Forms.f77GSELotacao
             For Each sCod As String In {"16H", "16I"}
-                f.CRTBAR1.CR_ClicaBotao(3)
+                f.CRTBAR1.CR_ClicaBotao(INCLUI)
                 f.txCodArea.Text = sCod
                 f.txDenomArea.Text = "GHE " & sCod
-                f.CRTBAR1.CR_ClicaBotao(6)
+                f.CRTBAR1.CR_ClicaBotao(SALVA)
             Next
             Assert.Equal("GHE 16I", Sessao.Valor("SELECT Denominacao FROM GSE_CARGO WHERE CodGSE='16I'"))
 
@@ -180,7 +180,7 @@ Partial Public Class GheCipaTests
                     Sub(v)
                         ClicaLinha(v.grCot, "01", 2)
                         ClicaLinha(v.grCargo, "001")
-                        v.CRTBAR1.CR_ClicaBotao(1)
+                        v.CRTBAR1.CR_ClicaBotao(SAI)
                     End Sub)
                 f.cmdVcLotac.PerformClick()
             Next
@@ -189,11 +189,11 @@ Partial Public Class GheCipaTests
             Assert.Contains("outro GHE", CRStubs.DialogAnswers.Shown.Last())
 
             ClicaLinha(f.grArea, "16H")
-            f.CRTBAR1.CR_ClicaBotao(5)
+            f.CRTBAR1.CR_ClicaBotao(EXCLUI)
             Assert.Contains("em uso", CRStubs.DialogAnswers.Shown.Last())
             CRStubs.DialogAnswers.Queue.Enqueue(6)
             ClicaLinha(f.grArea, "16I")
-            f.CRTBAR1.CR_ClicaBotao(5)
+            f.CRTBAR1.CR_ClicaBotao(EXCLUI)
             Assert.Null(Sessao.Valor("SELECT CodGSE FROM GSE_LOTACAO WHERE CodGSE='16I'"))
             Assert.Null(Sessao.Valor("SELECT CodGSE FROM GSE_CARGO WHERE CodGSE='16I'"))
             VBLibrary.VB6Methods.Unload6(f)

@@ -13,19 +13,19 @@ Partial Public Class MapasTests
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado, exmSexo) VALUES ('001', 'X1850', 'Glicemia 1850', 2, 0, 3)")
         m.mnuExmOpcConv(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.CRMATR1.CR_SetPessoa(1850)
         Mapas.Escolhe(f.cmdPLst(1), "X1850")
         f.txeData.Text = "10/06/2024"
         f.txLocal.Text = "Ambulatório"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Dim sLocal = Sessao.Valor("SELECT scnLocalExame FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1850 AND scnCodExameMedico = 'X1850' AND scnDataExame = '2024-06-10'")
         f.txMatrInicial.Text = "1850"
         f.cmdBusca.PerformClick()
         Dim nConv = f.LWMatr.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) n.Key.StartsWith("P1850@X1850%"))
         f.LWMatr.ClickNode(nConv)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         VBLibrary.VB6Methods.Unload6(f)
         Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Ambulatório", sLocal)
@@ -45,13 +45,13 @@ Partial Public Class MapasTests
         Executa("INSERT INTO SAU_CONVOCACAO (scnCodPessoa, scnCodExameMedico, scnDataExame, scnLocalExame) VALUES (1852, 'X1852', '2024-06-11', 'Clínica')")
         m.mnuExmOpcConv(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.CRMATR1.CR_SetPessoa(1852)
         Mapas.Escolhe(f.cmdPLst(1), "X1852")
         f.txeData.Text = "32/06/2024"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         f.txeData.Text = "11/06/2024"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         VBLibrary.VB6Methods.Unload6(f)
         Assert.Equal("Crítica: Data inválida! | Crítica: Registro já cadastrado!", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal("Clínica", Sessao.Valor("SELECT scnLocalExame FROM SAU_CONVOCACAO WHERE scnCodPessoa = 1852"))
@@ -87,20 +87,20 @@ Partial Public Class MapasTests
         CRStubs.DialogAnswers.Shown.Clear()
         m.mnuExmOpcConv(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMConvocacao)().First()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.CRMATR1.CR_SetPessoa(3)
-        f.CRTBAR1.CR_ClicaBotao(7)
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(CANCELA)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p = Application.OpenForms.OfType(Of Saude.f76CEMConvocImprime)().First()
         p.optOpc(3).Value = True
         p.opRel(0).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim sCartas = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         p.optOpc(0).Value = True
         p.opRel(1).Value = True
         p.txeDataInicio.Text = "01/06/2024"
         p.txeDataFinal.Text = "30/06/2024"
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim sVencidos = IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
@@ -232,7 +232,7 @@ Partial Public Class MapasTests
         Mapas.Escolhe(f.cmdPLst(1), "X1870")
         f.txeData.Text = "05/08/2024"
         Mapas.Escolhe(f.cmdPLst(5), "18")
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos("")
         Assert.Equal(7, CInt(Sessao.Valor("SELECT sfaCodFuncao FROM SAU_FICHA_AVAL WHERE sfaCodPessoa = 1870 AND sfaCodExameMedico = 'X1870' AND sfaDataExame = '2024-08-05'")))

@@ -23,12 +23,12 @@ Partial Public Class MapasTests
                     e.txMenor18.Text = "6"
                     e.tx18a45.Text = "12"
                     e.txMaior45.Text = "6"
-                    e.CRTBAR1.CR_ClicaBotao(6)
+                    e.CRTBAR1.CR_ClicaBotao(SALVA)
                 Catch ex As Exception
                     sErro = ex.ToString()
                 End Try
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos(sErro)
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_EXAME WHERE sleNroFilial = 1 AND sleCodLotacao = '01' AND sleCodCargo = '001' AND sleCodExameMedico = 'X1810'")))
@@ -53,14 +53,14 @@ Partial Public Class MapasTests
             Sub(e)
                 Mapas.Escolhe(e.cmdPLst(0), "01")
                 Mapas.Escolhe(e.cmdPLst(3), "001")
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
                 Mapas.Escolhe(e.cmdPLst(1), "X1816")
                 e.cbPeriodicidade.ListIndex = 3
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
                 vMsg.AddRange(CRStubs.DialogAnswers.Shown)
-                e.CRTBAR1.CR_ClicaBotao(7)
+                e.CRTBAR1.CR_ClicaBotao(CANCELA)
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         VBLibrary.VB6Methods.Unload6(f)
         Assert.Equal(2, vMsg.Count)
         Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", vMsg(0))
@@ -93,7 +93,7 @@ Partial Public Class MapasTests
             Sub(e)
                 Try
                     e.cbPeriodicidade.ListIndex = 3
-                    e.CRTBAR1.CR_ClicaBotao(6)
+                    e.CRTBAR1.CR_ClicaBotao(SALVA)
                     Mapas.Escolhe(e.cmdPLst(2), "011")
                     e.cmdConfirma.PerformClick()
                     Mapas.Escolhe(e.cmdPLst(2), "001")
@@ -102,7 +102,7 @@ Partial Public Class MapasTests
                     sErro = ex.ToString()
                 End Try
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(4)
+        f.CRTBAR1.CR_ClicaBotao(EDITA)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos(sErro)
         Assert.Equal(4, CInt(Sessao.Valor("SELECT slePeriodExCompl FROM SAU_LOT_CARGO_EXAME WHERE sleCodLotacao = '02' AND sleCodCargo = '002' AND sleCodExameMedico = 'X1811'")))
@@ -129,7 +129,7 @@ Partial Public Class MapasTests
         f.TWMpExm.SelectedItem = nExame
         f.TWMpExm.ClickNode(nExame)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         VBLibrary.VB6Methods.Unload6(f)
         Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT sleCodExameMedico FROM SAU_LOT_CARGO_EXAME WHERE sleCodExameMedico = 'X1812'"))
@@ -149,10 +149,10 @@ Partial Public Class MapasTests
         m.mnuExmOpc(2).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExame)().First()
         f.TWMpExm.ClickNode(f.TWMpExm.Nodes("F1@02"))
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p = Application.OpenForms.OfType(Of Saude.f76MapaExameImprime)().First()
         p.optOpc(2).Value = True
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos("")
@@ -181,7 +181,7 @@ Partial Public Class MapasTests
             f.cmdAusenciaMapaExames.PerformClick()
             Dim p = Application.OpenForms.OfType(Of Saude.f77AusenciaMapaExamesImprime)().First()
             p.lstTpPess.Selected(0) = True
-            p.CRTBAR1.CR_ClicaBotao(9)
+            p.CRTBAR1.CR_ClicaBotao(IMPRIME)
             VBLibrary.VB6Methods.Unload6(p)
             VBLibrary.VB6Methods.Unload6(f)
         Finally
@@ -212,7 +212,7 @@ Partial Public Class MapasTests
         Dim p = Application.OpenForms.OfType(Of Saude.f77MapaExameIncons)().First()
         p.lstDados(0).Selected(0) = True
         p.mskData.Text = "2024/05"
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos("")
@@ -228,7 +228,7 @@ Partial Public Class MapasTests
         p = Application.OpenForms.OfType(Of Saude.f77MapaExameIncons)().First()
         p.lstDados(0).Selected(0) = True
         p.mskData.Text = "2024/05"
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos("")
@@ -262,12 +262,12 @@ Partial Public Class MapasTests
                     e.CRMATR1.CR_SetPessoa(1840)
                     Mapas.Escolhe(e.cmdPLst, "X1840")
                     e.cbPeriodicidade.ListIndex = 4
-                    e.CRTBAR1.CR_ClicaBotao(6)
+                    e.CRTBAR1.CR_ClicaBotao(SALVA)
                 Catch ex As Exception
                     sErro = ex.ToString()
                 End Try
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         Dim bNo As Boolean = f.LWMatr.Nodes.Cast(Of VBLibrary.VB6Node)().Any(Function(n) n.Key = "P1840@X1840") AndAlso f.LWMatr.Nodes.Cast(Of VBLibrary.VB6Node)().Any(Function(n) n.Key = "P1840@X1840A")
         f.txQuantos.Text = sQuantos
         VBLibrary.VB6Methods.Unload6(f)
@@ -293,7 +293,7 @@ Partial Public Class MapasTests
         f.cmdBusca.PerformClick()
         f.LWMatr.ClickNode(f.LWMatr.Nodes("P1841@X1841"))
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         VBLibrary.VB6Methods.Unload6(f)
         Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Null(Sessao.Valor("SELECT seiCodPessoa FROM SAU_EXAME_INDIV WHERE seiCodPessoa = 1841"))
@@ -310,15 +310,15 @@ Partial Public Class MapasTests
         CRStubs.DialogAnswers.Shown.Clear()
         m.mnuExmOpc(3).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaExameIndiv)().First()
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p = Application.OpenForms.OfType(Of Saude.f76MapaExameIndivImprime)().First()
         ' Type TODOS, the default, selects every grouping.
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.DoesNotContain("mteCodAgrupMatr", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
         p.cbTpPess.ListIndex = 1
         p.optOpc(3).Value = True
         p.txNroMatric.Text = "102"
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos("")

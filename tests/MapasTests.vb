@@ -41,12 +41,12 @@ Partial Public Class MapasTests
                     e.SSTab3.Tab = 1
                     e.txFRNivMed.Text = "88"
                     e.txFRNivToler.Text = "85"
-                    e.CRTBAR1.CR_ClicaBotao(6)
+                    e.CRTBAR1.CR_ClicaBotao(SALVA)
                 Catch ex As Exception
                     sErro = ex.ToString()
                 End Try
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos(sErro)
         Assert.True(bCalor)
@@ -69,19 +69,19 @@ Partial Public Class MapasTests
         Dim vMsg As New List(Of String)
         Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
             Sub(e)
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
                 Mapas.Escolhe(e.cmdPLst(0), "01")
                 Mapas.Escolhe(e.cmdPLst(3), "001")
                 e.cbGrupoRisco.ListIndex = 1
                 Mapas.Escolhe(e.cmdPLst(1), "1807")
                 e.txeData.Text = "31/02/2024"
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
                 e.txeData.Text = "01/09/2024"
-                e.CRTBAR1.CR_ClicaBotao(6)
+                e.CRTBAR1.CR_ClicaBotao(SALVA)
                 vMsg.AddRange(CRStubs.DialogAnswers.Shown)
-                e.CRTBAR1.CR_ClicaBotao(7)
+                e.CRTBAR1.CR_ClicaBotao(CANCELA)
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         VBLibrary.VB6Methods.Unload6(f)
         Assert.Equal({"Crítica: Campo obrigatório não informado ou com valor inválido!", "Crítica: Data inválida!"}, vMsg.Take(2))
         Assert.Contains("Registro já cadastrado!", vMsg.Last())
@@ -115,7 +115,7 @@ Partial Public Class MapasTests
                     Sessao.AoAbrir(Of Saude.f76MapaRiscoEquip)(
                         Sub(q)
                             Mapas.Escolhe(q.cmdPlst(1), "E1803")
-                            q.CRTBAR1.CR_ClicaBotao(6)
+                            q.CRTBAR1.CR_ClicaBotao(SALVA)
                         End Sub)
                     e.SSTab1.Tab = 13
                     e.cmdInclui.PerformClick()
@@ -125,7 +125,7 @@ Partial Public Class MapasTests
                     Mapas.Escolhe(e.cmdIncluiExame, "X1803")
                     e.SSTab1.Tab = 12
                     e.txObserv.Text = "Caldeiraria"
-                    e.CRTBAR1.CR_ClicaBotao(6)
+                    e.CRTBAR1.CR_ClicaBotao(SALVA)
                     Mapas.Escolhe(e.cmdPLst(4), "002")
                     e.txeDataRegNovo.Text = "05/03/2024"
                     e.cmdConfirmaGeral.PerformClick()
@@ -133,7 +133,7 @@ Partial Public Class MapasTests
                     sErro = ex.ToString()
                 End Try
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(4)
+        f.CRTBAR1.CR_ClicaBotao(EDITA)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos(sErro)
         Assert.Equal("Caldeiraria", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1803 AND slrCodCargo = '001'"))
@@ -167,19 +167,19 @@ Partial Public Class MapasTests
                 Sessao.AoAbrir(Of Saude.f77MapaRiscoIndivEditaNew)(
                     Sub(i)
                         Try
-                            i.CRTBAR1.CR_ClicaBotao(3)
+                            i.CRTBAR1.CR_ClicaBotao(INCLUI)
                             i.CRMATR1.CR_SetPessoa(2)
                             i.SSTab1.Tab = 12
                             i.txObserv.Text = "Trabalha sentado"
-                            i.CRTBAR1.CR_ClicaBotao(6)
+                            i.CRTBAR1.CR_ClicaBotao(SALVA)
                             Dim nPes = i.TWMpRsc.Nodes("P2")
                             i.TWMpRsc.SelectedItem = nPes
                             i.TWMpRsc.ClickNode(nPes)
-                            i.CRTBAR1.CR_ClicaBotao(4)
+                            i.CRTBAR1.CR_ClicaBotao(EDITA)
                             Sessao.AoAbrir(Of Saude.f76MapaRiscoEquipIndiv)(
                                 Sub(q)
                                     Mapas.Escolhe(q.cmdPlst(1), "E1804")
-                                    q.CRTBAR1.CR_ClicaBotao(6)
+                                    q.CRTBAR1.CR_ClicaBotao(SALVA)
                                 End Sub)
                             i.SSTab1.Tab = 13
                             i.cmdInclui.PerformClick()
@@ -189,7 +189,7 @@ Partial Public Class MapasTests
                     End Sub)
                 e.cmdMapaRiscoIndiv.PerformClick()
             End Sub)
-        f.CRTBAR1.CR_ClicaBotao(4)
+        f.CRTBAR1.CR_ClicaBotao(EDITA)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos(sErro)
         Assert.Equal("Trabalha sentado", Sessao.Valor("SELECT slrGerObservacao FROM SAU_LOT_CARGO_RISCO_PESS WHERE slrCodRisco = 1804 AND slrCodPessoa = 2 AND slrCodCargo = '002'"))
@@ -213,7 +213,7 @@ Partial Public Class MapasTests
         f.TWMpRsc.SelectedItem = nData
         f.TWMpRsc.ClickNode(nData)
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         VBLibrary.VB6Methods.Unload6(f)
         Assert.Equal("Confirmação: Confirma a exclusão?", String.Join(" | ", CRStubs.DialogAnswers.Shown))
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1802")))
@@ -228,9 +228,9 @@ Partial Public Class MapasTests
         CRStubs.DialogAnswers.Shown.Clear()
         m.mnuExmOpc(0).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim p = Application.OpenForms.OfType(Of Saude.f76MapaRiscoImprime)().First()
-        p.CRTBAR1.CR_ClicaBotao(9)
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(p)
         VBLibrary.VB6Methods.Unload6(f)
         Mapas.SemDialogos("")
@@ -259,7 +259,7 @@ Partial Public Class MapasTests
             f.cmdAusenciaMapaRiscos.PerformClick()
             Dim p = Application.OpenForms.OfType(Of Saude.f77AusenciaMapaRiscosImprime)().First()
             p.cmdSelTpPess.PerformClick()
-            p.CRTBAR1.CR_ClicaBotao(9)
+            p.CRTBAR1.CR_ClicaBotao(IMPRIME)
             VBLibrary.VB6Methods.Unload6(p)
             VBLibrary.VB6Methods.Unload6(f)
         Finally
@@ -294,7 +294,7 @@ Partial Public Class MapasTests
                 Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
                 p.lstDados(0).Selected(0) = True
                 p.mskData.Text = "2024/05"
-                p.CRTBAR1.CR_ClicaBotao(9)
+                p.CRTBAR1.CR_ClicaBotao(IMPRIME)
                 VBLibrary.VB6Methods.Unload6(p)
                 VBLibrary.VB6Methods.Unload6(f)
             Finally

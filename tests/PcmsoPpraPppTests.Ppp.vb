@@ -15,20 +15,20 @@ Partial Public Class PcmsoPpraPppTests
         Dim g = f.TWResp.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(x) (CStr(x.Tag) & "").StartsWith("%") AndAlso CStr(x.Tag).EndsWith("@0"))
         Assert.Equal("Empresa  (Geral)", g.Parent?.Text)
         Sessao.Executa("DELETE FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 0")
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.cbFilial.ListIndex = 2
         f.txeDataInicio.Text = "01022020"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("Crítica: Campo obrigatório não informado ou com valor inválido!", CRStubs.DialogAnswers.Shown)
         f.txNomeResp.Text = "Eng. Paulo"
         f.txCRMCREA.Text = "CREA 2020"
         f.txUFCRM.Text = "SP"
         f.opTpProfis(1).Value = True
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         ' Edited right after it was saved: the row of branch 2 is updated.
         f.txNomeResp.Text = "Eng. Paulo Reis"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Eng. Paulo Reis CREA 2020 2 SP", CStr(Sessao.Valor("SELECT CONCAT(scrNomeResponsavel, ' ', scrCRMCREA, ' ', scrTpProfis, ' ', scrUfOC) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 2 AND scrTipoResponsavel = 1 AND scrDataInicio = '2020-02-01'")))
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 0")))
         Dim n = f.TWResp.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(x) (CStr(x.Tag) & "").StartsWith("%"))
@@ -37,12 +37,12 @@ Partial Public Class PcmsoPpraPppTests
         Assert.True(f.opTpProfis(1).Value)
         Sessao.AoAbrir(Of Saude.f77ObsRegAmb)(Sub(o)
                                                  o.txObs.Text = "Medições de ruído trimestrais"
-                                                 o.CRTBAR1.CR_ClicaBotao(6)
+                                                 o.CRTBAR1.CR_ClicaBotao(SALVA)
                                              End Sub)
         f.cmdObsRegAmb.PerformClick()
         Assert.Equal("Medições de ruído trimestrais", CStr(Sessao.Valor("SELECT sraObs1 FROM SAU_REG_AMB_OBS WHERE sraCodEmpresa = '001' AND sraNroFilial = 2 AND sraNroSeql = 0")))
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_RESP WHERE scrCodEmpresa = '001' AND scrNroFilial = 2")))
         VBLibrary.VB6Methods.Unload6(f)
         Sessao.Executa("DELETE FROM FILIAL WHERE filCodEmpresa = '001' AND filNroFilial = 2")
@@ -53,7 +53,7 @@ Partial Public Class PcmsoPpraPppTests
         Dim m = Sessao.MDI()
         m.mnuPPPOpc(1).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76PPPEdicao
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.cbFilialE.ListIndex = 1
         CRPLst80.PL.AutoEscolha = Escolhe("103")
         Try
@@ -77,7 +77,7 @@ Partial Public Class PcmsoPpraPppTests
         Assert.True(f.cmdCargosOcup.Enabled)
         Assert.Equal("103", CStr(Saude.O_SAU.O_sppMatricula))
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF WHERE sppCodEmpresa = '001' AND sppCodPessoa = 3")))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
@@ -106,9 +106,9 @@ Partial Public Class PcmsoPpraPppTests
                                                                                                e.cmdPLst(0).PerformClick()
                                                                                                CRPLst80.PL.AutoEscolha = Nothing
                                                                                                e.txDescr.Text = "Opera a prensa"
-                                                                                               e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                               e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                                                            End Sub)
-                                                 c.CRTBAR1.CR_ClicaBotao(3)
+                                                 c.CRTBAR1.CR_ClicaBotao(INCLUI)
                                                  c.grCot.ClickCell(1, 1)
                                                  sDescr = c.grCot.TextMatrix(1, 0) & " " & c.grCot.TextMatrix(1, 2) & " " & c.txDescr.Text
                                              End Sub)
@@ -118,7 +118,7 @@ Partial Public Class PcmsoPpraPppTests
         Sessao.AoAbrir(Of Saude.f76PPPCargos)(Sub(c)
                                                  c.grCot.ClickCell(1, 1)
                                                  CRStubs.DialogAnswers.Queue.Enqueue(6)
-                                                 c.CRTBAR1.CR_ClicaBotao(5)
+                                                 c.CRTBAR1.CR_ClicaBotao(EXCLUI)
                                              End Sub)
         f.cmdCargosOcup.PerformClick()
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_CARGOS WHERE spfCodEmpresa = '001' AND spfCodPessoa = 2")))
@@ -144,12 +144,12 @@ Partial Public Class PcmsoPpraPppTests
                                                                                                                    ' An incomplete end date is refused.
                                                                                                                    e.txeDataFinalCargo.Text = "3112"
                                                                                                                    CRStubs.DialogAnswers.Shown.Clear()
-                                                                                                                   e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                                   e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                                                                                    sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
                                                                                                                    e.txeDataFinalCargo.Text = "31122019"
-                                                                                                                   e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                                   e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                                                                                End Sub)
-                                                           h.CRTBAR1.CR_ClicaBotao(3)
+                                                           h.CRTBAR1.CR_ClicaBotao(INCLUI)
                                                            sLinha = String.Join(" ", Enumerable.Range(0, 12).Select(Function(i) h.grCot.TextMatrix(1, i)))
                                                        End Sub)
         f.cmdHistFunc.PerformClick()
@@ -182,12 +182,12 @@ Partial Public Class PcmsoPpraPppTests
                                                                                                      ' An incomplete final date is refused; a blank one is not.
                                                                                                      e.txeDataFinalExpos.Text = "3112"
                                                                                                      CRStubs.DialogAnswers.Shown.Clear()
-                                                                                                     e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                     e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                                                                      sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
                                                                                                      e.txeDataFinalExpos.Text = ""
-                                                                                                     e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                     e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                                                                  End Sub)
-                                                    x.CRTBAR1.CR_ClicaBotao(3)
+                                                    x.CRTBAR1.CR_ClicaBotao(INCLUI)
                                                     sLinha = String.Join("|", Enumerable.Range(0, 12).Select(Function(i) x.grCot.TextMatrix(1, i)))
                                                 End Sub)
         f.cmdExpAgNoc.PerformClick()
@@ -212,12 +212,12 @@ Partial Public Class PcmsoPpraPppTests
                                                                                                e.cbTpExmOcup.ListIndex = 0
                                                                                                e.opRef(0).Value = True
                                                                                                CRStubs.DialogAnswers.Shown.Clear()
-                                                                                               e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                               e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                                                                sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
                                                                                                e.opNor(0).Value = True
-                                                                                               e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                               e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                                                            End Sub)
-                                                 x.CRTBAR1.CR_ClicaBotao(3)
+                                                 x.CRTBAR1.CR_ClicaBotao(INCLUI)
                                                  sLinha = String.Join("|", Enumerable.Range(0, 5).Select(Function(i) x.grCot.TextMatrix(1, i)))
                                              End Sub)
         f.cmdExmMed.PerformClick()
@@ -232,12 +232,12 @@ Partial Public Class PcmsoPpraPppTests
         Dim f = AbrePPP()
         Dim sLinha As String = ""
         Sessao.AoAbrir(Of Saude.f76PPPCat)(Sub(c)
-                                              c.CRTBAR1.CR_ClicaBotao(3)
+                                              c.CRTBAR1.CR_ClicaBotao(INCLUI)
                                               c.txeData.Text = "20062019"
                                               c.txNroCAT.Text = "2020-001"
-                                              c.CRTBAR1.CR_ClicaBotao(6)
+                                              c.CRTBAR1.CR_ClicaBotao(SALVA)
                                               sLinha = c.grPppCat.TextMatrix(1, 0) & " " & c.grPppCat.TextMatrix(1, 1)
-                                              c.CRTBAR1.CR_ClicaBotao(1)
+                                              c.CRTBAR1.CR_ClicaBotao(SAI)
                                           End Sub)
         f.cmdCAT.PerformClick()
         Assert.Equal("20/06/2019 2020-001", sLinha)
@@ -254,12 +254,12 @@ Partial Public Class PcmsoPpraPppTests
                                                      e.txAnoElab.Text = "2021"
                                                      e.txeData.Text = "99999999"
                                                      CRStubs.DialogAnswers.Shown.Clear()
-                                                     e.CRTBAR1.CR_ClicaBotao(6)
+                                                     e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                      sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
                                                      e.txeData.Text = Today.ToString("ddMMyyyy")
                                                      e.txObservacao.Text = "Elaborado pela engenharia"
                                                      e.opAtenNR1(1).Value = True
-                                                     e.CRTBAR1.CR_ClicaBotao(6)
+                                                     e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                  End Sub)
         f.cmdResp.PerformClick()
         Assert.Equal("Crítica: Data inválida!", sMsgs)
@@ -270,12 +270,12 @@ Partial Public Class PcmsoPpraPppTests
     <Fact>
     Public Sub PppPrintsTheEmployeesProfileAndAsksForTheLotacao()
         Dim f = AbrePPP()
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim d = Saude.My.MyProject.Forms.f76PPPImprime
         d.optOpc(1).Value = True
         CRStubs.DialogAnswers.Shown.Clear()
         CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo = ""
-        d.CRTBAR1.CR_ClicaBotao(9)
+        d.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal("Crítica: Lotação não informada!", String.Join("|", CRStubs.DialogAnswers.Shown))
         Assert.Equal("", CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         d.cbFilial.ListIndex = 1
@@ -289,10 +289,10 @@ Partial Public Class PcmsoPpraPppTests
         Assert.True(d.optOpc(2).Value)
         ' A matrícula typed over the picked one, without Enter, is the one printed.
         d.txMatrI.Text = "103"
-        d.CRTBAR1.CR_ClicaBotao(9)
+        d.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("{SAU_PERFIL_PROF.sppCodPessoa} =3 AND", Relatorio())
         d.txMatrI.Text = "102"
-        d.CRTBAR1.CR_ClicaBotao(9)
+        d.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(d)
         Assert.Contains("roprpp.rpt", Relatorio())
         Assert.Contains("{SAU_PERFIL_PROF.sppCodEmpresa} = '001' AND {SAU_PERFIL_PROF.sppCodPessoa} =2 AND {SAU_PERFIL_PROF.sppDataEmissao} in Date(", Relatorio())

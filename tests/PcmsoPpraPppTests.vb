@@ -23,11 +23,11 @@ Partial Public Class PcmsoPpraPppTests
         Dim f = Saude.My.MyProject.Forms.f76PCMSOObjetivo
         Dim sTexto As String = New String("a"c, 1200) & "fim"
         f.txPrograma.Text = sTexto
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal(sTexto, CStr(Sessao.Valor("SELECT CONCAT(sbjObjetivo1, sbjObjetivo2, sbjObjetivo3) FROM SAU_OBJETIVO WHERE sbjCodEmpresa = '001' AND sbjNroFilial = 0")))
         ' The successful save is audited.
         Assert.Equal(1, CInt(Sessao.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Texto = 'Objetivos do PCMSO/Manutenção'")))
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("roobpc", Relatorio())
         Assert.Contains("{SAU_OBJETIVO.sbjCodEmpresa} = '001'", Relatorio())
         VBLibrary.VB6Methods.Unload6(f)
@@ -38,29 +38,29 @@ Partial Public Class PcmsoPpraPppTests
         Dim m = Sessao.MDI()
         m.mnuPCMOpc(1).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76PCMSOPlanoAnual
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.cbFilial.ListIndex = 1
         f.txObserv.Text = "Plano de 2020"
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", String.Join("|", CRStubs.DialogAnswers.Shown))
         f.txAnoCompet.Text = "2020"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Plano de 2020", CStr(Sessao.Valor("SELECT splDescrPlano1 FROM SAU_PLANO_ANUAL WHERE splCodEmpresa = '001' AND splNroFilial = 1 AND splAnoCompet = 2020")))
         f.TWPlAnual.ClickNode(f.TWPlAnual.Nodes("F12020"))
         Assert.Equal("Plano de 2020", f.txObserv.Text)
         f.txObserv.Text = "Plano revisto"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("Plano revisto", CStr(Sessao.Valor("SELECT splDescrPlano1 FROM SAU_PLANO_ANUAL WHERE splCodEmpresa = '001' AND splNroFilial = 1 AND splAnoCompet = 2020")))
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim d = Saude.My.MyProject.Forms.f76PCMSOPlanoAnualImp
         d.optOpc(2).Value = True
-        d.CRTBAR1.CR_ClicaBotao(9)
+        d.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(d)
         Assert.Contains("roplan", Relatorio())
         Assert.Contains("{SAU_PLANO_ANUAL.splNroFilial} = 1 AND {SAU_PLANO_ANUAL.splAnoCompet} = 2020", Relatorio())
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Null(Sessao.Valor("SELECT splAnoCompet FROM SAU_PLANO_ANUAL WHERE splCodEmpresa = '001' AND splNroFilial = 1 AND splAnoCompet = 2020"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
@@ -71,13 +71,13 @@ Partial Public Class PcmsoPpraPppTests
         HSIS.BDConexao.Execute("INSERT INTO SAU_MEDICO (smdCodEmpresa, smdCodMedico, smdNomeMedico) VALUES ('001', 2001, 'Dra. Responsável'), ('001', 2002, 'Dr. Examinador')")
         m.mnuPCMOpc(2).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76PCMSOMedicoResp
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.cbFilial.ListIndex = 1
         CRPLst80.PL.AutoEscolha = Escolhe("2001")
         Try
             f.cmdPLst(0).PerformClick()
             Assert.Equal("Dra. Responsável", f.lblNomeMedico.Caption)
-            f.CRTBAR1.CR_ClicaBotao(6)
+            f.CRTBAR1.CR_ClicaBotao(SALVA)
             Assert.Equal(2001, CInt(Sessao.Valor("SELECT smrCodMedico FROM SAU_MEDICO_RESP WHERE smrCodEmpresa = '001' AND smrNroFilial = 1")))
             f.TWMedicos.ClickNode(f.TWMedicos.Nodes("F1"))
             Assert.Equal("2001", f.txCodMedico.Text)
@@ -88,10 +88,10 @@ Partial Public Class PcmsoPpraPppTests
         End Try
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_MEDICO_EXAM WHERE smeCodEmpresa = '001' AND smeNroFilial = 1 AND smeCodMedico = 2002")))
         Assert.Equal("2002 - Dr. Examinador", f.lstMed.List(0))
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim d = Saude.My.MyProject.Forms.f76PCMSOMedicoRespImp
         d.optOpc(1).Value = True
-        d.CRTBAR1.CR_ClicaBotao(9)
+        d.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(d)
         Assert.Contains("romdrp", Relatorio())
         Assert.Contains("{SAU_MEDICO_RESP.smrNroFilial} = 1", Relatorio())
@@ -100,7 +100,7 @@ Partial Public Class PcmsoPpraPppTests
         f.cmdExcMed.PerformClick()
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_MEDICO_EXAM WHERE smeCodEmpresa = '001' AND smeNroFilial = 1")))
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Null(Sessao.Valor("SELECT smrCodMedico FROM SAU_MEDICO_RESP WHERE smrCodEmpresa = '001' AND smrNroFilial = 1"))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
@@ -117,9 +117,9 @@ Partial Public Class PcmsoPpraPppTests
                                                          e.txeDtPrevInicio.Text = "01032020"
                                                          e.txCustoEstimado.Text = "1500"
                                                          e.txObservacao.Text = "Todos os setores"
-                                                         e.CRTBAR1.CR_ClicaBotao(6)
+                                                         e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                      End Sub)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         Dim sCod As String = CStr(Sessao.Valor("SELECT scaCodPrograma FROM SAU_CRONOGR_ATIVID WHERE scaCodEmpresa = '001' AND scaNroFilial = 1 AND scaDenomPrograma = 'Audiometria anual'"))
         Assert.Equal("2020-02-10 2020-03-01 1500", CStr(Sessao.Valor("SELECT CONCAT(DATE(scaDataRegistro), ' ', DATE(scaDtPrevInicio), ' ', scaCustoEstimado) FROM SAU_CRONOGR_ATIVID WHERE scaCodEmpresa = '001' AND scaNroFilial = 1 AND scaCodPrograma = " & sCod)))
         Assert.Equal(sCod, f.grProgPC.TextMatrix(1, 0))
@@ -135,12 +135,12 @@ Partial Public Class PcmsoPpraPppTests
                                                                                                         e.cbSituacao.ListIndex = 0
                                                                                                         e.txObservacao.Text = "Primeira etapa"
                                                                                                         CRStubs.DialogAnswers.Shown.Clear()
-                                                                                                        e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                        e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                                                                         sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
                                                                                                         e.txPercRealizado.Text = "40"
-                                                                                                        e.CRTBAR1.CR_ClicaBotao(6)
+                                                                                                        e.CRTBAR1.CR_ClicaBotao(SALVA)
                                                                                                     End Sub)
-                                                     a.CRTBAR1.CR_ClicaBotao(3)
+                                                     a.CRTBAR1.CR_ClicaBotao(INCLUI)
                                                      sLinha = a.grProgPC.TextMatrix(1, 0) & " " & a.grProgPC.TextMatrix(1, 2)
                                                  End Sub)
         f.cmdHistorico.PerformClick()
@@ -148,15 +148,15 @@ Partial Public Class PcmsoPpraPppTests
         Assert.Equal("15/05/2020 40%", sLinha)
         Assert.Equal("2020-05-15 300 40 1 Primeira etapa", CStr(Sessao.Valor("SELECT CONCAT(DATE(saaDataRegistro), ' ', saaValorGasto, ' ', saaPercRealizado, ' ', saaSituacao, ' ', saaObservacao1) FROM SAU_CRONOGR_ATIVID_ACOMP WHERE saaCodEmpresa = '001' AND saaNroFilial = 1 AND saaCodPrograma = " & sCod)))
         f.grProgPC.ClickCell(1, 1)
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim d = Saude.My.MyProject.Forms.f76PCMSOProgramaImprime
         d.optOpc(2).Value = True
-        d.CRTBAR1.CR_ClicaBotao(9)
+        d.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(d)
         Assert.Contains("roprpc", Relatorio())
         Assert.Contains("{SAU_CRONOGR_ATIVID.scaNroFilial} = 1 AND {SAU_CRONOGR_ATIVID.scaCodPrograma} = " & sCod, Relatorio())
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CRONOGR_ATIVID_ACOMP WHERE saaCodEmpresa = '001' AND saaCodPrograma = " & sCod)))
         Assert.Null(Sessao.Valor("SELECT scaCodPrograma FROM SAU_CRONOGR_ATIVID WHERE scaCodEmpresa = '001' AND scaCodPrograma = " & sCod))
         VBLibrary.VB6Methods.Unload6(f)
@@ -181,11 +181,11 @@ Partial Public Class PcmsoPpraPppTests
         f.txeData.Text = "15012021"
         CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo = ""
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal("", CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo)
         Assert.Contains(CRStubs.DialogAnswers.Shown, Function(x) x.Contains("data inicial é maior"))
         f.txeDataFinal.Text = "31122020"
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("rorlan", Relatorio())
         Assert.Contains("{EXAME_MEDICO_PESSOA.expNroFilial}=1 AND {EXAME_MEDICO_PESSOA.expDataExame} In Date(2020,1,1) To Date(2020,12,31)", Relatorio())
         Assert.Contains("Perc= 10", Relatorio())
@@ -198,36 +198,36 @@ Partial Public Class PcmsoPpraPppTests
         Dim m = Sessao.MDI()
         m.mnuPPROpc(0).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f77CadPPRA
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.cmbFilial.ListIndex = 1
         f.txtAnoCompetencia.Text = "2021"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal(10L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PPRA WHERE CodEmpresa = '001' AND NroFilial = 1 AND AnoCompetencia = 2021")))
         f.TWPPRA.ClickNode(f.TWPPRA.Nodes("F0001A2021T4"))
         Assert.Equal("04 - Objetivo Geral", f.fraTipoDescricao.Caption)
         Dim sTexto As String = New String("x"c, 300) & " fim"
         f.txtDescricao.Text = sTexto
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal(sTexto, CStr(Sessao.Valor("SELECT GROUP_CONCAT(TextoSegmento ORDER BY NroSegmento SEPARATOR '') FROM SAU_PPRA WHERE CodEmpresa = '001' AND NroFilial = 1 AND AnoCompetencia = 2021 AND TipoDescricao = 4")))
         f.TWPPRA.ClickNode(f.TWPPRA.Nodes("F0001A2021T4"))
         Assert.Equal(sTexto, f.txtDescricao.Text)
         CRStubs.DialogAnswers.Shown.Clear()
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         f.cmbFilial.ListIndex = 1
         f.txtAnoCompetencia.Text = "2021"
-        f.CRTBAR1.CR_ClicaBotao(6)
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Contains("Crítica: Registro já existente", CRStubs.DialogAnswers.Shown)
         ' The tree's last node, the year's last section, is printed.
         f.TWPPRA.ClickNode(f.TWPPRA.Nodes(f.TWPPRA.Nodes.Count))
         Assert.Equal("10 - Relação dos Anexos", f.fraTipoDescricao.Caption)
-        f.CRTBAR1.CR_ClicaBotao(9)
+        f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim d = Saude.My.MyProject.Forms.f77RelPPRA
-        d.CRTBAR1.CR_ClicaBotao(9)
+        d.CRTBAR1.CR_ClicaBotao(IMPRIME)
         VBLibrary.VB6Methods.Unload6(d)
         Assert.Contains("roppra", Relatorio())
         Assert.Contains("{SAU_PPRA.CodEmpresa} = '001' AND {SAU_PPRA.NroFilial} = 1 AND {SAU_PPRA.AnoCompetencia} = 2021", Relatorio())
         CRStubs.DialogAnswers.Queue.Enqueue(6)
-        f.CRTBAR1.CR_ClicaBotao(5)
+        f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PPRA WHERE CodEmpresa = '001' AND AnoCompetencia = 2021")))
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
