@@ -103,7 +103,7 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Equal("Queda 17|0", Sessao.Valor("SELECT CONCAT(Descricao, '|', Habilitado) FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
         Assert.Contains("Queda 17", f.cbNatureza.Items.Cast(Of Object)().Select(Function(o) o.ToString()))
         f.grdCadAux.ClickCell(Linha(f.grdCadAux, 0, sCod), 0)
-        f.chkHabilitado.Value = 1
+        f.chkHabilitado.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
         f.cmdAdicionarAux.PerformClick()
         Assert.Equal("Queda 17|1", Sessao.Valor("SELECT CONCAT(Descricao, '|', Habilitado) FROM SAU_PIRAM_NATUREZA WHERE Codigo = " & sCod))
         f.grdCadAux.ClickCell(Linha(f.grdCadAux, 0, sCod), 0)

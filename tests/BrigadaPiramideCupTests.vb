@@ -227,7 +227,7 @@ Partial Public Class BrigadaPiramideCupTests
         Dim f As Saude.f77BRGDI_Cadastro = Bpc.Abre("17P")
         f.SSTab2.Tab = 4
         f.grdPresencaReu.ClickCell(1, 0)
-        f.chkMarcaTodos.Value = 1
+        f.chkMarcaTodos.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
         f.CRTBAR1.CR_ClicaBotao(SALVA)
         Assert.Equal("1:1,2:1", Sessao.Valor("SELECT GROUP_CONCAT(CodPessoa, ':', Presenca ORDER BY CodPessoa) FROM SAU_BRGDI_PRESENCA WHERE CodBrigada = '17P' AND NroReuniao = 1"))
         ' Saved again with the attendance untouched, the stored attendance stays.

@@ -374,8 +374,8 @@ Public Class EquipamentosRelatoriosTests
 
         Dim v = Tela(Of Saude.f76MapaEpcVcto)(Sub() f.cmdEqpVcdo.PerformClick())
         v.optOpc(2).Value = True
-        v.chkExtCil.Value = 1
-        v.chkMangTH.Value = 1
+        v.chkExtCil.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+        v.chkMangTH.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
         v.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Equal("7|" & dOperacao.AddMonths(12).ToString("dd/MM/yyyy") & "|1", Texto("SELECT CONCAT(levCodOperacao, '|', DATE_FORMAT(levDataVecto, '%d/%m/%Y'), '|', levCodSituacao) FROM SAU_LOT_EPC_VENC WHERE levCodEquipamento = 'C2101'"))
         Dim s As String = Relatorio()
@@ -384,7 +384,7 @@ Public Class EquipamentosRelatoriosTests
         VBLibrary.VB6Methods.Unload6(v)
 
         Dim p = Tela(Of Saude.f76MapaEpcImprime)(Sub() f.CRTBAR1.CR_ClicaBotao(IMPRIME))
-        p.chkHist.Value = 1
+        p.chkHist.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
         p.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Assert.Contains("roreph.rpt", Relatorio())
         VBLibrary.VB6Methods.Unload6(p)
@@ -604,8 +604,8 @@ Public Class EquipamentosRelatoriosTests
         Assert.Contains("roperf.rpt", Relatorio())
 
         f.optRel(3).Value = True
-        f.chkGraf(1).Value = 1
-        f.chkGraf(3).Value = 1
+        f.chkGraf(1).Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+        f.chkGraf(3).Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
         f.CRTBAR1.CR_ClicaBotao(IMPRIME)
         Dim s As String = Relatorio()
         Assert.Contains("ropfgr.rpt", s)

@@ -177,7 +177,7 @@ Partial Public Class PcmsoPpraPppTests
                                                                                                      e.cmdPlst(1).PerformClick()
                                                                                                      CRPLst80.PL.AutoEscolha = Nothing
                                                                                                      e.txIntensConcentracao.Text = "85 dB"
-                                                                                                     e.chkProtEficazEPI.Value = 1
+                                                                                                     e.chkProtEficazEPI.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
                                                                                                      e.txNroCA.Text = "12345"
                                                                                                      ' An incomplete final date is refused; a blank one is not.
                                                                                                      e.txeDataFinalExpos.Text = "3112"
