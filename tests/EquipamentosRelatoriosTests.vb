@@ -75,7 +75,7 @@ Public Class EquipamentosRelatoriosTests
         Dim rEdita As System.Drawing.Rectangle
         Sessao.AoAbrir(Of Saude.f76EquipSegPessoaEdita)(
             Sub(e)
-                rEdita = DirectCast(e, Form).Bounds
+                rEdita = e.Bounds
                 e.txQuantidade.Text = "2"
                 e.CRTBAR1.CR_ClicaBotao(SALVA)
                 e.txeData.Text = sEntrega

@@ -209,7 +209,7 @@ Public Class ExamesAfastamentosTests
             Dim nResize As Integer = 0
             AddHandler h.Resize, Sub() nResize += 1
             a.cmdHistorico.PerformClick()
-            Assert.Equal(New System.Drawing.Size(14685 \ 15, 7485 \ 15), DirectCast(h, Form).Size)
+            Assert.Equal(New System.Drawing.Size(14685 \ 15, 7485 \ 15), h.Size)
             Assert.InRange(nResize, 0, 2)
             h.CRTBAR1.CR_ClicaBotao(IMPRIME)
             Assert.Contains("rohsad", Relatorio())

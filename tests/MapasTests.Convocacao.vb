@@ -137,7 +137,7 @@ Partial Public Class MapasTests
         m.mnuExmOpcConv(1).PerformClick()
         Dim f = Application.OpenForms.OfType(Of Saude.f76CEMControleVenctoNew)().First()
         ' It opens inside the main window's client area (Top = 200, Left = 2500 twips).
-        Assert.True(m.ClientRectangle.Contains(DirectCast(f, Form).Location))
+        Assert.True(m.ClientRectangle.Contains(f.Location))
         f.cbFilial.ListIndex = 1
         Mapas.Escolhe(f.cmdPLst(3), "060")
         Mapas.Escolhe(f.cmdPLst(4), "F18")

@@ -23,7 +23,7 @@ Public Class StandInsTests
             End Sub)
         Saude.My.MyProject.Forms.f77InfLatPartAtingida.Show(1, Nothing)
         Assert.Equal(0, iNaCarga)
-        Assert.Equal(2, CInt(CR77Lib.P_LatPartAtingida))
+        Assert.Equal(2, CR77Lib.P_LatPartAtingida)
     End Sub
 
     <Fact>
