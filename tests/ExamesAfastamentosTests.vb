@@ -1,6 +1,5 @@
 Imports Saude.Tests.AuxExames
 Imports Xunit
-Imports Saude.Tests.ExA
 
 ''' <summary>
 ''' Jobs of Mapas/Exames: exams per employee, ASO, consultations, absences and
