@@ -47,7 +47,7 @@ Partial Class f76ExColAtestSauOcup
 		'
 		Me.Picture1.AutoSize = True
 		Me.Picture1.BackColor = System.Drawing.SystemColors.Window
-		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbBSSolid
+		Me.Picture1.BorderStyle = VBLibrary.VB6BorderStyleConstants.vbFixedSingle
 		Me.Picture1.Controls.Add(Me.lblTitulo)
 		Me.Picture1.Controls.Add(Me.Label96)
 		Me.Picture1.Dock = System.Windows.Forms.DockStyle.Top
@@ -232,7 +232,7 @@ Partial Class f76ExColAtestSauOcup
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		Me.AutoSize = True
 		Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-		Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.FixedSingle
+		Me.BorderStyle = VBLibrary.VBRUN.FormBorderStyleConstants.vbFixedSingle
 		Me.ClientSize = New System.Drawing.Size(448, 228)
 		Me.Controls.Add(Me.CRTBAR1)
 		Me.Controls.Add(Me.Picture1)

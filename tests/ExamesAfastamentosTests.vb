@@ -1,9 +1,8 @@
 Imports Saude.Tests.AuxExames
 Imports Xunit
-Imports Saude.Tests.ExA
 
 ''' <summary>
-''' Jobs of Mapas/Exames, part 2 (issue 19): exams per employee, ASO, consultations, absences and
+''' Jobs of Mapas/Exames: exams per employee, ASO, consultations, absences and
 ''' accidents, certificates and clinical history, each opened from its menu entry or toolbar
 ''' button and checked in the database or the report request.
 ''' </summary>
@@ -209,7 +208,7 @@ Public Class ExamesAfastamentosTests
             Dim nResize As Integer = 0
             AddHandler h.Resize, Sub() nResize += 1
             a.cmdHistorico.PerformClick()
-            Assert.Equal(New System.Drawing.Size(14685 \ 15, 7485 \ 15), DirectCast(h, Form).Size)
+            Assert.Equal(New System.Drawing.Size(14685 \ 15, 7485 \ 15), h.Size)
             Assert.InRange(nResize, 0, 2)
             h.CRTBAR1.CR_ClicaBotao(IMPRIME)
             Assert.Contains("rohsad", Relatorio())
@@ -775,11 +774,10 @@ Public Class ExamesAfastamentosTests
 End Class
 
 ''' <summary>
-''' Small helpers of the tests of issue 19.
+''' Small helpers of the exam and absence tests.
 ''' </summary>
 Namespace AuxExames
 Friend Module ExA
-    ' The toolbar's buttons (CRTBAR.CR_ClicaBotao).
 
     ''' <summary>
     ''' An employee of filial 1 (lotação 02) of this test file's own, whose absences no other test

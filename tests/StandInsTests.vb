@@ -23,7 +23,7 @@ Public Class StandInsTests
             End Sub)
         Saude.My.MyProject.Forms.f77InfLatPartAtingida.Show(1, Nothing)
         Assert.Equal(0, iNaCarga)
-        Assert.Equal(2, CInt(CR77Lib.P_LatPartAtingida))
+        Assert.Equal(2, CR77Lib.P_LatPartAtingida)
     End Sub
 
     <Fact>
@@ -38,12 +38,12 @@ Public Class StandInsTests
         Assert.Equal(iLinha, f.grArea.Row)
         Assert.Equal("Grupo T5", f.grArea.TextMatrix(f.grArea.Row, 1))
         Assert.True(f.cmdVcLotac.Enabled)
-        f.CRTBAR1.CR_ClicaBotao(3)
+        f.CRTBAR1.CR_ClicaBotao(INCLUI)
         Assert.True(f.txCodArea.Enabled)
-        Assert.False(f.CRTBAR1.CR_BotaoAtivo(6))
+        Assert.False(f.CRTBAR1.CR_BotaoAtivo(SALVA))
         f.txDenomArea.Text = "Novo"
-        Assert.True(f.CRTBAR1.CR_BotaoAtivo(6))
-        f.CRTBAR1.CR_ClicaBotao(7)
+        Assert.True(f.CRTBAR1.CR_BotaoAtivo(SALVA))
+        f.CRTBAR1.CR_ClicaBotao(CANCELA)
         VBLibrary.VB6Methods.Unload6(f)
         Assert.False(f.Visible)
         HSIS.BDConexao.Execute("DELETE FROM GSE_CARGO WHERE CodGSE LIKE 'T5%'")

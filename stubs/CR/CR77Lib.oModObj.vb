@@ -273,7 +273,7 @@ Namespace CR77Lib
             Dim sValor As String = Trim(CStr(If(Valor, "")))
             If Not IsNumeric(sValor) Then Return -1
             Dim sSQL As String = "SELECT mteCodPessoa FROM MATRICULA_EXTERNA WHERE mteCodEmpresa = ? AND " &
-                                 If(TipoBusca = 2, "mteCodPessoa = ?", "mteNroMatrExterno = ?")
+                                 If(TipoBusca = CRModObj.TipoBusPessoaOuMatricula.Pessoa, "mteCodPessoa = ?", "mteNroMatrExterno = ?")
             Dim vArgs As New List(Of Object) From {CodEmpresa, CInt(Val(sValor))}
             If NroFilial > 0 Then
                 sSQL &= " AND mteNroFilial = ?"
@@ -848,14 +848,14 @@ Namespace CR77Lib
         End Function
 
         ' The minutes text, kept in numbered pieces, joined in order.
-        Private Function TextoAta(sTabela As String, p As String, CodEmpresa As String, CodCIPA As String, DataReuniao As Object) As String
+        Private Function TextoAta(sTabela As String, sPrefixo As String, CodEmpresa As String, CodCIPA As String, DataReuniao As Object) As String
             Dim d As Date? = oLib.LeData(DataReuniao)
             If Not d.HasValue Then Return ""
-            Dim rs As ADODB.Recordset = BD.Consulta("SELECT " & p & "TextoAta FROM " & sTabela & " WHERE " & p & "CodEmpresa = ? AND " & p & "CodCIPA = ? AND " &
-                                                    p & "DataReuniao = ? ORDER BY " & p & "NroSeql", CodEmpresa, Trim(CodCIPA), d.Value)
+            Dim rs As ADODB.Recordset = BD.Consulta("SELECT " & sPrefixo & "TextoAta FROM " & sTabela & " WHERE " & sPrefixo & "CodEmpresa = ? AND " & sPrefixo & "CodCIPA = ? AND " &
+                                                    sPrefixo & "DataReuniao = ? ORDER BY " & sPrefixo & "NroSeql", CodEmpresa, Trim(CodCIPA), d.Value)
             Dim sb As New Text.StringBuilder
             Do While Not rs.EOF
-                sb.Append(BD.Campo(rs, p & "TextoAta"))
+                sb.Append(BD.Campo(rs, sPrefixo & "TextoAta"))
                 rs.MoveNext()
             Loop
             rs.Close()
