@@ -116,9 +116,8 @@ Friend Class o76VersaoPrograma
 
     lstrSQL = "SELECT * FROM SIS_VERSAO_PROGRAMA"
 
-    ' The lookup uses the full NomePrograma, while Salva stores only its first 8 characters. A
-    ' longer name is therefore found here only if the caller passes it already cut to 8.
-    lstrSQL = lstrSQL & " WHERE vpgNomePrograma ='" & Replace(mvpgNomePrograma, "'", "''") & "'"
+    ' The key is the first 8 characters, as Salva stores it.
+    lstrSQL = lstrSQL & " WHERE vpgNomePrograma ='" & Replace(Left(mvpgNomePrograma, 8), "'", "''") & "'"
 
     mvarDset = mvarCn.Execute(lstrSQL, , 0)
     If mvarDset.EOF Then

@@ -292,7 +292,7 @@ Friend Class o77CadPPRA
 	End Property
 	Public ReadOnly Property Contador() As Short
 		Get
-			Contador = mPPRAs.Count
+			If Not mPPRAs Is Nothing Then Contador = mPPRAs.Count
 		End Get
 	End Property
 End Class
