@@ -120,7 +120,7 @@ Err_command1_click:
                 lfLoading = False
 
             Case "EXCLUI"
-                If Not CR_f76ChecaUsrPriv((lsUsrPrivInd), CRSegMgr80.crEnumPrivilegios.crePrivInclui, 0) Then Exit Sub
+                If Not CR_f76ChecaUsrPriv((lsUsrPrivInd), CRSegMgr80.crEnumPrivilegios.crPrivExclui, 0) Then Exit Sub
                 If txCodCUP.Text = "" Then
                     VB6Methods.MsgBox6("Nenhum controle único de pendências selecionado para exclusão", MsgBoxStyle.Information, "AVISO")
                     Exit Sub

@@ -145,4 +145,24 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Equal("1|0|0|0", Sessao.Valor("SELECT CONCAT((SELECT COUNT(*) FROM SAU_CUP_CADASTRO WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_DET WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_ACAO WHERE CodCUP = " & iCod & "), '|', (SELECT COUNT(*) FROM SAU_CUP_ANEXO WHERE CodCUP = " & iCod & "))"))
     End Sub
 
+    <Fact>
+    Public Sub CupExcluiIsRefusedWithoutTheDeletePrivilege()
+        Dim iCod As Integer = Bpc.Cup("Pendência 17 sem exclusão")
+        Dim sPriv As String = Saude.O_SAU.O_Priv.Brigada
+        Saude.O_SAU.O_Priv.Brigada = "1101"
+        Dim f As Saude.F77CUP_Cadastro = Bpc.AbreCup()
+        CR77LibLogin.HSIS.UsrNivel = 1
+        Try
+            f.grdCUP.ClickCell(Linha(f.grdCUP, 0, CStr(iCod)), 0)
+            CRStubs.DialogAnswers.Shown.Clear()
+            CRStubs.DialogAnswers.Queue.Enqueue(6)
+            f.CRTBAR1.CR_ClicaBotao(EXCLUI)
+            Assert.Contains("sem privilégio", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+            Assert.Equal(1L, Sessao.Valor("SELECT COUNT(*) FROM SAU_CUP_DET WHERE CodCUP = " & iCod))
+        Finally
+            CR77LibLogin.HSIS.UsrNivel = 0
+            Saude.O_SAU.O_Priv.Brigada = sPriv
+        End Try
+    End Sub
+
 End Class
