@@ -33,7 +33,7 @@ Partial Friend Class F77Piram_Cadastro
                 lfLoading = False
 
             Case "EXCLUI"
-                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PRIV_INCLUI, 0) Then Exit Sub
+                If Not CR77Lib.CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PRIV_EXCLUI, 0) Then Exit Sub
                 If txCodPiram.Text = "" Then
                     MsgBox6("Nenhuma pirâmide selecionada para exclusão", MsgBoxStyle.Information, "AVISO")
                     Exit Sub

@@ -168,4 +168,24 @@ Partial Public Class BrigadaPiramideCupTests
         Assert.Throws(Of Xunit.Sdk.XunitException)(Function() Linha(f.grdPiramide, 0, "17PX"))
     End Sub
 
+    <Fact>
+    Public Sub PiramideExcluiIsRefusedWithoutTheDeletePrivilege()
+        Bpc.Piramide("17PN", 1)
+        Dim sPriv As String = Saude.O_SAU.O_Priv.Brigada
+        Saude.O_SAU.O_Priv.Brigada = "1101"
+        Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
+        CR77LibLogin.HSIS.UsrNivel = 1
+        Try
+            f.grdPiramide.ClickCell(Linha(f.grdPiramide, 0, "17PN"), 0)
+            CRStubs.DialogAnswers.Shown.Clear()
+            CRStubs.DialogAnswers.Queue.Enqueue(6)
+            f.CRTBAR1.CR_ClicaBotao(EXCLUI)
+            Assert.Contains("sem privilégio", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+            Assert.Equal(1L, Sessao.Valor("SELECT COUNT(*) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PN'"))
+        Finally
+            CR77LibLogin.HSIS.UsrNivel = 0
+            Saude.O_SAU.O_Priv.Brigada = sPriv
+        End Try
+    End Sub
+
 End Class
