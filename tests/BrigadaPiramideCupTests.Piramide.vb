@@ -127,7 +127,8 @@ Partial Public Class BrigadaPiramideCupTests
         f.lstReuAnexos.ListIndex = 0
         Assert.NotNull(f.picBoxReunioes.Image)
         Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "piramide17.bmp")
-        IO.File.Delete(sDestino)
+        ' Exported over a larger file of that name.
+        IO.File.WriteAllBytes(sDestino, New Byte(9999) {})
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         f.Command1.PerformClick()
         Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))
