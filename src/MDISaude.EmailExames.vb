@@ -1006,8 +1006,10 @@ L7:     'limpeza de variaveis
 L8:
         viRetorno = oErr.CR_ExibeErros(Err.Number, Err.Description, vbCritical, "sEnviaEmail - Linha: " & Erl(), 0)
         ' Ignore continues at the statement after the failed one, so the loops go on with whatever
-        ' that statement left unset. Any other answer runs the cleanup.
+        ' that statement left unset. Any other answer runs the cleanup, after sending what was
+        ' queued: those notices already have their control records, so no later run would send them.
         If viRetorno = vbIgnore Then Resume Next
+        Call CR_s77EnviaEmail(Me, 0, 0, 7, False, "", "")
         ' Resume L7 clears the error and then runs the cleanup.
         Resume L7
 

@@ -1298,8 +1298,10 @@ L1:
 errError:
         nRetorno = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "sEnviaEmail - Linha: " & Erl(), 0)
         ' A return of 5 resumes at the statement after the one that failed. Any other answer
-        ' abandons the run through L1 without sending.
+        ' abandons the run through L1, after sending what was gathered: those notices already
+        ' have their control rows, so no later run would send them.
         If nRetorno = 5 Then Resume Next
+        Call CR77Email.CR_s77EnviaEmail(My.Forms.MDISaude, 0, 0, 7, False, "", "")
         Resume L1
 
     End Sub

@@ -433,6 +433,43 @@ Public Class MainWindowTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A load whose exam check stops on an error (answered Abort) still mails the notices it has
+    ''' recorded before it, as their control records keep later loads from mailing them.
+    ''' </summary>
+    <Fact>
+    Public Sub LoadMailsTheNoticesRecordedBeforeAnError()
+        Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
+        Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('7', 'Vencimento de Exame', 'C15', 1)")
+        Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '3000', '1')")
+        ' Ana never did her exam; Bruno's exam has no periodicity, which stops the check with an error.
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '15EX', 'Audiometria 15', 1), ('001', '15SP', 'Acuidade 15', 2)")
+        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa, seiComplPartExPer) VALUES ('15EX', 1, 0), ('15SP', 2, 1)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (2, '15SP', ?, '001', 1, '1')", Today.AddMonths(-6))
+        Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa IN (1, 2)")
+        Executa("UPDATE PESSOA_PESS SET pesEmail = 'superv15@localhost' WHERE pesCodPessoa = 2")
+        Try
+            Sessao.Cliente("DMS0000")
+            CRStubs.DialogAnswers.Shown.Clear()
+            Dim vAntes As List(Of String) = Principal.Arquivos()
+            Principal.Reabre()
+            Assert.Contains("Erro 13", Sessao.Vistos())
+            Dim sEmail As String = Principal.Arquivos().Except(vAntes).Select(Function(a) File.ReadAllText(a)).Single()
+            Assert.Contains("Assunto: Exame médico não realizado - Ana Souza", sEmail)
+            Assert.Contains("Exame: 15EX", sEmail)
+        Finally
+            Sessao.Cliente("0")
+            Executa("DELETE FROM SIS_PARAMETRO WHERE CodParametro = '3000'")
+            Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico IN ('15EX', '15SP')")
+            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('15EX', '15SP')")
+            Executa("DELETE FROM EXAME_MEDICO_PESSOA WHERE expCodExameMedico = '15SP'")
+            Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
+            Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa IN (1, 2)")
+            Executa("UPDATE PESSOA_PESS SET pesEmail = NULL WHERE pesCodPessoa = 2")
+            Principal.Reabre()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub EpiCheckRunningMakesSairAskAndACompanyChangeRestartsIt()
         Executa("INSERT INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES ('140', 'Empresa Cento e Quarenta')")

@@ -286,4 +286,43 @@ Partial Public Class MapasTests
         Assert.Contains("Exame: X1882  vencimento em " & Today.AddDays(-20).ToString("dd/MM/yyyy"), sVencido)
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodPessoa = 1880 AND CodExameMedico = 'X1880'")))
     End Sub
+
+    ''' <summary>
+    ''' Via Email: a run that stops on an error (answered Abort) still sends the notices it has
+    ''' recorded before it, as their control rows keep later runs from sending them.
+    ''' </summary>
+    <Fact>
+    Public Sub EmailEnviaOsAvisosGravadosAntesDeUmErro()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Colaborador(1883, "01", "001")
+        Mapas.Colaborador(1884, "01", "001")
+        Mapas.Colaborador(1885, "01", "001")
+        Executa("UPDATE PESSOA_PESS SET pesEmail = 'chefe1883@empresa.test' WHERE pesCodPessoa = 1883")
+        Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 1883 WHERE pfuCodPessoa IN (1884, 1885)")
+        ' 1884 never did his exam; 1885's exam has no periodicity, which stops the run with an error.
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1884', 'Periódico 1884', 1, 0), ('001', 'X1885', 'Audiometria 1885', 2, 0)")
+        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiComplPartExPer) VALUES (1884, 'X1884', 1), (1885, 'X1885', 1)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (1885, 'X1885', ?, '001', 1, '1')", Today.AddMonths(-6))
+        Executa("INSERT IGNORE INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, Habilitado) VALUES ('7', 'Vencimento de exame', 1)")
+        Dim sPasta = CStr(GetType(CRRelMgr80.CRGerenciadorRelatorios).Assembly.GetType("CRStubs.StubSettings").GetProperty("PastaEmail", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
+        Dim vAntes = IO.Directory.GetFiles(sPasta)
+        Sessao.Cliente("CST0080")
+        Try
+            m.mnuExmOpcConv(3).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f77CEMEmail)().First()
+            f.cbFilial.ListIndex = 1
+            f.cmbTpExame.ListIndex = 0
+            f.cmdEmail.PerformClick()
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Sessao.Cliente("0")
+            Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodPessoa = 1885")
+            Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
+        End Try
+        Assert.StartsWith("Erro: Erro 13", Sessao.Vistos())
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodPessoa = 1884")))
+        Dim sNovo = IO.Directory.GetFiles(sPasta).Except(vAntes).Select(Function(a) IO.File.ReadAllText(a)).Single(Function(t) t.Contains("Colaborador 1884"))
+        Assert.Contains("Exame médico não realizado", sNovo)
+    End Sub
 End Class
