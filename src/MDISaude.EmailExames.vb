@@ -74,6 +74,14 @@ Partial Class MDISaude
         ' handler.
         Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
 
+        ' The three counters are still 0 here, so each list is reset to a single element at index
+        ' 0. ReDim without Preserve discards whatever the lists held before, even when no employee
+        ' is found. Entries are stored from index 1 on, because each counter is raised before its
+        ' ReDim Preserve.
+        ReDim vEmailExameAusente(visomaqtis)
+        ReDim vEmailVencido15(viVencido15)
+        ReDim vEmailaVencer45(viaVencer45)
+
         vo77CadastroEmail = New o77CadCadastroEmail(HSIS.BDConexao)
         With vo77CadastroEmail
             ' E-mail type 7 must be enabled. Without it, the run stops before any employee is
@@ -104,8 +112,8 @@ Partial Class MDISaude
                 .TipoBanco = HSIS.BDClasse
                 .CodEmpresa = HSIS.CodEmpresa
 
-                ' NroRegistros > 0 guards the division below. With no employees, the lists are not
-                ' redimensioned and the loop is skipped, but CR_s77EnviaEmail below still runs.
+                ' NroRegistros > 0 guards the division below. With no employees the loop is
+                ' skipped, and CR_s77EnviaEmail below sends the lists emptied above.
                 viLinhas = .NroRegistros
 
                 If viLinhas > 0 Then
@@ -114,14 +122,6 @@ Partial Class MDISaude
                     vfPercent = 100 / .NroRegistros
                     .OrdemSet = 1
                     .MontaSet()
-
-                    ' The three counters are still 0 here, so each list is reset to a single
-                    ' element at index 0. ReDim without Preserve discards whatever the lists held
-                    ' before. Entries are stored from index 1 on, because each counter is raised
-                    ' before its ReDim Preserve.
-                    ReDim vEmailExameAusente(visomaqtis)
-                    ReDim vEmailVencido15(viVencido15)
-                    ReDim vEmailaVencer45(viaVencer45)
 
                     Do While .Retorno = ROTINA_SUCESSO
                         ' Parameter 41 is read for each employee's own branch (.NroFilial), so

@@ -427,6 +427,14 @@ Err_Clicado:
 
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 
+        ' The counters are still 0 here, so each array is reset to a single empty slot 0, and
+        ' entries left in CR77Email from an earlier run are dropped, even when no one is found.
+        ' CR77Email.CR_s77EnviaEmail reads these arrays at the end, so they must be filled before
+        ' that call.
+        ReDim CR77Email.vEmailExameAusente(nAcum)
+        ReDim CR77Email.vEmailVencido15(nContador)
+        ReDim CR77Email.vEmailaVencer45(nAux)
+
         oEmailAEnviar = New o77CadCadastroEmail(CR77LibLogin.HSIS.BDConexao)
         With oEmailAEnviar
             oCadastroEmail = .CarregaHabilitado(7)
@@ -490,13 +498,6 @@ Err_Clicado:
                         ' Opens the person set; the loop below advances it with LeProximo while
                         ' Retorno is 0.
                         .MontaSet()
-                        ' The counters are still 0 here, so each array is reset to a single empty
-                        ' slot 0, and entries left in CR77Email from an earlier run are dropped.
-                        ' CR77Email.CR_s77EnviaEmail reads these arrays at the end, so they must
-                        ' be filled before that call.
-                        ReDim CR77Email.vEmailExameAusente(nAcum)
-                        ReDim CR77Email.vEmailVencido15(nContador)
-                        ReDim CR77Email.vEmailaVencer45(nAux)
 
                         Do While .Retorno = 0
 
