@@ -24,7 +24,8 @@ Partial Friend Class f76PSLocalizacaoKits
     Private sTipoPessoa As String = ""
     Private sCodAgrupMatr As String = ""
     ''' <summary>
-    ''' Set only by the matrícula picklist or by Enter in txMatr.
+    ''' Set only by the matrícula picklist, by Enter in txMatr or from the shown record; typing
+    ''' in txMatr clears it.
     ''' </summary>
     Private lCodPessoa As Integer
 
@@ -287,8 +288,9 @@ ErrPcpl:
                 End If
 
                 ' A responsible person is required in both modes. lCodPessoa, not this text,
-                ' is what gets saved.
-                If Trim(txMatr.Text) = "" Then
+                ' is what gets saved, so a matrícula that Enter or the picklist has not resolved
+                ' to a person is refused.
+                If Trim(txMatr.Text) = "" Or lCodPessoa <= 0 Then
                     oErr.CR_Msg(24, 16, "Crítica")
                     txMatr.SetFocus()
                     Exit Sub
@@ -603,6 +605,7 @@ ErrPrc:
         sSetBotoesEdit(True)
         ' A typed matrícula has no confirmed person until Enter or the picklist resolves it.
         lblNomeCol.Caption = ""
+        lCodPessoa = 0
 
     End Sub
     '

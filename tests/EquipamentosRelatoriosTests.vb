@@ -471,6 +471,24 @@ Public Class EquipamentosRelatoriosTests
         VBLibrary.VB6Methods.Unload6(f)
     End Sub
 
+    ''' <summary>
+    ''' Localização dos Kits: a matrícula typed over the responsible's, with no Enter or pick to find
+    ''' its person, is refused on save instead of saving the former responsible under it.
+    ''' </summary>
+    <Fact>
+    Public Sub KitRecusaMatriculaDigitadaSemPessoa()
+        Dim m = Sessao.MDI()
+        Executa("INSERT INTO SAU_LOCAL_MEDICAMENTO (slmCodEmpresa, slmNroFilial, slmCodLotacao, slmDenominacao, slmCodPessoaResp) VALUES ('001', 1, '01', 'Kit da producao', 1)")
+        Dim f = Tela(Of Saude.f76PSLocalizacaoKits)(Sub() m.mnuPrimSocOpc(0).PerformClick())
+        f.TWUnidade.ClickNode(f.TWUnidade.Nodes("F1@01"))
+        CRStubs.DialogAnswers.Shown.Clear()
+        f.txMatr.Text = "102"
+        f.CRTBAR1.CR_ClicaBotao(SALVA)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("Crítica: Campo obrigatório não informado ou com valor inválido!", Sessao.Vistos())
+        Assert.Equal("1", Texto("SELECT slmCodPessoaResp FROM SAU_LOCAL_MEDICAMENTO WHERE slmNroFilial = 1 AND slmCodLotacao = '01'"))
+    End Sub
+
     <Fact>
     Public Sub MaterialDePrimeirosSocorrosExigeDenominacaoEExclusaoRecusadaQuandoUsado()
         Dim m = Sessao.MDI()
