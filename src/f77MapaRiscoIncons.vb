@@ -633,7 +633,7 @@ TrataErro:
             End If
 
             ' ReDim Preserve can resize only the last dimension, so the branch dimension is fixed
-            ' here before jobs are added.
+            ' here before jobs are added, and the job dimension only grows, to the largest branch.
             ReDim aCargo(iFilial, 0)
             For contador = 1 To iFilial
                 iCargo = 0
@@ -642,8 +642,8 @@ TrataErro:
                     ' null job codes are skipped.
                     If o76SauMpRsIco.CodCargo <> "0" Then
                         iCargo = iCargo + 1
-                        ReDim Preserve aCargo(iFilial, iCargo)
-                        aCargo(iFilial, iCargo) = o76SauMpRsIco.CodCargo
+                        If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+                        aCargo(contador, iCargo) = o76SauMpRsIco.CodCargo
                     Else
 
                         sSql = "SELECT Distinct pffCodCargo FROM MATRICULA_EXTERNA, PESSOA_FIS_FUNC"
@@ -668,8 +668,8 @@ TrataErro:
                             If Not IsDBNull(rs.Fields("pffCodCargo").Value) Then
                                 If Trim(CStr(rs.Fields("pffCodCargo").Value)) <> "" Then
                                     iCargo = iCargo + 1
-                                    ReDim Preserve aCargo(iFilial, iCargo)
-                                    aCargo(iFilial, iCargo) = CStr(rs.Fields("pffCodCargo").Value)
+                                    If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+                                    aCargo(contador, iCargo) = CStr(rs.Fields("pffCodCargo").Value)
                                 End If
                             End If
                             rs.MoveNext()
@@ -680,8 +680,8 @@ TrataErro:
                     ' One empty job keeps the innermost loop running once. The job is then left
                     ' out of the environment code.
                     iCargo = iCargo + 1
-                    ReDim Preserve aCargo(iFilial, iCargo)
-                    aCargo(iFilial, iCargo) = ""
+                    If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+                    aCargo(contador, iCargo) = ""
                 End If
             Next contador
 
@@ -728,8 +728,10 @@ TrataErro:
                 End If
                 For iLotac = 1 To UBound(aLotac)
 
-                    ' UBound(aCargo, 2) is the same for every branch row.
+                    ' UBound(aCargo, 2) is the same for every branch row. A branch with fewer
+                    ' jobs leaves the rest of its row Nothing, and those are skipped.
                     For iCargo = 1 To UBound(aCargo, 2)
+                        If aCargo(iFilial, iCargo) Is Nothing Then Continue For
 
                         oGps.CodEmpresa = HSIS.CodEmpresa
                         ' Prefixing "0" turns an empty GPS code into 0 instead of a conversion

@@ -306,6 +306,41 @@ Partial Public Class MapasTests
             Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1820"))
         Next
     End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › [Relatório de Inconsistências] with the cargo in the environment code: a
+    ''' risk of branch 0 and cargo "0" becomes one environment per branch and each of that branch's
+    ''' cargos (branch 1 holds more cargos than branch 2).
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoInconsistenciasFilialZeroAbreCadaFilial()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Executa("INSERT IGNORE INTO FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) VALUES ('001', 2, 'Filial 2', 0)")
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '022', 'Caldeireiro 22', 0)")
+        Mapas.Colaborador(1822, "02", "022")
+        Executa("UPDATE MATRICULA_EXTERNA SET mteNroFilial = 2 WHERE mteCodPessoa = 1822")
+        Executa("UPDATE HIST_LOTACAO SET hltNroFilial = 2 WHERE hltCodPessoa = 1822")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1809, 'Prensa 1809', 0, '05.01.001')")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 0, '02', '0', 5, 1809, '2024-04-01', 0, 0)")
+        Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '2' WHERE NroModulo = 7 AND NroOpcao = 15")
+        Try
+            m.mnuExmOpc(0).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+            f.cmdInconsistencia.PerformClick()
+            Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
+            p.lstDados(0).Selected(0) = True
+            p.mskData.Text = "2024/05"
+            p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+            VBLibrary.VB6Methods.Unload6(p)
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
+        End Try
+        Mapas.SemDialogos("")
+        Assert.Equal(3L, CLng(Sessao.Valor("SELECT COUNT(*) FROM ESO_SAU_LOT_CARGO_RISCO WHERE emrCodRisco = 1809 AND emrCodAmbiente IN ('000102_001', '000102_002', '000202_022')")))
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM ESO_SAU_LOT_CARGO_RISCO WHERE emrCodRisco = 1809 AND (emrCodCargo IS NULL OR emrCodCargo = '')")))
+    End Sub
 End Class
 
 Friend Module Mapas
