@@ -176,8 +176,8 @@ Friend Class f77MapaRiscoIncons
 				If lRestFilial = False Then
 					If o76SauMpRsIco.CodCargo <> "0" Then
 						iCargo = iCargo + 1
-						ReDim Preserve aCargo(iFilial, iCargo)
-						aCargo(iFilial, iCargo) = o76SauMpRsIco.CodCargo
+						If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+						aCargo(contador, iCargo) = o76SauMpRsIco.CodCargo
 					Else
 						
 						sSql = "SELECT Distinct pffCodCargo FROM MATRICULA_EXTERNA, PESSOA_FIS_FUNC"
@@ -200,8 +200,8 @@ Friend Class f77MapaRiscoIncons
                             If Not IsDBNull(rs.Fields("pffCodCargo").Value) Then
                                 If Trim(CStr(rs.Fields("pffCodCargo").Value)) <> "" Then
                                     iCargo = iCargo + 1
-                                    ReDim Preserve aCargo(iFilial, iCargo)
-                                    aCargo(iFilial, iCargo) = CStr(rs.Fields("pffCodCargo").Value)
+                                    If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+                                    aCargo(contador, iCargo) = CStr(rs.Fields("pffCodCargo").Value)
                                 End If
                             End If
                             rs.MoveNext()
@@ -210,8 +210,8 @@ Friend Class f77MapaRiscoIncons
 					End If
 				Else
 					iCargo = iCargo + 1
-					ReDim Preserve aCargo(iFilial, iCargo)
-					aCargo(iFilial, iCargo) = ""
+					If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+					aCargo(contador, iCargo) = ""
 				End If
 			Next contador
 			
@@ -255,6 +255,7 @@ Friend Class f77MapaRiscoIncons
 				For iLotac = 1 To UBound(aLotac)
 					
 					For iCargo = 1 To UBound(aCargo, 2)
+						If aCargo(iFilial, iCargo) Is Nothing Then Continue For
 						
 						oGps.CodEmpresa = HSIS.CodEmpresa
 						' Prefixing "0" turns an empty GPS code into 0 instead of a conversion
