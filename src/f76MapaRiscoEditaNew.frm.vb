@@ -420,14 +420,13 @@ ErrTrata:
                         If .Retorno = 0 Then
                             CR77Lib.oAudit.CR_Registra("Mapa de Riscos/Inclui/Empresa/Filial/Lotação/Cargo/GrupoRisco/CodRisco/DataRegistro: " & CR77LibLogin.HSIS.CodEmpresa & "/" & O_SAU.S_mapNroFilial & "/" & O_SAU.S_mapCodLotacao & "/" & O_SAU.S_mapCodCargo & "/" & O_SAU.S_mapCodGrupoRisco & "/" & O_SAU.S_mapCodRisco & "/" & O_SAU.S_mapDtRegistro & " Equip.: " & O_SAU.O_sreCodEquipamento)
                         ' Retorno above 2 shows a message and stops. Retorno 1 or 2 stops
-                        ' silently. Pairs saved earlier in this run remain saved.
+                        ' silently. Pairs saved earlier in this run remain saved, and the
+                        ' lotação and cargo are put back as after the loops.
                         ElseIf .Retorno > 2 Then
                             CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
-                            MousePointer = VBRUN.MousePointerConstants.vbDefault
-                            Exit Sub
+                            GoTo Restaura
                         ElseIf .Retorno Then
-                            MousePointer = VBRUN.MousePointerConstants.vbDefault
-                            Exit Sub
+                            GoTo Restaura
                         End If
                     Else
                         Liminar = True
@@ -442,6 +441,7 @@ ErrTrata:
 
         ' Puts back the lotação and cargo saved before the loops, since the loops overwrite them
         ' in O_SAU.
+Restaura:
         O_SAU.S_mapCodLotacao = sCodLotacao
         O_SAU.S_mapCodCargo = sCodCargo
         sMostraGrid()

@@ -144,6 +144,55 @@ Partial Public Class MapasTests
     End Sub
 
     ''' <summary>
+    ''' Mapa de Riscos › EDITA: an EPI spread over the lotações of the GHE stops at one that has it
+    ''' already ("Registro já cadastrado"); the edit then still saves to the record on screen.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoEquipamentoNoGheRecusadoMantemORegistro()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Unidades()
+        Executa("INSERT INTO GSE_LOTACAO (CodEmpresa, CodGSE, Denominacao) VALUES ('001', '18G1', 'GHE 18')")
+        Executa("INSERT INTO GSE_LOTACAO_VINC (CodEmpresa, CodGSE, CodLotacao) VALUES ('001', '18G1', '01'), ('001', '18G1', '02')")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1810, 'Ruído 1810', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 1, 1810, '2024-06-01', 0), ('001', 1, '02', '001', 1, 1810, '2024-06-01', 0)")
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1810', 'Abafador', 'EPI', '18101', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO_EQUIP (sreCodEmpresa, sreNroFilial, sreCodLotacao, sreCodCargo, sreCodGrupoRisco, sreCodRisco, sreDataRegistro, sreCodEquipamento) VALUES ('001', 1, '02', '001', 1, 1810, '2024-06-01', 'E1810')")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@01"))
+        Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1810%"))
+        f.TWMpRsc.SelectedItem = nData
+        f.TWMpRsc.ClickNode(nData)
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                Try
+                    Sessao.AoAbrir(Of Saude.f76MapaRiscoEquip)(
+                        Sub(q)
+                            Mapas.Escolhe(q.cmdPlst(1), "E1810")
+                            q.CRTBAR1.CR_ClicaBotao(SALVA)
+                        End Sub)
+                    e.SSTab1.Tab = 13
+                    CRStubs.DialogAnswers.Queue.Enqueue(6)
+                    e.cmdInclui.PerformClick()
+                    e.SSTab1.Tab = 12
+                    e.txObserv.Text = "Prensas"
+                    CRStubs.DialogAnswers.Queue.Enqueue(7)
+                    e.CRTBAR1.CR_ClicaBotao(SALVA)
+                Catch ex As Exception
+                    sErro = ex.ToString()
+                End Try
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(EDITA)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("", sErro)
+        Assert.Contains("Registro já cadastrado", Sessao.Vistos())
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 1810 AND sreCodLotacao = '01'")))
+        Assert.Equal("01", Sessao.Valor("SELECT GROUP_CONCAT(slrCodLotacao) FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1810 AND slrGerObservacao = 'Prensas'"))
+    End Sub
+
+    ''' <summary>
     ''' Mapa de Riscos › EDITA › [Mapeamento Individual]: INCLUI for an employee saves the person's
     ''' risk; the employee's node then takes an EPI through f76MapaRiscoEquipIndiv.
     ''' </summary>
