@@ -1317,12 +1317,14 @@ TrataErro:
 
                 ' Rows come in date order. Every entry on or before the first day of the month
                 ' overwrites the current branch and department, so the last of them is the
-                ' placement at month start. The first later entry stops the scan, leaving the
-                ' cursor on that entry and its date in dataHltZ.
+                ' placement at month start; for someone placed later in the month the first entry
+                ' is. The first later entry stops the scan, leaving the cursor on that entry and
+                ' its date in dataHltZ.
+                ultLotac = Nothing
                 Do While Not rsHlt.EOF
                     ' Comparing "yyyy/mm/dd" strings orders dates chronologically whatever the
                     ' regional date format.
-                    If Format6(rsHlt.Fields("hltDataEntrada").Value, "yyyy/mm/dd") <= Format6(d_DataInicial, "yyyy/mm/dd") Then
+                    If Format6(rsHlt.Fields("hltDataEntrada").Value, "yyyy/mm/dd") <= Format6(d_DataInicial, "yyyy/mm/dd") Or ultLotac Is Nothing Then
                         d_hltDataEntrada = CDate(rsHlt.Fields("hltDataEntrada").Value)
                         reg_CodEmp = rsHlt.Fields("hltCodEmpresa").Value
                         ultFilial = CShort(rsHlt.Fields("hltNroFilial").Value)
@@ -1354,10 +1356,11 @@ TrataErro:
                 If Not rsHrs.EOF Then
 
                     ' Same scan as the department history. The last change on or before the first
-                    ' day gives the job at month start, and the first later change goes into
-                    ' d_hrsDataMud.
+                    ' day (or the first change) gives the job at month start, and the first later
+                    ' change goes into d_hrsDataMud.
+                    ultCargo = Nothing
                     Do While Not rsHrs.EOF
-                        If Format6(rsHrs.Fields("DataAlteracao").Value, "yyyy/mm/dd") <= Format6(d_DataInicial, "yyyy/mm/dd") Then
+                        If Format6(rsHrs.Fields("DataAlteracao").Value, "yyyy/mm/dd") <= Format6(d_DataInicial, "yyyy/mm/dd") Or ultCargo Is Nothing Then
                             d_hrsDataAlteracao = CDate(rsHrs.Fields("DataAlteracao").Value)
                             ultCargo = CStr(rsHrs.Fields("CodCargo").Value)
                             d_hrsDataAlteracao = d_DataInicial

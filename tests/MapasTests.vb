@@ -357,6 +357,37 @@ Partial Public Class MapasTests
     End Sub
 
     ''' <summary>
+    ''' Mapa de Riscos › [Relatório de Inconsistências]: an employee hired in the month, into a
+    ''' lotação/cargo that has its risk, is checked from the placement of the hiring and not listed.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoInconsistenciasAdmitidoNoMes()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '023', 'Ajustador 23', 0)")
+        Mapas.Colaborador(1823, "01", "023")
+        Executa("UPDATE PESSOA_FUNC SET pfuDtInicioContrato = '2024-05-10' WHERE pfuCodPessoa = 1823")
+        Executa("UPDATE HIST_LOTACAO SET hltDataEntrada = '2024-05-10' WHERE hltCodPessoa = 1823")
+        Executa("UPDATE RGL_HISTORICO_SALARIAL SET DataAlteracao = '2024-05-10' WHERE CodPessoa = 1823")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1811, 'Esmeril 1811', 0, '05.01.001')")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '01', '023', 5, 1811, '2024-04-01', 0, 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.cmdInconsistencia.PerformClick()
+        Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
+        p.lstDados(0).Selected(0) = True
+        For i As Integer = 0 To p.lstDados(5).ListCount - 1
+            p.lstDados(5).Selected(i) = p.lstDados(5).List(i).StartsWith("023")
+        Next
+        p.mskData.Text = "2024/05"
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1823"))
+    End Sub
+
+    ''' <summary>
     ''' Mapa de Riscos › [Relatório de Inconsistências] with the cargo in the environment code: a
     ''' risk of branch 0 and cargo "0" becomes one environment per branch and each of that branch's
     ''' cargos (branch 1 holds more cargos than branch 2).
