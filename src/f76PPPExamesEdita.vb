@@ -138,6 +138,8 @@ Partial Class f76PPPExamesEdita
                 End If
 
                 'Primeiro exclui o item antes de salvar, pois existe a possibilidade de alteração de chave
+                ' Delete and save run in one transaction, so a save that fails keeps the stored record.
+                If HSIS.BDClasse <> 2 Then HSIS.BDConexao.BeginTrans()
                 If liModoEdicao = 0 Then oSauExames.Exclui() 'se for edição apaga o conteúdo do objeto
 
                 'Salva
@@ -207,6 +209,9 @@ Partial Class f76PPPExamesEdita
 
                     .BuscaChave()
                     .Salva(1)
+                    If HSIS.BDClasse <> 2 Then
+                        If .Retorno = 0 Then HSIS.BDConexao.CommitTrans() Else HSIS.BDConexao.RollbackTrans()
+                    End If
 
                     ' Only codes above 2 show a message. Codes 1 and 2 leave Confirm enabled with
                     ' no feedback.

@@ -228,6 +228,30 @@ Partial Public Class PcmsoPpraPppTests
     End Sub
 
     <Fact>
+    Public Sub PppExamesKeepsTheExamWhenItsEditIsRefused()
+        Dim f = AbrePPP()
+        Sessao.Executa("INSERT INTO SAU_PERFIL_PROF_EXAMES (spxCodEmpresa, spxCodPessoa, spxNroFilial, spxDataInicial, spxDataExame, spxTipoExame, spxTipoExameOcup, spxExameRefSeq, spxResNorAlt) VALUES ('001', 2, 1, '2018-06-04', '2018-07-02', 'Acuidade visual', 1, 1, 1), ('001', 2, 1, '2018-06-04', '2018-07-02', 'Espirometria', 1, 1, 1)")
+        Dim sMsgs As String = ""
+        Sessao.AoAbrir(Of Saude.f76PPPExames)(Sub(x)
+                                                 Sessao.AoAbrir(Of Saude.f76PPPExamesEdita)(Sub(e)
+                                                                                               ' Changed to an exam already recorded on that date.
+                                                                                               e.txTipoExame.Text = "Espirometria"
+                                                                                               CRStubs.DialogAnswers.Shown.Clear()
+                                                                                               e.CRTBAR1.CR_ClicaBotao(SALVA)
+                                                                                               sMsgs = String.Join("|", CRStubs.DialogAnswers.Shown)
+                                                                                               CRStubs.DialogAnswers.Queue.Enqueue(7)
+                                                                                           End Sub)
+                                                 x.grCot.ClickCell(Sessao.Linha(x.grCot, 2, "Acuidade visual"), 0)
+                                                 x.CRTBAR1.CR_ClicaBotao(EDITA)
+                                             End Sub)
+        f.cmdExmMed.PerformClick()
+        Assert.Equal("Salva: Registro já cadastrado!", sMsgs)
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_PERFIL_PROF_EXAMES WHERE spxCodEmpresa = '001' AND spxCodPessoa = 2 AND spxTipoExame = 'Acuidade visual'")))
+        VBLibrary.VB6Methods.Unload6(f)
+        Sessao.Executa("DELETE FROM SAU_PERFIL_PROF_EXAMES WHERE spxCodEmpresa = '001' AND spxCodPessoa = 2 AND spxDataExame = '2018-07-02'")
+    End Sub
+
+    <Fact>
     Public Sub PppCatListsTheCatAndMarksTheProfileOnLeaving()
         Dim f = AbrePPP()
         Dim sLinha As String = ""
