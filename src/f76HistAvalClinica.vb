@@ -485,14 +485,15 @@ CR_Limpa:
 	End Sub
 	
 	''' <summary>
-	''' Choosing a patient is what runs the search. A failed choice sets lCodPessoa to -1 and
-	''' empties the grid.
+	''' Choosing a patient empties the grid and runs the search. A failed choice sets lCodPessoa to
+	''' -1 and empties the grid.
 	''' </summary>
 	Private Sub CRMATR1_Resposta(ByVal Status As Boolean) Handles CRMATR1.Resposta
 		
 		VBLibrary.VB6Methods.DoEvents6()
 		If Status Then 
 			lCodPessoa = CRMATR1.CR_oCodPessoa
+			grExmPess.Clear()
 			Call sBuscaHistorico()
 		Else
 			lCodPessoa = -1

@@ -748,7 +748,7 @@ Public Class ExamesAfastamentosTests
         Executa("INSERT INTO SAU_TPQUESTAO (stqTipoQuestao, stqDenominacao, stqNroColunas, stqTipoResposta) VALUES (91, 'Texto 19', 1, 1)")
         Executa("INSERT INTO GRUPAVAL (cadCodDetAssunto, cadDenominacao) VALUES ('18', 'Grupo sem quesitos'), ('19', 'Hábitos')")
         Executa("INSERT INTO SAU_QUESITOS (sqsCodGrupoAval, sqsCodQuisito, sqsDenomQuisito, sqsTipoQuestao) VALUES ('19', '19H', 'Pratica esporte', 91)")
-        Executa("INSERT INTO SAU_AVALIACAO (savCodPessoa, savCodExameMedico, savDataExame, savPeso, savAltura) VALUES (2, '19HA', '2023-03-01', 70.5, 1.8), (2, '19HA', '2024-03-01', 72, 1.8)")
+        Executa("INSERT INTO SAU_AVALIACAO (savCodPessoa, savCodExameMedico, savDataExame, savPeso, savAltura) VALUES (2, '19HA', '2023-03-01', 70.5, 1.8), (2, '19HA', '2024-03-01', 72, 1.8), (3, '19HA', '2022-05-01', 80, 1.7)")
         Executa("INSERT INTO SAU_AVALIACAO_QUISITOS (saqCodPessoa, saqCodExameMedico, saqDataExame, saqCodGrupoAval, saqCodQuesito, saqRespTextoCurta, saqIdRespLongo) VALUES (2, '19HA', '2024-03-01', '19', '19H', 'Futebol', 0)")
         ComoMedico(
             Sub(m)
@@ -767,6 +767,9 @@ Public Class ExamesAfastamentosTests
                 Assert.Equal("Pratica esporte||Clique Aqui        Futebol", vLinhas(2))
                 g.ClickCell(2, 5)
                 Assert.Equal("Futebol", f.txObserv.Text)
+                ' A second patient, with one date and no answers: nothing of the first one stays.
+                f.CRMATR1.CR_SetPessoa(3)
+                Assert.Equal("Denominação|01/05/2022||Peso|80,00||Pratica esporte||", String.Join("|", Enumerable.Range(0, 3).SelectMany(Function(r) Enumerable.Range(3, 3).Select(Function(c) Trim(g.TextMatrix(r, c))))))
                 VBLibrary.VB6Methods.Unload6(f)
             End Sub)
     End Sub
