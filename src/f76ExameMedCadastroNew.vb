@@ -333,10 +333,9 @@ Partial Friend Class f76ExameMedCadastroNew
 						
 					End With
                 Else
-                    ' When the dialog is not confirmed, nothing is saved. The cost in
-                    ' P_exmCustoExame is written into column 16 of the grid's current row.
-                    grExMed.Col = 16
-                    grExMed.Text = CStr(P_exmCustoExame)
+                    ' When the dialog is not confirmed, nothing is saved. The grid is read again,
+                    ' since the detailed cost screen may have changed an exam's cost.
+                    sMostraGrid()
                 End If
 				
 			Case "EDITA"
