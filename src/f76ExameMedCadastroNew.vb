@@ -491,6 +491,9 @@ Partial Friend Class f76ExameMedCadastroNew
 							sMostraGrid()
 						End If
 					End With
+				Else
+					' Read again after a cancel too: the detailed cost screen may have changed the cost.
+					sMostraGrid()
 				End If
 				
 			Case "EXCLUI"
@@ -924,6 +927,8 @@ Trata_Erro:
 					End If
 				End With
 				
+			Else
+				sMostraGrid()
 			End If
 			Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 		End If
