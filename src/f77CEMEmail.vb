@@ -427,6 +427,14 @@ Err_Clicado:
 
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 
+        ' The counters are still 0 here, so each array is reset to a single empty slot 0, and
+        ' entries left in CR77Email from an earlier run are dropped, even when no one is found.
+        ' CR77Email.CR_s77EnviaEmail reads these arrays at the end, so they must be filled before
+        ' that call.
+        ReDim CR77Email.vEmailExameAusente(nAcum)
+        ReDim CR77Email.vEmailVencido15(nContador)
+        ReDim CR77Email.vEmailaVencer45(nAux)
+
         oEmailAEnviar = New o77CadCadastroEmail(CR77LibLogin.HSIS.BDConexao)
         With oEmailAEnviar
             oCadastroEmail = .CarregaHabilitado(7)
@@ -490,13 +498,6 @@ Err_Clicado:
                         ' Opens the person set; the loop below advances it with LeProximo while
                         ' Retorno is 0.
                         .MontaSet()
-                        ' The counters are still 0 here, so each array is reset to a single empty
-                        ' slot 0, and entries left in CR77Email from an earlier run are dropped.
-                        ' CR77Email.CR_s77EnviaEmail reads these arrays at the end, so they must
-                        ' be filled before that call.
-                        ReDim CR77Email.vEmailExameAusente(nAcum)
-                        ReDim CR77Email.vEmailVencido15(nContador)
-                        ReDim CR77Email.vEmailaVencer45(nAux)
 
                         Do While .Retorno = 0
 
@@ -1298,8 +1299,10 @@ L1:
 errError:
         nRetorno = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "sEnviaEmail - Linha: " & Erl(), 0)
         ' A return of 5 resumes at the statement after the one that failed. Any other answer
-        ' abandons the run through L1 without sending.
+        ' abandons the run through L1, after sending what was gathered: those notices already
+        ' have their control rows, so no later run would send them.
         If nRetorno = 5 Then Resume Next
+        Call CR77Email.CR_s77EnviaEmail(My.Forms.MDISaude, 0, 0, 7, False, "", "")
         Resume L1
 
     End Sub

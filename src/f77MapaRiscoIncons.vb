@@ -176,8 +176,8 @@ Friend Class f77MapaRiscoIncons
 				If lRestFilial = False Then
 					If o76SauMpRsIco.CodCargo <> "0" Then
 						iCargo = iCargo + 1
-						ReDim Preserve aCargo(iFilial, iCargo)
-						aCargo(iFilial, iCargo) = o76SauMpRsIco.CodCargo
+						If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+						aCargo(contador, iCargo) = o76SauMpRsIco.CodCargo
 					Else
 						
 						sSql = "SELECT Distinct pffCodCargo FROM MATRICULA_EXTERNA, PESSOA_FIS_FUNC"
@@ -200,8 +200,8 @@ Friend Class f77MapaRiscoIncons
                             If Not IsDBNull(rs.Fields("pffCodCargo").Value) Then
                                 If Trim(CStr(rs.Fields("pffCodCargo").Value)) <> "" Then
                                     iCargo = iCargo + 1
-                                    ReDim Preserve aCargo(iFilial, iCargo)
-                                    aCargo(iFilial, iCargo) = CStr(rs.Fields("pffCodCargo").Value)
+                                    If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+                                    aCargo(contador, iCargo) = CStr(rs.Fields("pffCodCargo").Value)
                                 End If
                             End If
                             rs.MoveNext()
@@ -210,8 +210,8 @@ Friend Class f77MapaRiscoIncons
 					End If
 				Else
 					iCargo = iCargo + 1
-					ReDim Preserve aCargo(iFilial, iCargo)
-					aCargo(iFilial, iCargo) = ""
+					If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+					aCargo(contador, iCargo) = ""
 				End If
 			Next contador
 			
@@ -255,6 +255,7 @@ Friend Class f77MapaRiscoIncons
 				For iLotac = 1 To UBound(aLotac)
 					
 					For iCargo = 1 To UBound(aCargo, 2)
+						If aCargo(iFilial, iCargo) Is Nothing Then Continue For
 						
 						oGps.CodEmpresa = HSIS.CodEmpresa
 						' Prefixing "0" turns an empty GPS code into 0 instead of a conversion
@@ -633,7 +634,7 @@ TrataErro:
             End If
 
             ' ReDim Preserve can resize only the last dimension, so the branch dimension is fixed
-            ' here before jobs are added.
+            ' here before jobs are added, and the job dimension only grows, to the largest branch.
             ReDim aCargo(iFilial, 0)
             For contador = 1 To iFilial
                 iCargo = 0
@@ -642,8 +643,8 @@ TrataErro:
                     ' null job codes are skipped.
                     If o76SauMpRsIco.CodCargo <> "0" Then
                         iCargo = iCargo + 1
-                        ReDim Preserve aCargo(iFilial, iCargo)
-                        aCargo(iFilial, iCargo) = o76SauMpRsIco.CodCargo
+                        If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+                        aCargo(contador, iCargo) = o76SauMpRsIco.CodCargo
                     Else
 
                         sSql = "SELECT Distinct pffCodCargo FROM MATRICULA_EXTERNA, PESSOA_FIS_FUNC"
@@ -668,8 +669,8 @@ TrataErro:
                             If Not IsDBNull(rs.Fields("pffCodCargo").Value) Then
                                 If Trim(CStr(rs.Fields("pffCodCargo").Value)) <> "" Then
                                     iCargo = iCargo + 1
-                                    ReDim Preserve aCargo(iFilial, iCargo)
-                                    aCargo(iFilial, iCargo) = CStr(rs.Fields("pffCodCargo").Value)
+                                    If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+                                    aCargo(contador, iCargo) = CStr(rs.Fields("pffCodCargo").Value)
                                 End If
                             End If
                             rs.MoveNext()
@@ -680,8 +681,8 @@ TrataErro:
                     ' One empty job keeps the innermost loop running once. The job is then left
                     ' out of the environment code.
                     iCargo = iCargo + 1
-                    ReDim Preserve aCargo(iFilial, iCargo)
-                    aCargo(iFilial, iCargo) = ""
+                    If iCargo > UBound(aCargo, 2) Then ReDim Preserve aCargo(iFilial, iCargo)
+                    aCargo(contador, iCargo) = ""
                 End If
             Next contador
 
@@ -728,8 +729,10 @@ TrataErro:
                 End If
                 For iLotac = 1 To UBound(aLotac)
 
-                    ' UBound(aCargo, 2) is the same for every branch row.
+                    ' UBound(aCargo, 2) is the same for every branch row. A branch with fewer
+                    ' jobs leaves the rest of its row Nothing, and those are skipped.
                     For iCargo = 1 To UBound(aCargo, 2)
+                        If aCargo(iFilial, iCargo) Is Nothing Then Continue For
 
                         oGps.CodEmpresa = HSIS.CodEmpresa
                         ' Prefixing "0" turns an empty GPS code into 0 instead of a conversion
@@ -1314,12 +1317,14 @@ TrataErro:
 
                 ' Rows come in date order. Every entry on or before the first day of the month
                 ' overwrites the current branch and department, so the last of them is the
-                ' placement at month start. The first later entry stops the scan, leaving the
-                ' cursor on that entry and its date in dataHltZ.
+                ' placement at month start; for someone placed later in the month the first entry
+                ' is. The first later entry stops the scan, leaving the cursor on that entry and
+                ' its date in dataHltZ.
+                ultLotac = Nothing
                 Do While Not rsHlt.EOF
                     ' Comparing "yyyy/mm/dd" strings orders dates chronologically whatever the
                     ' regional date format.
-                    If Format6(rsHlt.Fields("hltDataEntrada").Value, "yyyy/mm/dd") <= Format6(d_DataInicial, "yyyy/mm/dd") Then
+                    If Format6(rsHlt.Fields("hltDataEntrada").Value, "yyyy/mm/dd") <= Format6(d_DataInicial, "yyyy/mm/dd") Or ultLotac Is Nothing Then
                         d_hltDataEntrada = CDate(rsHlt.Fields("hltDataEntrada").Value)
                         reg_CodEmp = rsHlt.Fields("hltCodEmpresa").Value
                         ultFilial = CShort(rsHlt.Fields("hltNroFilial").Value)
@@ -1351,10 +1356,11 @@ TrataErro:
                 If Not rsHrs.EOF Then
 
                     ' Same scan as the department history. The last change on or before the first
-                    ' day gives the job at month start, and the first later change goes into
-                    ' d_hrsDataMud.
+                    ' day (or the first change) gives the job at month start, and the first later
+                    ' change goes into d_hrsDataMud.
+                    ultCargo = Nothing
                     Do While Not rsHrs.EOF
-                        If Format6(rsHrs.Fields("DataAlteracao").Value, "yyyy/mm/dd") <= Format6(d_DataInicial, "yyyy/mm/dd") Then
+                        If Format6(rsHrs.Fields("DataAlteracao").Value, "yyyy/mm/dd") <= Format6(d_DataInicial, "yyyy/mm/dd") Or ultCargo Is Nothing Then
                             d_hrsDataAlteracao = CDate(rsHrs.Fields("DataAlteracao").Value)
                             ultCargo = CStr(rsHrs.Fields("CodCargo").Value)
                             d_hrsDataAlteracao = d_DataInicial

@@ -127,7 +127,8 @@ Partial Public Class BrigadaPiramideCupTests
         f.lstReuAnexos.ListIndex = 0
         Assert.NotNull(f.picBoxReunioes.Image)
         Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "piramide17.bmp")
-        IO.File.Delete(sDestino)
+        ' Exported over a larger file of that name.
+        IO.File.WriteAllBytes(sDestino, New Byte(9999) {})
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         f.Command1.PerformClick()
         Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))
@@ -166,6 +167,26 @@ Partial Public Class BrigadaPiramideCupTests
         f.CRTBAR1.CR_ClicaBotao(EXCLUI)
         Assert.Equal("0|0|0|0|0", Sessao.Valor("SELECT CONCAT((SELECT COUNT(*) FROM SAU_PIRAM_CADASTRO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ACAO WHERE CodPiramide = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ANEXO WHERE CodPiram = '17PX'), '|', (SELECT COUNT(*) FROM SAU_PIRAM_ARQUIVO WHERE ChavePrincipal = '001_17PX_1_1'))"))
         Assert.Throws(Of Xunit.Sdk.XunitException)(Function() Linha(f.grdPiramide, 0, "17PX"))
+    End Sub
+
+    <Fact>
+    Public Sub PiramideExcluiIsRefusedWithoutTheDeletePrivilege()
+        Bpc.Piramide("17PN", 1)
+        Dim sPriv As String = Saude.O_SAU.O_Priv.Brigada
+        Saude.O_SAU.O_Priv.Brigada = "1101"
+        Dim f As Saude.F77Piram_Cadastro = Bpc.AbrePiramide()
+        CR77LibLogin.HSIS.UsrNivel = 1
+        Try
+            f.grdPiramide.ClickCell(Linha(f.grdPiramide, 0, "17PN"), 0)
+            CRStubs.DialogAnswers.Shown.Clear()
+            CRStubs.DialogAnswers.Queue.Enqueue(6)
+            f.CRTBAR1.CR_ClicaBotao(EXCLUI)
+            Assert.Contains("sem privilégio", String.Join(" | ", CRStubs.DialogAnswers.Shown))
+            Assert.Equal(1L, Sessao.Valor("SELECT COUNT(*) FROM SAU_PIRAM_DET WHERE CodPiramide = '17PN'"))
+        Finally
+            CR77LibLogin.HSIS.UsrNivel = 0
+            Saude.O_SAU.O_Priv.Brigada = sPriv
+        End Try
     End Sub
 
 End Class

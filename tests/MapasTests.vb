@@ -144,6 +144,55 @@ Partial Public Class MapasTests
     End Sub
 
     ''' <summary>
+    ''' Mapa de Riscos › EDITA: an EPI spread over the lotações of the GHE stops at one that has it
+    ''' already ("Registro já cadastrado"); the edit then still saves to the record on screen.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoEquipamentoNoGheRecusadoMantemORegistro()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Mapas.Unidades()
+        Executa("INSERT INTO GSE_LOTACAO (CodEmpresa, CodGSE, Denominacao) VALUES ('001', '18G1', 'GHE 18')")
+        Executa("INSERT INTO GSE_LOTACAO_VINC (CodEmpresa, CodGSE, CodLotacao) VALUES ('001', '18G1', '01'), ('001', '18G1', '02')")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado) VALUES ('001', 1, 1810, 'Ruído 1810', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado) VALUES ('001', 1, '01', '001', 1, 1810, '2024-06-01', 0), ('001', 1, '02', '001', 1, 1810, '2024-06-01', 0)")
+        Executa("INSERT INTO EQUIPAMENTO (eqiCodEmpresa, eqiCodEquipamento, eqiDenominacao, eqiTipoEquipamento, eqiNroCA, eqiEquipDescartavel) VALUES ('001', 'E1810', 'Abafador', 'EPI', '18101', 0)")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO_EQUIP (sreCodEmpresa, sreNroFilial, sreCodLotacao, sreCodCargo, sreCodGrupoRisco, sreCodRisco, sreDataRegistro, sreCodEquipamento) VALUES ('001', 1, '02', '001', 1, 1810, '2024-06-01', 'E1810')")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.TWMpRsc.ClickNode(f.TWMpRsc.Nodes("F1@01"))
+        Dim nData = f.TWMpRsc.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(n) ("" & n.Tag).StartsWith("+") AndAlso ("" & n.Tag).Contains("*1810%"))
+        f.TWMpRsc.SelectedItem = nData
+        f.TWMpRsc.ClickNode(nData)
+        Dim sErro As String = ""
+        Sessao.AoAbrir(Of Saude.f76MapaRiscoEditaNew)(
+            Sub(e)
+                Try
+                    Sessao.AoAbrir(Of Saude.f76MapaRiscoEquip)(
+                        Sub(q)
+                            Mapas.Escolhe(q.cmdPlst(1), "E1810")
+                            q.CRTBAR1.CR_ClicaBotao(SALVA)
+                        End Sub)
+                    e.SSTab1.Tab = 13
+                    CRStubs.DialogAnswers.Queue.Enqueue(6)
+                    e.cmdInclui.PerformClick()
+                    e.SSTab1.Tab = 12
+                    e.txObserv.Text = "Prensas"
+                    CRStubs.DialogAnswers.Queue.Enqueue(7)
+                    e.CRTBAR1.CR_ClicaBotao(SALVA)
+                Catch ex As Exception
+                    sErro = ex.ToString()
+                End Try
+            End Sub)
+        f.CRTBAR1.CR_ClicaBotao(EDITA)
+        VBLibrary.VB6Methods.Unload6(f)
+        Assert.Equal("", sErro)
+        Assert.Contains("Registro já cadastrado", Sessao.Vistos())
+        Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_LOT_CARGO_RISCO_EQUIP WHERE sreCodRisco = 1810 AND sreCodLotacao = '01'")))
+        Assert.Equal("01", Sessao.Valor("SELECT GROUP_CONCAT(slrCodLotacao) FROM SAU_LOT_CARGO_RISCO WHERE slrCodRisco = 1810 AND slrGerObservacao = 'Prensas'"))
+    End Sub
+
+    ''' <summary>
     ''' Mapa de Riscos › EDITA › [Mapeamento Individual]: INCLUI for an employee saves the person's
     ''' risk; the employee's node then takes an EPI through f76MapaRiscoEquipIndiv.
     ''' </summary>
@@ -305,6 +354,72 @@ Partial Public Class MapasTests
             Assert.Equal("021", Sessao.Valor("SELECT CodCargoMp FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1821"))
             Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1820"))
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › [Relatório de Inconsistências]: an employee hired in the month, into a
+    ''' lotação/cargo that has its risk, is checked from the placement of the hiring and not listed.
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoInconsistenciasAdmitidoNoMes()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '023', 'Ajustador 23', 0)")
+        Mapas.Colaborador(1823, "01", "023")
+        Executa("UPDATE PESSOA_FUNC SET pfuDtInicioContrato = '2024-05-10' WHERE pfuCodPessoa = 1823")
+        Executa("UPDATE HIST_LOTACAO SET hltDataEntrada = '2024-05-10' WHERE hltCodPessoa = 1823")
+        Executa("UPDATE RGL_HISTORICO_SALARIAL SET DataAlteracao = '2024-05-10' WHERE CodPessoa = 1823")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1811, 'Esmeril 1811', 0, '05.01.001')")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '01', '023', 5, 1811, '2024-04-01', 0, 0)")
+        m.mnuExmOpc(0).PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+        f.cmdInconsistencia.PerformClick()
+        Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
+        p.lstDados(0).Selected(0) = True
+        For i As Integer = 0 To p.lstDados(5).ListCount - 1
+            p.lstDados(5).Selected(i) = p.lstDados(5).List(i).StartsWith("023")
+        Next
+        p.mskData.Text = "2024/05"
+        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+        VBLibrary.VB6Methods.Unload6(p)
+        VBLibrary.VB6Methods.Unload6(f)
+        Mapas.SemDialogos("")
+        Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1823"))
+    End Sub
+
+    ''' <summary>
+    ''' Mapa de Riscos › [Relatório de Inconsistências] with the cargo in the environment code: a
+    ''' risk of branch 0 and cargo "0" becomes one environment per branch and each of that branch's
+    ''' cargos (branch 1 holds more cargos than branch 2).
+    ''' </summary>
+    <Fact>
+    Public Sub RiscoInconsistenciasFilialZeroAbreCadaFilial()
+        Dim m = Sessao.MDI()
+        CRStubs.DialogAnswers.Shown.Clear()
+        Executa("INSERT IGNORE INTO FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) VALUES ('001', 2, 'Filial 2', 0)")
+        Executa("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '022', 'Caldeireiro 22', 0)")
+        Mapas.Colaborador(1822, "02", "022")
+        Executa("UPDATE MATRICULA_EXTERNA SET mteNroFilial = 2 WHERE mteCodPessoa = 1822")
+        Executa("UPDATE HIST_LOTACAO SET hltNroFilial = 2 WHERE hltCodPessoa = 1822")
+        Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1809, 'Prensa 1809', 0, '05.01.001')")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 0, '02', '0', 5, 1809, '2024-04-01', 0, 0)")
+        Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '2' WHERE NroModulo = 7 AND NroOpcao = 15")
+        Try
+            m.mnuExmOpc(0).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+            f.cmdInconsistencia.PerformClick()
+            Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
+            p.lstDados(0).Selected(0) = True
+            p.mskData.Text = "2024/05"
+            p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+            VBLibrary.VB6Methods.Unload6(p)
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
+        End Try
+        Mapas.SemDialogos("")
+        Assert.Equal(3L, CLng(Sessao.Valor("SELECT COUNT(*) FROM ESO_SAU_LOT_CARGO_RISCO WHERE emrCodRisco = 1809 AND emrCodAmbiente IN ('000102_001', '000102_002', '000202_022')")))
+        Assert.Equal(0L, CLng(Sessao.Valor("SELECT COUNT(*) FROM ESO_SAU_LOT_CARGO_RISCO WHERE emrCodRisco = 1809 AND (emrCodCargo IS NULL OR emrCodCargo = '')")))
     End Sub
 End Class
 
