@@ -344,8 +344,8 @@ L4:     '***** Erro
     End Sub
     ' Joined to MyBase.Unload by the constructor. The opener (f76ExameMedCadastroNew) saves the
     ' P_exm values when P_CodRetorno is set, that is when the form closed through Salvar
-    ' (lfCancela still 0). The cost is handed back either way: the opener shows it in its grid
-    ' also after a cancel, since the detailed cost screen may have changed it.
+    ' (lfCancela still 0). After a cancel the opener reads its grid again, since the detailed cost
+    ' screen may have changed the cost.
     Private Sub Form_Unload(ByRef Cancel As Short)
         P_CodRetorno = If(lfCancela = 0, -1, 0)
         P_exmCustoExame = If(VBLibrary.VB6Methods.IsNumeric6(txCustoExame.Text), CDbl(txCustoExame.Text), 0)
