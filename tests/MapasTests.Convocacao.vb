@@ -305,8 +305,7 @@ Partial Public Class MapasTests
         Executa("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiComplPartExPer) VALUES (1884, 'X1884', 1), (1885, 'X1885', 1)")
         Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (1885, 'X1885', ?, '001', 1, '1')", Today.AddMonths(-6))
         Executa("INSERT IGNORE INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, Habilitado) VALUES ('7', 'Vencimento de exame', 1)")
-        Dim sPasta = CStr(GetType(CRRelMgr80.CRGerenciadorRelatorios).Assembly.GetType("CRStubs.StubSettings").GetProperty("PastaEmail", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
-        Dim vAntes = IO.Directory.GetFiles(sPasta)
+        Dim vAntes = Principal.Arquivos()
         Sessao.Cliente("CST0080")
         Try
             m.mnuExmOpcConv(3).PerformClick()
@@ -322,7 +321,7 @@ Partial Public Class MapasTests
         End Try
         Assert.StartsWith("Erro: Erro 13", Sessao.Vistos())
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodPessoa = 1884")))
-        Dim sNovo = IO.Directory.GetFiles(sPasta).Except(vAntes).Select(Function(a) IO.File.ReadAllText(a)).Single(Function(t) t.Contains("Colaborador 1884"))
+        Dim sNovo = Principal.Arquivos().Except(vAntes).Select(Function(a) IO.File.ReadAllText(a)).Single(Function(t) t.Contains("Colaborador 1884"))
         Assert.Contains("Exame médico não realizado", sNovo)
     End Sub
 End Class
