@@ -1305,7 +1305,7 @@ TrataErro:
             ' needed once the main recordset is open.
             sTabelas = "SELECT * FROM HIST_LOTACAO "
             sTabelas = sTabelas & " WHERE hltCodPessoa = " & rs.Fields("mteCodPessoa").Value
-            sTabelas = sTabelas & " AND hltCodEmpresa='" & HSIS.CodEmpresa & "'"
+            sTabelas = sTabelas & " AND hltCodEmpresa='" & rs.Fields("mteCodEmpresa").Value & "'"
             sTabelas = sTabelas & " AND hltDataEntrada <= " & oLib.CR_FormatData(d_DataFinal, HSIS.BDClasse)
             sTabelas = sTabelas & " ORDER BY hltDataEntrada ASC"
 
@@ -1347,7 +1347,7 @@ TrataErro:
 
                 sTabelas = "SELECT * FROM RGL_HISTORICO_SALARIAL "
                 sTabelas = sTabelas & " WHERE CodPessoa = " & rs.Fields("mteCodPessoa").Value
-                sTabelas = sTabelas & " AND CodEmpresa ='" & HSIS.CodEmpresa & "'"
+                sTabelas = sTabelas & " AND CodEmpresa ='" & rs.Fields("mteCodEmpresa").Value & "'"
                 sTabelas = sTabelas & " AND DataAlteracao <= " & oLib.CR_FormatData(d_DataFinal, HSIS.BDClasse)
                 sTabelas = sTabelas & " ORDER BY DataAlteracao ASC"
                 rsHrs = HSIS.BDConexao.Execute(sTabelas)
@@ -1424,7 +1424,7 @@ TrataErro:
                         'Executa a Consistência do Cadastro entre as 2 tabelas
                         sTabelas = "SELECT * FROM ESO_SAU_LOT_CARGO_RISCO"
                         sTabelas = sTabelas & " WHERE "
-                        sTabelas = sTabelas & " emrCodEmpresa ='" & HSIS.CodEmpresa & "'"
+                        sTabelas = sTabelas & " emrCodEmpresa ='" & rs.Fields("mteCodEmpresa").Value & "'"
                         sTabelas = sTabelas & " AND emrCodAmbiente ='" & lCodAmbiente & "'"
                         sTabelas = sTabelas & " AND emrDataRegistro <= " & oLib.CR_FormatData(ultDataLimite, HSIS.BDClasse)
                         sTabelas = sTabelas & " AND (emrDataEliminacaoRisco >=" & oLib.CR_FormatData(dataPesq, HSIS.BDClasse)

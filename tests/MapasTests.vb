@@ -324,6 +324,8 @@ Partial Public Class MapasTests
     ''' Mapa de Riscos › [Relatório de Inconsistências] for a month, with the cargo out of the
     ''' environment code (the seed's option 15 = 1) and in it (2): an employee whose lotação/cargo
     ''' has no current risk is listed, one whose lotação/cargo has is not; maprisc_o is asked for.
+    ''' An employee of a second company checked in the list is checked against that company's
+    ''' environments: the current company's environment of the same lotação/cargo does not count.
     ''' </summary>
     <Fact>
     Public Sub RiscoInconsistenciasDoMes()
@@ -332,6 +334,11 @@ Partial Public Class MapasTests
         Executa("INSERT INTO CES_CARGO (CodEmpresa, Codcargo, Denominacao, Habilitado) VALUES ('001', '020', 'Torneiro 20', 0), ('001', '021', 'Fresador 21', 0)")
         Mapas.Colaborador(1820, "02", "020")
         Mapas.Colaborador(1821, "01", "021")
+        Executa("INSERT INTO EMPRESA (empCodEmpresa, empRazaoSocial) VALUES ('002', 'Empresa Dois')")
+        Mapas.Colaborador(1824, "02", "020")
+        Executa("UPDATE MATRICULA_EXTERNA SET mteCodEmpresa = '002' WHERE mteCodPessoa = 1824")
+        Executa("UPDATE HIST_LOTACAO SET hltCodEmpresa = '002' WHERE hltCodPessoa = 1824")
+        Executa("UPDATE RGL_HISTORICO_SALARIAL SET CodEmpresa = '002' WHERE CodPessoa = 1824")
         Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1806, 'Torno 1806', 0, '05.01.001')")
         Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '02', '020', 5, 1806, '2024-04-01', 0, 0)")
         For Each sOpcao In {"1", "2"}
@@ -342,6 +349,7 @@ Partial Public Class MapasTests
                 f.cmdInconsistencia.PerformClick()
                 Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
                 p.lstDados(0).Selected(0) = True
+                p.lstDados(0).Selected(1) = True
                 p.mskData.Text = "2024/05"
                 p.CRTBAR1.CR_ClicaBotao(IMPRIME)
                 VBLibrary.VB6Methods.Unload6(p)
@@ -353,6 +361,7 @@ Partial Public Class MapasTests
             Assert.Contains("maprisc_o", IO.File.ReadAllText(CRRelMgr80.CRGerenciadorRelatorios.UltimoArquivo))
             Assert.Equal("021", Sessao.Valor("SELECT CodCargoMp FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1821"))
             Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1820"))
+            Assert.Equal("020", Sessao.Valor("SELECT CodCargoMp FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1824 AND CodEmpresa = '001'"))
         Next
     End Sub
 
