@@ -288,7 +288,8 @@ Err_Clicado:
     ''' Returns the next due date for periodicity code pPeriodic, from the last exam date pdtUltExam
     ''' and the admission date pdtAdm. Codes 1 to 7 add a fixed 1, 2, 3, 6, 12, 24 or 36 months.
     ''' Codes 8, 9, 11 and 12 choose between two intervals depending on admission. Any other code,
-    ''' 10 included, leaves the result Nothing.
+    ''' 10 included, leaves the result Nothing; sEnviaEmail takes code 10 from the exam's own age
+    ''' table and gives no notice for an exam left without a due date.
     ''' </summary>
     Private Function fRetornaDataAuxiliar(ByVal pdtUltExam As Object, ByVal pPeriodic As Object, ByVal pdtAdm As Object) As Object
         Dim dtAuxiliar As Object = Nothing
@@ -412,6 +413,7 @@ Err_Clicado:
         Dim nNroPrmExMed As Short
         Dim nTpExCpl As Short
         Dim nIdade As Short
+        Dim nMeses As Short
         Dim nContador As Short
         Dim nAux As Short
         Dim nAcum As Short
@@ -670,7 +672,8 @@ Err_Clicado:
                                                         dtAux3M = .DataExame
                                                         ' Type 1 takes its interval from an age-based period
                                                         ' table. Every other type uses PeriodExCompl through
-                                                        ' fRetornaDataAuxiliar.
+                                                        ' fRetornaDataAuxiliar, or for code 10 the exam's own
+                                                        ' complementary age table.
                                                         Select Case oExameIndividual.TipoExame
                                                             Case 1
                                                                 '-----------------------------------------------------------------------------------------
@@ -813,6 +816,17 @@ Err_Clicado:
                                                                 ' DtInicioContrato is what the periodicity rules
                                                                 ' treat as the admission date.
                                                                 dtAux6M = fRetornaDataAuxiliar(dtAux3M, oExameIndividual.PeriodExCompl, oVerificacaoExame.DtInicioContrato)
+                                                                ' Code 10 varies with age: the months come from the exam's
+                                                                ' complementary age table (under 18, 18 to 45, 46 or
+                                                                ' over), and a band of 0 months means no exam at that age.
+                                                                If oExameIndividual.PeriodExCompl = 10 Then
+                                                                    nIdade = fIdadeAnos(oVerificacaoExame.DataNascim, Today)
+                                                                    nMeses = If(nIdade < 18, oExameIndividual.ExmMedCplMenor18, If(nIdade < 46, oExameIndividual.ExmMedCpl18a45, oExameIndividual.ExmMedCplMaior45))
+                                                                    If nMeses <> 0 Then dtAux6M = VBLibrary.VB6VariantMethods.DateAdd6("m", nMeses, dtAux3M)
+                                                                End If
+                                                                ' Without a due date (an unknown or blank code, or 0 months
+                                                                ' at this age) the exam gives no notice.
+                                                                If dtAux6M Is Nothing Then Exit Do
 
                                                                 nRetorno = VBLibrary.VB6VariantMethods.DateDiff6("d", Today, dtAux6M, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
@@ -1148,6 +1162,13 @@ Err_Clicado:
                                                                             ' Same due-date rules as for individual exams, using
                                                                             ' the matched configuration row's PeriodExCompl.
                                                                             dtAux6M = fRetornaDataAuxiliar(dtAux3M, oTpCargoEx.PeriodExCompl, oVerificacaoExame.DtInicioContrato)
+                                                                            ' Code 10 takes the row's own age table in the same way.
+                                                                            If oTpCargoEx.PeriodExCompl = 10 Then
+                                                                                nIdade = fIdadeAnos(oVerificacaoExame.DataNascim, Today)
+                                                                                nMeses = If(nIdade < 18, oTpCargoEx.ExmMedCplMenor18, If(nIdade < 46, oTpCargoEx.ExmMedCpl18a45, oTpCargoEx.ExmMedCplMaior45))
+                                                                                If nMeses <> 0 Then dtAux6M = VBLibrary.VB6VariantMethods.DateAdd6("m", nMeses, dtAux3M)
+                                                                            End If
+                                                                            If dtAux6M Is Nothing Then Exit Do
 
                                                                             nRetorno = VBLibrary.VB6VariantMethods.DateDiff6("d", Today, dtAux6M, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 

@@ -246,7 +246,8 @@ Partial Public Class MapasTests
     ''' Convocação › Via Email (CST0080) › [Processa]: an employee whose individual exam was never
     ''' done gets a "not done" notice to his supervisor in the outbox, and the notice is recorded
     ''' (SAU_CTL_EML_EXAME) so it is not sent again the same day; one whose yearly exam fell due
-    ''' 20 days ago gets an overdue notice that gives the due date as such.
+    ''' 20 days ago gets an overdue notice that gives the due date as such; one whose exam is due by
+    ''' age (code 10) gets a due-soon notice from his age band's months.
     ''' </summary>
     <Fact>
     Public Sub EmailAvisaSupervisorDoExameNaoRealizado()
@@ -262,6 +263,12 @@ Partial Public Class MapasTests
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1882', 'Audiometria 1882', 2, 0)")
         Executa("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiComplPartExPer, seiPeriodExCompl) VALUES (1882, 'X1882', 1, 5)")
         Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (1882, 'X1882', ?, '001', 1, '1')", Today.AddDays(-20).AddYears(-1))
+        Mapas.Colaborador(1886, "01", "001")
+        Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 1881 WHERE pfuCodPessoa = 1886")
+        Executa("UPDATE PESSOA_FISICA SET pfiDataNascim = ? WHERE pfiCodPessoa = 1886", Today.AddYears(-30))
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1886', 'Espirometria 1886', 2, 0)")
+        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiComplPartExPer, seiPeriodExCompl, seiExmMedCplMenor18, seiExmMedCpl18a45, seiExmMedCplMaior45) VALUES (1886, 'X1886', 1, 10, 6, 12, 24)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (1886, 'X1886', ?, '001', 1, '1')", Today.AddMonths(-12).AddDays(20))
         Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, Habilitado) VALUES ('7', 'Vencimento de exame', 1)")
         Dim sPasta = CStr(GetType(CRRelMgr80.CRGerenciadorRelatorios).Assembly.GetType("CRStubs.StubSettings").GetProperty("PastaEmail", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
         Dim vAntes = IO.Directory.GetFiles(sPasta)
@@ -284,6 +291,9 @@ Partial Public Class MapasTests
         Dim sVencido = IO.Directory.GetFiles(sPasta).Except(vAntes).Select(Function(a) IO.File.ReadAllText(a)).Single(Function(t) t.Contains("Colaborador 1882"))
         Assert.Contains("Exame médico vencido", sVencido)
         Assert.Contains("Exame: X1882  vencimento em " & Today.AddDays(-20).ToString("dd/MM/yyyy"), sVencido)
+        Dim sAVencer = IO.Directory.GetFiles(sPasta).Except(vAntes).Select(Function(a) IO.File.ReadAllText(a)).Single(Function(t) t.Contains("Colaborador 1886"))
+        Assert.Contains("Exame médico a vencer", sAVencer)
+        Assert.Contains("Exame: X1886  vencimento em " & Today.AddMonths(-12).AddDays(20).AddMonths(12).ToString("dd/MM/yyyy"), sAVencer)
         Assert.Equal(1L, CLng(Sessao.Valor("SELECT COUNT(*) FROM SAU_CTL_EML_EXAME WHERE CodPessoa = 1880 AND CodExameMedico = 'X1880'")))
     End Sub
 
@@ -300,9 +310,11 @@ Partial Public Class MapasTests
         Mapas.Colaborador(1885, "01", "001")
         Executa("UPDATE PESSOA_PESS SET pesEmail = 'chefe1883@empresa.test' WHERE pesCodPessoa = 1883")
         Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 1883 WHERE pfuCodPessoa IN (1884, 1885)")
-        ' 1884 never did his exam; 1885's exam has no periodicity, which stops the run with an error.
+        ' 1884 never did his exam; 1885's exam is due by the time since admission (code 9), but he
+        ' has no contract start, which stops the run with an error.
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame, exmHabilitado) VALUES ('001', 'X1884', 'Periódico 1884', 1, 0), ('001', 'X1885', 'Audiometria 1885', 2, 0)")
-        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiComplPartExPer) VALUES (1884, 'X1884', 1), (1885, 'X1885', 1)")
+        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodPessoa, seiCodExameMedico, seiComplPartExPer, seiPeriodExCompl) VALUES (1884, 'X1884', 1, NULL), (1885, 'X1885', 1, 9)")
+        Executa("UPDATE PESSOA_FUNC SET pfuDtInicioContrato = NULL WHERE pfuCodPessoa = 1885")
         Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (1885, 'X1885', ?, '001', 1, '1')", Today.AddMonths(-6))
         Executa("INSERT IGNORE INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, Habilitado) VALUES ('7', 'Vencimento de exame', 1)")
         Dim vAntes = Principal.Arquivos()
