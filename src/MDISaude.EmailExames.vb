@@ -57,6 +57,8 @@ Partial Class MDISaude
         Dim viDiasAntecPadrao As Short
         ' Holds the age in completed years computed below.
         Dim viDiasVencimento As Short
+        ' Months of the exam's age band, for periodicity code 10.
+        Dim viMeses As Short
         ' Days until the due date; negative once it has passed. Being a Short, it limits the gap
         ' that can be stored.
         Dim viVctoPeriod As Short
@@ -450,12 +452,25 @@ Partial Class MDISaude
 
                                                         ' Other types get their due date from
                                                         ' fRetornaDataAuxiliar, using the last approved exam
-                                                        ' date, PeriodExCompl and the contract start date.
+                                                        ' date, PeriodExCompl and the contract start date;
+                                                        ' code 10 adds the months of the exam's own age band.
                                                         ' The same 45-day and 15-day windows then apply.
                                                         Case Else
                                                             vsDataExameVencido = fRetornaDataAuxiliar(vsDataExame, _
                                                                                 vo76SauExmIndiv.PeriodExCompl, _
                                                                                 vo76SauVerifExm.DtInicioContrato)
+                                                            ' Code 10 varies with age: under 18, 18 through 45 and
+                                                            ' 46 and over each have their months in the exam's
+                                                            ' complementary age table, and 0 months means no exam
+                                                            ' at that age.
+                                                            If vo76SauExmIndiv.PeriodExCompl = 10 Then
+                                                                viDiasVencimento = fIdadeAnos(vo76SauVerifExm.DataNascim, Today)
+                                                                viMeses = If(viDiasVencimento < 18, vo76SauExmIndiv.ExmMedCplMenor18, If(viDiasVencimento < 46, vo76SauExmIndiv.ExmMedCpl18a45, vo76SauExmIndiv.ExmMedCplMaior45))
+                                                                If viMeses <> 0 Then vsDataExameVencido = VB6VariantMethods.DateAdd6("m", viMeses, vsDataExame)
+                                                            End If
+                                                            ' Without a due date (an unknown or blank code, or 0
+                                                            ' months at this age) the exam gives no notice.
+                                                            If vsDataExameVencido = "" Then Exit Do
 
                                                             ' Same day count as for type 1: positive ahead,
                                                             ' negative past, Short range.
@@ -826,10 +841,17 @@ Partial Class MDISaude
                                                                     Case Else
                                                                         ' Non-periodic types use fRetornaDataAuxiliar with
                                                                         ' the row's PeriodExCompl and the employee's
-                                                                        ' contract start.
+                                                                        ' contract start, or for code 10 the row's own age
+                                                                        ' table, as in the individual pass.
                                                                         vsDataExameVencido = fRetornaDataAuxiliar(vsDataExame, _
                                                                                         vo76SauLotCrgExm.PeriodExCompl, _
                                                                                         vo76SauVerifExm.DtInicioContrato)
+                                                                        If vo76SauLotCrgExm.PeriodExCompl = 10 Then
+                                                                            viDiasVencimento = fIdadeAnos(vo76SauVerifExm.DataNascim, Today)
+                                                                            viMeses = If(viDiasVencimento < 18, vo76SauLotCrgExm.ExmMedCplMenor18, If(viDiasVencimento < 46, vo76SauLotCrgExm.ExmMedCpl18a45, vo76SauLotCrgExm.ExmMedCplMaior45))
+                                                                            If viMeses <> 0 Then vsDataExameVencido = VB6VariantMethods.DateAdd6("m", viMeses, vsDataExame)
+                                                                        End If
+                                                                        If vsDataExameVencido = "" Then Exit Do
 
                                                                         viVctoPeriod = VB6VariantMethods.DateDiff6("d", Today, vsDataExameVencido, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 

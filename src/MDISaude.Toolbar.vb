@@ -53,7 +53,9 @@ Partial Class MDISaude
 	
 	''' <summary>
 	''' Returns the next exam date for a periodicity code. Codes 1 to 7 add a fixed number of months
-	''' to the last exam. A code outside 1 to 9, 11 and 12 matches no case and returns Nothing.
+	''' to the last exam. A code outside 1 to 9, 11 and 12 matches no case and returns Nothing;
+	''' sEnviaEmail takes code 10 from the exam's own age table and gives no notice for an exam
+	''' left without a due date.
 	''' </summary>
 	Private Function fRetornaDataAuxiliar(ByVal pdtUltExam As Object, ByVal pPeriodic As Object, ByVal pdtAdm As Object) As Object
 		'VERIFICA O VENCIMENTO

@@ -395,6 +395,11 @@ Public Class MainWindowTests
         Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa) VALUES ('14PI', 2)")
         Executa("INSERT INTO SAU_EXAME_PER_INDIV (sepCodPessoa, sepCodExameMedico, sepExmMedPerMenor18, sepExmMedPer18a45, sepExmMedPerMaior45) VALUES (2, '14PI', 6, 12, 12)")
         Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (2, '14PI', ?, '001', 1, '1')", Today.AddMonths(-12).AddDays(20))
+        ' His lotação and cargo ask for an exam due by age (code 10): the under-18 band's 6 months
+        ' after the last one, done 6 months less 20 days ago, bring it due in 20 days.
+        Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '14CI', 'Espirometria 14', 2)")
+        Executa("INSERT INTO SAU_LOT_CARGO_EXAME (sleCodEmpresa, sleNroFilial, sleCodLotacao, sleCodCargo, sleCodExameMedico, sleComplPartExPer, slePeriodExCompl, sleExmMedCplMenor18, sleExmMedCpl18a45, sleExmMedCplMaior45) VALUES ('001', 1, '02', '002', '14CI', 1, 10, 6, 12, 24)")
+        Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (2, '14CI', ?, '001', 1, '1')", Today.AddMonths(-6).AddDays(20))
         Try
             Sessao.Cliente("DMS0000")
             ' No e-mail type 7 enabled: the user is told and nothing is sent.
@@ -407,8 +412,10 @@ Public Class MainWindowTests
             Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('7', 'Vencimento de Exame', 'C14', 1)")
             Principal.Reabre()
             Dim vEmails As List(Of String) = Principal.Arquivos().Except(vAntes).Select(Function(a) File.ReadAllText(a)).ToList()
-            Assert.Equal(3, vEmails.Count)
+            Assert.Equal(4, vEmails.Count)
             Assert.Contains("Assunto: Exame médico vencido - Bruno Lima", vEmails.Single(Function(t) t.Contains("14PI")))
+            Assert.Contains("Assunto: Exame médico a vencer - Bruno Lima", vEmails.Single(Function(t) t.Contains("14CI")))
+            Assert.Contains("Exame: 14CI  vencimento em " & Today.AddMonths(-6).AddDays(20).AddMonths(6).ToString("dd/MM/yyyy"), vEmails.Single(Function(t) t.Contains("14CI")))
             For Each sExame As String In {"14EX", "14LC"}
                 Dim sEmail As String = vEmails.Single(Function(t) t.Contains(sExame))
                 Assert.Contains("Para: superv14@localhost", sEmail)
@@ -419,13 +426,13 @@ Public Class MainWindowTests
             Sessao.Cliente("0")
             Executa("DELETE FROM SIS_PARAMETRO WHERE CodParametro = '3000'")
             Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14EX'")
-            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('14EX', '14LC', '14PI')")
+            Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('14EX', '14LC', '14PI', '14CI')")
             Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico = '14PI'")
             Executa("DELETE FROM SAU_EXAME_PER_INDIV WHERE sepCodExameMedico = '14PI'")
-            Executa("DELETE FROM EXAME_MEDICO_PESSOA WHERE expCodExameMedico = '14PI'")
-            Executa("DELETE FROM SAU_CTL_EML_EXAME WHERE CodExameMedico = '14PI'")
+            Executa("DELETE FROM EXAME_MEDICO_PESSOA WHERE expCodExameMedico IN ('14PI', '14CI')")
+            Executa("DELETE FROM SAU_CTL_EML_EXAME WHERE CodExameMedico IN ('14PI', '14CI')")
             Executa("UPDATE PESSOA_FISICA SET pfiDataNascim = '1990-07-22' WHERE pfiCodPessoa = 2")
-            Executa("DELETE FROM SAU_LOT_CARGO_EXAME WHERE sleCodExameMedico = '14LC'")
+            Executa("DELETE FROM SAU_LOT_CARGO_EXAME WHERE sleCodExameMedico IN ('14LC', '14CI')")
             Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
             Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa IN (1, 2)")
             Executa("UPDATE PESSOA_PESS SET pesEmail = NULL WHERE pesCodPessoa = 2")
@@ -442,9 +449,11 @@ Public Class MainWindowTests
         Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
         Executa("INSERT INTO EML_CADASTRO_EMAIL (CodTipoEmail, Descricao, CodEmailCorp, Habilitado) VALUES ('7', 'Vencimento de Exame', 'C15', 1)")
         Executa("INSERT INTO SIS_PARAMETRO (CodEmpresa, NroFilial, CodParametro, Valor) VALUES ('001', 0, '3000', '1')")
-        ' Ana never did her exam; Bruno's exam has no periodicity, which stops the check with an error.
+        ' Ana never did her exam; Bruno's exam is due by the time since admission (code 9), but he has
+        ' no contract start, which stops the check with an error.
         Executa("INSERT INTO EXAME_MEDICO (exmCodEmpresa, exmCodExameMedico, exmDenominacao, exmTipoExame) VALUES ('001', '15EX', 'Audiometria 15', 1), ('001', '15SP', 'Acuidade 15', 2)")
-        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa, seiComplPartExPer) VALUES ('15EX', 1, 0), ('15SP', 2, 1)")
+        Executa("INSERT INTO SAU_EXAME_INDIV (seiCodExameMedico, seiCodPessoa, seiComplPartExPer, seiPeriodExCompl) VALUES ('15EX', 1, 0, NULL), ('15SP', 2, 1, 9)")
+        Executa("UPDATE PESSOA_FUNC SET pfuDtInicioContrato = NULL WHERE pfuCodPessoa = 2")
         Executa("INSERT INTO EXAME_MEDICO_PESSOA (expCodPessoa, expCodExameMedico, expDataExame, expCodEmpresa, expNroFilial, expParecer) VALUES (2, '15SP', ?, '001', 1, '1')", Today.AddMonths(-6))
         Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = 2 WHERE pfuCodPessoa IN (1, 2)")
         Executa("UPDATE PESSOA_PESS SET pesEmail = 'superv15@localhost' WHERE pesCodPessoa = 2")
@@ -463,6 +472,7 @@ Public Class MainWindowTests
             Executa("DELETE FROM SAU_EXAME_INDIV WHERE seiCodExameMedico IN ('15EX', '15SP')")
             Executa("DELETE FROM EXAME_MEDICO WHERE exmCodExameMedico IN ('15EX', '15SP')")
             Executa("DELETE FROM EXAME_MEDICO_PESSOA WHERE expCodExameMedico = '15SP'")
+            Executa("UPDATE PESSOA_FUNC SET pfuDtInicioContrato = '2018-06-04' WHERE pfuCodPessoa = 2")
             Executa("DELETE FROM EML_CADASTRO_EMAIL WHERE CodTipoEmail = '7'")
             Executa("UPDATE PESSOA_FUNC SET pfuCodPessoaSuperv = NULL WHERE pfuCodPessoa IN (1, 2)")
             Executa("UPDATE PESSOA_PESS SET pesEmail = NULL WHERE pesCodPessoa = 2")
