@@ -173,8 +173,9 @@ L0:
 #Region "Private Sub sLimpaTela()"
     Private Sub sLimpaTela()
 
-        ' This flag mutes the Change and Click handlers while fields are reset. It is set back to
-        ' False at the end, whatever its value before the call.
+        ' This flag mutes the Change and Click handlers while fields are reset. It is given back
+        ' its value from before the call at the end, so a load in progress stays guarded.
+        Dim lfLoadingAnt As Boolean = lfLoading
         lfLoading = True
 
         txCodMedico.Text = ""
@@ -209,7 +210,7 @@ L0:
 
         Call CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBCancelar, CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado)
 
-        lfLoading = False
+        lfLoading = lfLoadingAnt
 
     End Sub
 #End Region

@@ -11,6 +11,9 @@ Partial Public Class PcmsoPpraPppTests
         Sessao.Executa("INSERT INTO SAU_PERFIL_PROF_RESP (scrCodEmpresa, scrNroFilial, scrTipoResponsavel, scrDataInicio, scrNomeResponsavel) VALUES ('001', 0, 1, '2019-01-01', 'Eng. Geral')")
         m.mnuPPPOpc(0).PerformClick()
         Dim f = Saude.My.MyProject.Forms.f76PPPCadResp
+        ' The first tree load runs inside the form's load, still guarded: the hidden tree is not
+        ' given the focus, and the screen opens on the type option that is checked.
+        Assert.Same(f.opResp(0), f.ActiveControl)
         ' A company-wide responsible (branch 0) sits under the "Empresa  (Geral)" node.
         Dim g = f.TWResp.Nodes.Cast(Of VBLibrary.VB6Node)().First(Function(x) (CStr(x.Tag) & "").StartsWith("%") AndAlso CStr(x.Tag).EndsWith("@0"))
         Assert.Equal("Empresa  (Geral)", g.Parent?.Text)
