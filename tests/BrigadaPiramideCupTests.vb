@@ -177,7 +177,8 @@ Partial Public Class BrigadaPiramideCupTests
         f.lstReuAnexos(0).ListIndex = 0
         Assert.NotNull(f.picBoxReunioes.Image)
         Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "exportada17.bmp")
-        IO.File.Delete(sDestino)
+        ' Exported over a larger file of that name.
+        IO.File.WriteAllBytes(sDestino, New Byte(9999) {})
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         Bpc.FechaCaixaDeMensagem()
         f.Command1.PerformClick()
@@ -272,7 +273,8 @@ Partial Public Class BrigadaPiramideCupTests
         f.lstSimuladoAnexos(0).ListIndex = 0
         Assert.NotNull(f.picBoxSimulado.Image)
         Dim sDestino As String = IO.Path.Combine(IO.Path.GetTempPath(), "simulado17.jpg")
-        IO.File.Delete(sDestino)
+        ' Exported over a larger file of that name.
+        IO.File.WriteAllBytes(sDestino, New Byte(9999) {})
         CRStubs.DialogAnswers.Queue.Enqueue(sDestino)
         f.cmdExportaAnexoSimu.PerformClick()
         Assert.Equal(IO.File.ReadAllBytes(sOrigem), IO.File.ReadAllBytes(sDestino))
