@@ -1376,14 +1376,16 @@ TrataErro:
                     End If
 
                     ' Walks the month in segments during which branch, department and job stay
-                    ' fixed. Each pass checks one segment and then consumes the next department
-                    ' entry and the next job entry where one remains. The loop stops once neither
+                    ' fixed. Each pass checks one segment and then consumes the pending entry of
+                    ' each history whose change ends that segment. The loop stops once neither
                     ' history has a pending change.
                     Do
 
                         ' dataPesq is the segment start, the earlier of the current department
-                        ' start and the current job start. Both start on the first day of the
-                        ' month when the person already had entries on or before it.
+                        ' start and the current job start. A history that did not change at the
+                        ' segment start holds the sentinel, so the date of the change is taken.
+                        ' Both start on the first day of the month when the person already had
+                        ' entries on or before it.
                         If Format6(d_hltDataEntrada, "yyyy/mm/dd") < Format6(d_hrsDataAlteracao, "yyyy/mm/dd") Then
                             dataPesq = d_hltDataEntrada
                         Else
@@ -1459,16 +1461,19 @@ TrataErro:
                             Exit Do
                         End If
 
+                        ' A segment cut at the termination ends on the termination date, so the
+                        ' person is gone after it.
                         If Not IsDBNull(rs.Fields("pffDtRescisao").Value) Then
-                            If Format6(rs.Fields("pffDtRescisao").Value, "yyyy/mm/dd") < Format6(ultDataLimite, "yyyy/mm/dd") Then
+                            If Format6(rs.Fields("pffDtRescisao").Value, "yyyy/mm/dd") <= Format6(ultDataLimite, "yyyy/mm/dd") Then
                                 Exit Do
                             End If
                         End If
 
-                        ' The cursor still sits on the entry dated dataHltZ, so this step makes
-                        ' that entry current and moves past it. Reaching the end turns dataHltZ
-                        ' into the sentinel.
-                        If dataHltZ <> CDate6("31/12/9999") Then
+                        ' The segment ended the day before the earlier pending change. When that
+                        ' change is the department's, the cursor still sits on the entry dated
+                        ' dataHltZ, so this step makes that entry current, moves past it and takes
+                        ' the next entry's date, or the sentinel at the end.
+                        If Format6(dataHltZ, "yyyy/mm/dd") = Format6(VBLibrary.VB6VariantMethods.DateAdd6("d", 1, ultDataLimite), "yyyy/mm/dd") Then
                             d_hltDataEntrada = CDate(rsHlt.Fields("hltDataEntrada").Value)
                             reg_CodEmp = rsHlt.Fields("hltCodEmpresa").Value
                             ultFilial = CShort(rsHlt.Fields("hltNroFilial").Value)
@@ -1476,18 +1481,22 @@ TrataErro:
                             rsHlt.MoveNext()
                             If rsHlt.EOF Then
                                 dataHltZ = CDate(Format6("31/12/9999", "dd/mm/yyyy"))
+                            Else
+                                dataHltZ = CDate(rsHlt.Fields("hltDataEntrada").Value)
                             End If
                         Else
                             d_hltDataEntrada = CDate(Format6("31/12/9999", "dd/mm/yyyy"))
                         End If
 
                         ' Same step for the job history in rsHrs.
-                        If d_hrsDataMud <> CDate6("31/12/9999") Then
+                        If Format6(d_hrsDataMud, "yyyy/mm/dd") = Format6(VBLibrary.VB6VariantMethods.DateAdd6("d", 1, ultDataLimite), "yyyy/mm/dd") Then
                             d_hrsDataAlteracao = CDate(rsHrs.Fields("DataAlteracao").Value)
                             ultCargo = CStr(rsHrs.Fields("CodCargo").Value)
                             rsHrs.MoveNext()
                             If rsHrs.EOF Then
                                 d_hrsDataMud = CDate(Format6("31/12/9999", "dd/mm/yyyy"))
+                            Else
+                                d_hrsDataMud = CDate(rsHrs.Fields("DataAlteracao").Value)
                             End If
                         Else
                             d_hrsDataAlteracao = CDate(Format6("31/12/9999", "dd/mm/yyyy"))

@@ -366,8 +366,10 @@ Partial Public Class MapasTests
     End Sub
 
     ''' <summary>
-    ''' Mapa de Riscos › [Relatório de Inconsistências]: an employee hired in the month, into a
-    ''' lotação/cargo that has its risk, is checked from the placement of the hiring and not listed.
+    ''' Mapa de Riscos › [Relatório de Inconsistências], with the cargo in the environment code: an
+    ''' employee hired in the month, into a lotação/cargo that has its risk, is checked from the
+    ''' placement of the hiring and not listed; one whose lotação changes on day 10 and cargo on day
+    ''' 20 is listed for days 10-19, the new lotação with the old cargo, which alone has no risk.
     ''' </summary>
     <Fact>
     Public Sub RiscoInconsistenciasAdmitidoNoMes()
@@ -380,20 +382,34 @@ Partial Public Class MapasTests
         Executa("UPDATE RGL_HISTORICO_SALARIAL SET DataAlteracao = '2024-05-10' WHERE CodPessoa = 1823")
         Executa("INSERT INTO SAU_CAD_RISCO (srsCodEmpresa, srsCodGrupoRisco, srsCodRisco, srsDenominacao, srsHabilitado, srsCodAgente) VALUES ('001', 5, 1811, 'Esmeril 1811', 0, '05.01.001')")
         Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '01', '023', 5, 1811, '2024-04-01', 0, 0)")
-        m.mnuExmOpc(0).PerformClick()
-        Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
-        f.cmdInconsistencia.PerformClick()
-        Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
-        p.lstDados(0).Selected(0) = True
-        For i As Integer = 0 To p.lstDados(5).ListCount - 1
-            p.lstDados(5).Selected(i) = p.lstDados(5).List(i).StartsWith("023")
-        Next
-        p.mskData.Text = "2024/05"
-        p.CRTBAR1.CR_ClicaBotao(IMPRIME)
-        VBLibrary.VB6Methods.Unload6(p)
-        VBLibrary.VB6Methods.Unload6(f)
+        ' In lotação 02 and cargo 024 until lotação 01 on May 10 and cargo 023 on May 20; 02/024 and
+        ' 01/023 have the risk, 01/024 has none.
+        Mapas.Colaborador(1824, "01", "023")
+        Executa("UPDATE HIST_LOTACAO SET hltCodLotacao = '02' WHERE hltCodPessoa = 1824")
+        Executa("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (1824, '01', '2024-05-10', '001', 1, 1824)")
+        Executa("UPDATE RGL_HISTORICO_SALARIAL SET CodCargo = '024' WHERE CodPessoa = 1824")
+        Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlteracao) VALUES (1824, '001', '023', '2024-05-20')")
+        Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '02', '024', 5, 1811, '2024-04-01', 0, 0)")
+        Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '2' WHERE NroModulo = 7 AND NroOpcao = 15")
+        Try
+            m.mnuExmOpc(0).PerformClick()
+            Dim f = Application.OpenForms.OfType(Of Saude.f76MapaRiscoNew)().First()
+            f.cmdInconsistencia.PerformClick()
+            Dim p = Application.OpenForms.OfType(Of Saude.f77MapaRiscoIncons)().First()
+            p.lstDados(0).Selected(0) = True
+            For i As Integer = 0 To p.lstDados(5).ListCount - 1
+                p.lstDados(5).Selected(i) = p.lstDados(5).List(i).StartsWith("023")
+            Next
+            p.mskData.Text = "2024/05"
+            p.CRTBAR1.CR_ClicaBotao(IMPRIME)
+            VBLibrary.VB6Methods.Unload6(p)
+            VBLibrary.VB6Methods.Unload6(f)
+        Finally
+            Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '1' WHERE NroModulo = 7 AND NroOpcao = 15")
+        End Try
         Mapas.SemDialogos("")
         Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1823"))
+        Assert.Equal("01/024", Sessao.Valor("SELECT COALESCE(GROUP_CONCAT(CONCAT(CodLotacaoMp, '/', CodCargoMp)), '') FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1824"))
     End Sub
 
     ''' <summary>
