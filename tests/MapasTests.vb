@@ -384,11 +384,11 @@ Partial Public Class MapasTests
         Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '01', '023', 5, 1811, '2024-04-01', 0, 0)")
         ' In lotação 02 and cargo 024 until lotação 01 on May 10 and cargo 023 on May 20; 02/024 and
         ' 01/023 have the risk, 01/024 has none.
-        Mapas.Colaborador(1824, "01", "023")
-        Executa("UPDATE HIST_LOTACAO SET hltCodLotacao = '02' WHERE hltCodPessoa = 1824")
-        Executa("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (1824, '01', '2024-05-10', '001', 1, 1824)")
-        Executa("UPDATE RGL_HISTORICO_SALARIAL SET CodCargo = '024' WHERE CodPessoa = 1824")
-        Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlteracao) VALUES (1824, '001', '023', '2024-05-20')")
+        Mapas.Colaborador(1825, "01", "023")
+        Executa("UPDATE HIST_LOTACAO SET hltCodLotacao = '02' WHERE hltCodPessoa = 1825")
+        Executa("INSERT INTO HIST_LOTACAO (hltCodPessoa, hltCodLotacao, hltDataEntrada, hltCodEmpresa, hltNroFilial, hltNroMatrExterno) VALUES (1825, '01', '2024-05-10', '001', 1, 1825)")
+        Executa("UPDATE RGL_HISTORICO_SALARIAL SET CodCargo = '024' WHERE CodPessoa = 1825")
+        Executa("INSERT INTO RGL_HISTORICO_SALARIAL (CodPessoa, CodEmpresa, CodCargo, DataAlteracao) VALUES (1825, '001', '023', '2024-05-20')")
         Executa("INSERT INTO SAU_LOT_CARGO_RISCO (slrCodEmpresa, slrNroFilial, slrCodLotacao, slrCodCargo, slrCodGrupoRisco, slrCodRisco, slrDataRegistro, slrGerRiscoEliminado, slrGerRiscoIntESocial) VALUES ('001', 1, '02', '024', 5, 1811, '2024-04-01', 0, 0)")
         Executa("UPDATE SIS_MODULO_OPCAO SET Valor = '2' WHERE NroModulo = 7 AND NroOpcao = 15")
         Try
@@ -409,7 +409,7 @@ Partial Public Class MapasTests
         End Try
         Mapas.SemDialogos("")
         Assert.Null(Sessao.Valor("SELECT CodPessoa FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1823"))
-        Assert.Equal("01/024", Sessao.Valor("SELECT COALESCE(GROUP_CONCAT(CONCAT(CodLotacaoMp, '/', CodCargoMp)), '') FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1824"))
+        Assert.Equal("01/024", Sessao.Valor("SELECT COALESCE(GROUP_CONCAT(CONCAT(CodLotacaoMp, '/', CodCargoMp)), '') FROM SAU_CONSIST_MAPA_RISCO WHERE CodPessoa = 1825"))
     End Sub
 
     ''' <summary>
